@@ -1,0 +1,249 @@
+using Microsoft.Office.Interop.Word;
+using Microsoft.VisualBasic.CompilerServices;
+using System;
+using System.Collections;
+using System.Runtime.CompilerServices;
+using System.Runtime.InteropServices;
+using Utilities;
+
+namespace WordAddIn.Core
+{
+    [StandardModule]
+    sealed class WordMacros
+    {
+        public static Application WordApp;
+        /// <summary>
+        /// Set by DisableTrackRevisions and read by RestoreTrackRevisions, so the two calls must be
+        /// paired. A second Disable before the Restore overwrites it with false and tracking stays
+        /// off.
+        /// </summary>
+        public static bool TrackWasOn;
+        public static string StyleList;
+        public static string[] InputParts;
+        public static object ActiveObject;
+        public static string PendingName;
+        public static string DefaultName;
+        public static bool IsBusy;
+
+        /// <summary>
+        /// Runs StartupHelper.Initialize before any static member is first used, then starts with
+        /// tracking recorded as off.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.NoInlining)]
+        static WordMacros()
+        {
+            StartupHelper.Initialize();
+            TrackWasOn = false;
+        }
+
+        /// <summary>
+        /// Updates all fields, then every contents table, with revision tracking paused so the
+        /// refresh is not recorded as tracked changes. Tab leaders are forced to spaces after each
+        /// table update, because the update rebuilds the table.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.NoInlining)]
+        public static void RefreshFieldsAndToc()
+        {
+            var activeDocument = WordApp.ActiveDocument;
+            DisableTrackRevisions();
+            // Fields are updated before the contents tables, so headings built from fields are
+            // current when the tables are rebuilt.
+            activeDocument.Fields.Update();
+            IEnumerator enumerator = null;
+            try
+            {
+                enumerator = activeDocument.TablesOfContents.GetEnumerator();
+                while (enumerator.MoveNext())
+                {
+                    var current = (TableOfContents)enumerator.Current;
+                    current.Update();
+                    current.TabLeader = WdTabLeader.wdTabLeaderSpaces;
+                }
+            }
+            finally
+            {
+                if (enumerator is IDisposable)
+                {
+                    (enumerator as IDisposable).Dispose();
+                }
+            }
+            // No try/finally wraps the updates, so if one throws, tracking stays off and
+            // TrackWasOn keeps its value until the next Restore.
+            RestoreTrackRevisions();
+            WordApp.ScreenRefresh();
+        }
+
+        [MethodImpl(MethodImplOptions.NoInlining)]
+        public static void DisableTrackRevisions()
+        {
+            var activeDocument = WordApp.ActiveDocument;
+            if (activeDocument.TrackRevisions)
+            {
+                TrackWasOn = true;
+                activeDocument.TrackRevisions = false;
+                return;
+            }
+
+            TrackWasOn = false;
+        }
+
+        [MethodImpl(MethodImplOptions.NoInlining)]
+        public static void RestoreTrackRevisions()
+        {
+            var activeDocument = WordApp.ActiveDocument;
+            if (TrackWasOn)
+            {
+                activeDocument.TrackRevisions = true;
+            }
+
+            TrackWasOn = false;
+        }
+
+        [MethodImpl(MethodImplOptions.NoInlining)]
+        public static bool TryAddBookmark(string strBookmark)
+        {
+            bool result;
+
+            var activeDocument = WordApp.ActiveDocument;
+            try
+            {
+                activeDocument.Bookmarks.Add(strBookmark);
+                result = true;
+            }
+            catch (Exception ex)
+            {
+                ProjectData.SetProjectError(ex);
+                result = false;
+                ProjectData.ClearProjectError();
+            }
+            return result;
+        }
+
+        [MethodImpl(MethodImplOptions.NoInlining)]
+        public static string GetVariableValue(ref string psVarName, ref Document ActiveDoc)
+        {
+            string result;
+
+            string text = null;
+            try
+            {
+                IEnumerator enumerator = null;
+                try
+                {
+                    enumerator = ActiveDoc.Variables.GetEnumerator();
+                    while (enumerator.MoveNext())
+                    {
+                        var variable = (Variable)enumerator.Current;
+                        if (Operators.CompareString(variable.Name, psVarName, false) == 0)
+                        {
+                            text = variable.Value;
+                        }
+                    }
+                }
+                finally
+                {
+                    if (enumerator is IDisposable)
+                    {
+                        (enumerator as IDisposable).Dispose();
+                    }
+                }
+                result = text;
+            }
+            catch (Exception ex)
+            {
+                ProjectData.SetProjectError(ex);
+                result = null;
+                ProjectData.ClearProjectError();
+            }
+            return result;
+        }
+
+        [MethodImpl(MethodImplOptions.NoInlining)]
+        public static bool TryBindActiveObject(string sAppName)
+        {
+            object process = null;
+            bool result = false;
+
+            try
+            {
+                process = Marshal.GetActiveObject(sAppName);
+            }
+            catch (Exception ex)
+            {
+                ProjectData.SetProjectError(ex);
+                result = false;
+                ProjectData.ClearProjectError();
+                return result;
+            }
+
+            if (process != null)
+            {
+                ActiveObject = RuntimeHelpers.GetObjectValue(process);
+                result = true;
+            }
+            return result;
+        }
+
+        [MethodImpl(MethodImplOptions.NoInlining)]
+        public static bool ConfigureReadingView()
+        {
+            bool result = false;
+
+            View view = WordApp.ActiveDocument.ActiveWindow.View;
+            if (!view.ShowBookmarks)
+            {
+                view.ShowBookmarks = true;
+            }
+            if (view.ShowFieldCodes)
+            {
+                view.ShowFieldCodes = false;
+            }
+            if (!view.ShowAll)
+            {
+                view.ShowAll = true;
+            }
+            if (view.FieldShading != WdFieldShading.wdFieldShadingAlways)
+            {
+                view.FieldShading = WdFieldShading.wdFieldShadingAlways;
+            }
+            if (!view.TableGridlines)
+            {
+                view.TableGridlines = true;
+            }
+            if (view.Type != WdViewType.wdPrintView)
+            {
+                view.Type = WdViewType.wdPrintView;
+            }
+            view = null;
+            return result;
+        }
+
+        [MethodImpl(MethodImplOptions.NoInlining)]
+        public static string GetVariableValueOrEmpty(ref string psVarName, ref Document ActiveDoc)
+        {
+            IEnumerator enumerator = null;
+            var text = "";
+            try
+            {
+                enumerator = ActiveDoc.Variables.GetEnumerator();
+                while (enumerator.MoveNext())
+                {
+                    var variable = (Variable)enumerator.Current;
+                    if (Operators.CompareString(variable.Name, psVarName, false) == 0)
+                    {
+                        text = variable.Value;
+                        break;
+                    }
+                }
+            }
+            finally
+            {
+                if (enumerator is IDisposable)
+                {
+                    (enumerator as IDisposable).Dispose();
+                }
+            }
+            return text;
+        }
+    }
+}

@@ -1,0 +1,148 @@
+Imports Microsoft.Office.Interop
+
+Namespace brariVel
+Module DocCreate
+
+    Private selectedIndex As Integer
+    Private doc As Word.Document
+    Private rng As Word.Range
+    Private sty As Word.Style
+    Private SlideWide As Boolean
+
+    Public pApp As PowerPoint.Application                                        'global instances of PowerPoint Application & Presentation
+    Public ppt As PowerPoint.Presentation
+
+    Public sldCnt As Integer
+
+    Private newPPT As Boolean = False
+    Private opnPPT As Boolean = False
+
+    Public existingPPT As String = Nothing
+    Public bErr As Boolean = False
+
+    Private fName As String = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
+
+    Private wrkDir As String = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\Scripter\"
+    Private initialLoad As Boolean
+
+    ''' <summary>
+    ''' Has no Return, so it always yields False; it also selects the module-level rng, not a
+    ''' parameter.
+    ''' </summary>
+    Private Function ValidationError(ByRef msg As String) As Boolean
+        MsgBox(msg, vbExclamation, ThisAddIn.ProductName)
+        rng.Select()
+    End Function
+
+    Private Function OpenPPTfile(ByRef pptName As String) As Boolean
+        Try
+
+#Region "Connect To PowerPoint"
+            ' Attaches to a running PowerPoint when one exists; otherwise starts one and sets
+            ' newPPT so the open-presentation picker is skipped.
+            If Process.GetProcessesByName("POWERPNT").Count > 0 Then
+                pApp = Runtime.InteropServices.Marshal.GetActiveObject("PowerPoint.Application")
+                pApp.Visible = True
+                pApp.WindowState = PowerPoint.PpWindowState.ppWindowMaximized
+            Else
+                pApp = New PowerPoint.Application
+                newPPT = True
+                pApp.Visible = True
+            End If
+#End Region
+
+#Region "Connect To PowerPoint Presentation"
+            Dim sld As PowerPoint.Slide
+
+            If newPPT = False Then
+                Dim fIO As New frmFileIsOpen()
+
+                ' Cleared before the dialog so a name left from an earlier call is not reused.
+                existingPPT = Nothing
+                For Each prs As PowerPoint.Presentation In pApp.Presentations
+                    fIO.ListBox1.Items.Add(prs.Name)
+                Next
+
+                fIO.ShowDialog()
+                ' bErr is reset here so the next call does not fail on a stale flag.
+                If bErr Then
+                    bErr = False
+                    MsgBox(My.Resources.cMsg_ActionFailed, vbExclamation, ThisAddIn.ProductName)
+                    Return False
+                End If
+
+                ' An unset or empty name means nothing was picked, and the file dialog below runs
+                ' instead.
+                If existingPPT <> Nothing Then
+                    opnPPT = True
+                    ppt = pApp.Presentations(existingPPT)
+                End If
+
+            End If
+
+            If opnPPT = False Then
+                With pApp.FileDialog(3)
+                    .InitialFileName = pptName
+                    .allowmultiselect = False
+                    ' Show returns 0 on cancel.
+                    If .Show = 0 Then
+                        MsgBox(My.Resources.cMsg_CanceledFunction, vbExclamation, ThisAddIn.ProductName)
+                        Return False
+                    End If
+                    ' Only one file can be selected, and the collection is 1-based.
+                    ppt = pApp.Presentations.Open(.selecteditems.item(1), WithWindow:=Microsoft.Office.Core.MsoTriState.msoTrue)
+                End With
+            End If
+
+#End Region
+
+            pApp.ActiveWindow.WindowState = PowerPoint.PpWindowState.ppWindowMaximized
+            Return True
+        Catch ex As Exception
+            MsgBox("Err: OpenPPTfile" & vbCr & ex.Message, vbExclamation, ThisAddIn.ProductName)
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Layout is set before the placeholders are read, so on slide 1 they are the title and
+    ''' subtitle.
+    ''' </summary>
+    Private Function UpdateTitle(ByRef rng As Word.Range, ByRef sld As PowerPoint.Slide) As Boolean
+
+        ' validate the "Title Slide" wording in the trgtStyle
+        If rng.Text.Contains("Title Slide") Then
+            sld.Layout = PowerPoint.PpSlideLayout.ppLayoutTitle
+
+            ' Only the first slide stores tags; an empty title becomes "Presentation Title", an
+            ' empty subtitle "".
+            If sld.SlideNumber = 1 Then
+                'Title Slide Layout
+                Dim twrk As String
+                If sld.Shapes.Placeholders(1).TextFrame2.HasText Then
+                    twrk = sld.Shapes.Placeholders(1).TextFrame2.TextRange.Text
+                Else
+                    twrk = "Presentation Title"
+                End If
+                'add the document title/subtitle to the first slide as Tags but keep original slide empty
+                ppt.Slides(1).Tags.Add("Title", twrk)
+
+                If sld.Shapes.Placeholders(2).TextFrame2.HasText Then
+                    twrk = sld.Shapes.Placeholders(2).TextFrame2.TextRange.Text
+                Else
+                    twrk = ""
+                End If
+                'add the document title/subtitle to the first slide as Tags but keep original slide empty
+                ppt.Slides(1).Tags.Add("SubTitle", twrk)
+
+            End If
+        Else
+            sld.Layout = PowerPoint.PpSlideLayout.ppLayoutText
+        End If
+
+        Return True
+
+    End Function
+
+End Module
+End Namespace

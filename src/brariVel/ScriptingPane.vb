@@ -1,0 +1,389 @@
+Imports Microsoft.Office.Interop
+Imports Microsoft.Office.Core
+Imports System.Windows.Forms
+
+
+Namespace brariVel
+Public Class ScriptingPane
+    Dim iCounter As Integer
+    Dim myDoc As Word.Document, nRange As Word.Range
+    Dim myStyle As Word.Style
+    Dim myPPT As PowerPoint.Application
+    Dim myPresentation As PowerPoint.Presentation
+    Dim bHyco As Boolean
+    Dim bPPTOpen As Boolean = False
+    Dim bPPTtarget As Boolean = False
+    Public Shared existingPPT As String = Nothing
+    Public Shared bErr As Boolean = False
+    ''' <summary>
+    ''' Starts as My Documents; GoFinal overwrites it with the full deck path.
+    ''' </summary>
+    Dim myPptFolder As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
+    Dim myTemplatePPT As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\Deliverable Template.pptm"
+    Dim bBerer911 As Boolean
+
+    Public Sub New()
+        InitializeComponent()
+        ' Wired by AddHandler. A Handles clause on the same handler as well would run it twice per
+        ' click.
+        AddHandler Button_AddSlide.Click, AddressOf Button_AddSlide_Click
+    End Sub
+
+    Private Sub ScriptingPane_Load(ByVal o As System.Object, ByVal s As System.EventArgs) Handles MyBase.Load
+        Me.MsgText.Text = ""
+        myDoc = CType(MasterTemplate.WordApp.ActiveDocument, Word.Document)
+
+        Dim sProp As String = "Label"
+        ' The flag is False only when the built-in property reads exactly "LabelValue"; any other
+        ' value, including "", makes it True.
+        If MasterTemplate.GetBuiltInPropString(sProp, myDoc) = "LabelValue" Then
+            Me.bBerer911 = False
+        Else
+            Me.bBerer911 = True
+        End If
+        MasterTemplate.IsThisTheCorrectTemplate()
+    End Sub
+
+    Private Sub ScriptingPane_Disposed(ByVal o As System.Object, ByVal s As System.EventArgs) Handles MyBase.Disposed
+        ' The layout pane is removed before the orphan sweep runs.
+        Globals.ThisAddIn.RemoveDocLayoutTaskPane()
+        Globals.ThisAddIn.RemoveOrphanedTaskPanes()
+    End Sub
+
+    Private Sub Button_RefreshNbrs_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Button_RefreshNbrs.Click
+        Me.MsgText.ForeColor = Color.Blue
+        Me.MsgText.Text = ""
+        myDoc = CType(MasterTemplate.WordApp.ActiveDocument, Word.Document)
+        ' Document.Fields covers the main text story only. Fields in headers, footers and text
+        ' boxes are not updated here.
+        myDoc.Fields.Update()
+    End Sub
+
+    Private Sub Button_MarkTitle_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Button_MarkTitle.Click
+        ' The three mark buttons differ only in the style name handed to MarkText.
+        Dim slTargetStyle As String = "Br_SparkPostIt"
+        MarkText(slTargetStyle)
+    End Sub
+
+    Private Sub Button_MarkTopic_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Button_MarkTopic.Click
+        Dim slTargetStyle As String = "Br_SparkExhibitTopicFlat"
+        MarkText(slTargetStyle)
+    End Sub
+
+    Private Sub Button_MarkSubtopic_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Button_MarkSubtopic.Click
+        Dim slTargetStyle As String = "Br_SparkExhibitSubtopicFlat"
+        MarkText(slTargetStyle)
+    End Sub
+
+    Private Sub Button_Presenter_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Button_Presenter.Click
+        Dim slTargetStyle As String = "Br_SparkExhibitNarratorNotes"
+        ApplyNote(slTargetStyle)
+    End Sub
+
+    Private Sub Button_Participant_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Button_Participant.Click
+        Dim slTargetStyle As String = "Br_SparkExhibitParticipantNotes"
+        ApplyNote(slTargetStyle)
+    End Sub
+
+    Private Sub Pic_Producer_Click(ByVal o As System.Object, ByVal s As System.EventArgs)
+        Dim slTargetStyle As String = "Br_SparkExhibitParticipantNotes"
+        ApplyNote(slTargetStyle)
+    End Sub
+
+    Private Sub Button_Producer_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Button_Producer.Click
+        Dim slTargetStyle As String = "NotesProducerKey"
+        ApplyNote(slTargetStyle)
+    End Sub
+
+
+    Private Sub Button_Validate_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Button_Validate.Click
+        If OneTextIsSelected() = True Then
+            Beep()
+            Me.MsgText.Text = My.Resources.sNoTocMark
+            Dim sChgMinutes As String = "sp_ChgMinutes"
+            Dim sShowTotal As String = "sp_ShowTotalIncrementalMinutes"
+            Dim activeDoc As Word.Document = MasterTemplate.WordApp.ActiveDocument
+            MasterTemplate.InsertNewSlide(sChgMinutes, sShowTotal, activeDoc)
+        End If
+    End Sub
+
+    Private Sub Pic_Title_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Pic_Title.Click
+        ' Each formatting handler resets the message to blue and empty so an earlier red error
+        ' does not stay on screen.
+        Me.MsgText.ForeColor = Color.Blue
+        Me.MsgText.Text = ""
+        NucContentMgr.SetTitleFormatting()
+    End Sub
+
+    Private Sub Pic_Text_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Pic_Text.Click
+        Me.MsgText.ForeColor = Color.Blue
+        Me.MsgText.Text = ""
+        NucContentMgr.SetTextFormatting()
+    End Sub
+
+    Private Sub Pic_Bullet_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Pic_Bullet.Click
+        Me.MsgText.ForeColor = Color.Blue
+        Me.MsgText.Text = ""
+        NucContentMgr.SetBulletsFormatting()
+    End Sub
+
+    Private Sub Pic_Number_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Pic_Number.Click
+        Me.MsgText.ForeColor = Color.Blue
+        Me.MsgText.Text = ""
+        NucContentMgr.SetNumbersFormatting()
+    End Sub
+
+    Private Sub Pic_Promote_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Pic_Promote.Click
+        Me.MsgText.ForeColor = Color.Blue
+        Me.MsgText.Text = ""
+        NucContentMgr.PromoteATitle()
+    End Sub
+
+    Private Sub Pic_Demote_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Pic_Demote.Click
+        Me.MsgText.ForeColor = Color.Blue
+        Me.MsgText.Text = ""
+        NucContentMgr.DemoteATitle()
+    End Sub
+
+    Private Sub Pic_Restart_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Pic_Restart.Click
+        Me.MsgText.ForeColor = Color.Blue
+        Me.MsgText.Text = ""
+        NucContentMgr.RestartAllLists()
+    End Sub
+
+    Private Sub Button_GoFinal_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Button_GoFinal.Click
+        Me.MsgText.ForeColor = Color.Blue
+        Me.MsgText.Text = ""
+        myDoc = CType(MasterTemplate.WordApp.ActiveDocument, Word.Document)
+
+        ' Errors from here on jump to L0. The ActiveDocument read above is outside this handler.
+        On Error GoTo L0
+        If OneTextIsSelected() = False Then Exit Sub
+        If Me.Radio_CreatePPT.Checked = True Then
+            ' A running PowerPoint is reused through GetActiveObject; otherwise a new instance is
+            ' started.
+            If (Process.GetProcessesByName("powerpnt").Count > 0) Then
+                Me.myPPT = CType(System.Runtime.InteropServices.Marshal.GetActiveObject("PowerPoint.Application"), PowerPoint.Application)
+                Me.myPPT.Visible = MsoTriState.msoTrue
+                Me.myPresentation = Me.myPPT.Presentations.Add(MsoTriState.msoTrue)
+                Me.myPresentation.Windows(1).WindowState = PowerPoint.PpWindowState.ppWindowMinimized
+            Else
+
+                Me.myPPT = New PowerPoint.Application
+                Me.MsgText.Text = My.Resources.sPPTLaunched
+                Me.myPPT.Visible = MsoTriState.msoTrue
+                Me.myPresentation = Me.myPPT.Presentations.Add(MsoTriState.msoTrue)
+                Me.myPresentation.Windows(1).WindowState = PowerPoint.PpWindowState.ppWindowMinimized
+            End If
+            Me.MsgText.Text = ""
+            If fPptIsOpen() = False Then Exit Sub
+            Me.myPresentation.Windows(1).WindowState = PowerPoint.PpWindowState.ppWindowMinimized
+            ' An unsaved document has no path, so Name equals FullName and the deck path is built
+            ' under My Documents, e.g. "Document1" gives "...\Document1".
+            If myDoc.Name = myDoc.FullName Then
+                Me.myPptFolder = myPptFolder & "\" & myDoc.Name
+            Else
+                Me.myPptFolder = myDoc.FullName
+            End If
+            ' The replace is case-sensitive and hits every ".doc" in the path: "Plan.docx" becomes
+            ' "Plan.pptx", while ".DOC" is left alone.
+            myPptFolder = myPptFolder.Replace(".doc", ".ppt")
+
+            If LoadSlides(myDoc) = True Then Exit Sub
+
+
+        ElseIf Me.Radio_UpdatePPT.Checked = True Then
+            If UpdateLoadSlides() = False Then Exit Sub
+        Else
+            ' Reached only when neither radio button is checked.
+            Me.MsgText.Text = My.Resources.sDoNeedAChoice
+            Me.MsgText.ForeColor = Color.Red
+            Beep()
+            Exit Sub
+        End If
+        Exit Sub
+L0:
+        MsgBox("A problem was found: " & Err.Description, CType(MsgBoxStyle.Exclamation, MsgBoxStyle), ThisAddIn.LGPVersion)
+        Err.Clear()
+        Me.MsgText.Text = My.Resources.sSeeAdministrator
+        Me.MsgText.ForeColor = Color.Red
+    End Sub
+
+
+    Private Sub Help_TaskPane_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Help_TaskPane.Click
+        Me.MsgText.ForeColor = Color.Blue
+        Me.MsgText.Text = ""
+        Dim PaneOfHelp As New frmHelp
+        PaneOfHelp.Text = My.Resources.sInstructionsTitle & " " & My.Resources.sUsersGuide
+        PaneOfHelp.RichTextBox1.Text = My.Resources.sInstructions
+        PaneOfHelp.Show()
+
+    End Sub
+
+#Region " Procedures "
+
+
+    ''' <summary>
+    ''' Always returns False after showing s in red. nRange must already be set, or Select fails.
+    ''' </summary>
+    Private Function OkToProceed(ByRef s As String) As Boolean
+        Me.MsgText.Text = s
+        Me.MsgText.ForeColor = Color.Red
+        Beep()
+        Me.nRange.Select()
+        Return False
+    End Function
+
+
+    ''' <summary>
+    ''' Returns "" when the range text lacks sWhat or Find fails. On success the range itself
+    ''' shrinks to the match, so the caller's range changes and the style returned is the match's.
+    ''' </summary>
+    Private Function FindWhatStyle(ByRef s As Word.Range, ByRef sWhat As String) As String
+        If s.Text.Contains(sWhat) = False Then
+            Return ""
+        End If
+        With s
+            Dim objFind As Word.Find = .Find
+            objFind.ClearFormatting()
+            objFind.Forward = True
+            objFind.Text = sWhat
+            ' The search stops at the end of the range instead of wrapping into the rest of the
+            ' document.
+            objFind.Wrap = Word.WdFindWrap.wdFindStop
+            objFind.Execute()
+            If objFind.Found = True Then
+                Return CType(.Style, Word.Style).NameLocal
+
+            Else
+                Return ""
+            End If
+        End With
+
+    End Function
+
+    Private Function fPPTMustBeOpen(ByRef sFile As String) As Boolean
+        Try
+
+
+            If (Process.GetProcessesByName("powerpnt").Count > 0) Then
+                Me.myPPT = CType(System.Runtime.InteropServices.Marshal.GetActiveObject("PowerPoint.Application"), PowerPoint.Application)
+                Me.myPPT.Visible = MsoTriState.msoTrue
+                Me.myPPT.WindowState = PowerPoint.PpWindowState.ppWindowMinimized
+            Else
+
+                Me.myPPT = New PowerPoint.Application
+                ' Set only when this code started PowerPoint. A fresh instance has no decks to
+                ' choose from, so the open-deck dialog is skipped.
+                Me.bPPTOpen = True
+                Me.myPPT.Visible = MsoTriState.msoTrue
+            End If
+
+            If Me.bPPTOpen = False Then
+                Dim NewMessage As New frmFileIsOpen
+                ' The dialog's result is read from frmPPT's shared fields, not from the
+                ' existingPPT and bErr declared on this class.
+                frmPPT.existingPPT = Nothing
+                ' The loop variable is the field myPresentation, so after the loop it holds the
+                ' last open presentation unless a later step assigns it again.
+                For Each myPresentation In Me.myPPT.Presentations
+                    NewMessage.ListBox1.Items.Add(myPresentation.Name)
+                Next
+                NewMessage.ShowDialog()
+                If frmPPT.bErr = True Then
+                    frmPPT.bErr = False
+                    Me.Show()
+                    Me.MsgText.Text = My.Resources.sSeeAdministrator
+                    Me.MsgText.ForeColor = Color.Red
+                    Beep()
+                    Return False
+                End If
+                ' In Visual Basic a string compared with Nothing is compared with "", so an empty
+                ' choice counts as no choice and leads to the file picker.
+                If frmPPT.existingPPT <> Nothing Then
+                    Me.bPPTtarget = True
+                    Me.myPresentation = Me.myPPT.Presentations(frmPPT.existingPPT)
+                End If
+            End If
+            If Me.bPPTtarget = False Then
+                Dim fd As Microsoft.Office.Core.FileDialog = Me.myPPT.FileDialog(MsoFileDialogType.msoFileDialogFilePicker)
+                fd.InitialFileName = sFile
+                fd.AllowMultiSelect = False
+                ' The dialog returns 0 on cancel, and then no deck is opened.
+                If fd.Show() = 0 Then
+                    Me.Show()
+                    Me.MsgText.Text = My.Resources.sNoDeckSelected
+                    Me.MsgText.ForeColor = Color.Red
+                    Return False
+                End If
+                ' Opened read-write, as a titled file, with a window.
+                Me.myPresentation = Me.myPPT.Presentations.Open((fd.SelectedItems.Item(1)), CType(MsoTriState.msoFalse, MsoTriState), CType(MsoTriState.msoFalse, MsoTriState), CType(MsoTriState.msoTrue, MsoTriState))
+                fd = Nothing
+            End If
+
+            Me.myPPT.ActiveWindow.WindowState = PowerPoint.PpWindowState.ppWindowMinimized
+            Return True
+        Catch ex As Exception
+            MsgBox("Problem found: " & ex.Message, CType(MsgBoxStyle.Exclamation, MsgBoxStyle), ThisAddIn.LGPVersion)
+            Me.MsgText.Text = My.Resources.sSeeAdministrator
+            Me.MsgText.ForeColor = Color.Red
+            Return False
+        End Try
+    End Function
+
+    Private Sub Pic_Time_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Pic_Time.Click
+        ' Each handler passes its own name as text, the only argument the called routine receives,
+        ' so the string must stay as written, spelling included.
+        Dim args As String = "Pic_Time_Click"
+        TimeAllocation(args)
+    End Sub
+
+    Private Sub Pic_Say_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Pic_Say.Click
+        Dim args As String = "Pic_Say_Click"
+        ApplyToc(args)
+    End Sub
+
+    Private Sub Pic_Do_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Pic_Do.Click
+        Dim args As String = "Pic_Do_Click"
+        ApplyToc(args)
+    End Sub
+
+    Private Sub Pic_Ask_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Pic_Ask.Click
+        Dim args As String = "Pic_Ask_Click"
+        ApplyToc(args)
+    End Sub
+
+    Private Sub Pic_Note_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Pic_Note.Click
+        Dim args As String = "Pic_Note_Click"
+        ApplyToc(args)
+    End Sub
+
+    Private Sub Pic_InputsType_Click(ByVal o As System.Object, ByVal s As System.EventArgs)
+        Dim args As String = "Pic_InputsType_Click"
+        ApplyToc(args)
+    End Sub
+
+    Private Sub Pic_Poll_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Pic_Poll.Click
+        Dim args As String = "Pic_Poll_Click"
+        ApplyToc(args)
+    End Sub
+
+    Private Sub Pic_Files_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Pic_Files.Click
+        Dim args As String = "Pic_Files_Click"
+        ApplyToc(args)
+    End Sub
+
+    Private Sub Pic_Breakout_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Pic_Breakout.Click
+        Dim args As String = "Pic_Breakout_Click"
+        ApplyToc(args)
+    End Sub
+
+    Private Sub Pic_Tansition_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Pic_Tansition.Click
+        Dim args As String = "Pic_Tansition_Click"
+        ApplyToc(args)
+    End Sub
+
+#End Region
+
+End Class
+End Namespace

@@ -1,0 +1,34 @@
+Imports Microsoft.Office.Interop
+Imports Microsoft.Office.Interop.Word
+
+Namespace brariVel
+Module TextTableFormatting
+
+    Public Sub Pririno_RestartNbrs()
+        With wApp
+            Dim r As Word.Range = .Selection.Range.Paragraphs.Item(1).Range
+            r.Collapse(Word.WdCollapseDirection.wdCollapseStart)
+            r.Select()
+            With .Selection.Range.ListFormat
+                .ApplyListTemplate(ListTemplate:=.ListTemplate, ContinuePreviousList:=False)
+            End With
+        End With
+
+        If MsgBox(My.Resources.cMsg_ScanNumberedLists, MsgBoxStyle.YesNo, ThisAddIn.ProductName) <> MsgBoxResult.No Then
+            If RestartNumbers() Then
+                MsgBox(My.Resources.cMsg_ActionSuccessful, MsgBoxStyle.Information, ThisAddIn.ProductName)
+            Else
+                MsgBox(My.Resources.cMsg_ActionFailed & vbCr & vbCr & My.Resources.err_ManualCheck, MsgBoxStyle.Exclamation, ThisAddIn.ProductName)
+            End If
+        End If
+    End Sub
+
+
+    Public Sub InsertUnformatted()
+        With wApp
+            .Selection.Text = Windows.Forms.Clipboard.GetText
+        End With
+    End Sub
+
+End Module
+End Namespace

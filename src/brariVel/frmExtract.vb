@@ -1,0 +1,248 @@
+Imports Microsoft.Office.Interop
+Namespace brariVel
+Public Class frmExtract
+    Inherits System.Windows.Forms.Form
+    Public Shared existingDOC As String = Nothing
+    Public Shared bErr As Boolean = False
+    Private fProgress As frmProgress
+    Private wordApp As Word.Application
+    Private currentDoc As Word.Document
+    Private docPath As String
+    Private targetDoc As Word.Document
+    Private targetRange As Word.Range
+    ''' <summary>
+    ''' The source document is whatever is active when the form is built; switching documents in
+    ''' Word afterwards does not change it.
+    ''' </summary>
+    Public Sub New()
+        MyBase.New()
+        'USER CODE STARTS HERE
+        wordApp = Globals.ThisAddIn.Application
+        currentDoc = wordApp.ActiveDocument
+        ' An unsaved document has an empty Path, so docPath is then just "\". The check before
+        ' extraction relies on this to refuse to run.
+        Dim stPATH As String = currentDoc.Path + ChrW(92)
+        docPath = stPATH
+        'USER CODE ENDS HERE
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+    End Sub
+    Private Sub Ok_Button_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Ok_Button.Click
+        MsgText.Text = frmResources.msgWait  'Please wait
+        MsgText.ForeColor = Color.Blue
+        If RadioButton_Existing.Checked Then
+            ' In VB a string compared with Nothing matches an empty string, so a blank name falls
+            ' back to a new document.
+            If TextBox_DocName.Text = Nothing Then
+                RadioButton_New.Checked = True
+            Else
+                If RadioButton_Existing.Checked Then
+                    ' The target's current selection becomes the insertion point. The source is
+                    ' then activated again so the steps below act on it.
+                    targetDoc.Activate()
+                    targetRange = wordApp.Selection.Range
+                    currentDoc.Activate()
+                End If
+            End If
+        End If
+        If docPath = ChrW(92) Then
+            Beep()
+            MsgText.Text = frmResources.msgSave
+            MsgText.ForeColor = Color.Red
+            Exit Sub
+        End If
+        If currentDoc.Saved = False Then
+            Dim iFILESAVE As String = MsgBox(frmResources.msgReSaveCurrent, MsgBoxStyle.YesNo, ThisAddIn.ALVOVOVersion)
+            If iFILESAVE = vbYes Then
+                currentDoc.Save()
+            Else
+                Dim oDIALOG As Word.Dialog = wordApp.Dialogs(Word.WdWordDialog.wdDialogFileSaveAs)
+                Dim iCONT = oDIALOG.Show
+                ' Word's Dialog.Show returns -1 only for OK; a cancelled or closed Save As stops
+                ' the extraction here.
+                If iCONT <> -1 Then
+                    MsgText.Text = frmResources.msgCancel
+                    MsgText.ForeColor = Color.Red
+                    Exit Sub
+                End If
+            End If
+        End If
+        ' Charts
+        If RadioButton_Charts.Checked = True Then
+            Dim chartITEM As String = "CHART"
+            ExtractObjects(chartITEM)
+            Exit Sub
+        End If
+        'Equations
+        If RadioButton_Equations.Checked = True Then
+            Dim iITEM As String = "EQUATION"
+            ExtractObjects(iITEM)
+            Exit Sub
+        End If
+        'Images
+        If RadioButton_Images.Checked = True Then
+            Dim iITEM As String = "IMAGE"
+            ExtractObjects(iITEM)
+            Exit Sub
+        End If
+        'Shapes
+        If RadioButton_Shapes.Checked = True Then
+            Dim iITEM As String = "SHAPE"
+            ExtractObjects(iITEM)
+            Exit Sub
+        End If
+        'Grouped Shapes
+        If RadioButton_ShapesGrouped.Checked = True Then
+            Dim iITEM As String = "GROUPEDSHAPE"
+            ExtractObjects(iITEM)
+            Exit Sub
+        End If
+        'SmartArt
+        If RadioButton_SmartArt.Checked = True Then
+            Dim iITEM As String = "SMARTART"
+            ExtractObjects(iITEM)
+            Exit Sub
+        End If
+        'Tables
+        If RadioButton_Tables.Checked = True Then
+            Dim iITEM As String = "TABLE"
+            ExtractObjects(iITEM)
+            Exit Sub
+        End If
+        'TextBoxes
+        If RadioButton_TextBoxes.Checked = True Then
+            Dim iITEM As String = "TEXTBOX"
+            ExtractObjects(iITEM)
+            Exit Sub
+        End If
+        If RadioButton_Selective.Checked Then
+            Dim iITEM As String = "SELECTIVE"
+            ExtractObjects(iITEM)
+            Exit Sub
+        End If
+        MsgText.Text = frmResources.msgSelectOption
+        MsgText.ForeColor = Color.Red
+    End Sub
+    Private Sub frmExtract_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        Me.Text = frmResources.txtText115
+        GroupBox_Objects.Text = frmResources.txtText114
+        RadioButton_Charts.Text = frmResources.txtText111
+        RadioButton_Equations.Text = frmResources.txtText107
+        RadioButton_Images.Text = frmResources.txtText106
+        RadioButton_Shapes.Text = frmResources.txtText108
+        RadioButton_ShapesGrouped.Text = frmResources.txtText110
+        RadioButton_SmartArt.Text = frmResources.txtText102
+        RadioButton_Tables.Text = frmResources.txtText101
+        RadioButton_TextBoxes.Text = frmResources.txtText103
+        GroupBox_Extract.Text = frmResources.txtText105
+        RadioButton_New.Text = frmResources.txtText104
+        RadioButton_Existing.Text = frmResources.txtText100
+        GroupBox_Selective.Text = frmResources.txtText109
+        Button_SetMark.Text = frmResources.txtText112
+        Button_RemoveMarks.Text = frmResources.txtText113
+        Ok_Button.Text = frmResources.txtOK
+        MsgText.Text = frmResources.msgWait
+        MsgText.ForeColor = Color.Blue
+        TextBox_DocName.Text = ""
+        ' This fires CheckedChanged, which clears the document name.
+        RadioButton_New.Checked = True
+        Ok_Button.Focus()
+        Ok_Button.Select()
+    End Sub
+    Private Sub RadioButton_New_CheckedChanged(ByVal sender As Object, _
+        ByVal e As EventArgs) Handles RadioButton_New.CheckedChanged
+        If RadioButton_New.Checked Then
+            TextBox_DocName.Text = Nothing
+        End If
+    End Sub
+    Private Sub Button_SetMark_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_SetMark.Click
+        Dim iCNTR As Integer = 0
+        Application.Bookmks.Constants()
+        MsgText.Text = frmResources.msgWait
+        MsgText.ForeColor = Color.Blue
+        Dim iSELECT As Integer = wordApp.Selection.Range.Start
+        Dim iSELECTEND As Integer = wordApp.Selection.Range.End
+        If iSELECT = iSELECTEND Then
+            Beep()
+            MsgText.Text = frmResources.msgSelectOption
+            MsgText.ForeColor = Color.Red
+        Else
+            Dim sPREFIX As String = "ZSPL"
+            Dim iTEMP As String = GetMark(sPREFIX, currentDoc)
+            ' If no mark is found, numbering starts at 0. Otherwise the next number is one past
+            ' the returned value, for example "7" gives 8 and the name "ZSPL0008". CInt throws on
+            ' a non-numeric result.
+            If iTEMP = Nothing Then
+                iCNTR = 0
+            Else
+                iCNTR = CInt(iTEMP)
+                iCNTR = iCNTR + 1
+            End If
+            ' "0000" sets a minimum width only, so 10000 gives five digits.
+            Dim sPtr As String = Format(iCNTR, "0000")
+            If TextnameVerify("ZSPL" & sPtr) = False Then
+                Beep()
+                ' The appended 1001 or 1002 tells which check failed.
+                MsgText.Text = frmResources.msgSetMarkFailed & 1001
+                MsgText.ForeColor = Color.Red
+            Else
+                sPREFIX = "ZSPL"
+                If ValidMark(sPREFIX, sPtr, currentDoc) = False Then
+                    Beep()
+                    MsgText.Text = frmResources.msgSetMarkFailed & 1002
+                    MsgText.ForeColor = Color.Red
+                    ' Any bookmark under the candidate name is removed so a failed attempt leaves
+                    ' no mark behind.
+                    RemoveMark("ZSPL" & sPtr)
+                Else
+                    RadioButton_Selective.Checked = True
+                    ' With the selection collapsed, a repeat click without a new selection hits
+                    ' the empty-selection branch.
+                    wordApp.Selection.Collapse(Word.WdCollapseDirection.wdCollapseStart)
+                    ' TopMost is dropped while saving so prompts from Word are not hidden behind
+                    ' this form. DoEvents lets them run before it is restored.
+                    TopMost = False
+                    wordApp.ActiveDocument.Save()
+                    System.Windows.Forms.Application.DoEvents()
+                    TopMost = True
+                    MsgText.Text = frmResources.msgSearchComplete
+                End If
+            End If
+        End If
+        Application.Bookmks.Variables()
+    End Sub
+    Private Sub Button_RemoveMarks_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_RemoveMarks.Click
+        Dim sPREFIX As String = "ZSPL"
+        MsgText.Text = frmResources.msgWait
+        MsgText.ForeColor = Color.Blue
+        ' The form is hidden so the modal unmark dialog is not covered by this topmost form.
+        Me.Hide()
+        Dim fRESET As New frmUnmark
+        fRESET.ShowDialog()
+        Me.Show()
+        TopMost = False
+        ' The Selective option stays checked only while a bookmark containing the prefix anywhere
+        ' in its name remains.
+        RadioButton_Selective.Checked = False
+        For Each bOOK As Word.Bookmark In currentDoc.Bookmarks
+            If bOOK.Name.Contains(sPREFIX) = True Then
+                RadioButton_Selective.Checked = True
+            End If
+        Next bOOK
+        If wordApp.ActiveDocument.Saved = False Then
+            wordApp.ActiveDocument.Save()
+        End If
+        MsgText.Text = frmResources.msgSearchComplete
+        Ok_Button.Focus()
+        Ok_Button.Select()
+        TopMost = True
+    End Sub
+    Private Sub PictureBox1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox1.Click
+        Dim newHELP As New frmHelp
+        newHELP.Text = frmResources.msgHelpTite + ChrW(32) + frmResources.msgHelpExtract
+        newHELP.RichTextBox1.Text = frmResources.msgHelpExtract2
+        newHELP.Show()
+    End Sub
+End Class
+End Namespace

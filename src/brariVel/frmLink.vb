@@ -1,0 +1,158 @@
+Namespace brariVel
+Partial Public Class frmLink
+
+    Private oApp As Microsoft.Office.Interop.Word.Application = Globals.ThisAddIn.Application
+    Private oDoc As Microsoft.Office.Interop.Word.Document = Globals.ThisAddIn.Application.ActiveDocument
+
+    Private myRange As Microsoft.Office.Interop.Word.Range
+    Private myBkmRange As Microsoft.Office.Interop.Word.Range
+    Private oInlineShape As Microsoft.Office.Interop.Word.InlineShape
+    Private oShape As Microsoft.Office.Interop.Word.Shape
+    Private iEmbedded As Integer = 0
+    Private iLinked As Integer = 0
+    Private cntFolder As Integer = 0
+    Private oMasterShape As Microsoft.Office.Interop.Word.Shape
+    Private sSourcePath As String = Nothing
+    Private sDestPath As String = Nothing
+    Private sShpName As Integer = 0
+    Private FolderCreated As String
+    Private blnLink As Boolean
+    Private blnAction As Boolean
+    Private leftS As Single
+    Private leftP As Single
+    Private widthS As Single
+    Private widthP As Single
+
+    Public Sub New()
+        ' This call is required by the designer.
+        InitializeComponent()
+        ' The designer makes OK the AcceptButton, so pressing Enter also reaches this handler.
+        AddHandler OK_Button.Click, AddressOf OK_Button_Click
+    End Sub
+
+    Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
+        Me.Close()
+    End Sub
+    Private Sub Button_NewFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_NewFolder.Click
+
+        ' The first click picks a folder and the next one clears it. If the picker is cancelled,
+        ' blnLink stays True, so the following click clears the box instead of opening the picker
+        ' again.
+        If blnLink = False Then
+            blnLink = True
+            Dim fdialog As Microsoft.Office.Core.FileDialog
+            fdialog = oApp.FileDialog(Microsoft.Office.Core.MsoFileDialogType.msoFileDialogFolderPicker)
+            With fdialog
+                .InitialFileName = oApp.ActiveDocument.Path
+                .AllowMultiSelect = False
+                ' Show returns 0 when the user cancels the picker.
+                If .Show() = 0 Then
+                    Me.Show()
+                    Exit Sub
+                End If
+                ' Office collections are 1-based.
+                TextBox_NewFolder.Text = .SelectedItems.Item(1)
+            End With
+            fdialog = Nothing
+            OK_Button.Focus()
+        Else
+            blnLink = False
+            TextBox_NewFolder.Text = ""
+        End If
+        Me.Refresh()
+    End Sub
+
+    Private Sub frmLink_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+        ' This local shadows the oDoc field, which keeps the document that was active when the
+        ' form was built.
+        Dim oDoc = oApp.ActiveDocument
+        myRange = oApp.Selection.Range
+        ' A collapsed selection (an insertion point only) widens the scope to the whole document.
+        ' Any selected text limits the scope to that selection.
+        If myRange.Start = myRange.End Then
+            myRange = oDoc.Content()
+            Button_All.Checked = True
+        Else
+            myRange = oApp.Selection.Range()
+            Button_Selective.Checked = True
+        End If
+
+        Dim _cntEmbedded As Long = 0
+        Dim _cntLinked As Long = 0
+        Dim _cntOther As Long = 0
+        ' Setting Checked above raises CheckedChanged, which sets blnAction. Resetting it here,
+        ' after the scope is chosen, means blnAction becomes True only when the user changes the
+        ' scope.
+        blnAction = False
+        ' Floating shapes come from ShapeRange and in-line pictures from InlineShapes, so both
+        ' loops are needed for a full count.
+        For Each sh As Microsoft.Office.Interop.Word.Shape In myRange.ShapeRange
+            Select Case sh.Type
+                Case Microsoft.Office.Core.MsoShapeType.msoPicture
+                    _cntEmbedded += 1
+                Case Microsoft.Office.Core.MsoShapeType.msoLinkedPicture
+                    _cntLinked += 1
+                Case Else
+                    _cntOther += 1
+            End Select
+        Next
+
+        For Each ilsh As Microsoft.Office.Interop.Word.InlineShape In myRange.InlineShapes
+            Select Case ilsh.Type
+                Case Microsoft.Office.Interop.Word.WdInlineShapeType.wdInlineShapePicture
+                    _cntEmbedded += 1
+                Case Microsoft.Office.Interop.Word.WdInlineShapeType.wdInlineShapeLinkedPicture
+                    _cntLinked += 1
+                Case Else
+                    _cntOther += 1
+            End Select
+        Next
+
+        ' These counts are taken once, at load. Changing the scope buttons afterwards sets
+        ' blnAction but does not recount.
+        cntLinked.Text = _cntLinked.ToString
+        cntEmbedded.Text = _cntEmbedded.ToString
+        MsgText.Text = MyTexts.Optn_Link_Info
+        MsgText.ForeColor = Color.Blue
+
+        'Befülle Basis-Elemente
+        Me.Text = MyTexts.Optn_Link
+        GroupBox1.Text = MyTexts.Sel_Area
+        Button_All.Text = MyTexts.Sel_Area_All
+        Button_Selective.Text = MyTexts.Sel_Area_Selective
+        GroupBox2.Text = MyTexts.Curr_Count
+        Label2.Text = MyTexts.Optn_ChangeStatus_Embed
+        Label7.Text = MyTexts.Optn_ChangeStatus_Link
+        GroupBox3.Text = MyTexts.Optn_ChangeStatus
+        Button_ChgEmbed.Text = MyTexts.Optn_ChangeStatus_Embed
+        Button_ChgLink.Text = MyTexts.Optn_ChangeStatus_Link
+        Button_ChgLinkEmbed.Text = MyTexts.Optn_ChangeStatus_LinkEmbed
+        GroupBox5.Text = MyTexts.Optn_ChangeType
+        Button_ChgToEmbed.Text = MyTexts.Optn_ChangeStatus_Embed
+        Button_ChgToLink.Text = MyTexts.Optn_ChangeStatus_Link
+        Button_ChgToLinkEmbed.Text = MyTexts.Optn_ChangeStatus_LinkEmbed
+        Button_NewFolder.Text = MyTexts.Optn_NewFolder
+        OK_Button.Text = MyTexts.Button_OK
+        Cancel_Button.Text = MyTexts.Button_Cancel
+
+    End Sub
+
+    Private Sub Button_All_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_All.CheckedChanged
+        blnAction = True
+    End Sub
+
+    Private Sub Button_Selective_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Selective.CheckedChanged
+        blnAction = True
+    End Sub
+    Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+
+        Dim myhint As New frmHelp
+        myhint.Text = MyTexts.Optn_Link & Chr(13) & MyTexts.Help_Hint
+        myhint.RichTextBox1.Text = MyTexts.Help_Link
+        ' The help window is shown modeless, so it stays open beside this dialog.
+        myhint.Show()
+    End Sub
+End Class
+End Namespace

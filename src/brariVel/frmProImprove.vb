@@ -1,0 +1,193 @@
+Imports Word = Microsoft.Office.Interop.Word
+Imports Microsoft.Office.Interop
+
+Namespace brariVel
+Public Class frmProImprove
+    Dim ARG_Application As Word.Application
+    Dim ARG_Document As Word.Document
+    Dim ARG_Styles As Word.Style
+    Dim ARG_TargetCopyRng As Word.Range
+    Dim VAR_RepairConfirmation As Boolean
+
+    Public Sub New()
+        ARG_Application = Globals.ThisAddIn.Application
+        ' The document is taken once, when the dialog is created, so switching documents later
+        ' does not change the target.
+        ARG_Document = ARG_Application.ActiveDocument
+        InitializeComponent()
+        AddHandler Load, AddressOf frmProImprove_Load
+    End Sub
+
+    Private Sub OK_Button_Click(sender As System.Object, e As System.EventArgs) Handles OK_Button.Click
+        MsgText.Text = ProfessionalImprovements_OK
+        MsgText.ForeColor = Color.Blue
+
+
+        ' The range is refreshed only after a CheckedChanged of RepairAll or RepairSelective has
+        ' set this flag; otherwise the range from the earlier click stays in use.
+        If VAR_RepairConfirmation = True Then
+            If Me.RepairAll.Checked Then
+                Me.ARG_TargetCopyRng = Me.ARG_Document.Range
+            Else
+                ARG_TargetCopyRng = ARG_Application.Selection.Range
+
+
+                ' Start equal to End means the selection is only an insertion point, so there is
+                ' no text to repair.
+                If ARG_TargetCopyRng.Start = ARG_TargetCopyRng.End Then
+                    MsgText.Text = Document_has_no_selection
+                    MsgText.ForeColor = Color.Red
+                    Exit Sub
+                End If
+
+            End If
+
+        End If
+
+        If RadioButton1.Checked And ComboBox_General.SelectedIndex < 0 Then
+            MsgText.Text = You_did_not_select_any_item_to_be_repaired
+            MsgText.ForeColor = Color.Red
+            Exit Sub
+
+        ElseIf RadioButton2.Checked And ComboBox_DF.SelectedIndex < 0 Then
+            MsgText.Text = You_did_not_select_any_item_to_be_repaired
+            MsgText.ForeColor = Color.Red
+            Exit Sub
+
+        ElseIf RadioButton1.Checked Then
+
+            ' A False result stops here, so the completion message is shown only after a repair
+            ' that succeeds.
+            If Default_Formats = False Then
+                Exit Sub
+            End If
+
+        Else
+
+            If If_specified_fonts_not_exist = False Then
+                Exit Sub
+            End If
+
+        End If
+
+        MsgText.Text = Complete_Professional_Improve
+
+        MsgText.ForeColor = Color.Blue
+
+        Me.Cancel_Button.Select()
+
+    End Sub
+
+    Private Sub Cancel_Button_Click(sender As System.Object, e As System.EventArgs) Handles Cancel_Button.Click
+
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
+
+        Me.Close()
+
+    End Sub
+
+    Private Sub RadioButton1_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles RadioButton1.CheckedChanged
+        ' Both radio buttons raise CheckedChanged on a switch, so only the one being checked
+        ' changes the combo boxes.
+        If RadioButton1.Checked Then
+
+            ComboBox_General.Enabled = True
+            ComboBox_DF.Enabled = False
+
+        End If
+
+    End Sub
+
+    Private Sub RadioButton2_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles RadioButton2.CheckedChanged
+        If RadioButton2.Checked Then
+
+            ComboBox_General.Enabled = False
+            ComboBox_DF.Enabled = True
+
+        End If
+    End Sub
+
+    Private Sub ComboBox_General_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles ComboBox_General.SelectedIndexChanged
+
+        ' Index 0 uses ComboBox1 and ComboBox2, index 1 uses ComboBox2 and ComboBox3, and any
+        ' other index uses none of them.
+        If ComboBox_General.SelectedIndex = 0 Then
+            ComboBox1.Enabled = True
+            ComboBox2.Enabled = True
+            ComboBox3.Enabled = False
+
+            MsgText.Text = Instruction_CopyFormatFrmDoc
+        ElseIf ComboBox_General.SelectedIndex = 1 Then
+            ComboBox1.Enabled = False
+            ComboBox2.Enabled = True
+            ComboBox3.Enabled = True
+
+            MsgText.Text = Instruction_PasteFormatToDoc
+        Else
+            ComboBox1.Enabled = False
+            ComboBox2.Enabled = False
+            ComboBox3.Enabled = False
+
+            MsgText.Text = ProfessionalImprovements_OK
+            MsgText.ForeColor = Color.Blue
+
+        End If
+
+    End Sub
+
+    Private Sub RepairAll_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles RepairAll.CheckedChanged
+        VAR_RepairConfirmation = True
+    End Sub
+
+    Private Sub RepairSelective_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles RepairSelective.CheckedChanged
+        VAR_RepairConfirmation = True
+    End Sub
+
+    Private Sub ComboBox_DF_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles ComboBox_DF.SelectedIndexChanged
+
+        MsgText.Text = ProfessionalImprovements_OK
+        MsgText.ForeColor = Color.Blue
+
+        ' Indexes 0 to 4 all need comments in the range, and index 5 needs tracked changes.
+        Select Case ComboBox_DF.SelectedIndex
+            Case 0
+                ' This reads the range stored by the last OK click, so OK must have run at least
+                ' once before this handler can work.
+                If ARG_TargetCopyRng.Comments.Count = 0 Then
+                    MsgText.Text = There_is_no_comment_text()
+                End If
+            Case 1
+                If ARG_TargetCopyRng.Comments.Count = 0 Then
+                    MsgText.Text = There_is_no_comment_text()
+                End If
+            Case 2
+                If ARG_TargetCopyRng.Comments.Count = 0 Then
+                    MsgText.Text = There_is_no_comment_text()
+                End If
+            Case 3
+                If ARG_TargetCopyRng.Comments.Count = 0 Then
+                    MsgText.Text = There_is_no_comment_text()
+                End If
+            Case 4
+                If ARG_TargetCopyRng.Comments.Count = 0 Then
+                    MsgText.Text = There_is_no_comment_text()
+                End If
+            Case 5
+                If ARG_TargetCopyRng.Revisions.Count = 0 Then
+                    MsgText.Text = There_is_no_track_changes
+                End If
+            Case Else
+
+        End Select
+
+    End Sub
+
+    Private Sub PictureBox1_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox1.Click
+        Dim Function_Form9 As New frmHelp With {.Text = Help_frmHelp_Professional_Improvement & Tree_Apps & Overview}
+        Function_Form9.RichTextBox1.Text = Professional_Improvement
+        Function_Form9.Show()
+
+    End Sub
+
+End Class
+End Namespace
