@@ -58,24 +58,24 @@ Module DocCreate
                 Dim fIO As New frmFileIsOpen()
 
                 ' Cleared before the dialog so a name left from an earlier call is not reused.
-                existingPPT = Nothing
+                frmPPT.existingPPT = Nothing
                 For Each prs As PowerPoint.Presentation In pApp.Presentations
                     fIO.ListBox1.Items.Add(prs.Name)
                 Next
 
                 fIO.ShowDialog()
                 ' bErr is reset here so the next call does not fail on a stale flag.
-                If bErr Then
-                    bErr = False
+                If frmPPT.bErr Then
+                    frmPPT.bErr = False
                     MsgBox(My.Resources.cMsg_ActionFailed, vbExclamation, ThisAddIn.ProductName)
                     Return False
                 End If
 
                 ' An unset or empty name means nothing was picked, and the file dialog below runs
                 ' instead.
-                If existingPPT <> Nothing Then
+                If frmPPT.existingPPT <> Nothing Then
                     opnPPT = True
-                    ppt = pApp.Presentations(existingPPT)
+                    ppt = pApp.Presentations(frmPPT.existingPPT)
                 End If
 
             End If
@@ -144,5 +144,16 @@ Module DocCreate
 
     End Function
 
+    Public Sub StartNewScriptTemplateDocument()
+        Throw New NotImplementedException("Script (issue 5): StartNewScriptTemplateDocument")
+    End Sub
+
+    Public Sub CreateScriptDocFromPPT()
+        Throw New NotImplementedException("Script (issue 5): CreateScriptDocFromPPT")
+    End Sub
+
+    Public Sub OpenExistingScriptDocument()
+        Throw New NotImplementedException("Script (issue 5): OpenExistingScriptDocument")
+    End Sub
 End Module
 End Namespace

@@ -30,7 +30,7 @@ Module ProductActivation
     Public Function ProductInit() As Boolean
         Dim datToday As String = (Date.Today.Date).ToShortDateString()
         Dim intActivation As Integer = My.Computer.Registry.GetValue(ThisAddIn.HKEY_CU_LicPath, "Reg", Nothing)
-        Dim strFirstActivation As String = My.Computer.Registry.GetValue(ThisAddIn.HKEY_CU_LicPath, "RegFirst", Nothing)
+        Dim strFirstActivation As String = My.Computer.Registry.GetValue(ThisAddIn.HKEY_CU_Path, "RegFirst", Nothing)
 
         Dim k As New Simple3Des(GetPword())
 
@@ -54,7 +54,7 @@ Module ProductActivation
             End Select
 
             'Check if we updated today..if so done
-            If datToday = My.Computer.Registry.GetValue(ThisAddIn.HKEY_CU_LicPath, "Date", Nothing) Then Return True
+            If datToday = My.Computer.Registry.GetValue(ThisAddIn.HKEY_CU_Path, "Date", Nothing) Then Return True
 
             'Is it OK to access machine information
             If Not Globals.ThisAddIn.AccessPrivilegeOK() Then Return False
@@ -86,8 +86,8 @@ Module ProductActivation
                 My.Computer.Registry.SetValue(ThisAddIn.HKEY_CU_Path, "RegFirst", 1)
                 My.Computer.Registry.SetValue(ThisAddIn.HKEY_CU_Path, "RegAct", 1)
                 LaunchLicenseWizard()
-                If My.Computer.Registry.GetValue(ThisAddIn.HKEY_CU_Path, "Reg", Nothing) = 0 Then Return False
-                If My.Computer.Registry.GetValue(ThisAddIn.HKEY_CU_Path, "Reg", Nothing) = 8 Then
+                If My.Computer.Registry.GetValue(ThisAddIn.HKEY_CU_LicPath, "Reg", Nothing) = 0 Then Return False
+                If My.Computer.Registry.GetValue(ThisAddIn.HKEY_CU_LicPath, "Reg", Nothing) = 8 Then
                     Dim f1 As New frmDemoMsg
                     f1.ShowDialog()
                     If ThisAddIn.RejectedTerms Then
@@ -102,7 +102,7 @@ Module ProductActivation
 
             My.Computer.Registry.SetValue(ThisAddIn.HKEY_CU_Path, "RegAct", 0)
             LaunchLicenseWizard()
-            If My.Computer.Registry.GetValue(ThisAddIn.HKEY_CU_Path, "Reg", Nothing) = 0 Then Return False
+            If My.Computer.Registry.GetValue(ThisAddIn.HKEY_CU_LicPath, "Reg", Nothing) = 0 Then Return False
             My.Computer.Registry.SetValue(ThisAddIn.HKEY_CU_Path, "Date", (Date.Today.ToShortDateString()))
             Return True
 

@@ -61,6 +61,109 @@ Public Class Ribbon1
 
 #End Region
 
+#Region "Jobs"
+    ''' <summary>
+    ''' The first click of a session runs the licence step and loads the working folders; until both succeed no
+    ''' job starts.
+    ''' </summary>
+    Private Function JobMayStart() As Boolean
+        If FirstTimeRibbonClick Then
+            If Not ProductActivation.ProductInit() Then Return False
+            If Not Globals.ThisAddIn.LoadVariables() Then Return False
+            FirstTimeRibbonClick = False
+        End If
+        Return True
+    End Function
+
+    Public Sub DocCreate_Click(control As Office.IRibbonControl)
+        If JobMayStart() Then Globals.ThisAddIn.DocCreate()
+    End Sub
+
+    Public Sub ViewTags_Click(control As Office.IRibbonControl)
+        If JobMayStart() Then Call New frmViewTags().Show()
+    End Sub
+
+    Public Sub PPTscript_Click(control As Office.IRibbonControl)
+        If JobMayStart() Then Call New frmScriptPPT().Show()
+    End Sub
+
+    Public Sub ScriptingPane_Click(control As Office.IRibbonControl)
+        If JobMayStart() Then Globals.ThisAddIn.ShowScriptingPane()
+    End Sub
+
+    Public Sub Update_Click(control As Office.IRibbonControl)
+        If JobMayStart() Then Common.UpdateAllFields()
+    End Sub
+
+    Public Sub EdtRestartNbrs_Click(control As Office.IRibbonControl)
+        If JobMayStart() Then TextTableFormatting.Pririno_RestartNbrs()
+    End Sub
+
+    Public Sub PasteUnformatted_Click(control As Office.IRibbonControl)
+        If JobMayStart() Then TextTableFormatting.InsertUnformatted()
+    End Sub
+
+    Public Sub ShowIcons_Click(control As Office.IRibbonControl)
+        If JobMayStart() Then wrdDocs.ShowIcons()
+    End Sub
+
+    Public Sub HideIcons_Click(control As Office.IRibbonControl)
+        If JobMayStart() Then wrdDocs.HideIcons()
+    End Sub
+
+    Public Sub InsertSlides_Click(control As Office.IRibbonControl)
+        If JobMayStart() Then Call New frmPPT().Show()
+    End Sub
+
+    Public Sub InsertPictures_Click(control As Office.IRibbonControl)
+        If JobMayStart() Then Call New frmPics().ShowDialog()
+    End Sub
+
+    Public Sub SavePictures_Click(control As Office.IRibbonControl)
+        If JobMayStart() Then Call New frmPicSave().ShowDialog()
+    End Sub
+
+    Public Sub ResizePictures_Click(control As Office.IRibbonControl)
+        If JobMayStart() Then Call New frmResize().ShowDialog()
+    End Sub
+
+    Public Sub PictureLinks_Click(control As Office.IRibbonControl)
+        If JobMayStart() Then Call New frmLink().Show()
+    End Sub
+
+    Public Sub Accessibility_Click(control As Office.IRibbonControl)
+        If JobMayStart() Then Call New frmAccessibility().Show()
+    End Sub
+
+    Public Sub Counts_Click(control As Office.IRibbonControl)
+        If JobMayStart() Then Call New frmCounts().ShowDialog()
+    End Sub
+
+    Public Sub EditorPref_Click(control As Office.IRibbonControl)
+        If JobMayStart() Then Call New frmEditorPref().ShowDialog()
+    End Sub
+
+    Public Sub Extract_Click(control As Office.IRibbonControl)
+        If JobMayStart() Then Call New frmExtract().Show()
+    End Sub
+
+    Public Sub FileDoctor_Click(control As Office.IRibbonControl)
+        If JobMayStart() Then Call New frmFileDoctor().Show()
+    End Sub
+
+    Public Sub NewList_Click(control As Office.IRibbonControl)
+        If JobMayStart() Then Call New frmNewList().Show()
+    End Sub
+
+    Public Sub ProImprove_Click(control As Office.IRibbonControl)
+        If JobMayStart() Then Call New frmProImprove().ShowDialog()
+    End Sub
+
+    Public Sub About_Click(control As Office.IRibbonControl)
+        Globals.ThisAddIn.pririNoAbout()
+    End Sub
+#End Region
+
     Public Function GetItemIcon(imageName As String) As Bitmap
         Try
             Return My.Resources.ResourceManager.GetObject(imageName)

@@ -176,7 +176,7 @@ Public Class ScriptingPane
                 Me.myPresentation.Windows(1).WindowState = PowerPoint.PpWindowState.ppWindowMinimized
             End If
             Me.MsgText.Text = ""
-            If fPptIsOpen() = False Then Exit Sub
+            If fPPTMustBeOpen(myPptFolder) = False Then Exit Sub
             Me.myPresentation.Windows(1).WindowState = PowerPoint.PpWindowState.ppWindowMinimized
             ' An unsaved document has no path, so Name equals FullName and the deck path is built
             ' under My Documents, e.g. "Document1" gives "...\Document1".
@@ -385,5 +385,36 @@ L0:
 
 #End Region
 
+    Private Sub MarkText(ByVal slTargetStyle As String)
+        Throw New NotImplementedException("Pane (issue 6): MarkText")
+    End Sub
+
+    Private Sub ApplyNote(ByVal slTargetStyle As String)
+        Throw New NotImplementedException("Pane (issue 6): ApplyNote")
+    End Sub
+
+    Private Function OneTextIsSelected() As Boolean
+        Throw New NotImplementedException("Pane (issue 6): OneTextIsSelected")
+    End Function
+
+    Private Function LoadSlides(ByVal doc As Word.Document) As Boolean
+        Throw New NotImplementedException("Pane (issue 6): LoadSlides")
+    End Function
+
+    Private Function UpdateLoadSlides() As Boolean
+        Throw New NotImplementedException("Pane (issue 6): UpdateLoadSlides")
+    End Function
+
+    Private Sub TimeAllocation(ByVal args As String)
+        Throw New NotImplementedException("Pane (issue 6): TimeAllocation")
+    End Sub
+
+    Private Sub ApplyToc(ByVal args As String)
+        Throw New NotImplementedException("Pane (issue 6): ApplyToc")
+    End Sub
+
+    Private Sub Button_AddSlide_Click(sender As Object, e As EventArgs)
+        Throw New NotImplementedException("Pane (issue 6): Button_AddSlide_Click")
+    End Sub
 End Class
 End Namespace

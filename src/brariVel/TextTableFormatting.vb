@@ -30,5 +30,8 @@ Module TextTableFormatting
         End With
     End Sub
 
+    Public Function RestartNumbers() As Boolean
+        Throw New NotImplementedException("Text tools (issue 7): RestartNumbers")
+    End Function
 End Module
 End Namespace

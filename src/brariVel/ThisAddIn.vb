@@ -21,6 +21,9 @@ Public NotInheritable Class ThisAddIn
     Public Shared ProductVersion As String = "5.0"
     Public Shared ProductTemplate As String = "Scripter5.dotx"
     Public Shared HandoutTemplate As String = "Scripter_PPTHandout.dotm"
+    Public Shared LGPVersion As String = ProductName
+    Public Shared ALVOVOVersion As String = ProductName & " " & ProductVersion
+    Public Shared ProEditorFile As String = "\Scripter\ScripterEditor.docm"
 
     'HKEY 
     Public Shared HKEY_CU As String = "HKEY_CURRENT_USER\Software\" & Publisher
@@ -45,6 +48,7 @@ Public NotInheritable Class ThisAddIn
     Public Shared OfficeName As String = Nothing
     Public Shared OfficeVersion As String = Nothing
     Public Shared LGPMasters As String
+    Public Shared ALVOVOMasters As String
     Public Shared ScripterTemplatePath As String
     Public Shared ActualVersion As String = Nothing
     Public Shared PrdPref As String = Nothing
@@ -115,7 +119,7 @@ Public NotInheritable Class ThisAddIn
 
                 Dim objFrmTarget As New frmFileIsOpen
                 ' Cleared so a choice left over from an earlier call is never reused.
-                brariVel.DocCreate.existingPPT = Nothing
+                frmPPT.existingPPT = Nothing
                 Dim objPresentation As PowerPoint.Presentation
                 For Each objPresentation In PPT.Presentations
                     objFrmTarget.ListBox1.Items.Add(objPresentation.Name)
@@ -124,14 +128,14 @@ Public NotInheritable Class ThisAddIn
 
                 ' bErr signals that the list dialog was cancelled. It is reset before leaving so
                 ' the next call starts clean.
-                If brariVel.DocCreate.bErr = True Then
-                    brariVel.DocCreate.bErr = False
+                If frmPPT.bErr = True Then
+                    frmPPT.bErr = False
                     Exit Sub
                 End If
                 ' No presentation chosen from the list falls through to the file picker below.
-                If brariVel.DocCreate.existingPPT <> Nothing Then
+                If frmPPT.existingPPT <> Nothing Then
                     ' Presentations is indexed here by the name shown in the list.
-                    objPresentation = PPT.Presentations(brariVel.DocCreate.existingPPT)
+                    objPresentation = PPT.Presentations(frmPPT.existingPPT)
                     objPresentation.Application.Activate()
                     objPresentation.Windows(1).WindowState = PowerPoint.PpWindowState.ppWindowNormal
                     System.Windows.Forms.Application.DoEvents()
@@ -167,6 +171,18 @@ Public NotInheritable Class ThisAddIn
             MsgBox(My.Resources.frmPPTText3 & vbCr & ex.Message, vbCritical, ProductName)
         End Try
     End Sub
+
+    Public Shared Function GetProductName() As String
+        Return ProductName
+    End Function
+
+    Public Shared Function GetProductVersion() As String
+        Return ProductVersion
+    End Function
+
+    Public Shared Function ShowHelp_FindList() As String
+        Return My.Resources.Help_FindList
+    End Function
 
     Public Sub pririNoAbout()
         Dim frmAbout As New frmAbout
@@ -259,7 +275,7 @@ Public NotInheritable Class ThisAddIn
                         Dlg.AllowMultiSelect = False
                         If Dlg.Show = 0 Then
                             Continue Do
-                        Else : zPath = Dlg.SelectedItems(0)
+                        Else : zPath = Dlg.SelectedItems(1)
                             My.Computer.Registry.SetValue(ThisAddIn.HKEY_CU, "zPath", zPath)
 
                         End If
@@ -307,6 +323,7 @@ Public NotInheritable Class ThisAddIn
 
             DORLETOR = ThisAddIn.Publisher
             zPath = Left(zPath, Len(zPath) - 1)
+            ALVOVOMasters = zPath
 
             Replace(zPath, "\\", "\")
 
@@ -344,6 +361,27 @@ Public NotInheritable Class ThisAddIn
 
         Return pWord
     End Function
+
+    Private ScriptingTaskPane As Microsoft.Office.Tools.CustomTaskPane
+
+    ''' <summary>Shows the scripting pane, creating it on first use.</summary>
+    Public Sub ShowScriptingPane()
+        If ScriptingTaskPane Is Nothing Then ScriptingTaskPane = CustomTaskPanes.Add(New ScriptingPane, ProductName)
+        ScriptingTaskPane.Visible = True
+    End Sub
+
+    Public Sub RemoveDocLayoutTaskPane()
+        If ScriptingTaskPane Is Nothing Then Exit Sub
+        CustomTaskPanes.Remove(ScriptingTaskPane)
+        ScriptingTaskPane = Nothing
+    End Sub
+
+    ''' <summary>Drops the task panes whose control is gone.</summary>
+    Public Sub RemoveOrphanedTaskPanes()
+        For i As Integer = CustomTaskPanes.Count - 1 To 0 Step -1
+            If CustomTaskPanes(i).Control Is Nothing OrElse CustomTaskPanes(i).Control.IsDisposed Then CustomTaskPanes.RemoveAt(i)
+        Next
+    End Sub
 
     Private Sub ThisAddIn_Shutdown() Handles Me.Shutdown
 

@@ -279,5 +279,9 @@ Public Class frmAccessibility
         frmHelp.RichTextBox1.Text = AccessibilityMsg
         frmHelp.Show()
     End Sub
+
+    Private Sub StartProcessing()
+        Throw New NotImplementedException("Documents (issue 9): StartProcessing")
+    End Sub
 End Class
 End Namespace

@@ -452,7 +452,7 @@ Partial Class frmCounts
         'PictureBox1
         '
         resources.ApplyResources(Me.PictureBox1, "PictureBox1")
-        Me.PictureBox1.Image = Global.My.Resources._Resources.QuestionGsm
+        Me.PictureBox1.Image = Global.My.Resources.Resources.QuestionGsm
         Me.PictureBox1.Name = "PictureBox1"
         Me.PictureBox1.TabStop = False
         '

@@ -158,7 +158,7 @@ Public Class frmExtract
     End Sub
     Private Sub Button_SetMark_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_SetMark.Click
         Dim iCNTR As Integer = 0
-        Application.Bookmks.Constants()
+        Bookmks.Constants()
         MsgText.Text = frmResources.msgWait
         MsgText.ForeColor = Color.Blue
         Dim iSELECT As Integer = wordApp.Selection.Range.Start
@@ -210,7 +210,7 @@ Public Class frmExtract
                 End If
             End If
         End If
-        Application.Bookmks.Variables()
+        Bookmks.Variables()
     End Sub
     Private Sub Button_RemoveMarks_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_RemoveMarks.Click
         Dim sPREFIX As String = "ZSPL"
@@ -243,6 +243,10 @@ Public Class frmExtract
         newHELP.Text = frmResources.msgHelpTite + ChrW(32) + frmResources.msgHelpExtract
         newHELP.RichTextBox1.Text = frmResources.msgHelpExtract2
         newHELP.Show()
+    End Sub
+
+    Private Sub ExtractObjects(ByVal kind As String)
+        Throw New NotImplementedException("Documents (issue 9): ExtractObjects")
     End Sub
 End Class
 End Namespace

@@ -333,11 +333,11 @@ Public Class frmFileDoctor
                 Progress.ProgressBar1.Maximum = FILES.Length
                 Progress.Show()
                 ' DoEvents lets the progress form paint while the loop keeps the UI thread busy.
-                Application.DoEvents()
+                System.Windows.Forms.Application.DoEvents()
                 For Each Filename In FILES
                     PNumber = PNumber + 1
                     Progress.ProgressBar1.Value = PNumber
-                    Application.DoEvents()
+                    System.Windows.Forms.Application.DoEvents()
                     Rename_FileName = IO.Path.GetFileNameWithoutExtension(Filename)
                     If Not Convert(Filename, Rename_FileName, Number) Then
                         Errorshow = True
@@ -356,12 +356,12 @@ Public Class frmFileDoctor
                 ' PNumber ends exactly at Maximum.
                 Progress.ProgressBar1.Maximum = UBound(IFILES)
                 Progress.Show()
-                Application.DoEvents()
+                System.Windows.Forms.Application.DoEvents()
                 For N = 0 To UBound(IFILES) - 1
                     If N = UBound(IFILES) Then MsgText.ForeColor = Color.Blue
                     PNumber = PNumber + 1
                     Progress.ProgressBar1.Value = PNumber
-                    Application.DoEvents()
+                    System.Windows.Forms.Application.DoEvents()
                     Filename = IFILES(N)
                     Rename_FileName = IO.Path.GetFileNameWithoutExtension(Filename)
                     If Not Convert(Filename, Rename_FileName, Number) Then
@@ -552,11 +552,11 @@ Public Class frmFileDoctor
                 Progress.ProgressBar1.Value = 0
                 Progress.ProgressBar1.Maximum = FILES.Length
                 Progress.Show()
-                Application.DoEvents()
+                System.Windows.Forms.Application.DoEvents()
                 For Each Filename In FILES
                     PNumber = PNumber + 1
                     Progress.ProgressBar1.Value = PNumber
-                    Application.DoEvents()
+                    System.Windows.Forms.Application.DoEvents()
                     Rename_FileName = IO.Path.GetFileNameWithoutExtension(Filename)
                     If Not Protect(Filename, Rename_FileName, Number) Then
                         Errorshow = True
@@ -572,11 +572,11 @@ Public Class frmFileDoctor
                 Progress.ProgressBar1.Value = 0
                 Progress.ProgressBar1.Maximum = UBound(IFILES)
                 Progress.Show()
-                Application.DoEvents()
+                System.Windows.Forms.Application.DoEvents()
                 For N = 0 To UBound(IFILES) - 1
                     PNumber = PNumber + 1
                     Progress.ProgressBar1.Value = PNumber
-                    Application.DoEvents()
+                    System.Windows.Forms.Application.DoEvents()
                     If N = UBound(IFILES) Then MsgText.ForeColor = Color.Blue
                     Filename = IFILES(N)
                     Rename_FileName = IO.Path.GetFileNameWithoutExtension(Filename)
@@ -670,7 +670,7 @@ Public Class frmFileDoctor
             End If
             Document.SaveAs2(FileName:=suffix & FileName & IO.Path.GetExtension(InPut), Password:=newPass, AddToRecentFiles:=False, WritePassword:=newPassW)
         End If      ' IF Document is Nothing 
-        Application.DoEvents()
+        System.Windows.Forms.Application.DoEvents()
         Document.Close()
         Return True
     End Function
@@ -921,7 +921,7 @@ Public Class frmFileDoctor
     Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
         Dim NewForm As New frmHelp
         With NewForm
-            .Text = My.Resources.FileDoctor & " " & My.Resources.Help
+            .Text = My.Resources.FileDoctor & " " & My.Resources.HelpForm
             .RichTextBox1.Text = My.Resources.FileDHelp
             .Show()
         End With

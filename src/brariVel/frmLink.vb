@@ -154,5 +154,9 @@ Partial Public Class frmLink
         ' The help window is shown modeless, so it stays open beside this dialog.
         myhint.Show()
     End Sub
+
+    Private Sub OK_Button_Click(sender As Object, e As EventArgs)
+        Throw New NotImplementedException("Pictures (issue 8): OK_Button_Click")
+    End Sub
 End Class
 End Namespace

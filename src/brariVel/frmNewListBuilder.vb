@@ -103,6 +103,22 @@ Partial Public Class frmNewList
         End Sub
 
 
-    End Class
+    
+    Private Sub frmNewList_Load(sender As Object, e As EventArgs)
+        Throw New NotImplementedException("Documents (issue 9): frmNewList_Load")
+    End Sub
+
+    Private Sub frmNewList_Disposed(sender As Object, e As EventArgs)
+        Throw New NotImplementedException("Documents (issue 9): frmNewList_Disposed")
+    End Sub
+
+    Private Sub Button_Apply_Click(sender As Object, e As EventArgs)
+        Throw New NotImplementedException("Documents (issue 9): Button_Apply_Click")
+    End Sub
+
+    Private Sub Button_Next_Click(sender As Object, e As EventArgs)
+        Throw New NotImplementedException("Documents (issue 9): Button_Next_Click")
+    End Sub
+End Class
 
 End Namespace

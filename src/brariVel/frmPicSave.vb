@@ -330,5 +330,9 @@ NextShape:
 
     End Sub
 
+
+    Private Sub Button_Start_Click(sender As Object, e As EventArgs)
+        Throw New NotImplementedException("Pictures (issue 8): Button_Start_Click")
+    End Sub
 End Class
 End Namespace

@@ -189,5 +189,17 @@ Public Class frmProImprove
 
     End Sub
 
+
+    Private Sub frmProImprove_Load(sender As Object, e As EventArgs)
+        Throw New NotImplementedException("Documents (issue 9): frmProImprove_Load")
+    End Sub
+
+    Private Function Default_Formats() As Boolean
+        Throw New NotImplementedException("Documents (issue 9): Default_Formats")
+    End Function
+
+    Private Function If_specified_fonts_not_exist() As Boolean
+        Throw New NotImplementedException("Documents (issue 9): If_specified_fonts_not_exist")
+    End Function
 End Class
 End Namespace

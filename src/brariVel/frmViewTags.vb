@@ -12,5 +12,9 @@ Partial Public Class frmViewTags
         ListBox1.Items.Clear()
         LoadListView()
     End Sub
+
+    Private Sub LoadListView()
+        Throw New NotImplementedException("Handout (issue 4): LoadListView")
+    End Sub
 End Class
 End Namespace

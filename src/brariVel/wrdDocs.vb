@@ -682,5 +682,12 @@ Module wrdDocs
 #End Region
 #End Region
 
+    Public Function PPTDoc_New() As Boolean
+        Throw New NotImplementedException("Handout (issue 4): PPTDoc_New")
+    End Function
+
+    Public Sub HideIcons()
+        Throw New NotImplementedException("Text tools (issue 7): HideIcons")
+    End Sub
 End Module
 End Namespace

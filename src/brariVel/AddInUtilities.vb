@@ -1,0 +1,27 @@
+Imports System.Runtime.InteropServices
+
+Namespace brariVel
+''' <summary>
+''' What the add-in hands to macros through COMAddIns("...").Object: the handout builder and the field update.
+''' </summary>
+<ComVisible(True)>
+<InterfaceType(ComInterfaceType.InterfaceIsDual)>
+Public Interface IAddInUtilities
+    Sub CreateHandout()
+    Sub UpdateAllFields()
+End Interface
+
+<ComVisible(True)>
+<ClassInterface(ClassInterfaceType.None)>
+Public Class AddInUtilities
+    Implements IAddInUtilities
+
+    Public Sub CreateHandout() Implements IAddInUtilities.CreateHandout
+        Globals.ThisAddIn.DocCreate()
+    End Sub
+
+    Public Sub UpdateAllFields() Implements IAddInUtilities.UpdateAllFields
+        Common.UpdateAllFields()
+    End Sub
+End Class
+End Namespace

@@ -1,0 +1,241 @@
+' Stand-in for the Office shared library (Microsoft.Office.Core): the ribbon interfaces, the file dialog
+' and the enumerations the add-in names. The file dialog shows real Windows Forms dialogs.
+Imports System.Windows.Forms
+
+Namespace Microsoft.Office.Core
+
+    Public Interface IRibbonExtensibility
+        Function GetCustomUI(ByVal RibbonID As String) As String
+    End Interface
+
+    Public Interface IRibbonUI
+        Sub Invalidate()
+        Sub InvalidateControl(ByVal ControlID As String)
+    End Interface
+
+    Public Interface IRibbonControl
+        ReadOnly Property Id As String
+        ReadOnly Property Context As Object
+        ReadOnly Property Tag As String
+    End Interface
+
+    Public Enum MsoTriState
+        msoTrue = -1
+        msoFalse = 0
+        msoCTrue = 1
+        msoTriStateToggle = -3
+        msoTriStateMixed = -2
+    End Enum
+
+    Public Enum MsoFileDialogType
+        msoFileDialogOpen = 1
+        msoFileDialogSaveAs = 2
+        msoFileDialogFilePicker = 3
+        msoFileDialogFolderPicker = 4
+    End Enum
+
+    Public Enum MsoShapeType
+        msoShapeTypeMixed = -2
+        msoAutoShape = 1
+        msoCallout = 2
+        msoChart = 3
+        msoComment = 4
+        msoFreeform = 5
+        msoGroup = 6
+        msoEmbeddedOLEObject = 7
+        msoFormControl = 8
+        msoLine = 9
+        msoLinkedOLEObject = 10
+        msoLinkedPicture = 11
+        msoOLEControlObject = 12
+        msoPicture = 13
+        msoPlaceholder = 14
+        msoTextEffect = 15
+        msoMedia = 16
+        msoTextBox = 17
+        msoScriptAnchor = 18
+        msoTable = 19
+        msoCanvas = 20
+        msoDiagram = 21
+        msoInk = 22
+        msoInkComment = 23
+        msoSmartArt = 24
+    End Enum
+
+    Public Enum MsoLineStyle
+        msoLineStyleMixed = -2
+        msoLineSingle = 1
+        msoLineThinThin = 2
+    End Enum
+
+    Public Enum MsoPresetTextEffect
+        msoTextEffectMixed = -2
+        msoTextEffect1 = 0
+        msoTextEffect2 = 1
+        msoTextEffect3 = 2
+    End Enum
+
+    Public Enum MsoAppLanguageID
+        msoLanguageIDInstall = 1
+        msoLanguageIDUI = 2
+        msoLanguageIDHelp = 3
+        msoLanguageIDExeMode = 4
+        msoLanguageIDUIPrevious = 5
+    End Enum
+
+    Public Enum MsoLanguageID
+        msoLanguageIDMixed = -2
+        msoLanguageIDNone = 0
+        msoLanguageIDEnglishUS = 1033
+        msoLanguageIDEnglishUK = 2057
+        msoLanguageIDFrench = 1036
+        msoLanguageIDGerman = 1031
+        msoLanguageIDSpanish = 3082
+        msoLanguageIDDutch = 1043
+    End Enum
+
+    ''' <summary>The items a file dialog returns; 1-based like every Office collection.</summary>
+    Public Class FileDialogSelectedItems
+        Implements IEnumerable
+
+        Friend ReadOnly List As New List(Of String)
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return List.Count
+            End Get
+        End Property
+
+        Default Public ReadOnly Property Item(ByVal Index As Integer) As String
+            Get
+                Return List(Index - 1)
+            End Get
+        End Property
+
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return List.GetEnumerator()
+        End Function
+    End Class
+
+    Public Class FileDialogFilter
+        Public Property Description As String
+        Public Property Extensions As String
+    End Class
+
+    Public Class FileDialogFilters
+        Implements IEnumerable
+
+        Friend ReadOnly List As New List(Of FileDialogFilter)
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return List.Count
+            End Get
+        End Property
+
+        Default Public ReadOnly Property Item(ByVal Index As Integer) As FileDialogFilter
+            Get
+                Return List(Index - 1)
+            End Get
+        End Property
+
+        Public Function Add(ByVal Description As String, ByVal Extensions As String, Optional ByVal Position As Object = Nothing) As FileDialogFilter
+            Dim f As New FileDialogFilter With {.Description = Description, .Extensions = Extensions}
+            If Position Is Nothing OrElse CInt(Position) > List.Count Then List.Add(f) Else List.Insert(CInt(Position) - 1, f)
+            Return f
+        End Function
+
+        Public Sub Clear()
+            List.Clear()
+        End Sub
+
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return List.GetEnumerator()
+        End Function
+    End Class
+
+    ''' <summary>
+    ''' The Office file dialog, shown as a Windows Forms file or folder dialog. Show returns -1 when the
+    ''' user picks, 0 on cancel. A test may queue the picks a dialog returns in Answers (an empty array
+    ''' cancels); the dialog then takes them instead of showing itself.
+    ''' </summary>
+    Public Class FileDialog
+        Public Shared ReadOnly Answers As New Queue(Of String())
+
+        Public Sub New(ByVal Type As MsoFileDialogType)
+            DialogType = Type
+        End Sub
+
+        Public ReadOnly Property DialogType As MsoFileDialogType
+        Public Property Title As String = ""
+        Public Property InitialFileName As String = ""
+        Public Property AllowMultiSelect As Boolean
+        Public Property ButtonName As String = ""
+        Public Property FilterIndex As Integer = 1
+        Public Property InitialView As Integer
+        Public ReadOnly Property SelectedItems As New FileDialogSelectedItems
+        Public ReadOnly Property Filters As New FileDialogFilters
+
+        Public Function Show() As Integer
+            SelectedItems.List.Clear()
+            If Answers.Count > 0 Then
+                SelectedItems.List.AddRange(Answers.Dequeue())
+                Return If(SelectedItems.Count > 0, -1, 0)
+            End If
+            If DialogType = MsoFileDialogType.msoFileDialogFolderPicker Then
+                Using dlg As New FolderBrowserDialog
+                    dlg.Description = Title
+                    If IO.Directory.Exists(InitialFileName) Then dlg.SelectedPath = InitialFileName
+                    If dlg.ShowDialog() <> DialogResult.OK Then Return 0
+                    SelectedItems.List.Add(dlg.SelectedPath)
+                End Using
+            Else
+                Dim dlg As CommonDialog
+                If DialogType = MsoFileDialogType.msoFileDialogSaveAs Then dlg = New SaveFileDialog Else dlg = New OpenFileDialog With {.Multiselect = AllowMultiSelect}
+                Using fd As FileDialogBase = New FileDialogBase(CType(dlg, Windows.Forms.FileDialog), Me)
+                    If dlg.ShowDialog() <> DialogResult.OK Then Return 0
+                    SelectedItems.List.AddRange(CType(dlg, Windows.Forms.FileDialog).FileNames)
+                End Using
+            End If
+            Return -1
+        End Function
+
+        Public Sub Execute()
+        End Sub
+
+        ''' <summary>Carries the title, folder and filters over to the Windows Forms dialog.</summary>
+        Private Class FileDialogBase
+            Implements IDisposable
+            Private ReadOnly dlg As Windows.Forms.FileDialog
+
+            Public Sub New(ByVal d As Windows.Forms.FileDialog, ByVal owner As FileDialog)
+                dlg = d
+                d.Title = owner.Title
+                If IO.Directory.Exists(owner.InitialFileName) Then
+                    d.InitialDirectory = owner.InitialFileName
+                ElseIf owner.InitialFileName <> "" Then
+                    d.InitialDirectory = IO.Path.GetDirectoryName(owner.InitialFileName)
+                    d.FileName = IO.Path.GetFileName(owner.InitialFileName)
+                End If
+                Dim parts As New List(Of String)
+                For Each f As FileDialogFilter In owner.Filters
+                    parts.Add(f.Description & "|" & f.Extensions.Replace(",", ";").Replace(" ", ""))
+                Next
+                If parts.Count > 0 Then d.Filter = String.Join("|", parts) : d.FilterIndex = owner.FilterIndex
+            End Sub
+
+            Public Sub Dispose() Implements IDisposable.Dispose
+                dlg.Dispose()
+            End Sub
+        End Class
+    End Class
+
+    Public Enum MsoCTPDockPosition
+        msoCTPDockPositionLeft = 0
+        msoCTPDockPositionTop = 1
+        msoCTPDockPositionRight = 2
+        msoCTPDockPositionBottom = 3
+        msoCTPDockPositionFloating = 4
+    End Enum
+
+End Namespace

@@ -1,0 +1,357 @@
+' Stand-in for PowerPoint's object model (Microsoft.Office.Interop.PowerPoint): a presentation, held in
+' memory as an Open XML package, with its page setup, sections, slide master layouts and tags.
+Imports System.Runtime.InteropServices
+Imports DocumentFormat.OpenXml
+Imports DocumentFormat.OpenXml.Packaging
+Imports Microsoft.Office.Core
+Imports P = DocumentFormat.OpenXml.Presentation
+Imports P14 = DocumentFormat.OpenXml.Office2010.PowerPoint
+
+Namespace Microsoft.Office.Interop.PowerPoint
+
+    Public Class Presentation
+        Friend ReadOnly Doc As PresentationDocument
+        Friend ReadOnly Wrappers As New Dictionary(Of OpenXmlPart, Slide)
+        Friend IsReadOnly As Boolean
+
+        ''' <summary>bytes: a .pptx file's content, or Nothing for a new deck.</summary>
+        Friend Sub New(ByVal app As Application, ByVal bytes As Byte(), ByVal untitledName As String, ByVal file As String)
+            Application = app
+            Dim ms As New IO.MemoryStream
+            If bytes Is Nothing Then
+                Doc = Pptx.NewPackage(ms)
+            Else
+                ms.Write(bytes, 0, bytes.Length)
+                Doc = PresentationDocument.Open(ms, True)
+            End If
+            SetName(If(file = "", untitledName, file), file <> "")
+            Slides = New Slides(Me)
+            Tags = New Tags(Me, Part, Function() Part.Presentation)
+            PageSetup = New PageSetup(Me)
+            SectionProperties = New SectionProperties(Me)
+            SlideMaster = New Master(Me, Pptx.Masters(Part).First())
+        End Sub
+
+        Private Sub SetName(ByVal file As String, ByVal saved As Boolean)
+            Dim cut = file.LastIndexOfAny({"/"c, "\"c})
+            _Name = file.Substring(cut + 1)
+            _Path = If(cut < 0, "", file.Substring(0, cut))
+            _FullName = file
+            _Saved = If(saved, MsoTriState.msoTrue, MsoTriState.msoFalse)
+        End Sub
+
+        Friend ReadOnly Property Part As PresentationPart
+            Get
+                Return Doc.PresentationPart
+            End Get
+        End Property
+
+        Public ReadOnly Property Application As Application
+        Public ReadOnly Property Name As String
+        Public ReadOnly Property Path As String
+        Public ReadOnly Property FullName As String
+        Public Property Saved As MsoTriState
+        Public ReadOnly Property Slides As Slides
+        Public ReadOnly Property Tags As Tags
+        Public ReadOnly Property PageSetup As PageSetup
+        Public ReadOnly Property SectionProperties As SectionProperties
+        Public ReadOnly Property SlideMaster As Master
+        Public ReadOnly Property Windows As New DocumentWindows
+
+        Friend Sub Touch()
+            _Saved = MsoTriState.msoFalse
+        End Sub
+
+        ''' <summary>The slide wrapper of a slide or notes part, one per part.</summary>
+        Friend Function Wrap(ByVal p As OpenXmlPart) As Slide
+            Dim s As Slide = Nothing
+            If Not Wrappers.TryGetValue(p, s) Then s = New Slide(Me, p) : Wrappers(p) = s
+            Return s
+        End Function
+
+        ''' <summary>Saves to the file it came from; a deck never saved goes to My Documents under its name.</summary>
+        Public Sub Save()
+            If IsReadOnly Then Throw New COMException("Presentation.Save : " & Name & " is read-only.")
+            SaveAs(If(Path = "", IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), Name & ".pptx"), FullName))
+        End Sub
+
+        ''' <summary>
+        ''' Writes the deck as .pptx/.pptm/.potx/.potm/.ppsx by the format (or the file's extension), or, for the
+        ''' picture formats, a folder named after the file with one blank image per slide (Slide1.JPG, ...).
+        ''' </summary>
+        Public Sub SaveAs(ByVal FileName As String, Optional ByVal FileFormat As PpSaveAsFileType = PpSaveAsFileType.ppSaveAsDefault,
+                          Optional ByVal EmbedTrueTypeFonts As MsoTriState = MsoTriState.msoTriStateMixed)
+            Dim pictures As New Dictionary(Of PpSaveAsFileType, String) From {{PpSaveAsFileType.ppSaveAsGIF, "GIF"}, {PpSaveAsFileType.ppSaveAsJPG, "JPG"},
+                {PpSaveAsFileType.ppSaveAsPNG, "PNG"}, {PpSaveAsFileType.ppSaveAsBMP, "BMP"}, {PpSaveAsFileType.ppSaveAsTIF, "TIF"}, {PpSaveAsFileType.ppSaveAsEMF, "EMF"}}
+            Dim ext = IO.Path.GetExtension(FileName).ToLowerInvariant()
+            If pictures.ContainsKey(FileFormat) Then
+                Dim folder = If(ext = "", FileName, FileName.Substring(0, FileName.Length - ext.Length))
+                IO.Directory.CreateDirectory(folder)
+                For Each s As Slide In Slides
+                    s.Export(folder & IO.Path.DirectorySeparatorChar & "Slide" & s.SlideIndex & "." & pictures(FileFormat), pictures(FileFormat))
+                Next
+                Return
+            End If
+            Dim kinds As New Dictionary(Of PpSaveAsFileType, String) From {{PpSaveAsFileType.ppSaveAsOpenXMLPresentation, ".pptx"},
+                {PpSaveAsFileType.ppSaveAsPresentation, ".pptx"}, {PpSaveAsFileType.ppSaveAsOpenXMLPresentationMacroEnabled, ".pptm"},
+                {PpSaveAsFileType.ppSaveAsOpenXMLTemplate, ".potx"}, {PpSaveAsFileType.ppSaveAsTemplate, ".potx"},
+                {PpSaveAsFileType.ppSaveAsOpenXMLTemplateMacroEnabled, ".potm"}, {PpSaveAsFileType.ppSaveAsOpenXMLShow, ".ppsx"}}
+            If kinds.ContainsKey(FileFormat) Then
+                If ext <> kinds(FileFormat) Then FileName &= kinds(FileFormat) : ext = kinds(FileFormat)
+            ElseIf FileFormat <> PpSaveAsFileType.ppSaveAsDefault Then
+                Throw New COMException("Presentation.SaveAs : this file format cannot be written here (no renderer).")
+            ElseIf ext = "" Then
+                FileName &= ".pptx" : ext = ".pptx"
+            End If
+            Dim type As PresentationDocumentType
+            Select Case ext
+                Case ".pptm" : type = PresentationDocumentType.MacroEnabledPresentation
+                Case ".potx" : type = PresentationDocumentType.Template
+                Case ".potm" : type = PresentationDocumentType.MacroEnabledTemplate
+                Case ".ppsx" : type = PresentationDocumentType.Slideshow
+                Case Else : type = PresentationDocumentType.Presentation
+            End Select
+            Dim pres = Part.Presentation
+            If pres.SlideIdList IsNot Nothing AndAlso Not pres.SlideIdList.HasChildren Then pres.SlideIdList.Remove()
+            Using fs As New IO.FileStream(FileName, IO.FileMode.Create)
+                Using copy = Doc.Clone(fs, True)
+                    If copy.DocumentType <> type Then copy.ChangeDocumentType(type)
+                End Using
+            End Using
+            SetName(FileName, True)
+            IsReadOnly = False
+        End Sub
+
+        Public Sub Close()
+            Application.Presentations.List.Remove(Me)
+            Windows.List.Clear()
+            If Application.Active Is Me Then Application.Active = Application.Presentations.List.LastOrDefault(Function(x) x.Windows.Count > 0)
+            Doc.Dispose()
+        End Sub
+    End Class
+
+    ''' <summary>Slide size in points (1 point = 12700 EMU) and its named kind.</summary>
+    Public Class PageSetup
+        Private ReadOnly Pres As Presentation
+
+        Friend Sub New(ByVal p As Presentation)
+            Pres = p
+        End Sub
+
+        Private ReadOnly Property Size As P.SlideSize
+            Get
+                Return Pres.Part.Presentation.SlideSize
+            End Get
+        End Property
+
+        Public Property SlideWidth As Single
+            Get
+                Return CSng(Size.Cx.Value / Pptx.Emu)
+            End Get
+            Set(ByVal value As Single)
+                Size.Cx = CInt(value * Pptx.Emu) : Size.Type = Nothing : Pres.Touch()
+            End Set
+        End Property
+
+        Public Property SlideHeight As Single
+            Get
+                Return CSng(Size.Cy.Value / Pptx.Emu)
+            End Get
+            Set(ByVal value As Single)
+                Size.Cy = CInt(value * Pptx.Emu) : Size.Type = Nothing : Pres.Touch()
+            End Set
+        End Property
+
+        Private Shared ReadOnly Kinds As New Dictionary(Of PpSlideSizeType, String) From {{PpSlideSizeType.ppSlideSizeOnScreen, "screen4x3:720:540"},
+            {PpSlideSizeType.ppSlideSizeLetterPaper, "letter:720:540"}, {PpSlideSizeType.ppSlideSizeA4Paper, "A4:780:540"},
+            {PpSlideSizeType.ppSlideSizeOnScreen16x9, "screen16x9:720:405"}, {PpSlideSizeType.ppSlideSizeOnScreen16x10, "screen16x10:720:450"}}
+
+        Public Property SlideSize As PpSlideSizeType
+            Get
+                Dim t = If(Size.Type Is Nothing, "", Size.Type.InnerText)
+                Dim k = Kinds.FirstOrDefault(Function(x) x.Value.StartsWith(t & ":"))
+                Return If(t = "" OrElse k.Value Is Nothing, PpSlideSizeType.ppSlideSizeCustom, k.Key)
+            End Get
+            Set(ByVal value As PpSlideSizeType)
+                If Not Kinds.ContainsKey(value) Then Return
+                Dim f = Kinds(value).Split(":"c)
+                SlideWidth = CSng(f(1)) : SlideHeight = CSng(f(2))
+                Size.SetAttribute(New OpenXmlAttribute("type", "", f(0)))
+            End Set
+        End Property
+    End Class
+
+    ''' <summary>The deck's sections (PowerPoint 2010 p14:sectionLst), read from the file.</summary>
+    Public Class SectionProperties
+        Private ReadOnly Pres As Presentation
+
+        Friend Sub New(ByVal p As Presentation)
+            Pres = p
+        End Sub
+
+        Friend Function Sections() As List(Of P14.Section)
+            Dim ext = Pres.Part.Presentation.PresentationExtensionList
+            If ext Is Nothing Then Return New List(Of P14.Section)
+            Return ext.Descendants(Of P14.Section)().ToList()
+        End Function
+
+        Private Function Ids(ByVal sectionIndex As Integer) As List(Of UInteger)
+            Return Sections()(sectionIndex - 1).Descendants(Of P14.SectionSlideIdListEntry)().Select(Function(e) e.Id.Value).ToList()
+        End Function
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return Sections().Count
+            End Get
+        End Property
+
+        Public Function Name(ByVal sectionIndex As Integer) As String
+            Return Sections()(sectionIndex - 1).Name.Value
+        End Function
+
+        Public Function SlidesCount(ByVal sectionIndex As Integer) As Integer
+            Return Ids(sectionIndex).Count
+        End Function
+
+        ''' <summary>The index of the section's first slide, or -1 for an empty section.</summary>
+        Public Function FirstSlide(ByVal sectionIndex As Integer) As Integer
+            Dim i = Ids(sectionIndex)
+            If i.Count = 0 Then Return -1
+            Return Pres.Slides.FindBySlideID(CInt(i(0))).SlideIndex
+        End Function
+    End Class
+
+    Public Class Master
+        Friend ReadOnly Part As SlideMasterPart
+
+        Friend Sub New(ByVal p As Presentation, ByVal mp As SlideMasterPart)
+            Part = mp
+            CustomLayouts = New CustomLayouts(p, mp)
+        End Sub
+
+        Public ReadOnly Property CustomLayouts As CustomLayouts
+
+    End Class
+
+    Public Class CustomLayouts
+        Implements IEnumerable
+
+        Private ReadOnly Pres As Presentation
+        Private ReadOnly Part As SlideMasterPart
+
+        Friend Sub New(ByVal p As Presentation, ByVal mp As SlideMasterPart)
+            Pres = p
+            Part = mp
+        End Sub
+
+        Private Function All() As List(Of CustomLayout)
+            Return Pptx.Layouts(Part).Select(Function(l) New CustomLayout(l)).ToList()
+        End Function
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return All().Count
+            End Get
+        End Property
+
+        Default Public ReadOnly Property Item(ByVal Index As Integer) As CustomLayout
+            Get
+                Return All()(Index - 1)
+            End Get
+        End Property
+
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return All().GetEnumerator()
+        End Function
+    End Class
+
+    Public Class CustomLayout
+        Friend ReadOnly Part As SlideLayoutPart
+
+        Friend Sub New(ByVal lp As SlideLayoutPart)
+            Part = lp
+        End Sub
+
+        Public ReadOnly Property Name As String
+            Get
+                Dim n = Part.SlideLayout.CommonSlideData.Name
+                Return If(n Is Nothing, "", n.Value)
+            End Get
+        End Property
+
+    End Class
+
+    ''' <summary>
+    ''' Tags of a presentation, slide or shape, kept in the element's p:custDataLst and its user-defined tags
+    ''' part. Names are stored upper-case as PowerPoint does; lookups ignore case and give "" when absent.
+    ''' </summary>
+    Public Class Tags
+        Private ReadOnly Pres As Presentation
+        Private ReadOnly Owner As OpenXmlPart
+        Private ReadOnly Holder As Func(Of OpenXmlCompositeElement)
+
+        Friend Sub New(ByVal p As Presentation, ByVal part As OpenXmlPart, ByVal holderOfList As Func(Of OpenXmlCompositeElement))
+            Pres = p
+            Owner = part
+            Holder = holderOfList
+        End Sub
+
+        Private Function List(ByVal create As Boolean) As P.TagList
+            Dim h = Holder()
+            Dim cdl = h.GetFirstChild(Of P.CustomerDataList)()
+            If cdl IsNot Nothing Then
+                For Each t In cdl.Elements(Of P.CustomerDataTags)()
+                    Return CType(Owner.GetPartById(t.Id), UserDefinedTagsPart).TagList
+                Next
+            End If
+            If Not create Then Return Nothing
+            Dim tp = Owner.AddNewPart(Of UserDefinedTagsPart)()
+            tp.TagList = New P.TagList()
+            If cdl Is Nothing Then cdl = New P.CustomerDataList() : h.AddChild(cdl)
+            cdl.Append(New P.CustomerDataTags With {.Id = Owner.GetIdOfPart(tp)})
+            Return tp.TagList
+        End Function
+
+        Private Function Entries() As List(Of P.Tag)
+            Dim l = List(False)
+            Return If(l Is Nothing, New List(Of P.Tag), l.Elements(Of P.Tag)().ToList())
+        End Function
+
+        Private Function Find(ByVal Name As String) As P.Tag
+            Return Entries().FirstOrDefault(Function(t) String.Equals(t.Name.Value, Name, StringComparison.OrdinalIgnoreCase))
+        End Function
+
+        Default Public ReadOnly Property Item(ByVal Name As String) As String
+            Get
+                Dim t = Find(Name)
+                Return If(t Is Nothing, "", t.Val.Value)
+            End Get
+        End Property
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return Entries().Count
+            End Get
+        End Property
+
+        Public Function Name(ByVal Index As Integer) As String
+            Return Entries()(Index - 1).Name.Value
+        End Function
+
+        Public Function Value(ByVal Index As Integer) As String
+            Return Entries()(Index - 1).Val.Value
+        End Function
+
+        Public Sub Add(ByVal Name As String, ByVal Value As String)
+            Dim t = Find(Name)
+            If t Is Nothing Then List(True).Append(New P.Tag With {.Name = Name.ToUpperInvariant(), .Val = If(Value, "")}) Else t.Val = If(Value, "")
+            Pres.Touch()
+        End Sub
+
+        Public Sub Delete(ByVal Name As String)
+            Dim t = Find(Name)
+            If t IsNot Nothing Then t.Remove() : Pres.Touch()
+        End Sub
+    End Class
+
+End Namespace

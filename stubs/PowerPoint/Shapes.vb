@@ -1,0 +1,492 @@
+' Stand-in for PowerPoint's object model (Microsoft.Office.Interop.PowerPoint): shapes, placeholders and their
+' text (text frames, text ranges, paragraphs, font), read from and written to the slide's shape tree.
+Imports System.Runtime.InteropServices
+Imports DocumentFormat.OpenXml
+Imports Microsoft.Office.Core
+Imports P = DocumentFormat.OpenXml.Presentation
+Imports A = DocumentFormat.OpenXml.Drawing
+
+Namespace Microsoft.Office.Interop.PowerPoint
+
+    Public Class Shapes
+        Implements IEnumerable
+
+        Friend ReadOnly Owner As Slide
+
+        Friend Sub New(ByVal s As Slide)
+            Owner = s
+        End Sub
+
+        Friend Function All() As List(Of Shape)
+            Return Pptx.Tree(Owner.Part).Elements().Where(Function(e) TypeOf e Is P.Shape OrElse TypeOf e Is P.Picture OrElse TypeOf e Is P.GraphicFrame OrElse
+                TypeOf e Is P.GroupShape OrElse TypeOf e Is P.ConnectionShape).Select(Function(e) New Shape(Owner, CType(e, OpenXmlCompositeElement))).ToList()
+        End Function
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return All().Count
+            End Get
+        End Property
+
+        ''' <summary>By 1-based index, or by shape name.</summary>
+        Default Public ReadOnly Property Item(ByVal Index As Object) As Shape
+            Get
+                Dim l = All()
+                If TypeOf Index Is String Then
+                    Dim s = l.FirstOrDefault(Function(x) x.Name = CStr(Index))
+                    If s Is Nothing Then Throw New COMException("Shapes.Item : Item " & CStr(Index) & " not found in the Shapes collection.")
+                    Return s
+                End If
+                Return l(CInt(Index) - 1)
+            End Get
+        End Property
+
+        Public ReadOnly Property Placeholders As Placeholders
+            Get
+                Return New Placeholders(All().Where(Function(s) Pptx.Ph(s.El) IsNot Nothing).ToList())
+            End Get
+        End Property
+
+        Public ReadOnly Property HasTitle As MsoTriState
+            Get
+                Return If(TitleShape() Is Nothing, MsoTriState.msoFalse, MsoTriState.msoTrue)
+            End Get
+        End Property
+
+        Public ReadOnly Property Title As Shape
+            Get
+                Dim t = TitleShape()
+                If t Is Nothing Then Throw New COMException("Shapes.Title : Invalid request.  This slide has no title.")
+                Return t
+            End Get
+        End Property
+
+        Private Function TitleShape() As Shape
+            Return All().FirstOrDefault(Function(s) Pptx.Ph(s.El) IsNot Nothing AndAlso Pptx.IsTitle(Pptx.Ph(s.El)))
+        End Function
+
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return All().GetEnumerator()
+        End Function
+    End Class
+
+    Public Class Placeholders
+        Implements IEnumerable
+
+        Private ReadOnly List As List(Of Shape)
+
+        Friend Sub New(ByVal l As List(Of Shape))
+            List = l
+        End Sub
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return List.Count
+            End Get
+        End Property
+
+        Default Public ReadOnly Property Item(ByVal Index As Integer) As Shape
+            Get
+                If Index < 1 OrElse Index > List.Count Then Throw New COMException("Placeholders.Item : Integer out of range. " & Index & " is not in the valid range of 1 to " & List.Count & ".")
+                Return List(Index - 1)
+            End Get
+        End Property
+
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return List.GetEnumerator()
+        End Function
+    End Class
+
+    Public Class Shape
+        Friend ReadOnly Slide As Slide
+        Friend ReadOnly El As OpenXmlCompositeElement
+
+        Friend Sub New(ByVal s As Slide, ByVal e As OpenXmlCompositeElement)
+            Slide = s
+            El = e
+        End Sub
+
+        Private ReadOnly Property Nv As P.NonVisualDrawingProperties
+            Get
+                Return El.Descendants(Of P.NonVisualDrawingProperties)().First()
+            End Get
+        End Property
+
+        Public Property Name As String
+            Get
+                Return Nv.Name.Value
+            End Get
+            Set(ByVal value As String)
+                Nv.Name = value
+                Slide.Pres.Touch()
+            End Set
+        End Property
+
+        Public ReadOnly Property Type As MsoShapeType
+            Get
+                If Pptx.Ph(El) IsNot Nothing Then Return MsoShapeType.msoPlaceholder
+                If TypeOf El Is P.Picture Then Return MsoShapeType.msoPicture
+                If TypeOf El Is P.GroupShape Then Return MsoShapeType.msoGroup
+                If TypeOf El Is P.ConnectionShape Then Return MsoShapeType.msoLine
+                If TypeOf El Is P.GraphicFrame Then
+                    Dim uri = El.Descendants(Of A.GraphicData)().Select(Function(g) g.Uri.Value).FirstOrDefault()
+                    If uri.EndsWith("/table") Then Return MsoShapeType.msoTable
+                    If uri.EndsWith("/chart") Then Return MsoShapeType.msoChart
+                    If uri.EndsWith("/diagram") Then Return MsoShapeType.msoSmartArt
+                    Return MsoShapeType.msoEmbeddedOLEObject
+                End If
+                Dim sp = CType(El, P.Shape).NonVisualShapeProperties.NonVisualShapeDrawingProperties
+                Return If(sp.TextBox IsNot Nothing AndAlso sp.TextBox.Value, MsoShapeType.msoTextBox, MsoShapeType.msoAutoShape)
+            End Get
+        End Property
+
+        Public ReadOnly Property HasTextFrame As MsoTriState
+            Get
+                Return If(TypeOf El Is P.Shape, MsoTriState.msoTrue, MsoTriState.msoFalse)
+            End Get
+        End Property
+
+        Public ReadOnly Property TextFrame As TextFrame
+            Get
+                If HasTextFrame = MsoTriState.msoFalse Then Throw New COMException("Shape.TextFrame : This type of shape has no text frame.")
+                Return New TextFrame(Me)
+            End Get
+        End Property
+
+        Public ReadOnly Property TextFrame2 As TextFrame2
+            Get
+                If HasTextFrame = MsoTriState.msoFalse Then Throw New COMException("Shape.TextFrame2 : This type of shape has no text frame.")
+                Return New TextFrame2(Me)
+            End Get
+        End Property
+
+        Public ReadOnly Property PlaceholderFormat As PlaceholderFormat
+            Get
+                If Pptx.Ph(El) Is Nothing Then Throw New COMException("Shape.PlaceholderFormat : This shape is not a placeholder.")
+                Return New PlaceholderFormat(Pptx.PhType(Pptx.Ph(El)))
+            End Get
+        End Property
+
+        Public ReadOnly Property Tags As Tags
+            Get
+                Return New Tags(Slide.Pres, Slide.Part, Function() El.Descendants(Of P.ApplicationNonVisualDrawingProperties)().First())
+            End Get
+        End Property
+
+        ''' <summary>The shape's own frame (a:xfrm or p:xfrm), or the one its placeholder inherits.</summary>
+        Private Function Frame() As OpenXmlElement
+            For Each c In El.ChildElements
+                If c.LocalName = "xfrm" Then Return c
+                For Each g In c.ChildElements
+                    If g.LocalName = "xfrm" Then Return g
+                Next
+            Next
+            If Pptx.Ph(El) IsNot Nothing Then Return Pptx.InheritedFrame(Slide.Part, Pptx.Ph(El))
+            Return Nothing
+        End Function
+
+        ''' <summary>Value in points: 0 x, 1 y, 2 width, 3 height.</summary>
+        Private Function GetPos(ByVal i As Integer) As Single
+            Dim f = Frame()
+            If f Is Nothing Then Return 0
+            Dim v = If(i < 2, CLng(If(i = 0, f.GetFirstChild(Of A.Offset)().X.Value, f.GetFirstChild(Of A.Offset)().Y.Value)),
+                              CLng(If(i = 2, f.GetFirstChild(Of A.Extents)().Cx.Value, f.GetFirstChild(Of A.Extents)().Cy.Value)))
+            Return CSng(v / Pptx.Emu)
+        End Function
+
+        Private Sub SetPos(ByVal i As Integer, ByVal value As Single)
+            Dim f = Frame()
+            If f Is Nothing OrElse Not El.Contains(f) Then
+                Dim spPr = El.GetFirstChild(Of P.ShapeProperties)()
+                If spPr Is Nothing Then Throw New COMException("Shape : the position of this shape cannot be set.")
+                Dim x As New A.Transform2D(New A.Offset With {.X = CLng(GetPos(0) * Pptx.Emu), .Y = CLng(GetPos(1) * Pptx.Emu)},
+                                           New A.Extents With {.Cx = CLng(GetPos(2) * Pptx.Emu), .Cy = CLng(GetPos(3) * Pptx.Emu)})
+                spPr.Transform2D = x
+                f = x
+            End If
+            Dim emu = CLng(value * Pptx.Emu)
+            Select Case i
+                Case 0 : f.GetFirstChild(Of A.Offset)().X = emu
+                Case 1 : f.GetFirstChild(Of A.Offset)().Y = emu
+                Case 2 : f.GetFirstChild(Of A.Extents)().Cx = emu
+                Case 3 : f.GetFirstChild(Of A.Extents)().Cy = emu
+            End Select
+            Slide.Pres.Touch()
+        End Sub
+
+        Public Property Left As Single
+            Get
+                Return GetPos(0)
+            End Get
+            Set(ByVal value As Single)
+                SetPos(0, value)
+            End Set
+        End Property
+
+        Public Property Top As Single
+            Get
+                Return GetPos(1)
+            End Get
+            Set(ByVal value As Single)
+                SetPos(1, value)
+            End Set
+        End Property
+
+        Public Property Width As Single
+            Get
+                Return GetPos(2)
+            End Get
+            Set(ByVal value As Single)
+                SetPos(2, value)
+            End Set
+        End Property
+
+        Public Property Height As Single
+            Get
+                Return GetPos(3)
+            End Get
+            Set(ByVal value As Single)
+                SetPos(3, value)
+            End Set
+        End Property
+
+        Public Sub Delete()
+            El.Remove()
+            Slide.Pres.Touch()
+        End Sub
+    End Class
+
+    Public Class PlaceholderFormat
+        Friend Sub New(ByVal t As PpPlaceholderType)
+            Type = t
+        End Sub
+
+        Public ReadOnly Property Type As PpPlaceholderType
+    End Class
+
+    Public Class TextFrame
+        Friend ReadOnly Shape As Shape
+
+        Friend Sub New(ByVal s As Shape)
+            Shape = s
+        End Sub
+
+        ''' <summary>The shape's p:txBody, made (with one empty paragraph) when asked to.</summary>
+        Friend Function Body(ByVal create As Boolean) As P.TextBody
+            Dim sp = CType(Shape.El, P.Shape)
+            If sp.TextBody Is Nothing AndAlso create Then sp.TextBody = New P.TextBody(New A.BodyProperties(), New A.ListStyle(), New A.Paragraph())
+            Return sp.TextBody
+        End Function
+
+        Public ReadOnly Property HasText As MsoTriState
+            Get
+                Return If(TextRange.Text <> "", MsoTriState.msoTrue, MsoTriState.msoFalse)
+            End Get
+        End Property
+
+        Public ReadOnly Property TextRange As TextRange
+            Get
+                Return New TextRange(Me, 0, -1)
+            End Get
+        End Property
+    End Class
+
+    ''' <summary>The newer text frame; here it reads and writes the same text as TextFrame.</summary>
+    Public Class TextFrame2
+        Inherits TextFrame
+
+        Friend Sub New(ByVal s As Shape)
+            MyBase.New(s)
+        End Sub
+    End Class
+
+    ''' <summary>
+    ''' Text of a whole frame or of a run of its paragraphs (first paragraph 0-based, count -1 = to the end).
+    ''' Paragraphs are separated by vbCr and line breaks are vbVerticalTab, as in PowerPoint.
+    ''' </summary>
+    Public Class TextRange
+        Private ReadOnly Frame As TextFrame
+        Private ReadOnly First As Integer
+        Private ReadOnly Number As Integer
+
+        Friend Sub New(ByVal f As TextFrame, ByVal start As Integer, ByVal count As Integer)
+            Frame = f
+            First = start
+            Number = count
+        End Sub
+
+        Private Function AllParas() As List(Of A.Paragraph)
+            Dim b = Frame.Body(False)
+            Return If(b Is Nothing, New List(Of A.Paragraph), b.Elements(Of A.Paragraph)().ToList())
+        End Function
+
+        Friend Function Paras() As List(Of A.Paragraph)
+            Dim all = AllParas()
+            If First >= all.Count Then Return New List(Of A.Paragraph)
+            Return all.GetRange(First, If(Number < 0, all.Count - First, System.Math.Min(Number, all.Count - First)))
+        End Function
+
+        Friend Sub Touch()
+            Frame.Shape.Slide.Pres.Touch()
+        End Sub
+
+        Private Shared Function ParaText(ByVal para As A.Paragraph) As String
+            Return String.Concat(para.ChildElements.Select(Function(c) If(TypeOf c Is A.Break, vbVerticalTab, If(TypeOf c Is A.Run OrElse TypeOf c Is A.Field, c.InnerText, ""))))
+        End Function
+
+        ''' <summary>The text; a range that stops before the last paragraph ends with its paragraph mark.</summary>
+        Public Property Text As String
+            Get
+                Dim l = Paras()
+                Dim t = String.Join(vbCr, l.Select(Function(para) ParaText(para)))
+                If l.Count > 0 AndAlso First + l.Count < AllParas().Count Then t &= vbCr
+                Return t
+            End Get
+            Set(ByVal value As String)
+                Dim body = Frame.Body(True)
+                Dim old = Paras()
+                Dim all = AllParas()
+                value = If(value, "").Replace(vbCrLf, vbCr).Replace(vbLf, vbCr)
+                If old.Count > 0 AndAlso First + old.Count < all.Count AndAlso value.EndsWith(vbCr) Then value = value.Substring(0, value.Length - 1)
+                Dim model = If(old.Count > 0, old(0), If(all.Count > 0, all.Last(), New A.Paragraph()))
+                Dim runProps = model.Descendants(Of A.RunProperties)().FirstOrDefault()
+                Dim made As New List(Of A.Paragraph)
+                For Each line In value.Split(CChar(vbCr))
+                    Dim para As New A.Paragraph()
+                    If model.ParagraphProperties IsNot Nothing Then para.Append(model.ParagraphProperties.CloneNode(True))
+                    Dim parts = line.Split(CChar(vbVerticalTab))
+                    For i = 0 To parts.Length - 1
+                        If i > 0 Then para.Append(New A.Break())
+                        If parts(i) = "" Then Continue For
+                        Dim r As New A.Run()
+                        If runProps IsNot Nothing Then r.Append(runProps.CloneNode(True))
+                        r.Append(New A.Text(parts(i)))
+                        para.Append(r)
+                    Next
+                    Dim ep = model.GetFirstChild(Of A.EndParagraphRunProperties)()
+                    If ep IsNot Nothing Then para.Append(ep.CloneNode(True))
+                    made.Add(para)
+                Next
+                Dim anchor As OpenXmlElement = If(old.Count > 0, old(0).PreviousSibling(), If(First > 0 AndAlso all.Count > 0, all.Last(), Nothing))
+                For Each para In old
+                    para.Remove()
+                Next
+                For Each para In made
+                    If anchor Is Nothing Then
+                        Dim after = If(CType(body.GetFirstChild(Of A.ListStyle)(), OpenXmlElement), body.GetFirstChild(Of A.BodyProperties)())
+                        If after Is Nothing Then body.PrependChild(para) Else after.InsertAfterSelf(para)
+                    Else
+                        anchor.InsertAfterSelf(para)
+                    End If
+                    anchor = para
+                Next
+                Touch()
+            End Set
+        End Property
+
+        ''' <summary>Number of paragraphs in the range.</summary>
+        Public ReadOnly Property Count As Integer
+            Get
+                Return Paras().Count
+            End Get
+        End Property
+
+        ''' <summary>Paragraphs(): all; Paragraphs(n): paragraph n; Paragraphs(n, k): k paragraphs from n.</summary>
+        Public Function Paragraphs(Optional ByVal Start As Integer = -1, Optional ByVal Length As Integer = -1) As TextRange
+            If Start < 1 Then Return New TextRange(Frame, First, Number)
+            Return New TextRange(Frame, First + Start - 1, If(Length < 1, 1, Length))
+        End Function
+
+        Public ReadOnly Property Font As Font
+            Get
+                Return New Font(Me)
+            End Get
+        End Property
+    End Class
+
+    ''' <summary>Character formatting of a text range, kept on each run's a:rPr (and the paragraph end marks).</summary>
+    Public Class Font
+        Private ReadOnly Range As TextRange
+
+        Friend Sub New(ByVal r As TextRange)
+            Range = r
+        End Sub
+
+        ''' <summary>The run property elements of the range; when it has no runs, the paragraph end marks.</summary>
+        Private Function Props(ByVal create As Boolean) As List(Of A.TextCharacterPropertiesType)
+            Dim l As New List(Of A.TextCharacterPropertiesType)
+            For Each para In Range.Paras()
+                For Each r In para.Elements(Of A.Run)()
+                    If r.RunProperties Is Nothing AndAlso create Then r.PrependChild(New A.RunProperties())
+                    If r.RunProperties IsNot Nothing Then l.Add(r.RunProperties)
+                Next
+                Dim ep = para.GetFirstChild(Of A.EndParagraphRunProperties)()
+                If ep Is Nothing AndAlso create Then ep = para.AppendChild(New A.EndParagraphRunProperties())
+                If ep IsNot Nothing Then l.Add(ep)
+            Next
+            Return l
+        End Function
+
+        Private Function GetAttr(ByVal name As String) As String
+            Dim f = Props(False).FirstOrDefault()
+            If f Is Nothing Then Return Nothing
+            Return f.GetAttributes().Where(Function(a) a.LocalName = name).Select(Function(a) a.Value).FirstOrDefault()
+        End Function
+
+        Private Sub SetAttr(ByVal name As String, ByVal value As String)
+            For Each rp In Props(True)
+                rp.SetAttribute(New OpenXmlAttribute(name, "", value))
+            Next
+            Range.Touch()
+        End Sub
+
+        Private Function Flag(ByVal name As String) As MsoTriState
+            Dim v = GetAttr(name)
+            Return If(v = "1" OrElse v = "true", MsoTriState.msoTrue, MsoTriState.msoFalse)
+        End Function
+
+        Public Property Bold As MsoTriState
+            Get
+                Return Flag("b")
+            End Get
+            Set(ByVal value As MsoTriState)
+                SetAttr("b", If(value = MsoTriState.msoFalse, "0", "1"))
+            End Set
+        End Property
+
+        Public Property Italic As MsoTriState
+            Get
+                Return Flag("i")
+            End Get
+            Set(ByVal value As MsoTriState)
+                SetAttr("i", If(value = MsoTriState.msoFalse, "0", "1"))
+            End Set
+        End Property
+
+        ''' <summary>Size in points; 18 when the text sets none.</summary>
+        Public Property Size As Single
+            Get
+                Dim v = GetAttr("sz")
+                Return If(v Is Nothing, 18, CSng(CInt(v) / 100))
+            End Get
+            Set(ByVal value As Single)
+                SetAttr("sz", CInt(value * 100).ToString())
+            End Set
+        End Property
+
+        Public Property Name As String
+            Get
+                Dim f = Props(False).FirstOrDefault()
+                Dim l = If(f Is Nothing, Nothing, f.GetFirstChild(Of A.LatinFont)())
+                Return If(l Is Nothing, "", l.Typeface.Value)
+            End Get
+            Set(ByVal value As String)
+                For Each rp In Props(True)
+                    Dim l = rp.GetFirstChild(Of A.LatinFont)()
+                    If l Is Nothing Then rp.AddChild(New A.LatinFont With {.Typeface = value}) Else l.Typeface = value
+                Next
+            End Set
+        End Property
+    End Class
+
+End Namespace

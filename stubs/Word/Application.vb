@@ -1,0 +1,393 @@
+' Stand-in for Word's object model: Application, Selection, windows, options and the small application objects.
+Namespace Microsoft.Office.Interop.Word
+
+    Public Interface _Application
+    End Interface
+
+    ''' <summary>The Word application: its open documents (the active one last activated), options and events.</summary>
+    Public Class Application
+        Implements _Application
+
+        Friend ReadOnly DocList As New List(Of Document)
+        Friend ActiveDoc As Document
+        Friend NewCount As Integer
+
+        Public Event DocumentOpen(ByVal Doc As Document)
+        Public Event DocumentBeforeSave(ByVal Doc As Document, ByRef SaveAsUI As Boolean, ByRef Cancel As Boolean)
+
+        Public Sub New()
+            NormalTemplate = New Template(IO.Path.Combine(Options.DefaultFilePath(WdDefaultFilePath.wdUserTemplatesPath), "Normal.dotm"))
+        End Sub
+
+        Friend Sub RaiseOpen(ByVal d As Document)
+            RaiseEvent DocumentOpen(d)
+        End Sub
+
+        Friend Sub RaiseBeforeSave(ByVal d As Document, ByRef asUi As Boolean, ByRef cancel As Boolean)
+            RaiseEvent DocumentBeforeSave(d, asUi, cancel)
+        End Sub
+
+        Public ReadOnly Property Application As Application
+            Get
+                Return Me
+            End Get
+        End Property
+
+        Public ReadOnly Property Name As String = "Microsoft Word"
+        Public ReadOnly Property Version As String = "16.0"
+        Public ReadOnly Property Build As String = "16.0.4266"
+        Public Property Visible As Boolean = True
+        Public Property ScreenUpdating As Boolean = True
+        Public Property DisplayAlerts As Integer = -1
+        Public Property WindowState As WdWindowState = WdWindowState.wdWindowStateNormal
+        Public Property Caption As String = "Word"
+        Public Property UserName As String = Environment.UserName
+        Public ReadOnly Property Options As New Options
+        Public ReadOnly Property Browser As New Browser
+        Public ReadOnly Property AutoCorrect As New AutoCorrect
+        Public ReadOnly Property LanguageSettings As New LanguageSettings
+        Public ReadOnly Property Languages As New Languages
+        Public ReadOnly Property NormalTemplate As Template
+
+        Public ReadOnly Property Documents As Documents
+            Get
+                Return New Documents(Me)
+            End Get
+        End Property
+
+        Public ReadOnly Property ActiveDocument As Document
+            Get
+                If ActiveDoc Is Nothing Then Throw New System.Runtime.InteropServices.COMException("This command is not available because no document is open.")
+                Return ActiveDoc
+            End Get
+        End Property
+
+        Public ReadOnly Property Selection As Selection
+            Get
+                Return If(ActiveDoc Is Nothing, Nothing, ActiveDoc.Sel)
+            End Get
+        End Property
+
+        Public ReadOnly Property ActiveWindow As Window
+            Get
+                Return ActiveDocument.ActiveWindow
+            End Get
+        End Property
+
+        ''' <summary>The document windows. (No class named Windows: in the add-in's files that import this
+        ''' namespace, Windows.Forms must still mean System.Windows.Forms.)</summary>
+        Public ReadOnly Property Windows As Coll(Of Window)
+            Get
+                Return New Coll(Of Window)(DocList.Select(Function(d) d.ActiveWindow).ToList())
+            End Get
+        End Property
+
+        Public ReadOnly Property Dialogs As Dialogs
+            Get
+                Return New Dialogs(Me)
+            End Get
+        End Property
+
+        Public Function FileDialog(ByVal FileDialogType As Microsoft.Office.Core.MsoFileDialogType) As Microsoft.Office.Core.FileDialog
+            Return New Microsoft.Office.Core.FileDialog(FileDialogType)
+        End Function
+
+        Public Sub ScreenRefresh()
+        End Sub
+
+        Public Sub Activate()
+            Visible = True
+        End Sub
+
+        Public Function InchesToPoints(ByVal Inches As Single) As Single
+            Return Inches * 72
+        End Function
+
+        Public Function PointsToInches(ByVal Points As Single) As Single
+            Return Points / 72
+        End Function
+
+        Public Function CentimetersToPoints(ByVal Centimeters As Single) As Single
+            Return Centimeters * 72 / 2.54F
+        End Function
+
+        Public Sub Quit(Optional ByVal SaveChanges As Object = Nothing, Optional ByVal OriginalFormat As Object = Nothing, Optional ByVal RouteDocument As Object = Nothing)
+            Documents.Close(SaveChanges)
+        End Sub
+    End Class
+
+    ''' <summary>The selection of a document: a range that Select, Find and the keyboard moves set.</summary>
+    Public Class Selection
+        Inherits Range
+        Friend LastFind As Find
+        Friend ShapeSel As List(Of Shape)
+
+        Friend Sub New(ByVal d As Document)
+            MyBase.New(d.Story, 0, 0)
+        End Sub
+
+        Friend Sub MoveTo(ByVal st As Story, ByVal a As Integer, ByVal b As Integer)
+            If st IsNot Me.St Then
+                Me.St = st
+                st.Track(Me)
+            End If
+            ShapeSel = Nothing
+            SetSpan(a, b)
+        End Sub
+
+        Public Overrides ReadOnly Property Range As Range
+            Get
+                Return New Range(St, S, E)
+            End Get
+        End Property
+
+        Public Overrides Sub [Select]()
+        End Sub
+
+        Public ReadOnly Property Type As WdSelectionType
+            Get
+                If ShapeSel IsNot Nothing AndAlso ShapeSel.Count > 0 Then Return WdSelectionType.wdSelectionShape
+                If E = S Then Return WdSelectionType.wdSelectionIP
+                If E = S + 1 AndAlso St.Chars(S).Shape IsNot Nothing Then Return WdSelectionType.wdSelectionInlineShape
+                Return WdSelectionType.wdSelectionNormal
+            End Get
+        End Property
+
+        Public Shadows ReadOnly Property ShapeRange As ShapeRange
+            Get
+                If ShapeSel IsNot Nothing Then Return New ShapeRange(ShapeSel)
+                Return MyBase.ShapeRange
+            End Get
+        End Property
+
+        Public Function HomeKey(Optional ByVal Unit As Object = WdUnits.wdLine, Optional ByVal Extend As Object = WdMovementType.wdMove) As Integer
+            Dim p = If(CInt(Unit) = WdUnits.wdStory, 0, St.ParaStart(S))
+            If CInt(If(Extend, 0)) = WdMovementType.wdExtend Then SetSpan(p, E) Else SetSpan(p, p)
+            ShapeSel = Nothing
+            Return 0
+        End Function
+
+        Public Function EndKey(Optional ByVal Unit As Object = WdUnits.wdLine, Optional ByVal Extend As Object = WdMovementType.wdMove) As Integer
+            Dim p = If(CInt(Unit) = WdUnits.wdStory, St.Count - 1, St.ParaEnd(E))
+            If CInt(If(Extend, 0)) = WdMovementType.wdExtend Then SetSpan(S, p) Else SetSpan(p, p)
+            ShapeSel = Nothing
+            Return 0
+        End Function
+
+        Public Function MoveDown(Optional ByVal Unit As Object = WdUnits.wdLine, Optional ByVal Count As Object = 1, Optional ByVal Extend As Object = WdMovementType.wdMove) As Integer
+            Dim p = Step1(E, WdUnits.wdParagraph, CInt(Count))
+            If CInt(If(Extend, 0)) = WdMovementType.wdExtend Then SetSpan(S, p) Else SetSpan(p, p)
+            Return CInt(Count)
+        End Function
+
+        Public Function MoveUp(Optional ByVal Unit As Object = WdUnits.wdLine, Optional ByVal Count As Object = 1, Optional ByVal Extend As Object = WdMovementType.wdMove) As Integer
+            Dim p = Step1(S, WdUnits.wdParagraph, -CInt(Count))
+            If CInt(If(Extend, 0)) = WdMovementType.wdExtend Then SetSpan(p, E) Else SetSpan(p, p)
+            Return CInt(Count)
+        End Function
+
+        Public Function MoveRight(Optional ByVal Unit As Object = WdUnits.wdCharacter, Optional ByVal Count As Object = 1, Optional ByVal Extend As Object = WdMovementType.wdMove) As Integer
+            Dim p = Step1(E, CInt(Unit), CInt(Count))
+            If CInt(If(Extend, 0)) = WdMovementType.wdExtend Then SetSpan(S, p) Else SetSpan(p, p)
+            Return CInt(Count)
+        End Function
+
+        Public Function MoveLeft(Optional ByVal Unit As Object = WdUnits.wdCharacter, Optional ByVal Count As Object = 1, Optional ByVal Extend As Object = WdMovementType.wdMove) As Integer
+            Dim p = Step1(S, CInt(Unit), -CInt(Count))
+            If CInt(If(Extend, 0)) = WdMovementType.wdExtend Then SetSpan(p, E) Else SetSpan(p, p)
+            Return CInt(Count)
+        End Function
+
+        Public Sub TypeText(ByVal Text As String)
+            Me.Text = Text
+            Collapse(WdCollapseDirection.wdCollapseEnd)
+        End Sub
+
+        Public Sub TypeParagraph()
+            TypeText(vbCr)
+        End Sub
+
+        Public Sub TypeBackspace()
+            If E > S Then
+                Delete()
+            ElseIf S > 0 Then
+                St.Remove(S - 1, S)
+            End If
+        End Sub
+
+        Public Sub WholeStory()
+            SetSpan(0, St.Count)
+        End Sub
+
+        Public Overrides Sub Paste()
+            MyBase.Paste()
+        End Sub
+    End Class
+
+    Public Class View
+        Public Property Type As WdViewType = WdViewType.wdPrintView
+        Public Property ShowAll As Boolean
+        Public Property ShowBookmarks As Boolean
+        Public Property ShowFieldCodes As Boolean
+        Public Property ShowHiddenText As Boolean
+        Public Property ShowRevisionsAndComments As Boolean = True
+        Public Property TableGridlines As Boolean = True
+        Public Property FieldShading As WdFieldShading = WdFieldShading.wdFieldShadingWhenSelected
+        Public Property Zoom As New Zoom
+    End Class
+
+    Public Class Zoom
+        Public Property Percentage As Integer = 100
+    End Class
+
+    Public Class Window
+        Friend ReadOnly Doc As Document
+
+        Friend Sub New(ByVal d As Document)
+            Doc = d
+        End Sub
+
+        Public ReadOnly Property View As New View
+        Public Property WindowState As WdWindowState = WdWindowState.wdWindowStateMaximize
+        Public Property Visible As Boolean = True
+        Public Property Caption As String
+
+        Public ReadOnly Property Document As Document
+            Get
+                Return Doc
+            End Get
+        End Property
+
+        Public ReadOnly Property Selection As Selection
+            Get
+                Return Doc.Sel
+            End Get
+        End Property
+
+        Public Sub Activate()
+            Doc.Activate()
+        End Sub
+    End Class
+
+    ''' <summary>Application options. File paths default to the user's folders.</summary>
+    Public Class Options
+        Private ReadOnly paths As New Dictionary(Of Integer, String)
+
+        Public Property DefaultFilePath(ByVal Path As WdDefaultFilePath) As String
+            Get
+                If Not paths.ContainsKey(Path) Then
+                    Select Case Path
+                        Case WdDefaultFilePath.wdDocumentsPath : paths(Path) = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
+                        Case WdDefaultFilePath.wdPicturesPath : paths(Path) = Environment.GetFolderPath(Environment.SpecialFolder.MyPictures)
+                        Case WdDefaultFilePath.wdUserTemplatesPath : paths(Path) = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Microsoft", "Templates")
+                        Case WdDefaultFilePath.wdStartupPath : paths(Path) = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Microsoft", "Word", "STARTUP")
+                        Case Else : paths(Path) = ""
+                    End Select
+                End If
+                Return paths(Path)
+            End Get
+            Set(ByVal v As String)
+                paths(Path) = v
+            End Set
+        End Property
+
+        Public Property LabelSmartTags As Boolean
+        Public Property CheckSpellingAsYouType As Boolean = True
+        Public Property CheckGrammarAsYouType As Boolean = True
+        Public Property DefaultBorderLineStyle As WdLineStyle = WdLineStyle.wdLineStyleSingle
+        Public Property DefaultBorderLineWidth As WdLineWidth = WdLineWidth.wdLineWidth050pt
+        Public Property DefaultBorderColor As WdColor = WdColor.wdColorAutomatic
+        Public Property PictureWrapType As Integer = WdWrapType.wdWrapInline
+        Public Property ReplaceSelection As Boolean = True
+    End Class
+
+    Public Class Browser
+        Public Property Target As WdBrowseTarget = WdBrowseTarget.wdBrowsePage
+    End Class
+
+    Public Class AutoCorrect
+        Public Property ReplaceText As Boolean = True
+        Public Property CorrectSentenceCaps As Boolean = True
+    End Class
+
+    Public Class LanguageSettings
+        Public ReadOnly Property LanguageID(ByVal Id As Microsoft.Office.Core.MsoAppLanguageID) As Integer
+            Get
+                Return 1033
+            End Get
+        End Property
+    End Class
+
+    Public Class Language
+        Public ReadOnly Property ID As WdLanguageID
+        Public ReadOnly Property Name As String
+        Public ReadOnly Property NameLocal As String
+
+        Friend Sub New(ByVal i As WdLanguageID, ByVal n As String, ByVal l As String)
+            ID = i : Name = n : NameLocal = l
+        End Sub
+    End Class
+
+    ''' <summary>The proofing languages Word knows (those of WdLanguageID here).</summary>
+    Public Class Languages
+        Inherits Coll(Of Language)
+
+        Friend Sub New()
+            MyBase.New(New List(Of Language))
+            For Each id As WdLanguageID In [Enum].GetValues(GetType(WdLanguageID))
+                If id = WdLanguageID.wdLanguageNone Then Continue For
+                If id = WdLanguageID.wdNoProofing Then
+                    List.Add(New Language(id, "(no proofing)", "(no proofing)"))
+                Else
+                    Dim ci = Globalization.CultureInfo.GetCultureInfo(CInt(id))
+                    List.Add(New Language(id, ci.Name, ci.EnglishName))
+                End If
+            Next
+        End Sub
+
+        Default Public Overrides ReadOnly Property Item(ByVal Index As Object) As Language
+            Get
+                If TypeOf Index Is WdLanguageID Then Return List.First(Function(l) l.ID = CType(Index, WdLanguageID))
+                Return List(CInt(Index) - 1)
+            End Get
+        End Property
+    End Class
+
+    ''' <summary>A built-in dialog. File Save As shows the Office save dialog and saves the active document.</summary>
+    Public Class Dialog
+        Private ReadOnly app As Application
+        Public ReadOnly Property Type As WdWordDialog
+
+        Friend Sub New(ByVal a As Application, ByVal t As WdWordDialog)
+            app = a : Type = t
+        End Sub
+
+        Public Function Show(Optional ByVal TimeOut As Object = Nothing) As Integer
+            Dim kind = If(Type = WdWordDialog.wdDialogFileSaveAs, Microsoft.Office.Core.MsoFileDialogType.msoFileDialogSaveAs, Microsoft.Office.Core.MsoFileDialogType.msoFileDialogFilePicker)
+            Dim fd As New Microsoft.Office.Core.FileDialog(kind)
+            If Type = WdWordDialog.wdDialogFileSaveAs Then fd.InitialFileName = app.ActiveDocument.FullName
+            If fd.Show() <> -1 Then Return 0
+            Select Case Type
+                Case WdWordDialog.wdDialogFileSaveAs : app.ActiveDocument.SaveAs2(fd.SelectedItems(1))
+                Case WdWordDialog.wdDialogFileOpen : app.Documents.Open(fd.SelectedItems(1))
+                Case WdWordDialog.wdDialogInsertPicture : app.Selection.InlineShapes.AddPicture(fd.SelectedItems(1))
+            End Select
+            Return -1
+        End Function
+    End Class
+
+    Public Class Dialogs
+        Private ReadOnly app As Application
+
+        Friend Sub New(ByVal a As Application)
+            app = a
+        End Sub
+
+        Default Public ReadOnly Property Item(ByVal Index As WdWordDialog) As Dialog
+            Get
+                Return New Dialog(app, Index)
+            End Get
+        End Property
+    End Class
+
+End Namespace

@@ -1,0 +1,375 @@
+' Stand-in for Word's object model: Font, ParagraphFormat, ListFormat and Paragraph, views over a range's characters.
+Namespace Microsoft.Office.Interop.Word
+
+    ''' <summary>Font of a range, style or search. Reading a mixed value gives wdUndefined (9999999) or "".</summary>
+    Public Class Font
+        Private ReadOnly items As Func(Of List(Of CharFmt))
+        Friend ReadOnly SetNames As New HashSet(Of String)
+
+        Friend Sub New(ByVal src As Func(Of List(Of CharFmt)))
+            items = src
+        End Sub
+
+        Private Function Get1(Of T)(ByVal f As Func(Of CharFmt, T), ByVal mixed As T) As T
+            Dim v = items().Select(f).Distinct().ToList()
+            Return If(v.Count = 1, v(0), mixed)
+        End Function
+
+        Private Sub Set1(ByVal name As String, ByVal a As Action(Of CharFmt))
+            SetNames.Add(name)
+            For Each f In items()
+                a(f)
+            Next
+        End Sub
+
+        Private Shared Function B(ByVal v As Boolean) As Integer
+            Return If(v, -1, 0)
+        End Function
+
+        Public Property Bold As Integer
+            Get
+                Return Get1(Function(f) B(f.Bold), 9999999)
+            End Get
+            Set(ByVal v As Integer)
+                Set1("Bold", Sub(f) f.Bold = If(v = 9999998, Not f.Bold, v <> 0))
+            End Set
+        End Property
+
+        Public Property Italic As Integer
+            Get
+                Return Get1(Function(f) B(f.Italic), 9999999)
+            End Get
+            Set(ByVal v As Integer)
+                Set1("Italic", Sub(f) f.Italic = If(v = 9999998, Not f.Italic, v <> 0))
+            End Set
+        End Property
+
+        Public Property Hidden As Integer
+            Get
+                Return Get1(Function(f) B(f.Hidden), 9999999)
+            End Get
+            Set(ByVal v As Integer)
+                Set1("Hidden", Sub(f) f.Hidden = v <> 0)
+            End Set
+        End Property
+
+        Public Property Underline As Integer
+            Get
+                Return Get1(Function(f) f.Underline, 9999999)
+            End Get
+            Set(ByVal v As Integer)
+                Set1("Underline", Sub(f) f.Underline = v)
+            End Set
+        End Property
+
+        Public Property Color As Integer
+            Get
+                Return Get1(Function(f) f.Color, 9999999)
+            End Get
+            Set(ByVal v As Integer)
+                Set1("Color", Sub(f) f.Color = v)
+            End Set
+        End Property
+
+        Public Property Highlight As Integer
+            Get
+                Return Get1(Function(f) f.Highlight, 9999999)
+            End Get
+            Set(ByVal v As Integer)
+                Set1("Highlight", Sub(f) f.Highlight = v)
+            End Set
+        End Property
+
+        Public Property Name As String
+            Get
+                Return Get1(Function(f) f.Name, "")
+            End Get
+            Set(ByVal v As String)
+                Set1("Name", Sub(f) f.Name = v)
+            End Set
+        End Property
+
+        Public Property Size As Single
+            Get
+                Return Get1(Function(f) f.Size, 9999999)
+            End Get
+            Set(ByVal v As Single)
+                Set1("Size", Sub(f) f.Size = v)
+            End Set
+        End Property
+
+        Public Sub Reset()
+            Dim d As New CharFmt
+            Set1("Reset", Sub(f) d.CopyFontTo(f))
+        End Sub
+
+        Friend Sub CopyTo(ByVal t As Font)
+            t.Bold = Bold : t.Italic = Italic : t.Underline = Underline : t.Hidden = Hidden : t.Color = Color : t.Name = Name : t.Size = Size
+        End Sub
+
+        ''' <summary>True when every character of the list has the values set on this (search) font.</summary>
+        Friend Function Matches(ByVal fmts As List(Of CharFmt)) As Boolean
+            If SetNames.Count = 0 Then Return True
+            Dim other As New Font(Function() fmts)
+            For Each n In SetNames
+                If Not Equals(CallByName(Me, n, CallType.Get), CallByName(other, n, CallType.Get)) Then Return False
+            Next
+            Return True
+        End Function
+    End Class
+
+    Public Class ParagraphFormat
+        Private ReadOnly items As Func(Of List(Of ParaFmt))
+
+        Friend Sub New(ByVal src As Func(Of List(Of ParaFmt)))
+            items = src
+        End Sub
+
+        Private Function Get1(Of T)(ByVal f As Func(Of ParaFmt, T), ByVal mixed As T) As T
+            Dim v = items().Select(f).Distinct().ToList()
+            Return If(v.Count = 1, v(0), mixed)
+        End Function
+
+        Public Property Alignment As Integer
+            Get
+                Return Get1(Function(p) p.Alignment, 9999999)
+            End Get
+            Set(ByVal v As Integer)
+                items().ForEach(Sub(p) p.Alignment = v)
+            End Set
+        End Property
+
+        Public Property SpaceBefore As Single
+            Get
+                Return Get1(Function(p) p.SpaceBefore, 9999999)
+            End Get
+            Set(ByVal v As Single)
+                items().ForEach(Sub(p) p.SpaceBefore = v)
+            End Set
+        End Property
+
+        Public Property SpaceAfter As Single
+            Get
+                Return Get1(Function(p) p.SpaceAfter, 9999999)
+            End Get
+            Set(ByVal v As Single)
+                items().ForEach(Sub(p) p.SpaceAfter = v)
+            End Set
+        End Property
+
+        Public Property LeftIndent As Single
+            Get
+                Return Get1(Function(p) p.LeftIndent, 9999999)
+            End Get
+            Set(ByVal v As Single)
+                items().ForEach(Sub(p) p.LeftIndent = v)
+            End Set
+        End Property
+
+        Public Property KeepWithNext As Integer
+            Get
+                Return Get1(Function(p) If(p.KeepWithNext, -1, 0), 9999999)
+            End Get
+            Set(ByVal v As Integer)
+                items().ForEach(Sub(p) p.KeepWithNext = v <> 0)
+            End Set
+        End Property
+
+        Public Property PageBreakBefore As Integer
+            Get
+                Return Get1(Function(p) If(p.PageBreakBefore, -1, 0), 9999999)
+            End Get
+            Set(ByVal v As Integer)
+                items().ForEach(Sub(p) p.PageBreakBefore = v <> 0)
+            End Set
+        End Property
+    End Class
+
+    ''' <summary>A list template: the kind of numbering it applies.</summary>
+    Public Class ListTemplate
+        Friend ReadOnly Kind As Integer
+
+        Friend Sub New(ByVal k As Integer)
+            Kind = k
+        End Sub
+    End Class
+
+    ''' <summary>List numbering of the paragraphs of a range. Numbers count the paragraphs of the same list kind
+    ''' since the last restart or the last paragraph of another kind.</summary>
+    Public Class ListFormat
+        Private ReadOnly rng As Range
+
+        Friend Sub New(ByVal r As Range)
+            rng = r
+        End Sub
+
+        Private Function Marks() As List(Of ParaFmt)
+            Return rng.MarkList()
+        End Function
+
+        Public ReadOnly Property ListType As WdListType
+            Get
+                Return CType(Marks()(0).ListType, WdListType)
+            End Get
+        End Property
+
+        Public ReadOnly Property ListTemplate As ListTemplate
+            Get
+                Dim k = Marks()(0).ListType
+                Return If(k = 0, Nothing, New ListTemplate(k))
+            End Get
+        End Property
+
+        Public Property ListLevelNumber As Integer
+            Get
+                Return Marks()(0).ListLevel
+            End Get
+            Set(ByVal v As Integer)
+                Marks().ForEach(Sub(p) p.ListLevel = v)
+            End Set
+        End Property
+
+        Public ReadOnly Property ListValue As Integer
+            Get
+                Dim st = rng.St
+                Dim target = st.Chars(st.ParaEnd(rng.S)).P
+                If target.ListType = 0 Then Return 0
+                Dim n = 0
+                For i = 0 To st.Count - 1
+                    Dim p = st.Chars(i).P
+                    If p Is Nothing Then Continue For
+                    If p.ListType = 0 OrElse p.ListType <> target.ListType Then
+                        n = 0
+                    Else
+                        If p.ListRestart Then n = 0
+                        If p.ListLevel = target.ListLevel Then n += 1
+                    End If
+                    If p Is target Then Return n
+                Next
+                Return n
+            End Get
+        End Property
+
+        Public ReadOnly Property ListString As String
+            Get
+                Select Case ListType
+                    Case WdListType.wdListNoNumbering : Return ""
+                    Case WdListType.wdListBullet, WdListType.wdListPictureBullet : Return ChrW(&HB7)
+                    Case Else : Return ListValue & "."
+                End Select
+            End Get
+        End Property
+
+        Public Function CanContinuePreviousList(ByVal ListTemplate As ListTemplate) As Integer
+            Return If(ListTemplate IsNot Nothing AndAlso ListTemplate.Kind <> 0, 1, 0)
+        End Function
+
+        Public Sub ApplyListTemplate(ByVal ListTemplate As ListTemplate, Optional ByVal ContinuePreviousList As Object = True,
+                                     Optional ByVal ApplyTo As Object = Nothing, Optional ByVal DefaultListBehavior As Object = Nothing)
+            Dim k = If(ListTemplate Is Nothing, WdListType.wdListSimpleNumbering, ListTemplate.Kind)
+            Dim ms = Marks()
+            For i = 0 To ms.Count - 1
+                ms(i).ListType = k
+                ms(i).ListRestart = (i = 0 AndAlso Not CBool(ContinuePreviousList))
+            Next
+        End Sub
+
+        Public Sub ApplyNumberDefault()
+            ApplyListTemplate(New ListTemplate(WdListType.wdListSimpleNumbering))
+        End Sub
+
+        Public Sub ApplyBulletDefault()
+            ApplyListTemplate(New ListTemplate(WdListType.wdListBullet))
+        End Sub
+
+        Public Sub RemoveNumbers(Optional ByVal NumberType As Object = Nothing)
+            For Each p In Marks()
+                p.ListType = 0 : p.ListRestart = False
+            Next
+        End Sub
+    End Class
+
+    Public Class Paragraph
+        Private ReadOnly rng As Range
+
+        Friend Sub New(ByVal r As Range)
+            rng = r
+        End Sub
+
+        Public ReadOnly Property Range As Range
+            Get
+                Return rng
+            End Get
+        End Property
+
+        Public Property Style As Object
+            Get
+                Return rng.Style
+            End Get
+            Set(ByVal v As Object)
+                rng.Style = v
+            End Set
+        End Property
+
+        Public ReadOnly Property Format As ParagraphFormat
+            Get
+                Return rng.ParagraphFormat
+            End Get
+        End Property
+
+        Public Property Alignment As Integer
+            Get
+                Return rng.ParagraphFormat.Alignment
+            End Get
+            Set(ByVal v As Integer)
+                rng.ParagraphFormat.Alignment = v
+            End Set
+        End Property
+
+        Public ReadOnly Property OutlineLevel As Integer
+            Get
+                Dim n = rng.St.Chars(rng.St.ParaEnd(rng.S)).P.Style
+                If n.StartsWith("Heading ") Then Return CInt(Val(n.Substring(8)))
+                Return 10
+            End Get
+        End Property
+
+        Public Function [Next](Optional ByVal Count As Object = 1) As Paragraph
+            If rng.E >= rng.St.Count Then Return Nothing
+            Return New Range(rng.St, rng.E, rng.E).Paragraphs(1)
+        End Function
+
+        Public Function Previous(Optional ByVal Count As Object = 1) As Paragraph
+            If rng.S = 0 Then Return Nothing
+            Return New Range(rng.St, rng.S - 1, rng.S - 1).Paragraphs(1)
+        End Function
+    End Class
+
+    Public Class Paragraphs
+        Inherits Coll(Of Paragraph)
+
+        Friend Sub New(ByVal l As List(Of Paragraph))
+            MyBase.New(l)
+        End Sub
+
+        Public ReadOnly Property First As Paragraph
+            Get
+                Return List(0)
+            End Get
+        End Property
+
+        Public ReadOnly Property Last As Paragraph
+            Get
+                Return List(List.Count - 1)
+            End Get
+        End Property
+
+        Public Function Add(Optional ByVal Range As Object = Nothing) As Paragraph
+            Dim r As Range = If(TryCast(Range, Range), New Range(List(0).Range.St, List.Last().Range.E - 1, List.Last().Range.E - 1))
+            r.InsertParagraphAfter()
+            Dim p = r.St.ParaEnd(r.S) + 1
+            Return New Range(r.St, p, p).Paragraphs(1)
+        End Function
+    End Class
+
+End Namespace

@@ -1,0 +1,586 @@
+' Stand-in for Word's object model: Range (a tracked span [Start, End) of a story) and the views made on it.
+Namespace Microsoft.Office.Interop.Word
+
+    Public Class Range
+        Friend St As Story
+        Friend S As Integer, E As Integer
+
+        Friend Sub New(ByVal story As Story, ByVal a As Integer, ByVal b As Integer)
+            St = story
+            SetSpan(a, b)
+            story.Track(Me)
+        End Sub
+
+        Friend Sub SetSpan(ByVal a As Integer, ByVal b As Integer)
+            Dim n = St.Count
+            S = Math.Max(0, Math.Min(a, n)) : E = Math.Max(S, Math.Min(b, n))
+        End Sub
+
+        Public Property Start As Integer
+            Get
+                Return S
+            End Get
+            Set(ByVal v As Integer)
+                SetSpan(v, Math.Max(v, E))
+            End Set
+        End Property
+
+        Public Property [End] As Integer
+            Get
+                Return E
+            End Get
+            Set(ByVal v As Integer)
+                SetSpan(Math.Min(S, v), v)
+            End Set
+        End Property
+
+        Public Sub SetRange(ByVal Start As Integer, ByVal [End] As Integer)
+            SetSpan(Start, [End])
+        End Sub
+
+        Public ReadOnly Property Document As Document
+            Get
+                Return St.Doc
+            End Get
+        End Property
+
+        Public ReadOnly Property Application As Application
+            Get
+                Return St.Doc.Application
+            End Get
+        End Property
+
+        Public Overridable ReadOnly Property Range As Range
+            Get
+                Return New Range(St, S, E)
+            End Get
+        End Property
+
+        Public Function Duplicate() As Range
+            Return New Range(St, S, E)
+        End Function
+
+        Public Property Text As String
+            Get
+                Return St.Text(S, E)
+            End Get
+            Set(ByVal v As String)
+                Dim f = St.FmtAt(S)
+                If E > S AndAlso St.Chars(E - 1).C = ChrW(7) Then E -= 1
+                St.Remove(S, E)
+                Dim a = S
+                St.Insert(a, v, f)
+                SetSpan(a, a + If(v, "").Replace(vbCrLf, vbCr).Length)
+            End Set
+        End Property
+
+        Public Sub Collapse(Optional ByVal Direction As Object = WdCollapseDirection.wdCollapseStart)
+            If CInt(Direction) = WdCollapseDirection.wdCollapseEnd Then S = E Else E = S
+        End Sub
+
+        Public Sub InsertAfter(ByVal Text As String)
+            Dim b = E
+            St.Insert(b, Text)
+            E = b + Text.Replace(vbCrLf, vbCr).Length
+        End Sub
+
+        Public Sub InsertBefore(ByVal Text As String)
+            Dim a = S, b = E
+            St.Insert(a, Text)
+            SetSpan(a, b + Text.Replace(vbCrLf, vbCr).Length)
+        End Sub
+
+        Public Sub InsertParagraphAfter()
+            InsertAfter(vbCr)
+        End Sub
+
+        Public Sub InsertParagraphBefore()
+            InsertBefore(vbCr)
+        End Sub
+
+        Public Sub InsertParagraph()
+            Text = vbCr
+        End Sub
+
+        ''' <summary>A page break (7), line break (6) or a section break (2 to 5): a paragraph end and a ChrW(12)
+        ''' carrying the new section that ends there, with the page setup of the section it splits.</summary>
+        Public Sub InsertBreak(Optional ByVal Type As Object = 7)
+            Dim t = CInt(Type)
+            If t >= 2 AndAlso t <= 5 Then
+                Dim cur = St.Doc.Sections.List.First(Function(x) x.Range.E > S)
+                Dim sec As New Section(St.Doc)
+                cur.PageSetup.CopyTo(sec.PageSetup)
+                Dim a = S
+                St.Remove(S, E)
+                St.Insert(a, vbCr)
+                St.InsertChars(a + 1, New List(Of Ch) From {New Ch With {.C = ChrW(12), .F = St.FmtAt(a).Clone(), .Sec = sec}})
+                SetSpan(a + 2, a + 2)
+                Return
+            End If
+            Text = If(t = 6, ChrW(11), ChrW(12))
+            Collapse(WdCollapseDirection.wdCollapseEnd)
+        End Sub
+
+        Public Function Delete(Optional ByVal Unit As Object = Nothing, Optional ByVal Count As Object = Nothing) As Integer
+            If E = S Then E = Math.Min(S + 1, St.Count - 1)
+            If E > S AndAlso St.Chars(E - 1).C = ChrW(7) Then E -= 1
+            Dim n = E - S
+            St.Remove(S, E)
+            If Not St.Doc Is Nothing AndAlso Not St.Doc.TrackRevisions Then E = S
+            Return n
+        End Function
+
+        ' ---- moving ----
+        Friend Function UnitEnd(ByVal pos As Integer, ByVal unit As Integer, ByVal forward As Boolean) As Integer
+            Dim txt = St.AllText()
+            Select Case unit
+                Case WdUnits.wdStory
+                    Return If(forward, St.Count - 1, 0)
+                Case WdUnits.wdParagraph
+                    If forward Then Return Math.Min(St.ParaEnd(pos) + 1, St.Count)
+                    Return If(pos > 0, St.ParaStart(pos - 1), 0)
+                Case WdUnits.wdWord, WdUnits.wdSentence
+                    Dim p = pos
+                    Dim stopAt As Func(Of Char, Boolean) = If(unit = WdUnits.wdWord, Function(c) Char.IsWhiteSpace(c) OrElse Char.IsPunctuation(c), Function(c) ".!?".Contains(c) OrElse Story.IsMark(c))
+                    If forward Then
+                        While p < txt.Length - 1 AndAlso Not stopAt(txt(p)) : p += 1 : End While
+                        While p < txt.Length - 1 AndAlso stopAt(txt(p)) AndAlso Not Story.IsMark(txt(p)) : p += 1 : End While
+                        If p < txt.Length - 1 AndAlso Story.IsMark(txt(p)) AndAlso p = pos Then p += 1
+                    Else
+                        If p > 0 Then p -= 1
+                        While p > 0 AndAlso stopAt(txt(p)) : p -= 1 : End While
+                        While p > 0 AndAlso Not stopAt(txt(p - 1)) : p -= 1 : End While
+                    End If
+                    Return p
+                Case Else
+                    Return If(forward, Math.Min(pos + 1, St.Count), Math.Max(pos - 1, 0))
+            End Select
+        End Function
+
+        Friend Function Step1(ByVal pos As Integer, ByVal unit As Integer, ByVal count As Integer) As Integer
+            For i = 1 To Math.Abs(count)
+                pos = UnitEnd(pos, unit, count > 0)
+            Next
+            Return pos
+        End Function
+
+        Public Function Move(Optional ByVal Unit As Object = WdUnits.wdCharacter, Optional ByVal Count As Object = 1) As Integer
+            Dim p = Step1(If(CInt(Count) > 0, E, S), CInt(Unit), CInt(Count))
+            If CInt(Unit) = WdUnits.wdCharacter AndAlso S <> E Then p = Step1(If(CInt(Count) > 0, E, S), 1, CInt(Count) - Math.Sign(CInt(Count)))
+            S = p : E = p
+            Return CInt(Count)
+        End Function
+
+        Public Function MoveEnd(Optional ByVal Unit As Object = WdUnits.wdCharacter, Optional ByVal Count As Object = 1) As Integer
+            SetSpan(S, Step1(E, CInt(Unit), CInt(Count)))
+            Return CInt(Count)
+        End Function
+
+        Public Function MoveStart(Optional ByVal Unit As Object = WdUnits.wdCharacter, Optional ByVal Count As Object = 1) As Integer
+            Dim p = Step1(S, CInt(Unit), CInt(Count))
+            SetSpan(p, Math.Max(p, E))
+            Return CInt(Count)
+        End Function
+
+        Public Function Expand(Optional ByVal Unit As Object = WdUnits.wdWord) As Integer
+            Dim old = E - S
+            Select Case CInt(Unit)
+                Case WdUnits.wdParagraph : SetSpan(St.ParaStart(S), St.ParaEnd(Math.Max(S, E - 1)) + 1)
+                Case WdUnits.wdStory : SetSpan(0, St.Count)
+                Case Else : SetSpan(UnitEnd(S + 1, CInt(Unit), False), UnitEnd(Math.Max(S, E - 1), CInt(Unit), True))
+            End Select
+            Return E - S - old
+        End Function
+
+        Public Overridable Sub [Select]()
+            Dim sel = St.Doc.Selection
+            sel.MoveTo(St, S, E)
+        End Sub
+
+        ' ---- formatting ----
+        Friend Function CharList() As List(Of CharFmt)
+            Dim l As New List(Of CharFmt)
+            For i = S To Math.Max(S, E - 1)
+                If i < St.Count Then l.Add(St.Chars(i).F)
+            Next
+            Return l
+        End Function
+
+        Friend Function MarkList() As List(Of ParaFmt)
+            Dim l As New List(Of ParaFmt)
+            Dim p = S
+            Do
+                Dim m = St.ParaEnd(p)
+                l.Add(St.Chars(m).P)
+                p = m + 1
+            Loop While p < E AndAlso p < St.Count
+            Return l
+        End Function
+
+        Public Property Font As Font
+            Get
+                Return New Font(AddressOf CharList)
+            End Get
+            Set(ByVal v As Font)
+                v.CopyTo(Font)
+            End Set
+        End Property
+
+        Public Property Bold As Integer
+            Get
+                Return Font.Bold
+            End Get
+            Set(ByVal v As Integer)
+                Font.Bold = v
+            End Set
+        End Property
+
+        Public Property Italic As Integer
+            Get
+                Return Font.Italic
+            End Get
+            Set(ByVal v As Integer)
+                Font.Italic = v
+            End Set
+        End Property
+
+        Public Property HighlightColorIndex As Integer
+            Get
+                Return Font.Highlight
+            End Get
+            Set(ByVal v As Integer)
+                Font.Highlight = v
+            End Set
+        End Property
+
+        Public Property ParagraphFormat As ParagraphFormat
+            Get
+                Return New ParagraphFormat(AddressOf MarkList)
+            End Get
+            Set(ByVal v As ParagraphFormat)
+                ParagraphFormat.Alignment = v.Alignment
+            End Set
+        End Property
+
+        ''' <summary>The character style when one covers the whole range, else the first paragraph's style.</summary>
+        Public Property Style As Object
+            Get
+                Dim cs = CharList().Select(Function(f) f.CharStyle).Distinct().ToList()
+                Dim found = If(cs.Count = 1 AndAlso cs(0) <> "", St.Doc.Styles.Find(cs(0)), Nothing)
+                If found Is Nothing Then found = St.Doc.Styles.Find(MarkList()(0).Style)
+                Return If(found, St.Doc.Styles.Find("Normal"))
+            End Get
+            Set(ByVal v As Object)
+                Dim sty = St.Doc.Styles.Resolve(v)
+                If sty.Type = WdStyleType.wdStyleTypeCharacter Then
+                    For Each f In CharList()
+                        sty.Fmt.CopyFontTo(f) : f.CharStyle = sty.NameLocal
+                    Next
+                Else
+                    Dim a = St.ParaStart(S), b = St.ParaEnd(Math.Max(S, E - 1))
+                    For i = a To b
+                        Dim c = St.Chars(i)
+                        sty.Fmt.CopyFontTo(c.F) : c.F.CharStyle = ""
+                        If c.P IsNot Nothing Then c.P.Style = sty.NameLocal : c.P.Alignment = sty.Para.Alignment
+                    Next
+                End If
+            End Set
+        End Property
+
+        Public ReadOnly Property ListFormat As ListFormat
+            Get
+                Return New ListFormat(Me)
+            End Get
+        End Property
+
+        Public Property FormattedText As Range
+            Get
+                Return Duplicate()
+            End Get
+            Set(ByVal v As Range)
+                Dim items = v.St.Slice(v.S, v.E)
+                Dim a = S
+                St.Remove(S, E)
+                St.InsertChars(a, items)
+                SetSpan(a, a + items.Count)
+            End Set
+        End Property
+
+        ' ---- clipboard ----
+        Public Sub Copy()
+            WordClipboard.Put(St.Slice(S, E), Text)
+        End Sub
+
+        Public Sub Cut()
+            Copy()
+            Delete()
+        End Sub
+
+        Public Sub CopyAsPicture()
+            Dim w = 100, h = 20
+            Dim pics = InlineShapes
+            If pics.Count > 0 Then w = CInt(pics(1).Width) : h = CInt(pics(1).Height)
+            WordClipboard.PutPicture(w, h)
+        End Sub
+
+        Public Overridable Sub Paste()
+            Dim items = WordClipboard.Items()
+            Dim a = S
+            St.Remove(S, E)
+            St.InsertChars(a, items)
+            SetSpan(a + items.Count, a + items.Count)
+        End Sub
+
+        Public Sub PasteSpecial(Optional ByVal IconIndex As Object = Nothing, Optional ByVal Link As Object = Nothing, Optional ByVal Placement As Object = Nothing,
+                                Optional ByVal DisplayAsIcon As Object = Nothing, Optional ByVal DataType As Object = Nothing, Optional ByVal IconFileName As Object = Nothing, Optional ByVal IconLabel As Object = Nothing)
+            If DataType IsNot Nothing AndAlso CInt(DataType) = 2 Then
+                Text = WordClipboard.PlainText()
+                Collapse(WdCollapseDirection.wdCollapseEnd)
+            Else
+                Paste()
+            End If
+        End Sub
+
+        ' ---- sub-collections ----
+        Public ReadOnly Property Find As Find
+            Get
+                Return New Find(Me)
+            End Get
+        End Property
+
+        Public ReadOnly Property Paragraphs As Paragraphs
+            Get
+                Dim l As New List(Of Paragraph)
+                Dim p = St.ParaStart(S)
+                Do
+                    Dim m = St.ParaEnd(p)
+                    l.Add(New Paragraph(New Range(St, p, m + 1)))
+                    p = m + 1
+                Loop While p < E AndAlso p < St.Count
+                Return New Paragraphs(l)
+            End Get
+        End Property
+
+        Friend Function Pieces(ByVal unit As Integer) As List(Of Range)
+            Dim l As New List(Of Range)
+            Dim p = S
+            While p < E
+                Dim q = If(unit = WdUnits.wdCharacter, p + 1, Math.Min(UnitEnd(p, unit, True), E))
+                If q <= p Then q = p + 1
+                l.Add(New Range(St, p, q))
+                p = q
+            End While
+            Return l
+        End Function
+
+        Public ReadOnly Property Characters As RangeList
+            Get
+                Return New RangeList(Pieces(WdUnits.wdCharacter))
+            End Get
+        End Property
+
+        Public ReadOnly Property Words As RangeList
+            Get
+                Return New RangeList(Pieces(WdUnits.wdWord))
+            End Get
+        End Property
+
+        Public ReadOnly Property Sentences As RangeList
+            Get
+                Return New RangeList(Pieces(WdUnits.wdSentence))
+            End Get
+        End Property
+
+        Public ReadOnly Property InlineShapes As InlineShapes
+            Get
+                Dim l As New List(Of InlineShape)
+                For i = S To E - 1
+                    If St.Chars(i).Shape IsNot Nothing Then l.Add(St.Chars(i).Shape)
+                Next
+                Return New InlineShapes(Me, l)
+            End Get
+        End Property
+
+        Public ReadOnly Property ShapeRange As ShapeRange
+            Get
+                Return New ShapeRange(St.Doc.AllShapes().Where(Function(x) x.AnchorIn(Me)).ToList())
+            End Get
+        End Property
+
+        Public ReadOnly Property Tables As Tables
+            Get
+                Return New Tables(St, St.Doc.TableList.Where(Function(t) t.Rng.St Is St AndAlso t.Rng.S < Math.Max(E, S + 1) AndAlso t.Rng.E > S).ToList())
+            End Get
+        End Property
+
+        Public ReadOnly Property Cells As Cells
+            Get
+                Dim l As New List(Of Cell)
+                For Each t In Tables.List
+                    For Each c In t.AllCells()
+                        If c.Range.S < Math.Max(E, S + 1) AndAlso c.Range.E > S Then l.Add(c)
+                    Next
+                Next
+                Return New Cells(l)
+            End Get
+        End Property
+
+        Public ReadOnly Property Fields As Fields
+            Get
+                Return New Fields(St, Me)
+            End Get
+        End Property
+
+        Public ReadOnly Property Bookmarks As Bookmarks
+            Get
+                Return New Bookmarks(St.Doc, Me)
+            End Get
+        End Property
+
+        Public ReadOnly Property Comments As Comments
+            Get
+                Return New Comments(St.Doc, Me)
+            End Get
+        End Property
+
+        Public ReadOnly Property Revisions As Revisions
+            Get
+                Return New Revisions(St, Me)
+            End Get
+        End Property
+
+        Public ReadOnly Property OMaths As OMaths
+            Get
+                Return New OMaths(St.Doc.MathList.Where(Function(m) m.Range.St Is St AndAlso m.Range.S >= S AndAlso m.Range.E <= E AndAlso m.Range.E > m.Range.S).ToList())
+            End Get
+        End Property
+
+        Public ReadOnly Property Hyperlinks As Hyperlinks
+            Get
+                Return New Hyperlinks(Fields.List.Where(Function(f) f.Type = WdFieldType.wdFieldHyperlink).Select(Function(f) New Hyperlink(f)).ToList())
+            End Get
+        End Property
+
+        Public Function Information(ByVal Type As WdInformation) As Object
+            Select Case Type
+                Case WdInformation.wdWithInTable
+                    Return Tables.Count > 0
+                Case WdInformation.wdActiveEndPageNumber, WdInformation.wdActiveEndAdjustedPageNumber
+                    Return St.Doc.PageAt(St, E)
+                Case WdInformation.wdNumberOfPagesInDocument
+                    Return St.Doc.PageAt(St.Doc.Story, St.Doc.Story.Count)
+                Case WdInformation.wdActiveEndSectionNumber
+                    Return 1
+                Case WdInformation.wdFirstCharacterLineNumber
+                    Return St.Text(St.ParaStart(S), S).Length \ 80 + 1
+                Case WdInformation.wdStartOfRangeRowNumber, WdInformation.wdEndOfRangeRowNumber, WdInformation.wdStartOfRangeColumnNumber, WdInformation.wdEndOfRangeColumnNumber
+                    Dim cs = Cells
+                    If cs.Count = 0 Then Return -1
+                    Dim c = If(Type = WdInformation.wdStartOfRangeRowNumber OrElse Type = WdInformation.wdStartOfRangeColumnNumber, cs(1), cs(cs.Count))
+                    Return If(Type = WdInformation.wdStartOfRangeRowNumber OrElse Type = WdInformation.wdEndOfRangeRowNumber, c.RowIndex, c.ColumnIndex)
+            End Select
+            Return 0
+        End Function
+
+        Public ReadOnly Property StoryLength As Integer
+            Get
+                Return St.Count
+            End Get
+        End Property
+    End Class
+
+    ''' <summary>Characters, Words or Sentences of a range.</summary>
+    Public Class RangeList
+        Inherits Coll(Of Range)
+
+        Friend Sub New(ByVal l As List(Of Range))
+            MyBase.New(l)
+        End Sub
+
+        Public ReadOnly Property First As Range
+            Get
+                Return List(0)
+            End Get
+        End Property
+
+        Public ReadOnly Property Last As Range
+            Get
+                Return List(List.Count - 1)
+            End Get
+        End Property
+    End Class
+
+    ''' <summary>A 1-based Word collection over a list.</summary>
+    Public Class Coll(Of T)
+        Implements IEnumerable
+
+        Friend List As List(Of T)
+
+        Friend Sub New(ByVal l As List(Of T))
+            List = l
+        End Sub
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return List.Count
+            End Get
+        End Property
+
+        Default Public Overridable ReadOnly Property Item(ByVal Index As Object) As T
+            Get
+                Return List(CInt(Index) - 1)
+            End Get
+        End Property
+
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return List.ToList().GetEnumerator()
+        End Function
+    End Class
+
+    ''' <summary>The process-wide clipboard of copied ranges; its plain text also goes to the system clipboard.</summary>
+    Friend Class WordClipboard
+        Private Shared chars As New List(Of Ch)
+        Private Shared plain As String = ""
+
+        Public Shared Sub Put(ByVal items As List(Of Ch), ByVal text As String)
+            chars = items : plain = text
+            Try
+                If text <> "" Then System.Windows.Forms.Clipboard.SetText(text)
+            Catch
+            End Try
+        End Sub
+
+        Public Shared Sub PutPicture(ByVal w As Integer, ByVal h As Integer)
+            Dim bmp As New Drawing.Bitmap(Math.Max(1, w), Math.Max(1, h))
+            Using g = Drawing.Graphics.FromImage(bmp)
+                g.Clear(Drawing.Color.White)
+            End Using
+            chars = New List(Of Ch) : plain = ""
+            Try
+                System.Windows.Forms.Clipboard.SetImage(bmp)
+            Catch
+            End Try
+        End Sub
+
+        Public Shared Function Items() As List(Of Ch)
+            ' Text put on the system clipboard by someone else since the last Word copy wins.
+            Dim t = PlainText()
+            Dim l = If(t <> plain, New List(Of Ch), chars.Select(Function(c) c.Clone()).ToList())
+            If l.Count = 0 Then
+                For Each c In t.Replace(vbCrLf, vbCr)
+                    l.Add(New Ch With {.C = c, .F = New CharFmt, .P = If(Story.IsMark(c), New ParaFmt, Nothing)})
+                Next
+            End If
+            Return l
+        End Function
+
+        Public Shared Function PlainText() As String
+            Try
+                If System.Windows.Forms.Clipboard.ContainsText() Then Return System.Windows.Forms.Clipboard.GetText()
+            Catch
+            End Try
+            Return plain
+        End Function
+    End Class
+
+End Namespace

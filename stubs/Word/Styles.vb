@@ -1,0 +1,173 @@
+' Stand-in for Word's object model: styles (built-in ones plus those added or loaded from a file).
+Namespace Microsoft.Office.Interop.Word
+
+    ''' <summary>A style: its font and paragraph format. Applying a paragraph style copies its font onto the text.</summary>
+    Public Class Style
+        Friend ReadOnly Doc As Document
+        Friend ReadOnly Fmt As New CharFmt
+        Friend ReadOnly Para As New ParaFmt
+        Friend Id As String
+        Friend BaseName As String = ""
+        Friend NextName As String = ""
+
+        Friend Sub New(ByVal d As Document, ByVal name As String, ByVal t As WdStyleType, ByVal builtIn As Boolean)
+            Doc = d : NameLocal = name : Type = t : Me.BuiltIn = builtIn
+            Id = name.Replace(" ", "")
+            Para.Style = name
+        End Sub
+
+        Public Property NameLocal As String
+        Public ReadOnly Property Type As WdStyleType
+        Public ReadOnly Property BuiltIn As Boolean
+        Public Property Description As String = ""
+        Public Property QuickStyle As Boolean
+        Public Property Visibility As Boolean
+
+        Public ReadOnly Property Font As Font
+            Get
+                Return New Font(Function() New List(Of CharFmt) From {Fmt})
+            End Get
+        End Property
+
+        Public ReadOnly Property ParagraphFormat As ParagraphFormat
+            Get
+                Return New ParagraphFormat(Function() New List(Of ParaFmt) From {Para})
+            End Get
+        End Property
+
+        Public Property BaseStyle As Object
+            Get
+                Return If(BaseName = "", Nothing, Doc.Styles.Find(BaseName))
+            End Get
+            Set(ByVal v As Object)
+                BaseName = If(v Is Nothing OrElse CStr(If(TryCast(v, Style)?.NameLocal, v)) = "", "", Doc.Styles.Resolve(v).NameLocal)
+            End Set
+        End Property
+
+        Public Property NextParagraphStyle As Object
+            Get
+                Return Doc.Styles.Find(If(NextName = "", NameLocal, NextName))
+            End Get
+            Set(ByVal v As Object)
+                NextName = Doc.Styles.Resolve(v).NameLocal
+            End Set
+        End Property
+
+        ''' <summary>True when some text of the document uses the style, or it is not a built-in one.</summary>
+        Public ReadOnly Property InUse As Boolean
+            Get
+                If Not BuiltIn Then Return True
+                For Each c In Doc.Story.Chars
+                    If c.F.CharStyle = NameLocal OrElse (c.P IsNot Nothing AndAlso c.P.Style = NameLocal) Then Return True
+                Next
+                Return False
+            End Get
+        End Property
+
+        Public Sub Delete()
+            If BuiltIn Then Throw New System.Runtime.InteropServices.COMException("Built-in styles cannot be deleted.")
+            Doc.StyleList.Remove(Me)
+            For Each c In Doc.Story.Chars
+                If c.F.CharStyle = NameLocal Then c.F.CharStyle = ""
+                If c.P IsNot Nothing AndAlso c.P.Style = NameLocal Then c.P.Style = "Normal"
+            Next
+        End Sub
+
+        Public Overrides Function ToString() As String
+            Return NameLocal
+        End Function
+
+        ''' <summary>Built-in styles every document has, with the Office defaults that matter here.</summary>
+        Friend Shared Sub AddBuiltIns(ByVal d As Document)
+            Dim add = Function(n As String, t As WdStyleType) As Style
+                          Dim s As New Style(d, n, t, True)
+                          d.StyleList.Add(s)
+                          Return s
+                      End Function
+            add("Normal", WdStyleType.wdStyleTypeParagraph)
+            For i = 1 To 9
+                Dim h = add("Heading " & i, WdStyleType.wdStyleTypeParagraph)
+                h.Fmt.Name = "Calibri Light" : h.Fmt.Size = If(i = 1, 16, If(i = 2, 13, 12)) : h.Fmt.Color = &H7F3F1F : h.BaseName = "Normal"
+                h.Para.KeepWithNext = True
+            Next
+            Dim ti = add("Title", WdStyleType.wdStyleTypeParagraph)
+            ti.Fmt.Name = "Calibri Light" : ti.Fmt.Size = 28 : ti.BaseName = "Normal"
+            add("Subtitle", WdStyleType.wdStyleTypeParagraph).BaseName = "Normal"
+            add("List Paragraph", WdStyleType.wdStyleTypeParagraph).BaseName = "Normal"
+            add("Caption", WdStyleType.wdStyleTypeParagraph).BaseName = "Normal"
+            For i = 1 To 9
+                add("TOC " & i, WdStyleType.wdStyleTypeParagraph).BaseName = "Normal"
+            Next
+            add("Header", WdStyleType.wdStyleTypeParagraph).BaseName = "Normal"
+            add("Footer", WdStyleType.wdStyleTypeParagraph).BaseName = "Normal"
+            add("Comment Text", WdStyleType.wdStyleTypeParagraph).BaseName = "Normal"
+            add("Default Paragraph Font", WdStyleType.wdStyleTypeCharacter)
+            add("Hyperlink", WdStyleType.wdStyleTypeCharacter).Fmt.Underline = 1
+            add("Strong", WdStyleType.wdStyleTypeCharacter).Fmt.Bold = True
+            add("Emphasis", WdStyleType.wdStyleTypeCharacter).Fmt.Italic = True
+            add("Table Grid", WdStyleType.wdStyleTypeTable)
+            add("Normal Table", WdStyleType.wdStyleTypeTable)
+            add("No List", WdStyleType.wdStyleTypeList)
+        End Sub
+    End Class
+
+    Public Class Styles
+        Inherits Coll(Of Style)
+        Private ReadOnly doc As Document
+
+        Friend Sub New(ByVal d As Document)
+            MyBase.New(d.StyleList)
+            doc = d
+        End Sub
+
+        ''' <summary>Word's WdBuiltinStyle numbers for the styles above.</summary>
+        Private Shared Function BuiltinName(ByVal n As Integer) As String
+            Select Case n
+                Case -1 : Return "Normal"
+                Case -10 To -2 : Return "Heading " & (-n - 1)
+                Case -63 : Return "Title"
+                Case -75 : Return "Subtitle"
+                Case -180 : Return "List Paragraph"
+                Case -35 : Return "Caption"
+                Case -28 To -20 : Return "TOC " & (-n - 19)
+                Case -32 : Return "Header"
+                Case -33 : Return "Footer"
+                Case -66 : Return "Default Paragraph Font"
+                Case -86 : Return "Hyperlink"
+                Case -88 : Return "Strong"
+                Case -89 : Return "Emphasis"
+                Case -155 : Return "Table Grid"
+            End Select
+            Return ""
+        End Function
+
+        Friend Function Find(ByVal name As String) As Style
+            Return doc.StyleList.FirstOrDefault(Function(s) String.Equals(s.NameLocal, name, StringComparison.OrdinalIgnoreCase))
+        End Function
+
+        ''' <summary>A style from a Style, a name or a WdBuiltinStyle number; an unknown one is an error as in Word.</summary>
+        Friend Function Resolve(ByVal v As Object) As Style
+            If TypeOf v Is Style Then Return DirectCast(v, Style)
+            Dim name = If(TypeOf v Is String, CStr(v), BuiltinName(CInt(v)))
+            Dim s = Find(name)
+            If s Is Nothing Then Throw New System.Runtime.InteropServices.COMException("The requested member of the collection does not exist. (style " & name & ")")
+            Return s
+        End Function
+
+        Default Public Overrides ReadOnly Property Item(ByVal Index As Object) As Style
+            Get
+                If TypeOf Index Is Integer AndAlso CInt(Index) > 0 Then Return List(CInt(Index) - 1)
+                Return Resolve(Index)
+            End Get
+        End Property
+
+        Public Function Add(ByVal Name As String, Optional ByVal Type As Object = WdStyleType.wdStyleTypeParagraph) As Style
+            If Find(Name) IsNot Nothing Then Throw New System.Runtime.InteropServices.COMException("A style with this name already exists.")
+            Dim s As New Style(doc, Name, CType(CInt(Type), WdStyleType), False) With {.BaseName = If(CInt(Type) = WdStyleType.wdStyleTypeParagraph, "Normal", "")}
+            Find("Normal").Fmt.CopyFontTo(s.Fmt)
+            doc.StyleList.Add(s)
+            Return s
+        End Function
+    End Class
+
+End Namespace

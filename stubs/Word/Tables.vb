@@ -1,0 +1,220 @@
+' Stand-in for Word's object model: tables. A table's text lies in its story: each cell's text is followed by a
+' cell mark ChrW(7), each row by a row mark ChrW(7); the table keeps a tracked range over it and its column count.
+Namespace Microsoft.Office.Interop.Word
+
+    Public Class Table
+        Friend Rng As Range
+        Friend Cols As Integer
+        Friend Widths As New List(Of Single)
+
+        Friend Sub New(ByVal r As Range, ByVal cols As Integer)
+            Rng = r : Me.Cols = cols
+            For i = 1 To cols
+                Widths.Add(468.0F / cols)
+            Next
+        End Sub
+
+        Public Property Title As String = ""
+        Public Property Descr As String = ""
+        Public Property PreferredWidth As Single
+        Public Property PreferredWidthType As Integer = 1
+        Public Property AllowAutoFit As Boolean = True
+        Public Property Style As Object
+        Public ReadOnly Property Borders As New Borders
+
+        Public ReadOnly Property Range As Range
+            Get
+                Return New Range(Rng.St, Rng.S, Rng.E)
+            End Get
+        End Property
+
+        ''' <summary>Positions of the marks: every (Cols + 1)th one ends a row.</summary>
+        Friend Function Marks() As List(Of Integer)
+            Dim l As New List(Of Integer)
+            For i = Rng.S To Rng.E - 1
+                If Rng.St.Chars(i).C = ChrW(7) Then l.Add(i)
+            Next
+            Return l
+        End Function
+
+        Friend ReadOnly Property RowCount As Integer
+            Get
+                Return Marks().Count \ (Cols + 1)
+            End Get
+        End Property
+
+        Public Function Cell(ByVal Row As Integer, ByVal Column As Integer) As Cell
+            Dim m = Marks()
+            Dim k = (Row - 1) * (Cols + 1) + (Column - 1)
+            If Row < 1 OrElse Column < 1 OrElse Column > Cols OrElse k >= m.Count Then Throw New System.Runtime.InteropServices.COMException("The requested member of the collection does not exist.")
+            Dim a = If(k = 0, Rng.S, m(k - 1) + 1)
+            Return New Cell(Me, Row, Column, New Range(Rng.St, a, m(k) + 1))
+        End Function
+
+        Friend Function AllCells() As List(Of Cell)
+            Dim l As New List(Of Cell)
+            For r = 1 To RowCount
+                For c = 1 To Cols
+                    l.Add(Cell(r, c))
+                Next
+            Next
+            Return l
+        End Function
+
+        Public ReadOnly Property Rows As Rows
+            Get
+                Return New Rows(Me)
+            End Get
+        End Property
+
+        Public ReadOnly Property Columns As Columns
+            Get
+                Return New Columns(Me)
+            End Get
+        End Property
+
+        Public Sub AutoFitBehavior(ByVal Behavior As WdAutoFitBehavior)
+            AllowAutoFit = Behavior <> WdAutoFitBehavior.wdAutoFitFixed
+            If Behavior = WdAutoFitBehavior.wdAutoFitWindow Then
+                Dim sec = Rng.St.Doc.PageSetup
+                Dim total = sec.PageWidth - sec.LeftMargin - sec.RightMargin
+                For i = 0 To Cols - 1
+                    Widths(i) = total / Cols
+                Next
+            End If
+        End Sub
+
+        Public Sub [Select]()
+            Range.Select()
+        End Sub
+
+        Public Sub Delete()
+            Rng.St.RemoveRaw(Rng.S, Rng.E)
+            Rng.St.Doc.TableList.Remove(Me)
+        End Sub
+    End Class
+
+    Public Class Cell
+        Private ReadOnly tbl As Table
+        Public ReadOnly Property RowIndex As Integer
+        Public ReadOnly Property ColumnIndex As Integer
+        Public ReadOnly Property Range As Range
+
+        Friend Sub New(ByVal t As Table, ByVal r As Integer, ByVal c As Integer, ByVal rng As Range)
+            tbl = t : RowIndex = r : ColumnIndex = c : Range = rng
+        End Sub
+
+        Public Property Width As Single
+            Get
+                Return tbl.Widths(ColumnIndex - 1)
+            End Get
+            Set(ByVal v As Single)
+                tbl.Widths(ColumnIndex - 1) = v
+            End Set
+        End Property
+
+        ''' <summary>Sets the column's width; wdAdjustProportional spreads the change over the columns to the right.</summary>
+        Public Sub SetWidth(ByVal ColumnWidth As Single, ByVal RulerStyle As WdRulerStyle)
+            Dim i = ColumnIndex - 1
+            Dim delta = tbl.Widths(i) - ColumnWidth
+            tbl.Widths(i) = ColumnWidth
+            Dim rest = tbl.Cols - 1 - i
+            If RulerStyle = WdRulerStyle.wdAdjustProportional AndAlso rest > 0 Then
+                For j = i + 1 To tbl.Cols - 1
+                    tbl.Widths(j) += delta / rest
+                Next
+            End If
+        End Sub
+
+        Public Sub [Select]()
+            Range.Select()
+        End Sub
+
+        Public ReadOnly Property Borders As Borders
+            Get
+                Return tbl.Borders
+            End Get
+        End Property
+    End Class
+
+    Public Class Cells
+        Inherits Coll(Of Cell)
+
+        Friend Sub New(ByVal l As List(Of Cell))
+            MyBase.New(l)
+        End Sub
+
+        Public Sub SetWidth(ByVal ColumnWidth As Single, ByVal RulerStyle As WdRulerStyle)
+            For Each c In List
+                c.SetWidth(ColumnWidth, RulerStyle)
+            Next
+        End Sub
+    End Class
+
+    Public Class Rows
+        Private ReadOnly tbl As Table
+
+        Friend Sub New(ByVal t As Table)
+            tbl = t
+        End Sub
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return tbl.RowCount
+            End Get
+        End Property
+
+        ''' <summary>Appends an empty row at the end of the table.</summary>
+        Public Sub Add()
+            Dim st = tbl.Rng.St
+            Dim items As New List(Of Ch)
+            For i = 0 To tbl.Cols
+                items.Add(New Ch With {.C = ChrW(7), .F = st.FmtAt(tbl.Rng.E - 1).Clone(), .P = New ParaFmt})
+            Next
+            Dim e = tbl.Rng.E
+            st.InsertChars(e, items)
+            tbl.Rng.E = e + items.Count
+        End Sub
+    End Class
+
+    Public Class Columns
+        Private ReadOnly tbl As Table
+
+        Friend Sub New(ByVal t As Table)
+            tbl = t
+        End Sub
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return tbl.Cols
+            End Get
+        End Property
+    End Class
+
+    Public Class Tables
+        Inherits Coll(Of Table)
+        Private ReadOnly st As Story
+
+        Friend Sub New(ByVal s As Story, ByVal l As List(Of Table))
+            MyBase.New(l.OrderBy(Function(t) t.Rng.S).ToList())
+            st = s
+        End Sub
+
+        ''' <summary>Inserts an empty table at the range (replacing its text), starting a new paragraph after it.</summary>
+        Public Function Add(ByVal Range As Range, ByVal NumRows As Integer, ByVal NumColumns As Integer, Optional ByVal DefaultTableBehavior As Object = Nothing,
+                            Optional ByVal AutoFitBehavior As Object = Nothing) As Table
+            Dim a = Range.S
+            Range.St.Remove(Range.S, Range.E)
+            If a > 0 AndAlso Not Story.IsMark(Range.St.Chars(a - 1).C) Then Range.St.Insert(a, vbCr) : a += 1
+            Dim items As New List(Of Ch)
+            For i = 1 To NumRows * (NumColumns + 1)
+                items.Add(New Ch With {.C = ChrW(7), .F = Range.St.FmtAt(a).Clone(), .P = New ParaFmt})
+            Next
+            Range.St.InsertChars(a, items)
+            Dim t As New Table(New Range(Range.St, a, a + items.Count), NumColumns)
+            Range.St.Doc.TableList.Add(t)
+            Return t
+        End Function
+    End Class
+
+End Namespace
