@@ -69,6 +69,10 @@ Namespace WordHost
     Module Program
         <STAThread>
         Sub Main(ByVal args() As String)
+            If args.Length > 0 AndAlso args(0) = "--install" Then
+                Install(If(args.Length > 1, args(1), "src/MASTER"))
+                Return
+            End If
             Application.EnableVisualStyles()
             Dim app As New Word.Application()
             Dim addIn = LoadAddIn(app)
