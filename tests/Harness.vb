@@ -30,6 +30,15 @@ Public Module Harness
         End Get
     End Property
 
+    ''' <summary>The add-in's ribbon and a control carrying an id, as the host hands them to a callback.</summary>
+    Public Function Ribbon() As Ribbon1
+        Return CType(AddIn.GetRibbon(), Ribbon1)
+    End Function
+
+    Public Function Control(ByVal id As String) As Microsoft.Office.Core.IRibbonControl
+        Return New WordHost.HostForm.RibbonControl(id)
+    End Function
+
     Public Sub Start()
         If loaded Then Exit Sub
         loaded = True

@@ -63,13 +63,13 @@ Public Class Ribbon1
 
 #Region "Jobs"
     ''' <summary>
-    ''' The first click of a session runs the licence step and loads the working folders; until both succeed no
-    ''' job starts.
+    ''' The first click of a session loads the working folders (the licence step reads the masters' drive from
+    ''' them) and runs the licence step; until both succeed no job starts.
     ''' </summary>
     Private Function JobMayStart() As Boolean
         If FirstTimeRibbonClick Then
-            If Not ProductActivation.ProductInit() Then Return False
             If Not Globals.ThisAddIn.LoadVariables() Then Return False
+            If Not ProductActivation.ProductInit() Then Return False
             FirstTimeRibbonClick = False
         End If
         Return True

@@ -28,11 +28,11 @@ Namespace Scripting
 
         Public ReadOnly Property SerialNumber As Integer
             Get
-                Dim h As Integer = 17
+                Dim h As Long = 17
                 For Each c As Char In root.Name & "|" & root.DriveFormat & "|" & root.TotalSize.ToString()
                     h = (h * 31 + AscW(c)) And &H7FFFFFFF
                 Next
-                Return h
+                Return CInt(h)
             End Get
         End Property
     End Class

@@ -313,7 +313,7 @@ Namespace WordHost
             End Sub
         End Class
 
-        Private Class RibbonControl
+        Public Class RibbonControl
             Implements IRibbonControl
 
             Public Sub New(ByVal id As String)
