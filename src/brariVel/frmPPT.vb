@@ -301,13 +301,13 @@ Public Class frmPPT
             If IO.Directory.Exists(PPTtempFolder) Then
                 ' The folder is deleted non-recursively. This succeeds because each image file is
                 ' deleted right after it is inserted. A leftover file makes it throw into the
-                ' Catch.
+                ' Catch, which deletes the folder with its contents.
                 IO.Directory.Delete(PPTtempFolder)
             End If
 
         Catch ex As Exception ' trap error if any
             If IO.Directory.Exists(PPTtempFolder) Then
-                IO.Directory.Delete(PPTtempFolder)
+                IO.Directory.Delete(PPTtempFolder, True)
             End If
             MsgBox(getString.ErrorEncounteredBackingOut & ex.Message, MsgBoxStyle.Critical, ThisAddIn.ALVOVOVersion)
             ' On any failure the dialog closes with a Cancel result.

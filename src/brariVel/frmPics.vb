@@ -21,7 +21,7 @@ Public Class frmPics
                 .AllowMultiSelect = True
                 ' Cancelling the file picker returns without changing the document or the message.
                 If .Show = False Then Exit Sub
-                For intX = 0 To fDialog.SelectedItems.Count - 1
+                For intX = 1 To fDialog.SelectedItems.Count
                     Dim Title As String = Path.GetFileNameWithoutExtension(fDialog.SelectedItems(intX))
                     Dim AltText As String = Path.GetFullPath(fDialog.SelectedItems(intX))
                     ' Opens a new paragraph at the cursor and moves the range start into it, so

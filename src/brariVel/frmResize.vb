@@ -54,7 +54,7 @@ Public Class frmResize
     ''' </summary>
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
 
-        If String.IsNullOrEmpty(AdjustAmount.Text) Then
+        If String.IsNullOrEmpty(AdjustAmount.Text) OrElse Not IsNumeric(AdjustAmount.Text) Then
             Beep()
             MsgText.Text = "Size adjustment Percentage must be entered!"
             ' Set as an error message
@@ -89,6 +89,7 @@ Public Class frmResize
         End If
 
         '   Count all Inline images
+        ImageCount = 0
         For Each myInlineShape In myRange.InlineShapes
             ' This pass only counts, so nothing in the document changes when no picture qualifies.
             If (myInlineShape.Type = Word.WdInlineShapeType.wdInlineShapeLinkedPicture) Or (myInlineShape.Type = Word.WdInlineShapeType.wdInlineShapePicture) Then

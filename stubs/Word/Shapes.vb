@@ -283,6 +283,7 @@ Namespace Microsoft.Office.Interop.Word
             Dim a = r.S
             r.St.Remove(r.S, r.E)
             r.St.InsertChars(a, New List(Of Ch) From {New Ch With {.C = ChrW(1), .F = r.St.FmtAt(a).Clone(), .Shape = pic}})
+            If r Is rng Then r.SetSpan(a, a + 1) ' the range now holds the picture
             List.Add(pic)
             Return pic
         End Function

@@ -1,0 +1,154 @@
+Imports System.Drawing
+Imports Word = Microsoft.Office.Interop.Word
+Imports PowerPoint = Microsoft.Office.Interop.PowerPoint
+Imports Microsoft.Office.Core
+
+''' <summary>J12 insert slides as pictures (frmPPT), J13 insert pictures (frmPics), J15 resize pictures (frmResize).</summary>
+Public Class Pictures1Tests
+    Private ReadOnly dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "pics1-" & Guid.NewGuid().ToString("N"))
+
+    Public Sub New()
+        IO.Directory.CreateDirectory(dir)
+        Harness.Start()
+        Ribbon1.FirstTimeRibbonClick = False
+    End Sub
+
+    ''' <summary>A blank PNG of w x h pixels at 96 dpi (w*0.75 x h*0.75 points).</summary>
+    Private Function Png(name As String, w As Integer, h As Integer) As String
+        Dim f = IO.Path.Combine(dir, name & ".png")
+        Using b As New Bitmap(w, h)
+            b.SetResolution(96, 96) : b.Save(f, Imaging.ImageFormat.Png)
+        End Using
+        Return f
+    End Function
+
+    Private Function Deck(ParamArray titles() As String) As String
+        Dim p = New PowerPoint.Application().Presentations.Add()
+        For i = 1 To titles.Length
+            Dim s = p.Slides.Add(i, PowerPoint.PpSlideLayout.ppLayoutTitle)
+            If titles(i - 1) <> "" Then s.Shapes.Title.TextFrame.TextRange.Text = titles(i - 1)
+        Next
+        Dim f = IO.Path.Combine(dir, "deck.pptx")
+        p.SaveAs(f) : p.Close()
+        Return f
+    End Function
+
+    Private Function OpenPPT(file As String) As frmPPT
+        If file IsNot Nothing Then FileDialog.Answers.Enqueue({file})
+        Call New Ribbon1().InsertSlides_Click(Nothing)
+        Dim f = Application.OpenForms.OfType(Of frmPPT)().Last()
+        f.Button1.PerformClick()
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub InsertSlidesListedAsPicturesWithTitleAndAltText()
+        Dim file = Deck("First", "Second", "")
+        Dim doc = Harness.NewDocument("Intro")
+        Dim f = OpenPPT(file)
+        Try
+            f.RadioButton2.Checked = True
+            f.TextBox2.Text = "1; 3"
+            f.OK_Button.PerformClick()
+            Assert.Equal({"Slide1_First", "Slide3_No title"}, doc.InlineShapes.Cast(Of Word.InlineShape).Select(Function(s) s.Title).ToArray())
+            Assert.All(doc.InlineShapes.Cast(Of Word.InlineShape), Sub(s) Assert.Equal(file, s.AlternativeText))
+            Assert.Equal(getString.BuildingPPTComplete, f.MsgText.Text)
+        Finally
+            If Not f.IsDisposed Then f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub InsertSlidesRefusesMissingDeckAndBadList()
+        Dim doc = Harness.NewDocument("Intro")
+        Dim f = OpenPPT(Nothing)
+        Try
+            f.OK_Button.PerformClick()
+            Assert.Equal(getString.SelectPresentation, f.MsgText.Text)
+            f.TextBox1.Text = Deck("A", "B")
+            f.RadioButton2.Checked = True
+            f.TextBox2.Text = "1-x"
+            f.OK_Button.PerformClick()
+            Assert.StartsWith(getString.PPTSelectErr, Harness.Messages.Single())
+            Assert.Equal(0, doc.InlineShapes.Count)
+        Finally
+            If Not f.IsDisposed Then f.Close()
+        End Try
+    End Sub
+
+    Private Sub Pics(button As String, ParamArray files() As String)
+        FileDialog.Answers.Enqueue(files)
+        Harness.OnDialog = Sub(frm)
+                               DirectCast(frm.Controls.Find(button, True)(0), RadioButton).Checked = True
+                               DirectCast(frm, frmPics).OK_Button.PerformClick()
+                           End Sub
+        Call New Ribbon1().InsertPictures_Click(Nothing)
+    End Sub
+
+    <Fact>
+    Public Sub InsertPicturesEmbedsEachPickedFileInOrder()
+        Dim doc = Harness.NewDocument("Text")
+        Dim a = Png("a", 96, 48), b = Png("b", 64, 64)
+        Pics("EmbedButton", a, b)
+        Dim s = doc.InlineShapes.Cast(Of Word.InlineShape).ToArray()
+        Assert.Equal({"a", "b"}, s.Select(Function(x) x.Title).ToArray())
+        Assert.Equal({a, b}, s.Select(Function(x) x.AlternativeText).ToArray())
+        Assert.Equal({72.0F, 48.0F}, s.Select(Function(x) x.Width).ToArray())
+        Assert.All(s, Sub(x) Assert.Equal(Microsoft.Office.Interop.Word.WdInlineShapeType.wdInlineShapePicture, x.Type))
+    End Sub
+
+    <Fact>
+    Public Sub InsertPicturesLinkedInTableKeepsCellWidth()
+        Dim doc = Harness.NewDocument("")
+        Dim t = doc.Tables.Add(doc.Content, 1, 2)
+        Dim w = t.Cell(1, 1).Width
+        t.Cell(1, 1).Range.Select()
+        doc.Application.Selection.Collapse()
+        Pics("LinkSaveButton", Png("wide", 1200, 100))
+        Dim pic = doc.InlineShapes(1)
+        Assert.Equal(w, t.Cell(1, 1).Width)
+        Assert.True(pic.LinkFormat.SavePictureWithDocument)
+        Pics("LinkButton", Png("small", 10, 10))
+        Assert.False(doc.InlineShapes.Cast(Of Word.InlineShape).Single(Function(x) x.Title = "small").LinkFormat.SavePictureWithDocument)
+    End Sub
+
+    Private Function Resize(amount As String, Optional border As Boolean = True, Optional only As Boolean = False) As String
+        Dim msg As String = Nothing
+        Harness.OnDialog = Sub(frm)
+                               Dim r = DirectCast(frm, frmResize)
+                               r.AdjustAmount.Text = amount
+                               If only Then r.AdjustOnly.Checked = True
+                               If border Then r.AddBorder.Checked = True Else r.RemoveBorder.Checked = True
+                               r.OK_Button.PerformClick()
+                               msg = r.MsgText.Text
+                           End Sub
+        Call New Ribbon1().ResizePictures_Click(Nothing)
+        Return msg
+    End Function
+
+    <Fact>
+    Public Sub ResizeScalesInlinePicturesAndSetsBorders()
+        Dim doc = Harness.NewDocument("One", "Two")
+        doc.Range(0, 0).InlineShapes.AddPicture(Png("p1", 96, 48))
+        doc.Range(5, 5).InlineShapes.AddPicture(Png("p2", 200, 100))
+        Assert.Equal("Finished resizing the images as required.", Resize("50"))
+        Assert.Equal({36.0F, 75.0F}, doc.InlineShapes.Cast(Of Word.InlineShape).Select(Function(s) s.Width).ToArray())
+        Assert.All(doc.InlineShapes.Cast(Of Word.InlineShape), Sub(s) Assert.Equal(MsoTriState.msoTrue, CType(s.Line.Visible, MsoTriState)))
+        Resize("200", border:=False)
+        Assert.Equal({72.0F, 150.0F}, doc.InlineShapes.Cast(Of Word.InlineShape).Select(Function(s) s.Width).ToArray())
+        Assert.All(doc.InlineShapes.Cast(Of Word.InlineShape), Sub(s) Assert.Equal(MsoTriState.msoFalse, CType(s.Line.Visible, MsoTriState)))
+    End Sub
+
+    <Fact>
+    Public Sub ResizeRefusesBadPercentageEmptySelectionAndNoPictures()
+        Dim doc = Harness.NewDocument("Text", "More")
+        doc.Range(0, 0).InlineShapes.AddPicture(Png("p", 96, 48))
+        Assert.Equal("Size adjustment Percentage must be entered!", Resize("half"))
+        Assert.Equal(72.0F, doc.InlineShapes(1).Width)
+        doc.Range(0, 0).Select()
+        Assert.Equal("You must select only an INLINE IMAGE or IMAGES!", Resize("50", only:=True))
+        Resize("50")
+        doc.Paragraphs(2).Range.Select()
+        Assert.Equal("Found No Images!", Resize("50"))
+    End Sub
+End Class
