@@ -22,13 +22,13 @@ Public Class Pictures1Tests
         Return f
     End Function
 
-    Private Function Deck(ParamArray titles() As String) As String
+    Private Function Deck(name As String, ParamArray titles() As String) As String
         Dim p = New PowerPoint.Application().Presentations.Add()
         For i = 1 To titles.Length
             Dim s = p.Slides.Add(i, PowerPoint.PpSlideLayout.ppLayoutTitle)
             If titles(i - 1) <> "" Then s.Shapes.Title.TextFrame.TextRange.Text = titles(i - 1)
         Next
-        Dim f = IO.Path.Combine(dir, "deck.pptx")
+        Dim f = IO.Path.Combine(dir, name & ".pptx")
         p.SaveAs(f) : p.Close()
         Return f
     End Function
@@ -43,13 +43,15 @@ Public Class Pictures1Tests
 
     <Fact>
     Public Sub InsertSlidesListedAsPicturesWithTitleAndAltText()
-        Dim file = Deck("First", "Second", "")
+        Dim file = Deck("deck", "First", "Second", "")
         Dim doc = Harness.NewDocument("Intro")
         Dim f = OpenPPT(file)
         Try
             f.RadioButton2.Checked = True
             f.TextBox2.Text = "1; 3"
+            f.BestButton.Checked = True
             f.OK_Button.PerformClick()
+            Assert.InRange(doc.InlineShapes(1).Width * 96 / 300, 959, 961)
             Assert.Equal({"Slide1_First", "Slide3_No title"}, doc.InlineShapes.Cast(Of Word.InlineShape).Select(Function(s) s.Title).ToArray())
             Assert.All(doc.InlineShapes.Cast(Of Word.InlineShape), Sub(s) Assert.Equal(file, s.AlternativeText))
             Assert.Equal(getString.BuildingPPTComplete, f.MsgText.Text)
@@ -65,7 +67,7 @@ Public Class Pictures1Tests
         Try
             f.OK_Button.PerformClick()
             Assert.Equal(getString.SelectPresentation, f.MsgText.Text)
-            f.TextBox1.Text = Deck("A", "B")
+            f.TextBox1.Text = Deck("deck", "A", "B")
             f.RadioButton2.Checked = True
             f.TextBox2.Text = "1-x"
             f.OK_Button.PerformClick()
@@ -73,6 +75,48 @@ Public Class Pictures1Tests
             Assert.Equal(0, doc.InlineShapes.Count)
         Finally
             If Not f.IsDisposed Then f.Close()
+        End Try
+    End Sub
+
+    Private Shared powerPntRuns As Boolean
+
+    Private Shared Function ProcessesPrefix(processName As String, ByRef __result As Process()) As Boolean
+        If Not powerPntRuns OrElse processName.ToLower() <> "powerpnt" Then Return True
+        __result = {Process.GetCurrentProcess()}
+        Return False
+    End Function
+
+    <Fact>
+    Public Sub InsertSlidesFromOpenDeckThenFromAFile()
+        Dim h As New HarmonyLib.Harmony("pics1.processes")
+        h.Patch(GetType(Process).GetMethod("GetProcessesByName", {GetType(String)}),
+                prefix:=New HarmonyLib.HarmonyMethod(GetType(Pictures1Tests).GetMethod(NameOf(ProcessesPrefix), Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)))
+        Dim one = Deck("one", "A", "B"), two = Deck("two", "C")
+        Dim ppt As New PowerPoint.Application()
+        ppt.Presentations.Open(one)
+        Dim doc = Harness.NewDocument("Intro")
+        Dim pick = "ListBox1"
+        Harness.OnDialog = Sub(frm)
+                               Dim o = DirectCast(frm, frmFileIsOpen)
+                               If pick = "ListBox1" Then o.ListBox1.SelectedIndex = 0 Else o.RadioButton2.Checked = True
+                               o.OK_Button.PerformClick()
+                           End Sub
+        powerPntRuns = True
+        Dim f As frmPPT = Nothing
+        Try
+            f = OpenPPT(Nothing)
+            Assert.Equal("one.pptx", f.TextBox1.Text)
+            f.OK_Button.PerformClick()
+            pick = "RadioButton2"
+            FileDialog.Answers.Enqueue({two})
+            f.Button1.PerformClick()
+            f.OK_Button.PerformClick()
+            Assert.Equal({two, one, one}, doc.InlineShapes.Cast(Of Word.InlineShape).Select(Function(s) s.AlternativeText).ToArray())
+        Finally
+            powerPntRuns = False
+            h.UnpatchAll("pics1.processes")
+            ppt.Quit()
+            If f IsNot Nothing AndAlso Not f.IsDisposed Then f.Close()
         End Try
     End Sub
 

@@ -131,20 +131,20 @@ Public Class frmPPT
 
         ' process PowerPoint images to width of window
         If Me.BestButton.Checked Then
-            ' Stores 300, 200 or 100 for the chosen quality as a DWord, under a key built from
-            ' Word's version.
+            ' Stores 300, 200 or 100 for the chosen quality as a DWord, as the resolution
+            ' PowerPoint exports slide pictures at.
             My.Computer.Registry.SetValue(ThisAddIn.HKEY_CU_Office _
-                                  & OpenWordAtBegin.Application.Version _
-                                  & ThisAddIn.HKEY_CU_PPT, "#pptImageSize", 300, Microsoft.Win32.RegistryValueKind.DWord)
+                                  & PowerPnt.Version _
+                                  & ThisAddIn.HKEY_CU_PPT, "ExportBitmapResolution", 300, Microsoft.Win32.RegistryValueKind.DWord)
         Else
             If Me.BetterButton.Checked Then
                 My.Computer.Registry.SetValue(ThisAddIn.HKEY_CU_Office _
-                                      & OpenWordAtBegin.Application.Version _
-                                      & ThisAddIn.HKEY_CU_PPT, "#pptImageSize", 200, Microsoft.Win32.RegistryValueKind.DWord)
+                                      & PowerPnt.Version _
+                                      & ThisAddIn.HKEY_CU_PPT, "ExportBitmapResolution", 200, Microsoft.Win32.RegistryValueKind.DWord)
             Else
                 My.Computer.Registry.SetValue(ThisAddIn.HKEY_CU_Office _
-                                      & OpenWordAtBegin.Application.Version _
-                                      & ThisAddIn.HKEY_CU_PPT, "#pptImageSize", 100, Microsoft.Win32.RegistryValueKind.DWord)
+                                      & PowerPnt.Version _
+                                      & ThisAddIn.HKEY_CU_PPT, "ExportBitmapResolution", 100, Microsoft.Win32.RegistryValueKind.DWord)
             End If
         End If
 
@@ -403,6 +403,7 @@ Public Class frmPPT
             Else
                 ' SelectedItems is 1-based. Multi-select is off, so exactly one item is present.
                 Me.TextBox1.Text = od.SelectedItems.Item(1)
+                PptAlreadyOpened = False
             End If
 
             od = Nothing
