@@ -7,7 +7,7 @@ Module DocCreate
     Private doc As Word.Document
     Private rng As Word.Range
     Private sty As Word.Style
-    Private SlideWide As Boolean
+    Friend SlideWide As Boolean
 
     Public pApp As PowerPoint.Application                                        'global instances of PowerPoint Application & Presentation
     Public ppt As PowerPoint.Presentation
@@ -144,16 +144,75 @@ Module DocCreate
 
     End Function
 
+    ''' <summary>
+    ''' A new script document from the product's template; the chosen slide size goes into its variable
+    ''' "SlideWide" for the deck the script builds.
+    ''' </summary>
     Public Sub StartNewScriptTemplateDocument()
-        Throw New NotImplementedException("Script (issue 5): StartNewScriptTemplateDocument")
+        Try
+            doc = wApp.Documents.Add(ThisAddIn.zPfMstr & ThisAddIn.ProductTemplate)
+            doc.Variables.Add("SlideWide", SlideWide.ToString)
+        Catch ex As Exception
+            MsgBox("Err: StartNewScriptTemplateDocument" & vbCr & ex.Message, vbExclamation, ThisAddIn.ProductName)
+        End Try
     End Sub
 
+    ''' <summary>
+    ''' Builds the outline of a deck: per slide its layout name (Br_SparkPostIt, read back by UpdateTitle),
+    ''' title, text and notes in the script's styles.
+    ''' </summary>
     Public Sub CreateScriptDocFromPPT()
-        Throw New NotImplementedException("Script (issue 5): CreateScriptDocFromPPT")
+        Try
+            newPPT = False : opnPPT = False
+            If Not OpenPPTfile(fName) Then Exit Sub
+            doc = wApp.Documents.Add(ThisAddIn.zPfMstr & ThisAddIn.ProductTemplate)
+            sldCnt = ppt.Slides.Count
+            For i As Integer = 1 To sldCnt
+                Dim sld As PowerPoint.Slide = ppt.Slides(i)
+                AddLine(sld.CustomLayout.Name, "Br_SparkPostIt")
+                UpdateTitle(rng, sld)
+                For Each shp As PowerPoint.Shape In sld.Shapes
+                    If shp.HasTextFrame Then
+                        For Each t As String In shp.TextFrame.TextRange.Text.Split(vbCr)
+                            If t <> "" Then AddLine(t, If(sld.Shapes.HasTitle AndAlso shp.Name = sld.Shapes.Title.Name, "Br_SparkSlideTitle", "Br_SparkSlideText"))
+                        Next
+                    End If
+                Next
+                For Each t As String In sld.NotesPage.Shapes.Placeholders(2).TextFrame.TextRange.Text.Split(vbCr)
+                    If t <> "" Then AddLine(t, "Br_SparkExhibitNarratorNotes")
+                Next
+            Next
+        Catch ex As Exception
+            MsgBox("Err: CreateScriptDocFromPPT" & vbCr & ex.Message, vbExclamation, ThisAddIn.ProductName)
+        End Try
     End Sub
 
+    ''' <summary>Appends a paragraph in the given style; the template's empty first paragraph takes the first.</summary>
+    Private Sub AddLine(ByVal txt As String, ByVal styName As String)
+        rng = doc.Paragraphs.Last.Range
+        If rng.Text <> vbCr Then
+            rng.InsertParagraphAfter()
+            rng = doc.Paragraphs.Last.Range
+        End If
+        rng.InsertBefore(txt)
+        rng.Style = doc.Styles(styName)
+    End Sub
+
+    ''' <summary>Picks an existing script document and opens it for editing.</summary>
     Public Sub OpenExistingScriptDocument()
-        Throw New NotImplementedException("Script (issue 5): OpenExistingScriptDocument")
+        Try
+            With wApp.FileDialog(Microsoft.Office.Core.MsoFileDialogType.msoFileDialogFilePicker)
+                .InitialFileName = fName
+                .AllowMultiSelect = False
+                If .Show = 0 Then
+                    MsgBox(My.Resources.cMsg_CanceledFunction, vbExclamation, ThisAddIn.ProductName)
+                    Exit Sub
+                End If
+                doc = wApp.Documents.Open(.SelectedItems.Item(1))
+            End With
+        Catch ex As Exception
+            MsgBox("Err: OpenExistingScriptDocument" & vbCr & ex.Message, vbExclamation, ThisAddIn.ProductName)
+        End Try
     End Sub
 End Module
 End Namespace

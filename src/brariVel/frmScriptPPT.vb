@@ -17,8 +17,7 @@ Public Class frmScriptPPT
         Radio_NewFromWord.Checked = True
         Radio_Standard.Checked = True
         Radio_Widescreen.Checked = False
-        ' The document active when the dialog opens; the new-from-Word path re-activates it
-        ' afterwards.
+        ' The document active when the dialog opens.
         doc = wApp.ActiveDocument
         doc.Activate()
         Button_Start.Focus()
@@ -46,8 +45,8 @@ Public Class frmScriptPPT
                 If Radio_EditExisting.Checked Then 'Open and edit an existing scripting outline template
                     OpenExistingScriptDocument()
                 Else 'start a new scripting template document in Word
+                    DocCreate.SlideWide = Radio_Widescreen.Checked
                     StartNewScriptTemplateDocument()
-                    doc.Activate()
                 End If
             End If
 
