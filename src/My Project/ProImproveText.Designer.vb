@@ -106,5 +106,71 @@ Namespace brariVel
                 Return ResourceManager.GetString("Professional_Improvement", resourceCulture)
             End Get
         End Property
+
+        Friend ReadOnly Property General_CopyFormat() As String
+            Get
+                Return ResourceManager.GetString("General_CopyFormat", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property General_PasteFormat() As String
+            Get
+                Return ResourceManager.GetString("General_PasteFormat", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property General_ResetFonts() As String
+            Get
+                Return ResourceManager.GetString("General_ResetFonts", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property DF_DeleteComments() As String
+            Get
+                Return ResourceManager.GetString("DF_DeleteComments", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property DF_RemoveAuthors() As String
+            Get
+                Return ResourceManager.GetString("DF_RemoveAuthors", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property DF_CommentFont() As String
+            Get
+                Return ResourceManager.GetString("DF_CommentFont", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property DF_HighlightComments() As String
+            Get
+                Return ResourceManager.GetString("DF_HighlightComments", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property DF_CommentsToText() As String
+            Get
+                Return ResourceManager.GetString("DF_CommentsToText", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property DF_RevisionsToComments() As String
+            Get
+                Return ResourceManager.GetString("DF_RevisionsToComments", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ProRevision_Inserted() As String
+            Get
+                Return ResourceManager.GetString("ProRevision_Inserted", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property ProRevision_Deleted() As String
+            Get
+                Return ResourceManager.GetString("ProRevision_Deleted", resourceCulture)
+            End Get
+        End Property
     End Module
 End Namespace

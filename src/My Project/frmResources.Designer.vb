@@ -264,5 +264,35 @@ Namespace brariVel
                 Return ResourceManager.GetString("txtText115", resourceCulture)
             End Get
         End Property
+
+        Friend Shared ReadOnly Property msgNoObjects() As String
+            Get
+                Return ResourceManager.GetString("msgNoObjects", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property msgNoMarks() As String
+            Get
+                Return ResourceManager.GetString("msgNoMarks", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property msgSelectMarks() As String
+            Get
+                Return ResourceManager.GetString("msgSelectMarks", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property txtUnmarkSelected() As String
+            Get
+                Return ResourceManager.GetString("txtUnmarkSelected", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property txtUnmarkAll() As String
+            Get
+                Return ResourceManager.GetString("txtUnmarkAll", resourceCulture)
+            End Get
+        End Property
     End Class
 End Namespace

@@ -3,28 +3,47 @@ Imports Word = Microsoft.Office.Interop.Word
 Namespace brariVel
 ''' <summary>The selective-extract bookmarks (ZSPL####) of frmExtract.</summary>
 Module Bookmks
+    ''' <summary>The document the marks are set in and removed from, between Constants and Variables.</summary>
+    Private markDoc As Word.Document
+
+    ''' <summary>Takes the active document as the one the mark helpers work on.</summary>
     Public Sub Constants()
-        Throw New NotImplementedException("Documents (issue 9): Bookmks.Constants")
+        markDoc = Globals.ThisAddIn.Application.ActiveDocument
     End Sub
 
+    ''' <summary>Lets go of the document that Constants took.</summary>
     Public Sub Variables()
-        Throw New NotImplementedException("Documents (issue 9): Bookmks.Variables")
+        markDoc = Nothing
     End Sub
 
+    ''' <summary>The highest number among the bookmarks named prefix and digits, or Nothing when there is none.</summary>
     Public Function GetMark(ByVal sPrefix As String, ByVal doc As Word.Document) As String
-        Throw New NotImplementedException("Documents (issue 9): GetMark")
+        Dim iMax As Integer = -1
+        For Each bOOK As Word.Bookmark In doc.Bookmarks
+            Dim sNum As String = Mid(bOOK.Name, Len(sPrefix) + 1)
+            If bOOK.Name.StartsWith(sPrefix) AndAlso sNum <> "" AndAlso sNum.All(AddressOf Char.IsDigit) Then iMax = Math.Max(iMax, CInt(sNum))
+        Next
+        If iMax < 0 Then Return Nothing
+        Return CStr(iMax)
     End Function
 
+    ''' <summary>Word's bookmark naming rule: a letter first, then letters, digits or _, 40 characters at most.</summary>
     Public Function TextnameVerify(ByVal sName As String) As Boolean
-        Throw New NotImplementedException("Documents (issue 9): TextnameVerify")
+        Return sName Like "[A-Za-z]*" AndAlso Len(sName) <= 40 AndAlso sName.All(Function(c) Char.IsLetterOrDigit(c) OrElse c = "_"c)
     End Function
 
+    ''' <summary>Bookmarks the selection as prefix and number and tells whether the bookmark is there.</summary>
     Public Function ValidMark(ByVal sPrefix As String, ByVal sNumber As String, ByVal doc As Word.Document) As Boolean
-        Throw New NotImplementedException("Documents (issue 9): ValidMark")
+        Try
+            doc.Bookmarks.Add(sPrefix & sNumber, doc.Application.Selection.Range)
+            Return doc.Bookmarks.Exists(sPrefix & sNumber)
+        Catch ex As Exception
+            Return False
+        End Try
     End Function
 
     Public Sub RemoveMark(ByVal sName As String)
-        Throw New NotImplementedException("Documents (issue 9): RemoveMark")
+        If markDoc IsNot Nothing AndAlso markDoc.Bookmarks.Exists(sName) Then markDoc.Bookmarks(sName).Delete()
     End Sub
 End Module
 End Namespace

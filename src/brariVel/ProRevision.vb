@@ -4,13 +4,29 @@ Namespace brariVel
 ''' <summary>One tracked revision that ProRevCollection turns into a comment.</summary>
 Public Class ProRevision
     Public ProKey As String
+    Private revRange As Word.Range
+    Private revText As String
 
+    ''' <summary>Keeps an inserted or a deleted text; other changes (formatting, properties) are left out.</summary>
     Public Function updateGrpFromRevision(ByVal rev As Word.Revision) As Boolean
-        Throw New NotImplementedException("Documents (issue 9): ProRevision")
+        Select Case rev.Type
+            Case Word.WdRevisionType.wdRevisionInsert : revText = ProRevision_Inserted
+            Case Word.WdRevisionType.wdRevisionDelete : revText = ProRevision_Deleted
+            Case Else : Return False
+        End Select
+        revRange = rev.Range.Duplicate
+        revText &= rev.Range.Text & " (" & rev.Author & ")"
+        ProKey = revRange.Start & "-" & revRange.End & "-" & rev.Type
+        Return True
     End Function
 
+    ''' <summary>Adds a comment on the changed text telling the change, or returns Nothing when Word refuses it.</summary>
     Public Function CreateComment() As Word.Comment
-        Throw New NotImplementedException("Documents (issue 9): ProRevision")
+        Try
+            Return revRange.Document.Comments.Add(revRange, revText)
+        Catch ex As Exception
+            Return Nothing
+        End Try
     End Function
 End Class
 End Namespace

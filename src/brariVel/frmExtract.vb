@@ -245,8 +245,112 @@ Public Class frmExtract
         newHELP.Show()
     End Sub
 
-    Private Sub ExtractObjects(ByVal kind As String)
-        Throw New NotImplementedException("Documents (issue 9): ExtractObjects")
+    ''' <summary>
+    ''' Choosing an existing document asks for it with Word's file picker and opens it (an open one is
+    ''' only taken). Cancelling, or picking the source itself, goes back to a new document.
+    ''' </summary>
+    Private Sub RadioButton_Existing_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles RadioButton_Existing.CheckedChanged
+        If Not RadioButton_Existing.Checked Then Exit Sub
+        existingDOC = Nothing
+        Dim FileDia As Microsoft.Office.Core.FileDialog = wordApp.FileDialog(Microsoft.Office.Core.MsoFileDialogType.msoFileDialogFilePicker)
+        FileDia.AllowMultiSelect = False
+        If FileDia.Show() <> 0 Then existingDOC = FileDia.SelectedItems(1)
+        Try
+            bErr = existingDOC = Nothing OrElse IO.Path.GetFullPath(existingDOC) = currentDoc.FullName
+            If Not bErr Then
+                targetDoc = wordApp.Documents.Open(existingDOC)
+                currentDoc.Activate()
+                TextBox_DocName.Text = targetDoc.Name
+            End If
+        Catch ex As Exception
+            bErr = True
+        End Try
+        If bErr Then
+            bErr = False
+            RadioButton_New.Checked = True
+        End If
     End Sub
+
+    ''' <summary>
+    ''' Copies every object of the kind, each in its own paragraph, into a new document saved beside
+    ''' the source as "name_KIND.docx", or into the existing document at its selection.
+    ''' </summary>
+    Private Sub ExtractObjects(ByVal kind As String)
+        Dim ranges As New List(Of Word.Range)
+        Dim floats As New List(Of Word.Shape)
+        Select Case kind
+            Case "TABLE"
+                For Each oTBL As Word.Table In currentDoc.Tables
+                    ranges.Add(oTBL.Range)
+                Next
+            Case "EQUATION"
+                For Each oMTH As Word.OMath In currentDoc.OMaths
+                    ranges.Add(oMTH.Range)
+                Next
+            Case "SELECTIVE"
+                For Each bOOK As Word.Bookmark In currentDoc.Bookmarks
+                    If bOOK.Name.StartsWith("ZSPL") Then ranges.Add(bOOK.Range)
+                Next
+            Case Else
+                For Each oISH As Word.InlineShape In currentDoc.InlineShapes
+                    If ObjectKind(oISH) = kind Then ranges.Add(oISH.Range)
+                Next
+                For Each oSHP As Word.Shape In currentDoc.Shapes
+                    If ObjectKind(oSHP) = kind Then floats.Add(oSHP)
+                Next
+        End Select
+        If ranges.Count + floats.Count = 0 Then
+            Beep()
+            MsgText.Text = frmResources.msgNoObjects
+            MsgText.ForeColor = Color.Red
+            Exit Sub
+        End If
+        fProgress = New frmProgress
+        fProgress.Label1.Text = frmResources.msgWait
+        fProgress.ProgressBar1.Maximum = ranges.Count + floats.Count
+        fProgress.Show()
+        If RadioButton_New.Checked Then
+            targetDoc = wordApp.Documents.Add()
+            targetRange = targetDoc.Content
+            targetRange.Collapse(Word.WdCollapseDirection.wdCollapseStart)
+        End If
+        For Each oOBJ As Object In ranges.Cast(Of Object).Concat(floats)
+            If TypeOf oOBJ Is Word.Range Then
+                targetRange.FormattedText = oOBJ.FormattedText
+            Else
+                ' A floating object has no text of its own to copy; it goes through the clipboard.
+                oOBJ.Copy()
+                targetRange.Paste()
+            End If
+            If CheckBox_ClearFormatting.Checked Then targetRange.Font.Reset()
+            targetRange.Collapse(Word.WdCollapseDirection.wdCollapseEnd)
+            targetRange.InsertParagraphAfter()
+            targetRange.Collapse(Word.WdCollapseDirection.wdCollapseEnd)
+            fProgress.ProgressBar1.Value += 1
+            System.Windows.Forms.Application.DoEvents()
+        Next
+        fProgress.Close()
+        If RadioButton_New.Checked Then targetDoc.SaveAs2(docPath & IO.Path.GetFileNameWithoutExtension(currentDoc.Name) & "_" & kind & ".docx")
+        targetDoc.Activate()
+        MsgText.Text = frmResources.msgSearchComplete
+        MsgText.ForeColor = Color.Blue
+    End Sub
+
+    ''' <summary>The extract kind of an inline or floating object, or Nothing when no option takes it.</summary>
+    Private Function ObjectKind(ByVal oOBJ As Object) As String
+        If oOBJ.HasChart = -1 Then Return "CHART"
+        If oOBJ.HasSmartArt = -1 Then Return "SMARTART"
+        If TypeOf oOBJ Is Word.InlineShape Then
+            If oOBJ.Type = Word.WdInlineShapeType.wdInlineShapePicture Or oOBJ.Type = Word.WdInlineShapeType.wdInlineShapeLinkedPicture Then Return "IMAGE"
+            Return Nothing
+        End If
+        Select Case oOBJ.Type
+            Case Microsoft.Office.Core.MsoShapeType.msoPicture, Microsoft.Office.Core.MsoShapeType.msoLinkedPicture : Return "IMAGE"
+            Case Microsoft.Office.Core.MsoShapeType.msoGroup : Return "GROUPEDSHAPE"
+            Case Microsoft.Office.Core.MsoShapeType.msoTextBox : Return "TEXTBOX"
+            Case Microsoft.Office.Core.MsoShapeType.msoAutoShape, Microsoft.Office.Core.MsoShapeType.msoFreeform, Microsoft.Office.Core.MsoShapeType.msoLine : Return "SHAPE"
+        End Select
+        Return Nothing
+    End Function
 End Class
 End Namespace

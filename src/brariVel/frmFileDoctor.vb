@@ -249,7 +249,7 @@ Public Class frmFileDoctor
                         While FileName.EndsWith(" ")
                             FileName = LSet(FileName, Len(FileName) - 1)
                         End While
-                        FileName = FileName & " " & Rename_Textbox_ExtTo.Text
+                        FileName = FileName & "." & Rename_Textbox_ExtTo.Text
                         changed = True
                     End If      'If Rename_Textbox_ExtTo.Text = ""
                 Else        'do not add extension

@@ -190,16 +190,92 @@ Public Class frmProImprove
     End Sub
 
 
+    ''' <summary>
+    ''' Fills the repair lists, the styles and fonts in use (ComboBox1, ComboBox3) and the document's
+    ''' styles (ComboBox2), and starts with General repairs on the whole document.
+    ''' </summary>
     Private Sub frmProImprove_Load(sender As Object, e As EventArgs)
-        Throw New NotImplementedException("Documents (issue 9): frmProImprove_Load")
+        ComboBox_General.Items.AddRange({General_CopyFormat, General_PasteFormat, General_ResetFonts})
+        ComboBox_DF.Items.AddRange({DF_DeleteComments, DF_RemoveAuthors, DF_CommentFont, DF_HighlightComments, DF_CommentsToText, DF_RevisionsToComments})
+        For Each oPARA As Word.Paragraph In ARG_Document.Paragraphs
+            If Not ComboBox1.Items.Contains(oPARA.Style.NameLocal) Then ComboBox1.Items.Add(oPARA.Style.NameLocal)
+        Next
+        For Each oWORD As Word.Range In ARG_Document.Words
+            If oWORD.Font.Name <> "" AndAlso Not ComboBox3.Items.Contains(oWORD.Font.Name) Then ComboBox3.Items.Add(oWORD.Font.Name)
+        Next
+        For Each ARG_Styles In ARG_Document.Styles
+            ComboBox2.Items.Add(ARG_Styles.NameLocal)
+        Next
+        RadioButton1.Checked = True
+        ComboBox1.Enabled = False
+        ComboBox2.Enabled = False
+        ComboBox3.Enabled = False
+        ARG_TargetCopyRng = ARG_Document.Range
+        MsgText.Text = ProfessionalImprovements_OK
     End Sub
 
+    ''' <summary>
+    ''' The General repair on the target range: 0 gives the text in the current style (ComboBox1), and
+    ''' 1 the text in the current font (ComboBox3), the replacement style (ComboBox2); 2 resets text in
+    ''' a font that is not installed to the font of its style.
+    ''' </summary>
     Private Function Default_Formats() As Boolean
-        Throw New NotImplementedException("Documents (issue 9): Default_Formats")
+        Dim iITEM As Integer = ComboBox_General.SelectedIndex
+        If iITEM < 2 AndAlso (ComboBox2.Text = "" OrElse If(iITEM = 0, ComboBox1.Text, ComboBox3.Text) = "") Then Return Refused(You_did_not_select_any_item_to_be_repaired)
+        Try
+            If iITEM < 2 Then
+                With ARG_TargetCopyRng.Duplicate.Find
+                    .ClearFormatting()
+                    .Replacement.ClearFormatting()
+                    If iITEM = 0 Then .Style = ComboBox1.Text Else .Font.Name = ComboBox3.Text
+                    .Replacement.Style = ComboBox2.Text
+                    .Execute(FindText:="", ReplaceWith:="", Format:=True, Wrap:=Word.WdFindWrap.wdFindStop, Replace:=Word.WdReplace.wdReplaceAll)
+                End With
+            Else
+                Dim installed = New Drawing.Text.InstalledFontCollection().Families.Select(Function(f) f.Name).ToList()
+                For Each oWORD As Word.Range In ARG_TargetCopyRng.Words
+                    If oWORD.Font.Name <> "" AndAlso Not installed.Contains(oWORD.Font.Name) Then oWORD.Font.Reset()
+                Next
+            End If
+        Catch ex As Exception
+            Return Refused(ex.Message)
+        End Try
+        Return True
     End Function
 
+    ''' <summary>
+    ''' The Default fonts item on the target range: 0 to 4 work on its comments, 5 turns its tracked
+    ''' changes into comments through ProRevCollection.
+    ''' </summary>
     Private Function If_specified_fonts_not_exist() As Boolean
-        Throw New NotImplementedException("Documents (issue 9): If_specified_fonts_not_exist")
+        Dim iITEM As Integer = ComboBox_DF.SelectedIndex
+        If iITEM = 5 Then
+            If ARG_TargetCopyRng.Revisions.Count = 0 Then Return Refused(There_is_no_track_changes)
+            Dim oREVS As New ProRevCollection
+            oREVS.ExpandRevisions(ARG_TargetCopyRng)
+            oREVS.CreateComments()
+            oREVS.closeOut()
+            Return True
+        End If
+        If ARG_TargetCopyRng.Comments.Count = 0 Then Return Refused(There_is_no_comment_text)
+        For Each oCMT As Word.Comment In ARG_TargetCopyRng.Comments.Cast(Of Word.Comment).ToList()
+            Select Case iITEM
+                Case 0 : oCMT.Delete()
+                Case 1 : oCMT.Author = "" : oCMT.Initial = ""
+                Case 2 : oCMT.Range.Font.Reset()
+                Case 3 : oCMT.Scope.HighlightColorIndex = Word.WdColorIndex.wdYellow
+                Case 4
+                    oCMT.Scope.InsertAfter(" [" & oCMT.Range.Text & "]")
+                    oCMT.Delete()
+            End Select
+        Next
+        Return True
+    End Function
+
+    Private Function Refused(ByVal sMsg As String) As Boolean
+        MsgText.Text = sMsg
+        MsgText.ForeColor = Color.Red
+        Return False
     End Function
 End Class
 End Namespace

@@ -328,6 +328,9 @@ Namespace Microsoft.Office.Interop.Word
             Dim a = S
             St.Remove(S, E)
             St.InsertChars(a, items)
+            For Each shp In WordClipboard.Shapes
+                shp.CloneAt(New Range(St, a, a))
+            Next
             SetSpan(a + items.Count, a + items.Count)
         End Sub
 
@@ -542,8 +545,10 @@ Namespace Microsoft.Office.Interop.Word
         Private Shared chars As New List(Of Ch)
         Private Shared plain As String = ""
 
+        Public Shared ReadOnly Shapes As New List(Of Shape)
+
         Public Shared Sub Put(ByVal items As List(Of Ch), ByVal text As String)
-            chars = items : plain = text
+            chars = items : plain = text : Shapes.Clear()
             Try
                 If text <> "" Then System.Windows.Forms.Clipboard.SetText(text)
             Catch
@@ -555,11 +560,16 @@ Namespace Microsoft.Office.Interop.Word
             Using g = Drawing.Graphics.FromImage(bmp)
                 g.Clear(Drawing.Color.White)
             End Using
-            chars = New List(Of Ch) : plain = ""
+            chars = New List(Of Ch) : plain = "" : Shapes.Clear()
             Try
                 System.Windows.Forms.Clipboard.SetImage(bmp)
             Catch
             End Try
+        End Sub
+
+        Public Shared Sub PutShape(ByVal s As Shape)
+            PutPicture(CInt(s.Width), CInt(s.Height))
+            Shapes.Add(s)
         End Sub
 
         Public Shared Function Items() As List(Of Ch)

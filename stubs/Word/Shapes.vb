@@ -420,9 +420,18 @@ Namespace Microsoft.Office.Interop.Word
             WordClipboard.PutPicture(CInt(_w), CInt(_h))
         End Sub
 
+        ''' <summary>Puts the shape itself on the clipboard, as Word does; Range.Paste anchors a copy there.</summary>
         Public Sub Copy()
-            CopyAsPicture()
+            WordClipboard.PutShape(Me)
         End Sub
+
+        Friend Function CloneAt(ByVal at As Range) As Shape
+            Dim n = at.St.Shapes.Make(Type, at, _w, _h)
+            n.Title = Title : n.AlternativeText = AlternativeText : n.HasChart = HasChart : n.HasSmartArt = HasSmartArt
+            n.Left = Left : n.Top = Top : n.Image = Image : n.ContentType = ContentType : n.Items.AddRange(Items)
+            If TextFrame IsNot Nothing Then n.TextFrame.St.InsertChars(0, TextFrame.St.Slice(0, TextFrame.St.Count - 1))
+            Return n
+        End Function
 
         Public Function ConvertToInlineShape() As InlineShape
             Dim st = AnchorRange.St
