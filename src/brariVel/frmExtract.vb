@@ -331,7 +331,8 @@ Public Class frmExtract
         Next
         fProgress.Close()
         If RadioButton_New.Checked Then targetDoc.SaveAs2(docPath & IO.Path.GetFileNameWithoutExtension(currentDoc.Name) & "_" & kind & ".docx")
-        targetDoc.Activate()
+        ' The source stays the active document, as Set Mark and Remove Marks work on it.
+        currentDoc.Activate()
         MsgText.Text = frmResources.msgSearchComplete
         MsgText.ForeColor = Color.Blue
     End Sub

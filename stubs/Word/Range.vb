@@ -302,6 +302,10 @@ Namespace Microsoft.Office.Interop.Word
                 Dim a = S
                 St.Remove(S, E)
                 St.InsertChars(a, items)
+                ' Tables lying wholly in the copied text come along, as in Word.
+                For Each t In v.St.Doc.TableList.Where(Function(x) x.Rng.St Is v.St AndAlso x.Rng.S >= v.S AndAlso x.Rng.E <= v.E).ToList()
+                    St.Doc.TableList.Add(New Table(New Range(St, a + t.Rng.S - v.S, a + t.Rng.E - v.S), t.Cols) With {.Title = t.Title, .Descr = t.Descr})
+                Next
                 SetSpan(a, a + items.Count)
             End Set
         End Property

@@ -1,0 +1,192 @@
+Imports Word = Microsoft.Office.Interop.Word
+Imports FileDialog = Microsoft.Office.Core.FileDialog
+
+''' <summary>Documents (issue 9): extract objects and unmark (J20), file doctor (J21), professional improvement (J23).</summary>
+Public Class Documents2Tests
+    Private ReadOnly dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "docs2-" & Guid.NewGuid().ToString("N"))
+
+    Public Sub New()
+        IO.Directory.CreateDirectory(dir)
+        Harness.Start()
+        Ribbon1.FirstTimeRibbonClick = False
+    End Sub
+
+    ''' <summary>A document saved as Source.docx: a text box, the paragraphs, then a table.</summary>
+    Private Function SavedDocument(ParamArray paras() As String) As Word.Document
+        Dim doc = NewDocument(paras)
+        doc.Tables.Add(doc.Range(doc.Content.End - 1, doc.Content.End - 1), 1, 2).Cell(1, 1).Range.Text = "Cell"
+        doc.Shapes.AddTextbox(1, 10, 10, 100, 50, doc.Range(0, 0)).TextFrame.TextRange.Text = "Boxed"
+        doc.SaveAs2(IO.Path.Combine(dir, "Source.docx"))
+        Return doc
+    End Function
+
+    Private Function OpenExtract() As frmExtract
+        Call New Ribbon1().Extract_Click(Nothing)
+        Return Application.OpenForms.OfType(Of frmExtract)().Last()
+    End Function
+
+    Private Function Opened(ByVal name As String) As Word.Document
+        Return Harness.Word.Documents.Cast(Of Word.Document)().Last(Function(d) d.Name = name)
+    End Function
+
+    <Fact>
+    Public Sub ExtractTablesToNewDocumentSavedBesideSource()
+        Dim doc = SavedDocument("Intro")
+        Dim f = OpenExtract()
+        Try
+            f.RadioButton_Tables.Checked = True
+            f.Ok_Button.PerformClick()
+            Assert.True(IO.File.Exists(IO.Path.Combine(dir, "Source_TABLE.docx")))
+            Dim out = Opened("Source_TABLE.docx")
+            Assert.Equal(1, out.Tables.Count)
+            Assert.Contains("Cell", out.Tables(1).Range.Text)
+            Assert.Same(doc, Harness.Word.ActiveDocument)
+            Assert.Equal(frmResources.msgSearchComplete, f.MsgText.Text)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ExtractRefusesUnsavedDocument()
+        NewDocument("Not saved")
+        Dim f = OpenExtract()
+        Try
+            f.RadioButton_Tables.Checked = True
+            f.Ok_Button.PerformClick()
+            Assert.Equal(frmResources.msgSave, f.MsgText.Text)
+            Assert.Equal(Drawing.Color.Red, f.MsgText.ForeColor)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ExtractTextBoxIntoExistingDocumentPickedWithPicker()
+        Dim target = NewDocument("Target")
+        target.SaveAs2(IO.Path.Combine(dir, "Target.docx"))
+        SavedDocument("Intro")
+        Dim f = OpenExtract()
+        Try
+            FileDialog.Answers.Enqueue(New String() {})
+            f.RadioButton_Existing.Checked = True
+            Assert.True(f.RadioButton_New.Checked)
+            FileDialog.Answers.Enqueue({IO.Path.Combine(dir, "Target.docx")})
+            f.RadioButton_Existing.Checked = True
+            Assert.Equal("Target.docx", f.TextBox_DocName.Text)
+            f.RadioButton_TextBoxes.Checked = True
+            f.Ok_Button.PerformClick()
+            Assert.Equal(1, target.Shapes.Count)
+            Assert.Equal("Boxed", target.Shapes(1).TextFrame.TextRange.Text.TrimEnd(ChrW(13)))
+            f.RadioButton_Charts.Checked = True
+            f.Ok_Button.PerformClick()
+            Assert.Equal(frmResources.msgNoObjects, f.MsgText.Text)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SetMarksExtractSelectiveThenUnmarkAll()
+        Dim doc = SavedDocument("Alpha", "Beta", "Gamma")
+        Dim f = OpenExtract()
+        Try
+            f.Button_SetMark.PerformClick()
+            Assert.Equal(frmResources.msgSelectOption, f.MsgText.Text)
+            doc.Paragraphs(1).Range.Select()
+            f.Button_SetMark.PerformClick()
+            doc.Paragraphs(3).Range.Select()
+            f.Button_SetMark.PerformClick()
+            Assert.True(doc.Bookmarks.Exists("ZSPL0000") AndAlso doc.Bookmarks.Exists("ZSPL0001"))
+            Assert.True(f.RadioButton_Selective.Checked)
+            f.Ok_Button.PerformClick()
+            Dim text = Opened("Source_SELECTIVE.docx").Content.Text
+            Assert.Contains("Alpha", text)
+            Assert.Contains("Gamma", text)
+            Assert.DoesNotContain("Beta", text)
+            Dim listed = 0
+            Harness.OnDialog = Sub(u)
+                                   listed = DirectCast(u, frmUnmark).ListBox1.Items.Count
+                                   DirectCast(u, frmUnmark).Button_RemoveAll.PerformClick()
+                               End Sub
+            f.Button_RemoveMarks.PerformClick()
+            Assert.Equal(2, listed)
+            Assert.False(doc.Bookmarks.Exists("ZSPL0000") OrElse doc.Bookmarks.Exists("ZSPL0001"))
+            Assert.False(f.RadioButton_Selective.Checked)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FileDoctorRenamesFolderAndListsFailuresOnDesktop()
+        NewDocument()
+        For Each n In {"a.txt", "b.txt", "New_b.md"}
+            IO.File.WriteAllText(IO.Path.Combine(dir, n), n)
+        Next
+        Dim desk = IO.Path.Combine(dir, "Desktop")
+        IO.Directory.CreateDirectory(desk)
+        ThisAddIn.UserDeskTop = desk & "\"
+        Call New Ribbon1().FileDoctor_Click(Nothing)
+        Dim f = Application.OpenForms.OfType(Of frmFileDoctor)().Last()
+        Try
+            f.Rename_All.Checked = True
+            f.Rename_Checkbox_Prefix.Checked = True
+            f.Rename_Textbox_Prefix.Text = "New_"
+            f.Rename_Checkbox_Extension.Checked = True
+            f.Rename_Textbox_ExtFrom.Text = "txt"
+            f.Rename_Textbox_ExtTo.Text = "md"
+            FileDialog.Answers.Enqueue({dir})
+            f.Rename_Button_Go.PerformClick()
+            Assert.Equal({"b.txt", "New_a.md", "New_b.md"}, IO.Directory.GetFiles(dir).Select(Function(p) IO.Path.GetFileName(p)).OrderBy(Function(p) p).ToArray())
+            Dim errors = IO.Directory.GetFiles(desk).Single()
+            Assert.Contains("New_b.md", IO.File.ReadAllText(errors))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ProImproveGivesTextOfCurrentStyleTheReplacementStyle()
+        Dim doc = NewDocument("Head", "Body")
+        doc.Paragraphs(1).Style = "Heading 1"
+        Dim msg As String = Nothing
+        Harness.OnDialog = Sub(frm)
+                               Dim f = DirectCast(frm, frmProImprove)
+                               Assert.Contains("Heading 1", f.ComboBox1.Items.Cast(Of String)())
+                               f.ComboBox_General.SelectedIndex = 0
+                               f.ComboBox1.Text = "Heading 1"
+                               f.ComboBox2.Text = "Title"
+                               f.OK_Button.PerformClick()
+                               msg = f.MsgText.Text
+                           End Sub
+        Call New Ribbon1().ProImprove_Click(Nothing)
+        Assert.Equal(Complete_Professional_Improve, msg)
+        Assert.Equal("Title", doc.Paragraphs(1).Style.NameLocal)
+        Assert.Equal("Normal", doc.Paragraphs(2).Style.NameLocal)
+    End Sub
+
+    <Fact>
+    Public Sub ProImproveTurnsTrackedChangesIntoCommentsAndRefusesWhatIsMissing()
+        Dim doc = NewDocument("Keep this")
+        doc.TrackRevisions = True
+        doc.Range(9, 9).InsertAfter(" added")
+        Dim msgs As New List(Of String)
+        Harness.OnDialog = Sub(frm)
+                               Dim f = DirectCast(frm, frmProImprove)
+                               f.RadioButton2.Checked = True
+                               For Each i In {0, 5}
+                                   f.ComboBox_DF.SelectedIndex = i
+                                   f.OK_Button.PerformClick()
+                                   msgs.Add(f.MsgText.Text)
+                               Next
+                               f.RepairSelective.Checked = True
+                               f.OK_Button.PerformClick()
+                               msgs.Add(f.MsgText.Text)
+                           End Sub
+        Call New Ribbon1().ProImprove_Click(Nothing)
+        Assert.Equal({There_is_no_comment_text, Complete_Professional_Improve, Document_has_no_selection}, msgs.ToArray())
+        Assert.Equal(1, doc.Comments.Count)
+        Assert.Contains("added", doc.Comments(1).Range.Text)
+    End Sub
+End Class
