@@ -302,6 +302,10 @@ Namespace Microsoft.Office.Interop.Word
                 Dim a = S
                 St.Remove(S, E)
                 St.InsertChars(a, items)
+                ' Tables lying wholly in the copied text come along, as in Word.
+                For Each t In v.St.Doc.TableList.Where(Function(x) x.Rng.St Is v.St AndAlso x.Rng.S >= v.S AndAlso x.Rng.E <= v.E).ToList()
+                    St.Doc.TableList.Add(New Table(New Range(St, a + t.Rng.S - v.S, a + t.Rng.E - v.S), t.Cols) With {.Title = t.Title, .Descr = t.Descr})
+                Next
                 SetSpan(a, a + items.Count)
             End Set
         End Property
@@ -328,6 +332,9 @@ Namespace Microsoft.Office.Interop.Word
             Dim a = S
             St.Remove(S, E)
             St.InsertChars(a, items)
+            For Each shp In WordClipboard.Shapes
+                shp.CloneAt(New Range(St, a, a))
+            Next
             SetSpan(a + items.Count, a + items.Count)
         End Sub
 
@@ -542,8 +549,10 @@ Namespace Microsoft.Office.Interop.Word
         Private Shared chars As New List(Of Ch)
         Private Shared plain As String = ""
 
+        Public Shared ReadOnly Shapes As New List(Of Shape)
+
         Public Shared Sub Put(ByVal items As List(Of Ch), ByVal text As String)
-            chars = items : plain = text
+            chars = items : plain = text : Shapes.Clear()
             Try
                 If text <> "" Then System.Windows.Forms.Clipboard.SetText(text)
             Catch
@@ -555,11 +564,16 @@ Namespace Microsoft.Office.Interop.Word
             Using g = Drawing.Graphics.FromImage(bmp)
                 g.Clear(Drawing.Color.White)
             End Using
-            chars = New List(Of Ch) : plain = ""
+            chars = New List(Of Ch) : plain = "" : Shapes.Clear()
             Try
                 System.Windows.Forms.Clipboard.SetImage(bmp)
             Catch
             End Try
+        End Sub
+
+        Public Shared Sub PutShape(ByVal s As Shape)
+            PutPicture(CInt(s.Width), CInt(s.Height))
+            Shapes.Add(s)
         End Sub
 
         Public Shared Function Items() As List(Of Ch)
