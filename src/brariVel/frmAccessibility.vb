@@ -181,6 +181,7 @@ Public Class frmAccessibility
 
         'Make the proper object types available to be checked
 
+        ObjListBox1.Items.Add(SelectAllStr)             'Select all
         ObjListBox1.Items.Add(PictureStr)               'Pictures
         ObjListBox1.Items.Add(GraphStr)                 'Graphs
         ObjListBox1.Items.Add(FlowChartStr)             'FlowCharts
@@ -281,7 +282,91 @@ Public Class frmAccessibility
     End Sub
 
     Private Sub StartProcessing()
-        Throw New NotImplementedException("Documents (issue 9): StartProcessing")
+        ' Each checked object gets a title and description made from its kind; existing texts stay unless Replace is chosen.
+        Dim n As Integer = 0
+        For Each item In CheckedObjects()
+            n = n + 1
+            Dim title As String = item(0) & " " & n
+            Dim descr As String = title
+            If TypeOf item(1) Is Word.Hyperlink Then descr = item(1).Address
+            If TypeOf item(1) Is Word.Table Then descr = title & ": " & Replace(item(1).Rows(1).Range.Text, Chr(13) & Chr(7), " ").Trim()
+            If ReplaceExisting.Checked OrElse (GetAltText(item(1))(0) = "" AndAlso GetAltText(item(1))(1) = "") Then SetAltText(item(1), title, descr)
+        Next
+    End Sub
+
+    ''' <summary>The objects in objRange of the checked kinds, each as {kind name, object}.</summary>
+    Private Function CheckedObjects() As List(Of Object())
+        Dim found As New List(Of Object())
+        For Each s As Word.InlineShape In objRange.InlineShapes
+            Dim kind As Integer = If(s.HasChart = -1, 2, If(s.HasSmartArt = -1, 4, If(s.Type = Word.WdInlineShapeType.wdInlineShapePicture OrElse s.Type = Word.WdInlineShapeType.wdInlineShapeLinkedPicture, 1, 0)))
+            If kind > 0 AndAlso ObjListBox1.GetItemChecked(kind) Then found.Add({ObjListBox1.Items(kind), s})
+        Next
+        For Each s As Word.Shape In objRange.ShapeRange
+            Dim kind As Integer = 0
+            Select Case s.Type
+                Case Microsoft.Office.Core.MsoShapeType.msoPicture, Microsoft.Office.Core.MsoShapeType.msoLinkedPicture : kind = 1
+                Case Microsoft.Office.Core.MsoShapeType.msoChart : kind = 2
+                Case Microsoft.Office.Core.MsoShapeType.msoAutoShape, Microsoft.Office.Core.MsoShapeType.msoGroup : kind = 3
+                Case Microsoft.Office.Core.MsoShapeType.msoSmartArt : kind = 4
+            End Select
+            If kind > 0 AndAlso ObjListBox1.GetItemChecked(kind) Then found.Add({ObjListBox1.Items(kind), s})
+        Next
+        If ObjListBox1.GetItemChecked(5) Then
+            For Each t As Word.Table In objRange.Tables
+                found.Add({ObjListBox1.Items(5), t})
+            Next
+        End If
+        If ObjListBox1.GetItemChecked(8) Then
+            For Each h As Word.Hyperlink In objRange.Hyperlinks
+                found.Add({ObjListBox1.Items(8), h})
+            Next
+        End If
+        Return found
+    End Function
+
+    ''' <summary>{title, description} of a shape, table or hyperlink (a hyperlink has only its screen tip).</summary>
+    Private Function GetAltText(o As Object) As String()
+        If TypeOf o Is Word.Table Then Return {o.Title, o.Descr}
+        If TypeOf o Is Word.Hyperlink Then Return {"", o.ScreenTip}
+        Return {o.Title, o.AlternativeText}
+    End Function
+
+    Private Sub SetAltText(o As Object, title As String, descr As String)
+        If TypeOf o Is Word.Table Then
+            o.Title = title : o.Descr = descr
+        ElseIf TypeOf o Is Word.Hyperlink Then
+            o.ScreenTip = descr
+        Else
+            o.Title = title : o.AlternativeText = descr
+        End If
+    End Sub
+
+    Dim reviewObjects As List(Of Object())
+
+    Private Sub Button_Next_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Next.Click
+        ' startLoopCount is the next node to show; Back steps it back 2 to show the one before.
+        If startLoopCount = 0 Then reviewObjects = CheckedObjects()
+        If startLoopCount < reviewObjects.Count Then
+            Dim item = reviewObjects(startLoopCount)
+            TextBox_Title.Text = GetAltText(item(1))(0)
+            TextBox_Description.Text = GetAltText(item(1))(1)
+            MsgText.Text = item(0) & " " & (startLoopCount + 1) & " / " & reviewObjects.Count
+            startLoopCount = startLoopCount + 1
+        Else
+            startLoopCount = reviewObjects.Count + 1
+            TextBox_Title.Text = "" : TextBox_Description.Text = ""
+            Beep()
+            MsgText.Text = MsgDone
+        End If
+        MsgText.ForeColor = Drawing.Color.Blue
+        Button_Apply.Enabled = startLoopCount <= reviewObjects.Count
+    End Sub
+
+    Private Sub Button_Apply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Apply.Click
+        ' Writes the pane's texts to the object shown last, then moves on.
+        If startLoopCount < 1 OrElse startLoopCount > reviewObjects.Count Then Exit Sub
+        SetAltText(reviewObjects(startLoopCount - 1)(1), TextBox_Title.Text, TextBox_Description.Text)
+        Button_Next.PerformClick()
     End Sub
 End Class
 End Namespace

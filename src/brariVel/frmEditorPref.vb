@@ -47,6 +47,7 @@ Public Class frmEditorPref
         Next
         ' Drops the trailing separator, e.g. "Bold|Italic|1033|" becomes "Bold|Italic|1033".
         If sText.EndsWith("|") = True Then sText = LSet(sText, Len(sText) - 1)
+        Directory.CreateDirectory(Mid(ThisAddIn.ALVOVOMasters & ThisAddIn.ProEditorFile, 1, InStrRev(ThisAddIn.ALVOVOMasters & ThisAddIn.ProEditorFile, "\")))
         File.WriteAllText(ThisAddIn.ALVOVOMasters & ThisAddIn.ProEditorFile, sText)
 
         DialogResult = System.Windows.Forms.DialogResult.OK
@@ -94,7 +95,7 @@ Public Class frmEditorPref
                 Check = 0
                 If c IsNot Nothing Then
                     For I As Integer = 0 To UBound(c)
-                        If lan.ID = c(I) Then
+                        If CStr(lan.ID) = c(I) Then
                             Check = 1
                         End If
                     Next

@@ -105,19 +105,54 @@ Partial Public Class frmNewList
 
     
     Private Sub frmNewList_Load(sender As Object, e As EventArgs)
-        Throw New NotImplementedException("Documents (issue 9): frmNewList_Load")
+        ' The list goes where the selection is when the form opens; Add Paragraph makes room there.
+        objWorkingDoc = Globals.ThisAddIn.Application.ActiveDocument
+        objOrigRge = Globals.ThisAddIn.Application.Selection.Range
+        objWorkingRge = objOrigRge.Duplicate
     End Sub
 
     Private Sub frmNewList_Disposed(sender As Object, e As EventArgs)
-        Throw New NotImplementedException("Documents (issue 9): frmNewList_Disposed")
+        ' The marking shows only while the form is open.
+        If ListBox1.Items.Count > 0 Then
+            For Each rge In ChosenParagraphs()
+                rge.HighlightColorIndex = WdColorIndex.wdNoHighlight
+            Next
+        End If
+        objWorkingDoc = Nothing : objOrigRge = Nothing : objWorkingRge = Nothing
     End Sub
 
+    ''' <summary>The ranges of the paragraphs whose style is chosen: the selected styles, or all listed ones when none is selected.</summary>
+    Private Function ChosenParagraphs() As List(Of Range)
+        Dim names = If(ListBox1.SelectedItems.Count > 0, ListBox1.SelectedItems.Cast(Of String)(), ListBox1.Items.Cast(Of String)()).ToList()
+        Return objWorkingDoc.Paragraphs.Cast(Of Paragraph)().Where(Function(p) names.Contains(CType(p.Style, Style).NameLocal, StringComparer.OrdinalIgnoreCase)).Select(Function(p) p.Range).ToList()
+    End Function
+
     Private Sub Button_Apply_Click(sender As Object, e As EventArgs)
-        Throw New NotImplementedException("Documents (issue 9): Button_Apply_Click")
+        ' Marks the paragraphs of the chosen styles.
+        If ListBox1.Items.Count = 0 Then
+            MsgBox("Add a paragraph style to the list first.", MsgBoxStyle.OkOnly, "List Builder")
+            Exit Sub
+        End If
+        Dim found = ChosenParagraphs()
+        For Each rge In found
+            rge.HighlightColorIndex = 4
+        Next
+        MsgText.Text = found.Count & " paragraph(s) found."
     End Sub
 
     Private Sub Button_Next_Click(sender As Object, e As EventArgs)
-        Throw New NotImplementedException("Documents (issue 9): Button_Next_Click")
+        ' Copies the paragraphs of the chosen styles, in document order, to the list place.
+        If ListBox1.Items.Count = 0 Then
+            MsgBox("Add a paragraph style to the list first.", MsgBoxStyle.OkOnly, "List Builder")
+            Exit Sub
+        End If
+        Dim found = ChosenParagraphs()
+        objWorkingRge.Collapse(WdCollapseDirection.wdCollapseStart)
+        For Each rge In found
+            objWorkingRge.FormattedText = rge.FormattedText
+            objWorkingRge.Collapse(WdCollapseDirection.wdCollapseEnd)
+        Next
+        MsgText.Text = found.Count & " paragraph(s) listed."
     End Sub
 End Class
 
