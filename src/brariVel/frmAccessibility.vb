@@ -289,7 +289,6 @@ Public Class frmAccessibility
             Dim title As String = item(0) & " " & n
             Dim descr As String = title
             If TypeOf item(1) Is Word.Hyperlink Then descr = item(1).Address
-            If TypeOf item(1) Is Word.Table Then descr = title & ": " & Replace(item(1).Rows(1).Range.Text, Chr(13) & Chr(7), " ").Trim()
             If ReplaceExisting.Checked OrElse (GetAltText(item(1))(0) = "" AndAlso GetAltText(item(1))(1) = "") Then SetAltText(item(1), title, descr)
         Next
     End Sub
