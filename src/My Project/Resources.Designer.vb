@@ -473,6 +473,18 @@ Namespace My.Resources
             End Get
         End Property
 
+        Friend ReadOnly Property sSelectText() As String
+            Get
+                Return ResourceManager.GetString("sSelectText", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property sEnterMinutes() As String
+            Get
+                Return ResourceManager.GetString("sEnterMinutes", resourceCulture)
+            End Get
+        End Property
+
         Friend ReadOnly Property tipFucntion() As String
             Get
                 Return ResourceManager.GetString("tipFucntion", resourceCulture)

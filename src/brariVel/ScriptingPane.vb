@@ -98,8 +98,6 @@ Public Class ScriptingPane
 
     Private Sub Button_Validate_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Button_Validate.Click
         If OneTextIsSelected() = True Then
-            Beep()
-            Me.MsgText.Text = My.Resources.sNoTocMark
             Dim sChgMinutes As String = "sp_ChgMinutes"
             Dim sShowTotal As String = "sp_ShowTotalIncrementalMinutes"
             Dim activeDoc As Word.Document = MasterTemplate.WordApp.ActiveDocument
@@ -176,12 +174,12 @@ Public Class ScriptingPane
                 Me.myPresentation.Windows(1).WindowState = PowerPoint.PpWindowState.ppWindowMinimized
             End If
             Me.MsgText.Text = ""
-            If fPPTMustBeOpen(myPptFolder) = False Then Exit Sub
+            If fPPTMustBeOpen(myTemplatePPT) = False Then Exit Sub
             Me.myPresentation.Windows(1).WindowState = PowerPoint.PpWindowState.ppWindowMinimized
             ' An unsaved document has no path, so Name equals FullName and the deck path is built
             ' under My Documents, e.g. "Document1" gives "...\Document1".
             If myDoc.Name = myDoc.FullName Then
-                Me.myPptFolder = myPptFolder & "\" & myDoc.Name
+                Me.myPptFolder = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\" & myDoc.Name
             Else
                 Me.myPptFolder = myDoc.FullName
             End If
@@ -385,36 +383,143 @@ L0:
 
 #End Region
 
+    ''' <summary>Gives the paragraphs of the selected text a marker style (title, topic, subtopic).</summary>
     Private Sub MarkText(ByVal slTargetStyle As String)
-        Throw New NotImplementedException("Pane (issue 6): MarkText")
+        Me.MsgText.ForeColor = Color.Blue
+        Me.MsgText.Text = ""
+        If OneTextIsSelected() = False Then Exit Sub
+        MasterTemplate.WordApp.Selection.Range.Style = slTargetStyle
     End Sub
 
+    ''' <summary>Marks the selected paragraphs as presenter, participant or producer notes.</summary>
     Private Sub ApplyNote(ByVal slTargetStyle As String)
-        Throw New NotImplementedException("Pane (issue 6): ApplyNote")
+        MarkText(slTargetStyle)
     End Sub
 
+    ''' <summary>True when text of the document is selected; otherwise shows the pane's message in red.</summary>
     Private Function OneTextIsSelected() As Boolean
-        Throw New NotImplementedException("Pane (issue 6): OneTextIsSelected")
+        If MasterTemplate.WordApp.Selection.Type = Word.WdSelectionType.wdSelectionNormal Then Return True
+        Me.MsgText.Text = My.Resources.sSelectText
+        Me.MsgText.ForeColor = Color.Red
+        Beep()
+        Return False
     End Function
 
+    ''' <summary>The scripted slides in order: {title, slide text, notes, topic, subtopic}. A topic or subtopic
+    ''' marker goes to the next title; presenter and participant notes go to the notes page; producer notes and the
+    ''' timing lines stay out of the deck.</summary>
+    Private Function ScriptSlides(ByVal doc As Word.Document) As List(Of String())
+        Dim l As New List(Of String()), cur As String() = Nothing, sTopic As String = "", sSub As String = ""
+        For Each p As Word.Paragraph In doc.Paragraphs
+            Dim t As String = p.Range.Text.TrimEnd(ChrW(13), ChrW(7)).Trim()
+            Select Case CType(p.Style, Word.Style).NameLocal
+                Case "Br_SparkPostIt"
+                    cur = {t, "", "", sTopic, sSub} : l.Add(cur) : sTopic = "" : sSub = ""
+                Case "Br_SparkExhibitTopicFlat" : sTopic = t
+                Case "Br_SparkExhibitSubtopicFlat" : sSub = t
+                Case "Br_SparkExhibitNarratorNotes", "Br_SparkExhibitParticipantNotes"
+                    If cur IsNot Nothing Then cur(2) = (cur(2) & vbCr & t).TrimStart(ChrW(13))
+                Case "NotesProducerKey", "sp_ChgMinutes", "sp_ShowTotalIncrementalMinutes"
+                Case Else
+                    If cur IsNot Nothing AndAlso t <> "" Then cur(1) = (cur(1) & vbCr & t).TrimStart(ChrW(13))
+            End Select
+        Next
+        Return l
+    End Function
+
+    Private Sub FillSlide(ByVal sld As PowerPoint.Slide, ByVal s As String())
+        sld.Shapes.Title.TextFrame.TextRange.Text = s(0)
+        sld.Shapes.Placeholders(2).TextFrame.TextRange.Text = s(1)
+        sld.NotesPage.Shapes.Placeholders(2).TextFrame.TextRange.Text = s(2)
+        If s(3) <> "" Then sld.Tags.Add("Topic", s(3))
+        If s(4) <> "" Then sld.Tags.Add("Sub Topic", s(4))
+    End Sub
+
+    ''' <summary>Adds one slide per scripted slide to myPresentation and saves it as myPptFolder.</summary>
     Private Function LoadSlides(ByVal doc As Word.Document) As Boolean
-        Throw New NotImplementedException("Pane (issue 6): LoadSlides")
+        For Each s In ScriptSlides(doc)
+            FillSlide(Me.myPresentation.Slides.Add(Me.myPresentation.Slides.Count + 1, PowerPoint.PpSlideLayout.ppLayoutText), s)
+        Next
+        Me.myPresentation.SaveAs(myPptFolder)
+        Return True
     End Function
 
+    ''' <summary>Opens the deck to update, gives its slides in order the script's titles, text and notes (adding
+    ''' the slides it lacks) and saves it.</summary>
     Private Function UpdateLoadSlides() As Boolean
-        Throw New NotImplementedException("Pane (issue 6): UpdateLoadSlides")
+        If fPPTMustBeOpen(myPptFolder) = False Then Return False
+        Dim i As Integer = 0
+        For Each s In ScriptSlides(myDoc)
+            i += 1
+            If i > Me.myPresentation.Slides.Count Then Me.myPresentation.Slides.Add(i, PowerPoint.PpSlideLayout.ppLayoutText)
+            FillSlide(Me.myPresentation.Slides(i), s)
+        Next
+        Me.myPresentation.Save()
+        Return True
     End Function
 
+    ''' <summary>Gives the slide at the cursor the minutes typed in TextBox_Minutes, adding its timing lines when
+    ''' it has none, and recomputes the running totals.</summary>
     Private Sub TimeAllocation(ByVal args As String)
-        Throw New NotImplementedException("Pane (issue 6): TimeAllocation")
+        Me.MsgText.ForeColor = Color.Blue
+        Me.MsgText.Text = ""
+        If IsNumeric(Me.TextBox_Minutes.Text) = False Then
+            Me.MsgText.Text = My.Resources.sEnterMinutes
+            Me.MsgText.ForeColor = Color.Red
+            Beep()
+            Exit Sub
+        End If
+        myDoc = CType(MasterTemplate.WordApp.ActiveDocument, Word.Document)
+        Dim pos As Integer = MasterTemplate.WordApp.Selection.Start
+        Dim pTitle As Word.Paragraph = Nothing, pMinutes As Word.Paragraph = Nothing
+        For Each p As Word.Paragraph In myDoc.Paragraphs
+            Dim n As String = CType(p.Style, Word.Style).NameLocal
+            If n = "Br_SparkPostIt" Then
+                If p.Range.Start > pos Then Exit For
+                pTitle = p : pMinutes = Nothing
+            ElseIf n = "sp_ChgMinutes" AndAlso pTitle IsNot Nothing AndAlso pMinutes Is Nothing Then
+                pMinutes = p
+            End If
+        Next
+        If pTitle Is Nothing Then
+            Me.MsgText.Text = My.Resources.sNoTocMark
+            Me.MsgText.ForeColor = Color.Red
+            Beep()
+            Exit Sub
+        End If
+        If pMinutes Is Nothing Then pMinutes = MasterTemplate.InsertTiming(pTitle, "sp_ChgMinutes", "sp_ShowTotalIncrementalMinutes")
+        MasterTemplate.SetParaText(pMinutes, Me.TextBox_Minutes.Text.Trim())
+        MasterTemplate.ShowTotals(myDoc, "sp_ChgMinutes", "sp_ShowTotalIncrementalMinutes")
     End Sub
 
+    ''' <summary>Puts the cue named by the pane's label of the clicked picture ("Say: ", "Do: "...) in front of the
+    ''' paragraph at the cursor, in the cue style.</summary>
     Private Sub ApplyToc(ByVal args As String)
-        Throw New NotImplementedException("Pane (issue 6): ApplyToc")
+        Me.MsgText.ForeColor = Color.Blue
+        Me.MsgText.Text = ""
+        Dim cue As Label
+        Select Case args
+            Case "Pic_Say_Click" : cue = Label8
+            Case "Pic_Do_Click" : cue = Label9
+            Case "Pic_Tansition_Click" : cue = Label10
+            Case "Pic_Ask_Click" : cue = Label11
+            Case "Pic_Note_Click" : cue = Label12
+            Case "Pic_Files_Click" : cue = Label14
+            Case "Pic_Poll_Click" : cue = Label15
+            Case "Pic_Breakout_Click" : cue = Label16
+            Case Else : Exit Sub
+        End Select
+        Dim r As Word.Range = MasterTemplate.WordApp.Selection.Paragraphs.First.Range
+        r.Collapse()
+        r.InsertBefore(cue.Text & ": ")
+        r.Style = "Br_SparkCue"
     End Sub
 
+    ''' <summary>Adds a new slide (title and timing lines) after the paragraph at the cursor.</summary>
     Private Sub Button_AddSlide_Click(sender As Object, e As EventArgs)
-        Throw New NotImplementedException("Pane (issue 6): Button_AddSlide_Click")
+        Me.MsgText.ForeColor = Color.Blue
+        Me.MsgText.Text = ""
+        MasterTemplate.InsertNewSlide("sp_ChgMinutes", "sp_ShowTotalIncrementalMinutes", MasterTemplate.WordApp.ActiveDocument)
     End Sub
 End Class
 End Namespace
