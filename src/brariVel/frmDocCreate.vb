@@ -219,11 +219,9 @@ Public Class frmDocCreate
                     ' placeholders.
                     TextBox_Doc_Title.Text = ppt.Slides(1).Tags("Title")
                     InstArray(0) = TextBox_Doc_Title.Text
-                    ListBox1.Items.Add(My.Resources.Doc_CP_Title & " " & InstArray(0))
                     If ppt.Slides(1).Tags("SubTitle") <> "" Then
                         TextBox_Doc_Subtitle.Text = ppt.Slides(1).Tags("SubTitle")
                         InstArray(1) = TextBox_Doc_Subtitle.Text
-                        ListBox1.Items.Add(My.Resources.Doc_CP_SubTitle & " " & InstArray(1))
                     End If
                 Else
                     ' PowerPoint placeholder types 1, 3 and 5 are the title kinds, and 4 is the
@@ -237,7 +235,6 @@ Public Class frmDocCreate
                                         If shapeCmnt.TextFrame.HasText = True Then
                                             TextBox_Doc_Title.Text = shapeCmnt.TextFrame.TextRange.Text
                                             InstArray(0) = TextBox_Doc_Title.Text
-                                            ListBox1.Items.Add(My.Resources.Doc_CP_Title & " " & InstArray(0))
                                         End If
                                     End If
                                 Case 4
@@ -245,16 +242,17 @@ Public Class frmDocCreate
                                         If shapeCmnt.TextFrame.HasText = True Then
                                             TextBox_Doc_Subtitle.Text = shapeCmnt.TextFrame.TextRange.Text
                                             InstArray(1) = TextBox_Doc_Subtitle.Text
-                                            ListBox1.Items.Add(My.Resources.Doc_CP_SubTitle & " " & InstArray(1))
                                         Else
                                             InstArray(1) = TextBox_Doc_Subtitle.Text
-                                            ListBox1.Items.Add(My.Resources.Doc_CP_SubTitle & " " & InstArray(1))
                                         End If
                                     End If
                             End Select
                         End If
                     Next
                 End If
+                ' Rows 0 and 1 are the title and subtitle, as in the saved-settings branch.
+                ListBox1.Items.Add(My.Resources.Doc_CP_Title & " " & InstArray(0))
+                ListBox1.Items.Add(My.Resources.Doc_CP_SubTitle & " " & InstArray(1))
 
                 ' With no saved settings, these values come from the designer defaults: cover page
                 ' checked, portrait, 150 PPI and JPG.
@@ -301,6 +299,7 @@ selledor:
                 ' str(0) is the code for option "# 1", which matches ListBox2 row 0.
                 InstArray(5) = str(0)
                 ListBox2.SelectedIndex = 0
+                ListBox1.Items.Add(My.Resources.Doc_LayoutDefault & " # 1")
                 InstArray(6) = My.Resources.cMsg_No
                 ListBox1.Items.Add(My.Resources.Doc_Hide_Slide & " " & InstArray(6))
                 InstArray(7) = My.Resources.cMsg_No
@@ -331,6 +330,8 @@ selledor:
                 ListBox1.Items.Add(My.Resources.Doc_ParticipantOnly & " " & InstArray(12))
                 InstArray(13) = My.Resources.cMsg_No
                 ListBox1.Items.Add(My.Resources.Doc_PresenterTime & " " & InstArray(13))
+                InstArray(14) = My.Resources.cMsg_No
+                ListBox1.Items.Add(My.Resources.Doc_ProducerOnly & " " & InstArray(14))
             End If
 
             ' From here on, user changes go through the handlers into InstArray and ListBox1.
@@ -728,6 +729,8 @@ selledor:
 
         MsgText.Text = Nothing
         MsgText.ForeColor = Color.Blue
+        ' The slots follow the rows, so the entries after the removed one move up a slot.
+        Array.Copy(InstArray, ListBox1.SelectedIndex + 1, InstArray, ListBox1.SelectedIndex, InstArray.Length - ListBox1.SelectedIndex - 1)
         ListBox1.Items.Remove(ListBox1.Items(ListBox1.SelectedIndex))
         TextBox_SelectiveLayout.Text = ""
         MsgText.Text = My.Resources.cMsg_ActionSuccessful
@@ -895,6 +898,7 @@ selledor:
             ppt.Slides(1).Tags.Add("selledorDocProducerOnly", InstArray(14))
             wrdDocs.PresenterOnlyNotes = False
             wrdDocs.ParticipantOnlyNotes = False
+            wrdDocs.ProducerOnlyNotes = False
             If ChkBoxPresenter.Checked Then wrdDocs.PresenterOnlyNotes = True
             If ChkBoxParticipant.Checked Then wrdDocs.ParticipantOnlyNotes = True
             If ChkBoxProducer.Checked Then wrdDocs.ProducerOnlyNotes = True

@@ -104,13 +104,13 @@ Public Class frmTags
                         End If
 nextone:
                     Next
+                    If PlaceHolder = False Then ListBox1.Items.Add("      " + "<" + My.Resources.cMsg_Slide + " " & sld.SlideNumber & ">")
                     If tSkip <> "" Then
-                        ' Prefixes the row added most recently with the do-not-extract label; the
-                        ' slide text is kept so Save can still read the slide number.
+                        ' Prefixes the slide's row, the one added most recently, with the do-not-extract
+                        ' label; the slide text is kept so Save can still read the slide number.
                         iSelected = ListBox1.Items(ListBox1.Items.Count - 1)
                         ListBox1.Items(ListBox1.Items.Count - 1) = ("      " + My.Resources.Tags_DoNotExtract + " " + iSelected)
                     End If
-                    If PlaceHolder = False Then ListBox1.Items.Add("      " + "<" + My.Resources.cMsg_Slide + " " & sld.SlideNumber & ">")
                     PlaceHolder = False
                 Next
             ElseIf ppt.SectionProperties.Count > 0 Then

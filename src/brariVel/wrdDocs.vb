@@ -682,8 +682,98 @@ Module wrdDocs
 #End Region
 #End Region
 
+    ''' <summary>
+    ''' Builds the Word handout of pptFile from the template ThisAddIn.sFile in the MASTER folder with the settings
+    ''' frmDocCreate leaves here: the cover page, then for each slide not tagged Skip its topic headings, picture,
+    ''' caption and notes; a layout group (gPGBmkNbr 1) starts a new page. Saved in ThisAddIn.uPrefSaveFile.
+    ''' </summary>
     Public Function PPTDoc_New() As Boolean
-        Throw New NotImplementedException("Handout (issue 4): PPTDoc_New")
+        Dim doc As Word.Document = Nothing, rng As Word.Range = Nothing
+        Dim ppt As PowerPoint.Presentation, sld As PowerPoint.Slide, n As Integer
+        ' Only the notes between the chosen audience's tags go in, e.g. "[Presenter]...[/Presenter]".
+        Dim nTag As String = If(PresenterOnlyNotes, "Presenter", If(ParticipantOnlyNotes, "Participant", If(ProducerOnlyNotes, "Producer", "")))
+        Try
+            Call ScreenOff(wApp)
+            pApp = System.Runtime.InteropServices.Marshal.GetActiveObject("PowerPoint.Application")
+            ppt = pApp.Presentations.Open(pptFile)
+            Call SetBookmarkValues(ppt)
+            TemplateDoc = ThisAddIn.zPfMstr & ThisAddIn.sFile
+            LogoFile = ThisAddIn.uPreflogoFile
+            wrkDir = IO.Path.GetTempPath()
+            notesDoc = wApp.Documents.Add()
+            doc = wApp.Documents.Add(Template:=TemplateDoc)
+
+            If CoverPage Then
+                If LogoOK(LogoFile) Then doc.InlineShapes.AddPicture(LogoFile, False, True, AddPara(doc, "", "Normal"))
+                AddPara(doc, PresentationName, "Title")
+                AddPara(doc, PresentationSubtitle, "Subtitle")
+                ' The cover is section 1 alone: AddPageBorder frames only the first page of section 1.
+                EndOf(doc).InsertBreak(Word.WdBreakType.wdSectionBreakNextPage)
+            End If
+
+            n = 0
+            For Each sld In ppt.Slides
+                If sld.Tags("Skip") = "Y" Then Continue For
+                If sld.Tags("gPGBmkNbr") = "1" And n > 0 Then EndOf(doc).InsertBreak(Word.WdBreakType.wdPageBreak)
+                n += 1
+                If sld.Tags("Topic") <> "" Then AddPara(doc, sld.Tags("Topic"), "Heading 1")
+                If sld.Tags("Sub Topic") <> "" Then AddPara(doc, sld.Tags("Sub Topic"), "Heading 2")
+                rng = AddPara(doc, "", "Normal")
+                If Not HideSlide Then
+                    CurrentFile = wrkDir & "Slide" & sld.SlideNumber & extFormatName
+                    sld.Export(CurrentFile, strFormat)
+                    doc.InlineShapes.AddPicture(CurrentFile, False, True, rng)
+                    IO.File.Delete(CurrentFile)
+                End If
+                doc.Bookmarks.Add("Slide" & sld.SlideNumber, doc.Paragraphs.Last.Range)
+                slideTitle = If(sld.Shapes.HasTitle, sld.Shapes.Title.TextFrame.TextRange.Text, "")
+                If Not HideCapture Then AddPara(doc, My.Resources.cMsg_Slide & " " & sld.SlideNumber & " " & slideTitle, "Caption")
+                If Not HideNotes Then
+                    notesDoc.Content.Text = sld.NotesPage.Shapes.Placeholders(2).TextFrame.TextRange.Text
+                    rng = AddPara(doc, "", "Normal")
+                    If nTag = "" Then
+                        rng.Text = notesDoc.Content.Text
+                    Else
+                        PasteNotesSpecial(rng, sld, notesDoc.Content, "[" & nTag & "]", "[/" & nTag & "]")
+                    End If
+                End If
+            Next
+            notesDoc.Close(SaveChanges:=Word.WdSaveOptions.wdDoNotSaveChanges)
+            notesDoc = Nothing
+
+            For n = 1 To doc.Sections.Count
+                AddPageBorder(doc, doc, n)
+            Next
+            If DemoMode Then SetWatermarks(wApp, doc)
+
+            IO.Directory.CreateDirectory(ThisAddIn.uPrefSaveFile)
+            strCurDoc = ThisAddIn.uPrefSaveFile & IO.Path.GetFileNameWithoutExtension(pptFile) & ".docx"
+            doc.SaveAs2(FileName:=strCurDoc, FileFormat:=Word.WdSaveFormat.wdFormatXMLDocument)
+            Call UpdateLinkedFileTags()
+            doc.Activate()
+            Call ScreenOn(wApp)
+            Return True
+        Catch ex As Exception
+            MsgBox("PPTDoc_New" & vbCr & ex.Message, vbExclamation, ThisAddIn.ProductName)
+            If notesDoc IsNot Nothing Then notesDoc.Close(SaveChanges:=Word.WdSaveOptions.wdDoNotSaveChanges) : notesDoc = Nothing
+            If doc IsNot Nothing Then CleanUp(doc, rng)
+            Call ScreenOn(wApp)
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>The end of the document: an empty range before its last paragraph mark.</summary>
+    Private Function EndOf(ByVal doc As Word.Document) As Word.Range
+        Return doc.Range(doc.Content.End - 1, doc.Content.End - 1)
+    End Function
+
+    ''' <summary>Writes text as the last paragraph (a new one unless the last is empty) in the style; returns its range.</summary>
+    Private Function AddPara(ByVal doc As Word.Document, ByVal text As String, ByVal style As String) As Word.Range
+        Dim r As Word.Range = EndOf(doc)
+        If Len(doc.Paragraphs.Last.Range.Text) > 1 Then r.InsertParagraphAfter() : r = EndOf(doc)
+        r.InsertAfter(text)
+        r.Style = style
+        Return r
     End Function
 
     Public Sub HideIcons()
