@@ -1,0 +1,162 @@
+Imports System.Reflection
+Imports Microsoft.Win32
+Imports PowerPoint = Microsoft.Office.Interop.PowerPoint
+Imports Wd = Microsoft.Office.Interop.Word
+
+''' <summary>J3/J4: the Word handout from a deck, its settings, and the deck's topic markers.</summary>
+Public Class HandoutTests
+    Public Sub New()
+        Harness.Start() ' before any test method touches wrdDocs, whose fields take Word from the loaded add-in
+    End Sub
+
+    ''' <summary>Behind the licence step, with the folders LoadVariables reads; a saved deck of three slides with notes,
+    ''' a Topic on slide 1 and slide 2 skipped. Slide 3 has no title when blank.</summary>
+    Private Function Prepare(ByVal name As String, Optional ByVal blank3 As Boolean = False) As String
+        Harness.NewDocument()
+        Ribbon1.FirstTimeRibbonClick = False
+        Registry.SetValue("HKEY_CURRENT_USER\Software\CyvoZa", "zUserTemplates", IO.Path.GetTempPath())
+        Registry.SetValue("HKEY_CURRENT_USER\Software\CyvoZa\Scripter\5.0", "DORLETOR_MasterPath", "/CyvoZa/Scripter/5.0/")
+        Registry.SetValue("HKEY_CURRENT_USER\Software\CyvoZa", "zPath", IO.Path.GetTempPath())
+        Assert.True(Harness.AddIn.LoadVariables())
+        wrdDocs.DemoMode = False
+        Dim app As New PowerPoint.Application
+        Dim p = app.Presentations.Add()
+        For i = 1 To 3
+            Dim s = p.Slides.Add(i, If(blank3 And i = 3, PowerPoint.PpSlideLayout.ppLayoutBlank, PowerPoint.PpSlideLayout.ppLayoutText))
+            If s.Shapes.HasTitle Then s.Shapes.Title.TextFrame.TextRange.Text = "Title " & i
+            s.NotesPage.Shapes.Placeholders(2).TextFrame.TextRange.Text = "Notes " & i
+        Next
+        p.Slides(1).Tags.Add("Topic", "Intro")
+        p.Slides(If(blank3, 3, 2)).Tags.Add("Skip", "Y")
+        Dim f = IO.Path.Combine(IO.Path.GetTempPath(), name & ".pptx")
+        p.SaveAs(f)
+        app.Quit()
+        Return f
+    End Function
+
+    ''' <summary>The deck opened in a new PowerPoint stand-in, as DocCreate's file-picker branch does.</summary>
+    Private Function OpenDeck(ByVal f As String) As PowerPoint.Presentation
+        Return New PowerPoint.Application().Presentations.Open(f)
+    End Function
+
+    Private Function OpenForm(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().Last()
+    End Function
+
+    Private Sub Click(ByVal c As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    Private Function Saved(ByVal deck As String) As Wd.Document
+        Dim f = ThisAddIn.uPrefSaveFile & IO.Path.GetFileNameWithoutExtension(deck) & ".docx"
+        Assert.True(IO.File.Exists(f))
+        Return New Wd.Application().Documents.Open(f)
+    End Function
+
+    <Fact>
+    Public Sub RibbonBuildsHandoutWithCoverSlidesAndNotesInOrder()
+        Dim deck = Prepare("HandoutDeck")
+        Microsoft.Office.Core.FileDialog.Answers.Enqueue({deck})
+        Call New Ribbon1().DocCreate_Click(Nothing)
+        Dim f = OpenForm(Of frmDocCreate)()
+        f.TextBox_Doc_Title.Text = "My Handout"
+        f.Button_Continue_Settings.PerformClick()
+        Assert.Empty(Harness.Messages)
+        Dim d = Saved(deck)
+        Dim text = d.Content.Text
+        Dim order = {"My Handout", "Intro", "Slide 1 Title 1", "Notes 1", "Slide 3 Title 3", "Notes 3"}.Select(Function(s) text.IndexOf(s)).ToArray()
+        Assert.DoesNotContain(-1, order)
+        Assert.Equal(order.OrderBy(Function(i) i), order)
+        Assert.DoesNotContain("Notes 2", text)
+        Assert.Equal("Title", d.Paragraphs(2).Style.NameLocal)
+        Assert.Equal(3, d.InlineShapes.Count)
+        Assert.True(d.Bookmarks.Exists("Slide3") And Not d.Bookmarks.Exists("Slide2"))
+        Assert.Equal(2, d.Sections.Count)
+        Assert.NotEqual(Wd.WdLineStyle.wdLineStyleNone, d.Sections(2).Borders(Wd.WdBorderType.wdBorderTop).LineStyle)
+        Dim ppt = PowerPoint.Application.Running.ActivePresentation
+        Assert.Equal("1", ppt.Slides(1).Tags("pNbr"))
+        Assert.EndsWith("HandoutDeck.docx", ppt.Slides(1).Tags("pAth1"))
+    End Sub
+
+    <Fact>
+    Public Sub SettingsSavedByContinueAreReadBackInTheirRows()
+        Dim deck = Prepare("SettingsDeck")
+        OpenDeck(deck)
+        Dim f As New frmDocCreate
+        f.Show()
+        Assert.Equal(15, f.ListBox1.Items.Count)
+        Assert.StartsWith(My.Resources.Doc_LayoutDefault, f.ListBox1.Items(5))
+        f.ChkBoxCoverPage.Checked = False
+        f.ChkBoxProducer.Checked = True
+        f.Button_Lay_Selective.Checked = True
+        For Each entry In {"1", "3"}
+            f.TextBox_Selective_Slides.Text = entry
+            f.TextBox_SelectiveLayout.Text = "4"
+            f.Button_Add_Selective.PerformClick()
+        Next
+        f.ListBox1.SelectedIndex = 15
+        f.Button_Remove_Selective.PerformClick()
+        f.Button_Continue_Settings.PerformClick()
+        Assert.False(wrdDocs.CoverPage)
+        Assert.True(wrdDocs.ProducerOnlyNotes)
+        Dim ppt = PowerPoint.Application.Running.ActivePresentation
+        Assert.Equal("00-1SVPP1NB1WB", ppt.Slides(1).Tags("gPGLayout"))
+        Assert.Equal("03-2SVPP", ppt.Slides(3).Tags("gPGLayout"))
+        Dim g As New frmDocCreate
+        g.Show()
+        Assert.Equal(16, g.ListBox1.Items.Count)
+        Assert.Equal(My.Resources.Doc_CP_Slide & " " & My.Resources.cMsg_No, g.ListBox1.Items(2))
+        Assert.Equal(My.Resources.Doc_ProducerOnly & " " & My.Resources.cMsg_Yes, g.ListBox1.Items(14))
+        Assert.StartsWith(My.Resources.Doc_LayoutSelective & " 3 ", g.ListBox1.Items(15))
+        g.ChkBoxProducer.Checked = False
+        g.Button_Continue_Settings.PerformClick()
+        Assert.False(wrdDocs.ProducerOnlyNotes)
+    End Sub
+
+    <Fact>
+    Public Sub TagEditsAreSavedAndListedByViewTags()
+        Dim deck = Prepare("TagsDeck", blank3:=True)
+        OpenDeck(deck).Slides(1).Tags.Add("selledorDocTopics", "1")
+        Harness.OnDialog = Sub(frm)
+                               Dim t = CType(frm, frmTags)
+                               Dim last = CStr(t.ListBox1.Items(t.ListBox1.Items.Count - 1)) ' the untitled skipped slide's own row
+                               Assert.True(last.Contains(My.Resources.Tags_DoNotExtract) And last.Contains("<" & My.Resources.cMsg_Slide & " 3>"))
+                               t.ListBox1.SelectedIndex = 2
+                               t.TopicName.Text = "Middle"
+                               Click(t.AddTopic)
+                               Click(t.SaveChanges)
+                           End Sub
+        Call New frmTags().ShowDialog()
+        Dim ppt = PowerPoint.Application.Running.ActivePresentation
+        Assert.Equal("Intro", ppt.Slides(1).Tags("Topic"))
+        Assert.Equal("Middle", ppt.Slides(2).Tags("Topic"))
+        Assert.Equal("Y", ppt.Slides(3).Tags("Skip"))
+        Assert.Equal("1", ppt.Slides(1).Tags("selledorDocTopics"))
+        Call New Ribbon1().ViewTags_Click(Nothing)
+        Dim items = OpenForm(Of frmViewTags)().ListBox1.Items.Cast(Of String)().ToList()
+        Assert.Contains("      Topic = Middle", items)
+        Assert.Equal("      Skip = Y", items.Last())
+    End Sub
+
+    <Fact>
+    Public Sub WatermarkOnlyInDemoModeAndAudienceNotesOnly()
+        Dim deck = Prepare("DemoDeck")
+        Dim ppt = OpenDeck(deck)
+        ppt.Slides(3).NotesPage.Shapes.Placeholders(2).TextFrame.TextRange.Text = "All [Presenter]Say hello[/Presenter] rest"
+        wrdDocs.pptFile = deck : ThisAddIn.sFile = "Base_PPT_Horizontal.docx"
+        wrdDocs.extFormatName = ".png" : wrdDocs.strFormat = "png"
+        Dim marks = Function() Saved(deck).Sections.Cast(Of Wd.Section)().SelectMany(Function(s) s.Headers(Wd.WdHeaderFooterIndex.wdHeaderFooterPrimary).Shapes.Cast(Of Wd.Shape)()).Count(Function(s) s.TextEffect.Text = "Evaluation Only")
+        Assert.True(wrdDocs.PPTDoc_New())
+        Assert.Equal(0, marks())
+        wrdDocs.DemoMode = True
+        wrdDocs.PresenterOnlyNotes = True
+        Assert.True(wrdDocs.PPTDoc_New())
+        wrdDocs.DemoMode = False
+        wrdDocs.PresenterOnlyNotes = False
+        Assert.True(marks() > 0)
+        Dim text = Saved(deck).Content.Text
+        Assert.Contains("Say hello", text)
+        Assert.DoesNotContain("rest", text)
+        Assert.DoesNotContain("Notes 1", text)
+    End Sub
+End Class
