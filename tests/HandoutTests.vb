@@ -9,13 +9,11 @@ Public Class HandoutTests
         Harness.Start() ' before any test method touches wrdDocs, whose fields take Word from the loaded add-in
     End Sub
 
-    ''' <summary>Behind the licence step, with the folders LoadVariables reads; a saved deck of three slides with notes,
+    ''' <summary>Behind the licence step, with the working folder a user answers (the install step writes the rest); a saved deck of three slides with notes,
     ''' a Topic on slide 1 and slide 2 skipped. Slide 3 has no title when blank.</summary>
     Private Function Prepare(ByVal name As String, Optional ByVal blank3 As Boolean = False) As String
         Harness.NewDocument()
         Ribbon1.FirstTimeRibbonClick = False
-        Registry.SetValue("HKEY_CURRENT_USER\Software\CyvoZa", "zUserTemplates", IO.Path.GetTempPath())
-        Registry.SetValue("HKEY_CURRENT_USER\Software\CyvoZa\Scripter\5.0", "DORLETOR_MasterPath", "/CyvoZa/Scripter/5.0/")
         Registry.SetValue("HKEY_CURRENT_USER\Software\CyvoZa", "zPath", IO.Path.GetTempPath())
         Assert.True(Harness.AddIn.LoadVariables())
         wrdDocs.DemoMode = False
