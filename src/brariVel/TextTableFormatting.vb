@@ -30,8 +30,25 @@ Module TextTableFormatting
         End With
     End Sub
 
+    ''' <summary>
+    ''' Scans the paragraphs of the active document and restarts the numbering of each list paragraph that follows
+    ''' a paragraph in no list or in a list of another kind. False if the scan fails.
+    ''' </summary>
     Public Function RestartNumbers() As Boolean
-        Throw New NotImplementedException("Text tools (issue 7): RestartNumbers")
+        Dim prevType As Word.WdListType = Word.WdListType.wdListNoNumbering
+        Try
+            For Each p As Word.Paragraph In wApp.ActiveDocument.Paragraphs
+                With p.Range.ListFormat
+                    If .ListType <> Word.WdListType.wdListNoNumbering AndAlso .ListType <> prevType Then
+                        .ApplyListTemplate(ListTemplate:=.ListTemplate, ContinuePreviousList:=False)
+                    End If
+                    prevType = .ListType
+                End With
+            Next
+        Catch ex As Exception
+            Return False
+        End Try
+        Return True
     End Function
 End Module
 End Namespace

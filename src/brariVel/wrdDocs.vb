@@ -686,8 +686,32 @@ Module wrdDocs
         Throw New NotImplementedException("Handout (issue 4): PPTDoc_New")
     End Function
 
+    ''' <summary>
+    ''' The twin of ShowIcons: walks the main story graphic by graphic and hides those in icon styles.
+    ''' </summary>
     Public Sub HideIcons()
-        Throw New NotImplementedException("Text tools (issue 7): HideIcons")
+
+        wApp.ScreenUpdating = False
+        wApp.Selection.HomeKey(Unit:=Word.WdUnits.wdStory)
+
+        With wApp.Selection.Find
+            .ClearFormatting()
+            .Text = "^g"
+            .Replacement.Text = ""
+            .Forward = True
+            .Wrap = Word.WdFindWrap.wdFindStop
+        End With
+        While wApp.Selection.Find.Execute()
+            Call FindandHide(wApp.Selection.Style.NameLocal)
+            wApp.Selection.Collapse(Direction:=Word.WdCollapseDirection.wdCollapseEnd)
+        End While
+
+        Call wApp.Selection.HomeKey(Unit:=Word.WdUnits.wdStory)
+        wApp.Browser.Target = Word.WdBrowseTarget.wdBrowsePage
+        wApp.ScreenUpdating = True
+        MessageBox.Show(My.Resources.Resources.cMsg_ActionSuccessful, ThisAddIn.ProductName,
+                MessageBoxButtons.OK, MessageBoxIcon.Information)
+
     End Sub
 End Module
 End Namespace

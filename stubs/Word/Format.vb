@@ -195,7 +195,7 @@ Namespace Microsoft.Office.Interop.Word
     End Class
 
     ''' <summary>List numbering of the paragraphs of a range. Numbers count the paragraphs of the same list kind
-    ''' since the last restart or the last paragraph of another kind.</summary>
+    ''' since the last restart or the last paragraph of another list kind; paragraphs in no list don't end a list.</summary>
     Public Class ListFormat
         Private ReadOnly rng As Range
 
@@ -237,8 +237,8 @@ Namespace Microsoft.Office.Interop.Word
                 Dim n = 0
                 For i = 0 To st.Count - 1
                     Dim p = st.Chars(i).P
-                    If p Is Nothing Then Continue For
-                    If p.ListType = 0 OrElse p.ListType <> target.ListType Then
+                    If p Is Nothing OrElse p.ListType = 0 Then Continue For
+                    If p.ListType <> target.ListType Then
                         n = 0
                     Else
                         If p.ListRestart Then n = 0
