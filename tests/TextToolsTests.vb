@@ -109,6 +109,7 @@ Public Class TextToolsTests
         doc.SaveAs2(f)
         doc.Close()
         Common.styString = Nothing
+        Ribbon1.addinRegisteredOk = False
         Try
             Word.Documents.Open(f).Close()
             Assert.Null(Common.styString)
