@@ -86,7 +86,7 @@ Public Class TextToolsTests
         Dim doc = NewDocument("icon", "plain")
         doc.Styles.Add("zALVOVOIconSay")
         doc.Paragraphs(1).Style = "zALVOVOIconSay"
-        Dim png = IO.Path.Combine(IO.Path.GetTempPath(), "icon7.png")
+        Dim png = IO.Path.GetTempFileName() & ".png"
         Call New Drawing.Bitmap(4, 4).Save(png)
         Dim s = doc.Paragraphs(2).Range.Start
         doc.Range(s, s).InlineShapes.AddPicture(png)
@@ -105,7 +105,7 @@ Public Class TextToolsTests
     Public Sub DocumentOpenKeepsTheStyleListOnlyWhenRegistered()
         Dim doc = NewDocument("x")
         doc.Variables.Add("PririnoLinkList", "Heading 1;Body")
-        Dim f = IO.Path.Combine(IO.Path.GetTempPath(), "stylelist7.docx")
+        Dim f = IO.Path.GetTempFileName() & ".docx"
         doc.SaveAs2(f)
         doc.Close()
         Common.styString = Nothing
