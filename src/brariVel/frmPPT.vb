@@ -131,20 +131,20 @@ Public Class frmPPT
 
         ' process PowerPoint images to width of window
         If Me.BestButton.Checked Then
-            ' Stores 300, 200 or 100 for the chosen quality as a DWord, under a key built from
-            ' Word's version.
+            ' Stores 300, 200 or 100 for the chosen quality as a DWord, as the resolution
+            ' PowerPoint exports slide pictures at.
             My.Computer.Registry.SetValue(ThisAddIn.HKEY_CU_Office _
-                                  & OpenWordAtBegin.Application.Version _
-                                  & ThisAddIn.HKEY_CU_PPT, "#pptImageSize", 300, Microsoft.Win32.RegistryValueKind.DWord)
+                                  & PowerPnt.Version _
+                                  & ThisAddIn.HKEY_CU_PPT, "ExportBitmapResolution", 300, Microsoft.Win32.RegistryValueKind.DWord)
         Else
             If Me.BetterButton.Checked Then
                 My.Computer.Registry.SetValue(ThisAddIn.HKEY_CU_Office _
-                                      & OpenWordAtBegin.Application.Version _
-                                      & ThisAddIn.HKEY_CU_PPT, "#pptImageSize", 200, Microsoft.Win32.RegistryValueKind.DWord)
+                                      & PowerPnt.Version _
+                                      & ThisAddIn.HKEY_CU_PPT, "ExportBitmapResolution", 200, Microsoft.Win32.RegistryValueKind.DWord)
             Else
                 My.Computer.Registry.SetValue(ThisAddIn.HKEY_CU_Office _
-                                      & OpenWordAtBegin.Application.Version _
-                                      & ThisAddIn.HKEY_CU_PPT, "#pptImageSize", 100, Microsoft.Win32.RegistryValueKind.DWord)
+                                      & PowerPnt.Version _
+                                      & ThisAddIn.HKEY_CU_PPT, "ExportBitmapResolution", 100, Microsoft.Win32.RegistryValueKind.DWord)
             End If
         End If
 
@@ -301,13 +301,13 @@ Public Class frmPPT
             If IO.Directory.Exists(PPTtempFolder) Then
                 ' The folder is deleted non-recursively. This succeeds because each image file is
                 ' deleted right after it is inserted. A leftover file makes it throw into the
-                ' Catch.
+                ' Catch, which deletes the folder with its contents.
                 IO.Directory.Delete(PPTtempFolder)
             End If
 
         Catch ex As Exception ' trap error if any
             If IO.Directory.Exists(PPTtempFolder) Then
-                IO.Directory.Delete(PPTtempFolder)
+                IO.Directory.Delete(PPTtempFolder, True)
             End If
             MsgBox(getString.ErrorEncounteredBackingOut & ex.Message, MsgBoxStyle.Critical, ThisAddIn.ALVOVOVersion)
             ' On any failure the dialog closes with a Cancel result.
@@ -403,6 +403,7 @@ Public Class frmPPT
             Else
                 ' SelectedItems is 1-based. Multi-select is off, so exactly one item is present.
                 Me.TextBox1.Text = od.SelectedItems.Item(1)
+                PptAlreadyOpened = False
             End If
 
             od = Nothing
