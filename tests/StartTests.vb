@@ -4,9 +4,7 @@ Public Class StartTests
     <Fact>
     Public Sub HostLoadsAddInAndStartupWritesRegistryDefaults()
         Registry.CurrentUser.DeleteSubKeyTree("Software\CyvoZa\Scripter\5.0", False)
-        Dim app As New Microsoft.Office.Interop.Word.Application
-        app.Documents.Add()
-        Dim addIn = WordHost.AddInHost.LoadAddIn(app)
+        Dim addIn = WordHost.AddInHost.LoadAddIn(Harness.Word)
         Assert.IsType(Of ThisAddIn)(addIn)
         Using key = Registry.CurrentUser.OpenSubKey("Software\CyvoZa\Scripter\5.0")
             Assert.Equal(Date.Today.AddDays(-1).ToShortDateString, key.GetValue("Date"))
