@@ -138,5 +138,23 @@ Namespace brariVel
                 Return ResourceManager.GetString("Help_Link", resourceCulture)
             End Get
         End Property
+
+        Friend Shared ReadOnly Property Optn_NoSelection() As String
+            Get
+                Return ResourceManager.GetString("Optn_NoSelection", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property Optn_NoFolder() As String
+            Get
+                Return ResourceManager.GetString("Optn_NoFolder", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property Optn_Done() As String
+            Get
+                Return ResourceManager.GetString("Optn_Done", resourceCulture)
+            End Get
+        End Property
     End Class
 End Namespace

@@ -78,5 +78,11 @@ Namespace brariVel
                 Return ResourceManager.GetString("Resx_Cancel", resourceCulture)
             End Get
         End Property
+
+        Friend Shared ReadOnly Property BadName() As String
+            Get
+                Return ResourceManager.GetString("BadName", resourceCulture)
+            End Get
+        End Property
     End Class
 End Namespace

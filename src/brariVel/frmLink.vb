@@ -110,8 +110,7 @@ Partial Public Class frmLink
             End Select
         Next
 
-        ' These counts are taken once, at load. Changing the scope buttons afterwards sets
-        ' blnAction but does not recount.
+        ' These counts are taken at load; OK counts again after its changes.
         cntLinked.Text = _cntLinked.ToString
         cntEmbedded.Text = _cntEmbedded.ToString
         MsgText.Text = MyTexts.Optn_Link_Info
@@ -156,7 +155,76 @@ Partial Public Class frmLink
     End Sub
 
     Private Sub OK_Button_Click(sender As Object, e As EventArgs)
-        Throw New NotImplementedException("Pictures (issue 8): OK_Button_Click")
+        ' The scope buttons only set blnAction; the range is taken again here.
+        If blnAction Then
+            myRange = If(Button_All.Checked, oApp.ActiveDocument.Content, oApp.Selection.Range)
+            If Button_Selective.Checked And myRange.Start = myRange.End Then
+                MsgText.Text = MyTexts.Optn_NoSelection
+                MsgText.ForeColor = Color.Red
+                Exit Sub
+            End If
+        End If
+        Dim toLink As Boolean = Button_ChgToLink.Checked Or Button_ChgToLinkEmbed.Checked
+        sDestPath = TextBox_NewFolder.Text
+        ' Embedded pictures that become linked need a folder for their files.
+        If toLink And Button_ChgEmbed.Checked And sDestPath = "" Then
+            MsgText.Text = MyTexts.Optn_NoFolder
+            MsgText.ForeColor = Color.Red
+            Exit Sub
+        End If
+        iEmbedded = 0 : iLinked = 0 : cntFolder = 0
+        Try
+            For Each oInlineShape In myRange.InlineShapes
+                Dim linked As Boolean = oInlineShape.Type = Microsoft.Office.Interop.Word.WdInlineShapeType.wdInlineShapeLinkedPicture
+                If Not linked And oInlineShape.Type <> Microsoft.Office.Interop.Word.WdInlineShapeType.wdInlineShapePicture Then Continue For
+                Dim saved As Boolean = linked AndAlso oInlineShape.LinkFormat.SavePictureWithDocument
+                If Not ((Button_ChgEmbed.Checked And Not linked) Or (Button_ChgLink.Checked And linked And Not saved) Or (Button_ChgLinkEmbed.Checked And saved)) Then Continue For
+                If Button_ChgToEmbed.Checked And linked Then
+                    oInlineShape.LinkFormat.BreakLink()
+                    iEmbedded += 1
+                ElseIf toLink And linked Then
+                    oInlineShape.LinkFormat.SavePictureWithDocument = Button_ChgToLinkEmbed.Checked
+                    ' With a new folder the linked file moves there and the link follows it.
+                    If sDestPath <> "" Then
+                        sSourcePath = oInlineShape.LinkFormat.SourceFullName
+                        Dim sDest As String = IO.Path.Combine(sDestPath, IO.Path.GetFileName(sSourcePath))
+                        If Not IO.File.Exists(sDest) Then IO.File.Move(sSourcePath, sDest) : cntFolder += 1
+                        oInlineShape.LinkFormat.SourceFullName = sDest
+                    End If
+                    iLinked += 1
+                ElseIf toLink Then
+                    ' An embedded picture is saved as a file in the new folder and put back linked to it, with its
+                    ' width, title and alt text.
+                    sShpName += 1
+                    Dim sDest As String = IO.Path.Combine(sDestPath, IO.Path.GetFileNameWithoutExtension(oDoc.Name) & "_" & Format(sShpName, "0000") & ".png")
+                    oInlineShape.Range.CopyAsPicture()
+                    Clipboard.GetImage().Save(sDest, System.Drawing.Imaging.ImageFormat.Png)
+                    cntFolder += 1
+                    widthP = oInlineShape.Width
+                    Dim pic = oDoc.InlineShapes.AddPicture(sDest, True, Button_ChgToLinkEmbed.Checked, oInlineShape.Range)
+                    pic.Width = widthP
+                    pic.Title = oInlineShape.Title
+                    pic.AlternativeText = oInlineShape.AlternativeText
+                    iLinked += 1
+                End If
+            Next
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, MyTexts.Optn_Link)
+        End Try
+
+        Dim _cntEmbedded As Long = 0
+        Dim _cntLinked As Long = 0
+        For Each sh As Microsoft.Office.Interop.Word.Shape In myRange.ShapeRange
+            If sh.Type = Microsoft.Office.Core.MsoShapeType.msoPicture Then _cntEmbedded += 1 Else If sh.Type = Microsoft.Office.Core.MsoShapeType.msoLinkedPicture Then _cntLinked += 1
+        Next
+        For Each ilsh As Microsoft.Office.Interop.Word.InlineShape In myRange.InlineShapes
+            If ilsh.Type = Microsoft.Office.Interop.Word.WdInlineShapeType.wdInlineShapePicture Then _cntEmbedded += 1 Else If ilsh.Type = Microsoft.Office.Interop.Word.WdInlineShapeType.wdInlineShapeLinkedPicture Then _cntLinked += 1
+        Next
+        cntEmbedded.Text = _cntEmbedded.ToString
+        cntLinked.Text = _cntLinked.ToString
+        MsgText.Text = MyTexts.Optn_Done & (iEmbedded + iLinked).ToString
+        MsgText.ForeColor = Color.Blue
+        Cancel_Button.Focus()
     End Sub
 End Class
 End Namespace

@@ -36,6 +36,7 @@ Public Class frmPicSave
     Dim DocPath As String = oDoc.Path
     Dim FilnCnt As Integer = 0
     Dim extension As String = Nothing
+    Dim imgFormat As System.Drawing.Imaging.ImageFormat = System.Drawing.Imaging.ImageFormat.Png
 
     Dim BoxColor As Style
     Dim BoxColorNm As String = Nothing
@@ -86,13 +87,10 @@ NextShape:
                 If ((oShp1.Type = office.MsoShapeType.msoPicture) Or (oShp1.Type = office.MsoShapeType.msoLinkedPicture)) Then
 
                     oShp1.Select()
-                    oApp.Selection.InlineShapes(1).LockAspectRatio = True
-
-                    Dim ratio = oApp.Selection.InlineShapes(1).ScaleHeight
+                    oShp1.LockAspectRatio = True
 
                     GetPicture()
 
-                    oApp.Selection.InlineShapes(1).ScaleHeight = ratio
                     oApp.Selection.Collapse(WdCollapseDirection.wdCollapseEnd)
                 End If
             Next
@@ -228,7 +226,7 @@ NextShape:
             ' The file number is zero-padded to four digits, e.g. i = 7 gives "0007"; from 10000
             ' on the text simply grows to five digits.
             inNum = Format(i, "0000")
-            oWMF1.Save(DocPath & zFileName.Text & inNum & extension)
+            oWMF1.Save(Path.Combine(DocPath, zFolderName.Text, zFileName.Text & inNum & extension), imgFormat)
             ' The number advances only after a file is saved, so skipped items leave no gaps.
             i = i + 1
 
@@ -295,7 +293,7 @@ NextShape:
             CancelButton.PerformClick()
             Exit Sub
         End If
-        zFolderPath.Text = DocPath & "" & zFolderName.Text
+        zFolderPath.Text = Path.Combine(DocPath, zFolderName.Text)
         ' The file name box starts as extType, a public field that can be set before the form is
         ' shown.
         zFileName.Text = extType
@@ -313,8 +311,8 @@ NextShape:
             If .Show <> 0 Then
                 ' The chosen folder replaces DocPath, which GetPicture puts in front of every
                 ' saved file name.
-                DocPath = .SelectedItems(0)
-                zFolderPath.Text = DocPath & "" & zFolderName.Text
+                DocPath = .SelectedItems(1)
+                zFolderPath.Text = Path.Combine(DocPath, zFolderName.Text)
             End If
         End With
         msFiles = Nothing
@@ -332,7 +330,36 @@ NextShape:
 
 
     Private Sub Button_Start_Click(sender As Object, e As EventArgs)
-        Throw New NotImplementedException("Pictures (issue 8): Button_Start_Click")
+        ' The files go to the folder zFolderName beside the document, or in the folder Browse chose.
+        Dim folder As String = Path.Combine(DocPath, zFolderName.Text)
+        If Not (FilenameIsOK(folder) AndAlso FilenameIsOK(Path.Combine(folder, zFileName.Text))) Then
+            MsgBox(ResxStrings.BadName, MsgBoxStyle.Exclamation, ThisAddIn.LGPVersion)
+            Exit Sub
+        End If
+        Directory.CreateDirectory(folder)
+        Select Case True
+            Case fmtBMP.Checked : extension = ".bmp" : imgFormat = System.Drawing.Imaging.ImageFormat.Bmp
+            Case fmtEMF.Checked : extension = ".emf" : imgFormat = System.Drawing.Imaging.ImageFormat.Emf
+            Case fmtTIF.Checked : extension = ".tif" : imgFormat = System.Drawing.Imaging.ImageFormat.Tiff
+            Case fmtGIF.Checked : extension = ".gif" : imgFormat = System.Drawing.Imaging.ImageFormat.Gif
+            Case fmtJPG.Checked : extension = ".jpg" : imgFormat = System.Drawing.Imaging.ImageFormat.Jpeg
+            Case Else : extension = ".png" : imgFormat = System.Drawing.Imaging.ImageFormat.Png
+        End Select
+        i = CInt(Val(zPicNumber.Text))
+        TotalPics = 0
+        oTR1 = If(extSelective.Checked, oApp.Selection.Range, oDoc.Content)
+        ' A caller that set extType gets only that kind of item; otherwise every kind is saved.
+        Select Case extType
+            Case "Picture" : DeleteTexBoxesFrames()
+            Case "Equation" : GetOMaths()
+            Case "Chart" : GetPictures()
+            Case "SmartArt" : GetSmartArts()
+            Case "Table" : GetTables()
+            Case "Group" : GetGroups()
+            Case Else
+                DeleteTexBoxesFrames() : GetOMaths() : GetPictures() : GetSmartArts() : GetTables() : GetGroups()
+        End Select
+        MsgText.Text = ResxStrings.DoneWithMessage & vbNewLine & TotalPics.ToString
     End Sub
 End Class
 End Namespace
