@@ -331,8 +331,15 @@ NextShape:
 
     Private Sub Button_Start_Click(sender As Object, e As EventArgs)
         ' The files go to the folder zFolderName beside the document, or in the folder Browse chose.
-        Dim folder As String = Path.Combine(DocPath, zFolderName.Text)
-        If Not (FilenameIsOK(folder) AndAlso FilenameIsOK(Path.Combine(folder, zFileName.Text))) Then
+        Dim folder As String = Nothing
+        ' Path.Combine and FilenameIsOK throw on characters that no path may hold; such a name is refused too.
+        Try
+            folder = Path.Combine(DocPath, zFolderName.Text)
+            If Not (FilenameIsOK(folder) AndAlso FilenameIsOK(Path.Combine(folder, zFileName.Text))) Then folder = Nothing
+        Catch ex As ArgumentException
+            folder = Nothing
+        End Try
+        If folder Is Nothing Then
             MsgBox(ResxStrings.BadName, MsgBoxStyle.Exclamation, ThisAddIn.LGPVersion)
             Exit Sub
         End If

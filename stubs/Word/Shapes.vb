@@ -70,6 +70,7 @@ Namespace Microsoft.Office.Interop.Word
             Update()
             pic.LinkPath = ""
             pic.SaveWithDoc = True
+            pic.Type = WdInlineShapeType.wdInlineShapePicture
         End Sub
     End Class
 

@@ -34,6 +34,7 @@ Namespace WordHost
             harmony = New Harmony("WordHost.ComBridge")
             Dim target = GetType(Marshal).GetMethod("GetActiveObject", {GetType(String)})
             harmony.Patch(target, prefix:=New HarmonyMethod(GetType(AddInHost).GetMethod(NameOf(GetActiveObjectPrefix), BindingFlags.NonPublic Or BindingFlags.Static)))
+            ClipboardImages.Patch(harmony)
         End Sub
 
         Private Function GetActiveObjectPrefix(ByVal __0 As String, ByRef __result As Object) As Boolean
