@@ -61,10 +61,10 @@ Public Class PaneTests
         Assert.Equal(2, p.Slides.Count)
         Assert.Equal("Intro", p.Slides(1).Shapes.Title.TextFrame.TextRange.Text)
         Assert.Equal("Welcome everyone", p.Slides(1).Shapes.Placeholders(2).TextFrame.TextRange.Text)
-        Assert.Equal("Say hello to all", p.Slides(1).NotesPage.Shapes.Placeholders(2).TextFrame.TextRange.Text)
+        Assert.Equal("[Presenter]Say hello to all[/Presenter]", p.Slides(1).NotesPage.Shapes.Placeholders(2).TextFrame.TextRange.Text)
         Assert.Equal("Agenda", p.Slides(2).Shapes.Title.TextFrame.TextRange.Text)
         Assert.Equal("Basics", p.Slides(2).Tags("Topic"))
-        Assert.Equal("", p.Slides(2).NotesPage.Shapes.Placeholders(2).TextFrame.TextRange.Text)
+        Assert.Equal("[Producer]Producer cue[/Producer]", p.Slides(2).NotesPage.Shapes.Placeholders(2).TextFrame.TextRange.Text)
 
         MasterTemplate.SetParaText(doc.Paragraphs(1), "Opening")
         Sel(doc, 7) : pane.Button_MarkTitle.PerformClick()

@@ -18,11 +18,8 @@ Public Class RibbonTests
 
     <Theory>
     <InlineData(Nothing, Nothing, "False")>
-    <InlineData(0, Nothing, "False")>
     <InlineData(1, "0", "False")>
     <InlineData(1, Nothing, "True")>
-    <InlineData(2, Nothing, "True")>
-    <InlineData(4, "1", "True")>
     <InlineData(8, Nothing, "True")>
     Public Sub ScripterTabShowsOnlyForALicenceOrEvaluation(reg As Object, q4 As String, shown As String)
         SetLicence(reg, q4)

@@ -406,8 +406,8 @@ L0:
     End Function
 
     ''' <summary>The scripted slides in order: {title, slide text, notes, topic, subtopic}. A topic or subtopic
-    ''' marker goes to the next title; presenter and participant notes go to the notes page; producer notes and the
-    ''' timing lines stay out of the deck.</summary>
+    ''' marker goes to the next title; presenter, participant and producer notes go to the notes page between
+    ''' their audience's tags ("[Presenter]...[/Presenter]"), which the handout reads; the timing lines stay out.</summary>
     Private Function ScriptSlides(ByVal doc As Word.Document) As List(Of String())
         Dim l As New List(Of String()), cur As String() = Nothing, sTopic As String = "", sSub As String = ""
         For Each p As Word.Paragraph In doc.Paragraphs
@@ -417,15 +417,20 @@ L0:
                     cur = {t, "", "", sTopic, sSub} : l.Add(cur) : sTopic = "" : sSub = ""
                 Case "Br_SparkExhibitTopicFlat" : sTopic = t
                 Case "Br_SparkExhibitSubtopicFlat" : sSub = t
-                Case "Br_SparkExhibitNarratorNotes", "Br_SparkExhibitParticipantNotes"
-                    If cur IsNot Nothing Then cur(2) = (cur(2) & vbCr & t).TrimStart(ChrW(13))
-                Case "NotesProducerKey", "sp_ChgMinutes", "sp_ShowTotalIncrementalMinutes"
+                Case "Br_SparkExhibitNarratorNotes" : AddNote(cur, "Presenter", t)
+                Case "Br_SparkExhibitParticipantNotes" : AddNote(cur, "Participant", t)
+                Case "NotesProducerKey" : AddNote(cur, "Producer", t)
+                Case "sp_ChgMinutes", "sp_ShowTotalIncrementalMinutes"
                 Case Else
                     If cur IsNot Nothing AndAlso t <> "" Then cur(1) = (cur(1) & vbCr & t).TrimStart(ChrW(13))
             End Select
         Next
         Return l
     End Function
+
+    Private Sub AddNote(ByVal cur As String(), ByVal who As String, ByVal t As String)
+        If cur IsNot Nothing AndAlso t <> "" Then cur(2) = (cur(2) & vbCr & "[" & who & "]" & t & "[/" & who & "]").TrimStart(ChrW(13))
+    End Sub
 
     Private Sub FillSlide(ByVal sld As PowerPoint.Slide, ByVal s As String())
         sld.Shapes.Title.TextFrame.TextRange.Text = s(0)
