@@ -68,10 +68,10 @@ Public Class Documents2Tests
         SavedDocument("Intro")
         Dim f = OpenExtract()
         Try
-            FileDialog.Answers.Enqueue(New String() {})
+            FileAnswers.Enqueue(New String() {})
             f.RadioButton_Existing.Checked = True
             Assert.True(f.RadioButton_New.Checked)
-            FileDialog.Answers.Enqueue({IO.Path.Combine(dir, "Target.docx")})
+            FileAnswers.Enqueue({IO.Path.Combine(dir, "Target.docx")})
             f.RadioButton_Existing.Checked = True
             Assert.Equal("Target.docx", f.TextBox_DocName.Text)
             f.RadioButton_TextBoxes.Checked = True
@@ -136,7 +136,7 @@ Public Class Documents2Tests
             f.Rename_Checkbox_Extension.Checked = True
             f.Rename_Textbox_ExtFrom.Text = "txt"
             f.Rename_Textbox_ExtTo.Text = "md"
-            FileDialog.Answers.Enqueue({dir})
+            FileAnswers.Enqueue({dir})
             f.Rename_Button_Go.PerformClick()
             Assert.Equal({"b.txt", "New_a.md", "New_b.md"}, IO.Directory.GetFiles(dir).Select(Function(p) IO.Path.GetFileName(p)).OrderBy(Function(p) p).ToArray())
             Dim errors = IO.Directory.GetFiles(desk).Single()

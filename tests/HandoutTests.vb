@@ -54,7 +54,7 @@ Public Class HandoutTests
     <Fact>
     Public Sub RibbonBuildsHandoutWithCoverSlidesAndNotesInOrder()
         Dim deck = Prepare("HandoutDeck")
-        Microsoft.Office.Core.FileDialog.Answers.Enqueue({deck})
+        FileAnswers.Enqueue({deck})
         Call New Ribbon1().DocCreate_Click(Nothing)
         Dim f = OpenForm(Of frmDocCreate)()
         f.TextBox_Doc_Title.Text = "My Handout"

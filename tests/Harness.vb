@@ -14,6 +14,7 @@ Public Module Harness
     Public ReadOnly Messages As New List(Of String)
     Public ReadOnly Answers As New Queue(Of MsgBoxResult)
     Public OnDialog As Action(Of Form)
+    Public ReadOnly FileAnswers As New Queue(Of String())
     Private loaded As Boolean
 
     Public ReadOnly Property Word As Word.Application
@@ -51,6 +52,7 @@ Public Module Harness
         For Each m In GetType(Form).GetMethods().Where(Function(x) x.Name = "ShowDialog")
             h.Patch(m, prefix:=New HarmonyMethod(GetType(Harness).GetMethod(NameOf(ShowDialogPrefix), BindingFlags.NonPublic Or BindingFlags.Static)))
         Next
+        h.Patch(GetType(Microsoft.Office.Core.FileDialog).GetMethod("Show"), prefix:=New HarmonyMethod(GetType(Harness).GetMethod(NameOf(FileDialogPrefix), BindingFlags.NonPublic Or BindingFlags.Static)))
         Dim app As New Word.Application
         app.Documents.Add()
         WordHost.AddInHost.InstallComBridge(app)
@@ -62,6 +64,7 @@ Public Module Harness
         Start()
         Messages.Clear()
         Answers.Clear()
+        FileAnswers.Clear()
         OnDialog = Nothing
         Dim doc = Word.Documents.Add()
         If paragraphs.Length > 0 Then doc.Content.Text = String.Join(vbCr, paragraphs)
@@ -77,6 +80,15 @@ Public Module Harness
     Private Function MessageBoxPrefix(text As String, ByRef __result As DialogResult) As Boolean
         Messages.Add(text)
         __result = If(Answers.Count > 0, CType(Answers.Dequeue(), DialogResult), DialogResult.OK)
+        Return False
+    End Function
+
+    Private Function FileDialogPrefix(__instance As Microsoft.Office.Core.FileDialog, ByRef __result As Integer) As Boolean
+        Dim picks = If(FileAnswers.Count > 0, FileAnswers.Dequeue(), New String() {})
+        Dim list = CType(GetType(Microsoft.Office.Core.FileDialogSelectedItems).GetField("List", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(__instance.SelectedItems), List(Of String))
+        list.Clear()
+        list.AddRange(picks)
+        __result = If(picks.Length > 0, -1, 0)
         Return False
     End Function
 

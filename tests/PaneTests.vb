@@ -49,16 +49,18 @@ Public Class PaneTests
         Assert.Equal({"Br_SparkPostIt", "Normal", "Br_SparkExhibitNarratorNotes", "Br_SparkExhibitTopicFlat", "Br_SparkPostIt", "NotesProducerKey"},
                      Enumerable.Range(1, 6).Select(Function(i) StyleOf(doc, i)))
         Dim dir = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "panetest" & Guid.NewGuid().ToString("N"))).FullName
+        doc.Variables.Add("SlideWide", "False")
         doc.SaveAs2(IO.Path.Combine(dir, "Talk.docx"))
         Dim blank = IO.Path.Combine(dir, "Base.pptx")
         Call New PowerPoint.Application().Presentations.Add().SaveAs(blank)
-        Microsoft.Office.Core.FileDialog.Answers.Enqueue({blank})
+        FileAnswers.Enqueue({blank})
         Sel(doc, 1, 7)
         pane.Radio_CreatePPT.Checked = True
         pane.Button_GoFinal.PerformClick()
         Dim deck = IO.Path.Combine(dir, "Talk.pptx")
         Dim p = New PowerPoint.Application().Presentations.Open(deck)
         Assert.Equal(2, p.Slides.Count)
+        Assert.Equal(PowerPoint.PpSlideSizeType.ppSlideSizeOnScreen, p.PageSetup.SlideSize)
         Assert.Equal("Intro", p.Slides(1).Shapes.Title.TextFrame.TextRange.Text)
         Assert.Equal("Welcome everyone", p.Slides(1).Shapes.Placeholders(2).TextFrame.TextRange.Text)
         Assert.Equal("[Presenter]Say hello to all[/Presenter]", p.Slides(1).NotesPage.Shapes.Placeholders(2).TextFrame.TextRange.Text)
@@ -68,7 +70,7 @@ Public Class PaneTests
 
         MasterTemplate.SetParaText(doc.Paragraphs(1), "Opening")
         Sel(doc, 7) : pane.Button_MarkTitle.PerformClick()
-        Microsoft.Office.Core.FileDialog.Answers.Enqueue({deck})
+        FileAnswers.Enqueue({deck})
         pane.Radio_UpdatePPT.Checked = True
         pane.Button_GoFinal.PerformClick()
         p = New PowerPoint.Application().Presentations.Open(deck)

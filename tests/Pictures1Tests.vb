@@ -34,7 +34,7 @@ Public Class Pictures1Tests
     End Function
 
     Private Function OpenPPT(file As String) As frmPPT
-        If file IsNot Nothing Then FileDialog.Answers.Enqueue({file})
+        If file IsNot Nothing Then FileAnswers.Enqueue({file})
         Call New Ribbon1().InsertSlides_Click(Nothing)
         Dim f = Application.OpenForms.OfType(Of frmPPT)().Last()
         f.Button1.PerformClick()
@@ -108,7 +108,7 @@ Public Class Pictures1Tests
             Assert.Equal("one.pptx", f.TextBox1.Text)
             f.OK_Button.PerformClick()
             pick = "RadioButton2"
-            FileDialog.Answers.Enqueue({two})
+            FileAnswers.Enqueue({two})
             f.Button1.PerformClick()
             f.OK_Button.PerformClick()
             Assert.Equal({two, one, one}, doc.InlineShapes.Cast(Of Word.InlineShape).Select(Function(s) s.AlternativeText).ToArray())
@@ -121,7 +121,7 @@ Public Class Pictures1Tests
     End Sub
 
     Private Sub Pics(button As String, ParamArray files() As String)
-        FileDialog.Answers.Enqueue(files)
+        FileAnswers.Enqueue(files)
         Harness.OnDialog = Sub(frm)
                                DirectCast(frm.Controls.Find(button, True)(0), RadioButton).Checked = True
                                DirectCast(frm, frmPics).OK_Button.PerformClick()

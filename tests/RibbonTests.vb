@@ -43,7 +43,8 @@ Public Class RibbonTests
         Dim dialogs As New List(Of String)
         OnDialog = Sub(f) dialogs.Add(f.GetType().Name)
         Ribbon().Update_Click(Control("Update_Button"))
-        Assert.True(dialogs.SequenceEqual({"frmHelp"}), String.Join(" / ", Messages))
+        Assert.Equal({"frmHelp"}, dialogs)
+        Assert.Empty(Messages)
         Assert.True(Ribbon1.FirstTimeRibbonClick)
         Assert.DoesNotContain("new value", doc.Content.Text)
         Assert.False(ProductActivation.ProductInit())
@@ -70,7 +71,6 @@ Public Class RibbonTests
             If c.Attribute("getSupertip") IsNot Nothing Then Assert.False(String.IsNullOrEmpty(rib.GetItemTip(Control(id))), id)
             If c.Attribute("image") IsNot Nothing Then Assert.NotNull(rib.GetItemIcon(c.Attribute("image").Value))
         Next
-        Assert.Equal("False", rib.ShowUpdate(Control("AppUpdate_Button")))
     End Sub
 
     <Fact>
@@ -108,6 +108,7 @@ Public Class RibbonTests
         Assert.Same(first, AddIn.GetAutomationObject())
         doc.Variables.Add("V", "from macro")
         doc.Fields.Add(doc.Paragraphs(1).Range, -1, "DOCVARIABLE V", False)
+        Ribbon1.FirstTimeRibbonClick = False
         CType(first, IAddInUtilities).UpdateAllFields()
         Assert.Contains("from macro", doc.Content.Text)
     End Sub

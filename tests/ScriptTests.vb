@@ -53,17 +53,16 @@ Public Class ScriptTests
         deck.SaveAs(file)
         app.Quit()
         Dim f = OpenForm()
-        FileDialog.Answers.Enqueue({file})
+        FileAnswers.Enqueue({file})
         f.Radio_NewFromPPT.Checked = True
         f.Button_Start.PerformClick()
         Dim doc = Harness.Word.ActiveDocument
         Assert.EndsWith(ThisAddIn.ProductTemplate, CType(doc.AttachedTemplate, Microsoft.Office.Interop.Word.Template).FullName)
-        Assert.Equal({"Br_SparkPostIt:Title Slide", "Br_SparkSlideTitle:Title 1", "Br_SparkSlideText:Text 1a", "Br_SparkSlideText:Text 1b",
-                      "Br_SparkPostIt:Title and Text", "Br_SparkSlideTitle:Title 2", "Br_SparkSlideText:Text 2a", "Br_SparkSlideText:Text 2b",
+        Assert.Equal({"Br_SparkPostIt:Title 1", "Br_SparkSlideText:Text 1a", "Br_SparkSlideText:Text 1b",
+                      "Br_SparkPostIt:Title 2", "Br_SparkSlideText:Text 2a", "Br_SparkSlideText:Text 2b",
                       "Br_SparkExhibitNarratorNotes:Say this",
-                      "Br_SparkPostIt:Title and Text", "Br_SparkSlideTitle:Title 3", "Br_SparkSlideText:Text 3a", "Br_SparkSlideText:Text 3b"}, Outline(doc))
+                      "Br_SparkPostIt:Title 3", "Br_SparkSlideText:Text 3a", "Br_SparkSlideText:Text 3b"}, Outline(doc))
         Assert.Equal(3, DocCreate.sldCnt)
-        Assert.Equal("Title 1", DocCreate.ppt.Slides(1).Tags("Title"))
         Assert.Empty(Harness.Messages)
     End Sub
 
@@ -73,7 +72,7 @@ Public Class ScriptTests
         Harness.NewDocument("My script").SaveAs2(file)
         Harness.Word.ActiveDocument.Close()
         Dim f = OpenForm()
-        FileDialog.Answers.Enqueue({file})
+        FileAnswers.Enqueue({file})
         f.Radio_EditExisting.Checked = True
         f.Button_Start.PerformClick()
         Assert.Equal(IO.Path.GetFullPath(file), Harness.Word.ActiveDocument.FullName)
@@ -85,7 +84,7 @@ Public Class ScriptTests
         For Each choice In {"NewFromPPT", "EditExisting"}
             Dim f = OpenForm()
             Dim active = Harness.Word.ActiveDocument
-            FileDialog.Answers.Enqueue(New String() {})
+            FileAnswers.Enqueue(New String() {})
             CType(If(choice = "NewFromPPT", f.Radio_NewFromPPT, f.Radio_EditExisting), RadioButton).Checked = True
             f.Button_Start.PerformClick()
             Assert.Same(active, Harness.Word.ActiveDocument)

@@ -3,7 +3,11 @@ Imports Microsoft.Win32
 Public Class StartTests
     <Fact>
     Public Sub HostLoadsAddInAndStartupWritesRegistryDefaults()
-        Registry.CurrentUser.DeleteSubKeyTree("Software\CyvoZa\Scripter\5.0", False)
+        Using key = Registry.CurrentUser.CreateSubKey("Software\CyvoZa\Scripter\5.0")
+            For Each v In {"Date", "RegFirst", "AppVersion"}
+                key.DeleteValue(v, False)
+            Next
+        End Using
         Dim addIn = WordHost.AddInHost.LoadAddIn(Harness.Word)
         Assert.IsType(Of ThisAddIn)(addIn)
         Using key = Registry.CurrentUser.OpenSubKey("Software\CyvoZa\Scripter\5.0")

@@ -158,8 +158,8 @@ Module DocCreate
     End Sub
 
     ''' <summary>
-    ''' Builds the outline of a deck: per slide its layout name (Br_SparkPostIt, read back by UpdateTitle),
-    ''' title, text and notes in the script's styles.
+    ''' Builds the outline of a deck: per slide its title (Br_SparkPostIt, the pane's slide marker), text and notes
+    ''' in the script's styles.
     ''' </summary>
     Public Sub CreateScriptDocFromPPT()
         Try
@@ -169,12 +169,11 @@ Module DocCreate
             sldCnt = ppt.Slides.Count
             For i As Integer = 1 To sldCnt
                 Dim sld As PowerPoint.Slide = ppt.Slides(i)
-                AddLine(sld.CustomLayout.Name, "Br_SparkPostIt")
-                UpdateTitle(rng, sld)
+                AddLine(If(sld.Shapes.HasTitle, sld.Shapes.Title.TextFrame.TextRange.Text.Replace(vbCr, " "), ""), "Br_SparkPostIt")
                 For Each shp As PowerPoint.Shape In sld.Shapes
-                    If shp.HasTextFrame Then
+                    If shp.HasTextFrame AndAlso Not (sld.Shapes.HasTitle AndAlso shp.Name = sld.Shapes.Title.Name) Then
                         For Each t As String In shp.TextFrame.TextRange.Text.Split(vbCr)
-                            If t <> "" Then AddLine(t, If(sld.Shapes.HasTitle AndAlso shp.Name = sld.Shapes.Title.Name, "Br_SparkSlideTitle", "Br_SparkSlideText"))
+                            If t <> "" Then AddLine(t, "Br_SparkSlideText")
                         Next
                     End If
                 Next

@@ -66,7 +66,7 @@ Public Class Ribbon1
     ''' The first click of a session loads the working folders (the licence step reads the masters' drive from
     ''' them) and runs the licence step; until both succeed no job starts.
     ''' </summary>
-    Private Function JobMayStart() As Boolean
+    Friend Shared Function JobMayStart() As Boolean
         If FirstTimeRibbonClick Then
             If Not Globals.ThisAddIn.LoadVariables() Then Return False
             If Not ProductActivation.ProductInit() Then Return False

@@ -442,6 +442,11 @@ L0:
 
     ''' <summary>Adds one slide per scripted slide to myPresentation and saves it as myPptFolder.</summary>
     Private Function LoadSlides(ByVal doc As Word.Document) As Boolean
+        ' The slide size chosen when the script was started (frmScriptPPT).
+        Select Case Common.getDocVar("SlideWide", doc)
+            Case "True" : Me.myPresentation.PageSetup.SlideSize = PowerPoint.PpSlideSizeType.ppSlideSizeOnScreen16x9
+            Case "False" : Me.myPresentation.PageSetup.SlideSize = PowerPoint.PpSlideSizeType.ppSlideSizeOnScreen
+        End Select
         For Each s In ScriptSlides(doc)
             FillSlide(Me.myPresentation.Slides.Add(Me.myPresentation.Slides.Count + 1, PowerPoint.PpSlideLayout.ppLayoutText), s)
         Next

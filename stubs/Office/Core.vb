@@ -156,12 +156,9 @@ Namespace Microsoft.Office.Core
 
     ''' <summary>
     ''' The Office file dialog, shown as a Windows Forms file or folder dialog. Show returns -1 when the
-    ''' user picks, 0 on cancel. A test may queue the picks a dialog returns in Answers (an empty array
-    ''' cancels); the dialog then takes them instead of showing itself.
+    ''' user picks, 0 on cancel.
     ''' </summary>
     Public Class FileDialog
-        Public Shared ReadOnly Answers As New Queue(Of String())
-
         Public Sub New(ByVal Type As MsoFileDialogType)
             DialogType = Type
         End Sub
@@ -178,10 +175,6 @@ Namespace Microsoft.Office.Core
 
         Public Function Show() As Integer
             SelectedItems.List.Clear()
-            If Answers.Count > 0 Then
-                SelectedItems.List.AddRange(Answers.Dequeue())
-                Return If(SelectedItems.Count > 0, -1, 0)
-            End If
             If DialogType = MsoFileDialogType.msoFileDialogFolderPicker Then
                 Using dlg As New FolderBrowserDialog
                     dlg.Description = Title
