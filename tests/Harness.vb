@@ -6,9 +6,10 @@ Imports Word = Microsoft.Office.Interop.Word
 
 ''' <summary>
 ''' Runs the add-in as the Word host does: one Word stand-in with the add-in loaded through the host's own loader.
-''' Message boxes and modal dialogs are answered here instead of waiting for a person: each message is recorded in
-''' Messages and answered from Answers (OK/Yes when none is queued); a modal form is shown, handed to OnDialog
-''' (which may fill and click it) and closed.
+''' Message boxes, modal dialogs and file pickers are answered here instead of waiting for a person: each message is
+''' recorded in Messages and answered from Answers (OK/Yes when none is queued); a modal form is shown, handed to
+''' OnDialog (which may fill and click it) and closed; a file picker takes the picks queued in FileAnswers (none
+''' queued, or an empty array, cancels).
 ''' </summary>
 Public Module Harness
     Public ReadOnly Messages As New List(Of String)
