@@ -8,11 +8,12 @@ Public Class PaneTests
     ''' <summary>The pane as the ribbon shows it (behind the licence step), loaded, on a new script made from the template.</summary>
     Private Shared Function Open(ByRef doc As Word.Document, ParamArray paras() As String) As ScriptingPane
         Harness.NewDocument()
-        doc = Harness.Word.Documents.Add(Tpl)
+        Dim d = Harness.Word.Documents.Add(Tpl)
+        doc = d
         doc.Content.Text = String.Join(vbCr, paras)
         Ribbon1.FirstTimeRibbonClick = False
         Call New Ribbon1().ScriptingPane_Click(Nothing)
-        Dim pane = CType(Harness.AddIn.CustomTaskPanes(0).Control, ScriptingPane)
+        Dim pane = CType(Harness.AddIn.CustomTaskPanes.Single(Function(p) p.Window Is d.ActiveWindow).Control, ScriptingPane)
         If Not pane.Created Then
             Dim f As New Form
             f.Controls.Add(pane)
@@ -69,12 +70,14 @@ Public Class PaneTests
         Assert.Equal("[Producer]Producer cue[/Producer]", p.Slides(2).NotesPage.Shapes.Placeholders(2).TextFrame.TextRange.Text)
 
         MasterTemplate.SetParaText(doc.Paragraphs(1), "Opening")
+        doc.Paragraphs(4).Style = "Normal"
         Sel(doc, 7) : pane.Button_MarkTitle.PerformClick()
         FileAnswers.Enqueue({deck})
         pane.Radio_UpdatePPT.Checked = True
         pane.Button_GoFinal.PerformClick()
         p = New PowerPoint.Application().Presentations.Open(deck)
         Assert.Equal({"Opening", "Agenda", "Wrap-up"}, p.Slides.Cast(Of PowerPoint.Slide).Select(Function(s) s.Shapes.Title.TextFrame.TextRange.Text))
+        Assert.Equal("", p.Slides(2).Tags("Topic"))
         Assert.Empty(Harness.Messages)
     End Sub
 

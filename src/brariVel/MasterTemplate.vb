@@ -23,7 +23,7 @@ Module MasterTemplate
     Public Function IsThisTheCorrectTemplate() As Boolean
         Dim doc As Word.Document = WordApp.ActiveDocument
         If String.Equals(CType(doc.AttachedTemplate, Word.Template).Name, ThisAddIn.ProductTemplate, StringComparison.OrdinalIgnoreCase) Then Return True
-        doc.CopyStylesFromTemplate(Environment.GetFolderPath(Environment.SpecialFolder.ProgramFilesX86) & "\" & ThisAddIn.Publisher & "\" & ThisAddIn.ProductName & "\" & ThisAddIn.ProductVersion & "\MASTER\" & ThisAddIn.ProductTemplate)
+        doc.CopyStylesFromTemplate(ThisAddIn.zPfMstr & ThisAddIn.ProductTemplate)
         Return False
     End Function
 

@@ -436,34 +436,36 @@ L0:
         sld.Shapes.Title.TextFrame.TextRange.Text = s(0)
         sld.Shapes.Placeholders(2).TextFrame.TextRange.Text = s(1)
         sld.NotesPage.Shapes.Placeholders(2).TextFrame.TextRange.Text = s(2)
-        If s(3) <> "" Then sld.Tags.Add("Topic", s(3))
-        If s(4) <> "" Then sld.Tags.Add("Sub Topic", s(4))
+        If s(3) <> "" Then sld.Tags.Add("Topic", s(3)) Else sld.Tags.Delete("Topic")
+        If s(4) <> "" Then sld.Tags.Add("Sub Topic", s(4)) Else sld.Tags.Delete("Sub Topic")
     End Sub
 
-    ''' <summary>Adds one slide per scripted slide to myPresentation and saves it as myPptFolder.</summary>
+    ''' <summary>Gives the slides of myPresentation in order the script's slides, adding the slides it lacks.</summary>
+    Private Sub FillDeck(ByVal doc As Word.Document)
+        Dim i As Integer = 0
+        For Each s In ScriptSlides(doc)
+            i += 1
+            If i > Me.myPresentation.Slides.Count Then Me.myPresentation.Slides.Add(i, PowerPoint.PpSlideLayout.ppLayoutText)
+            FillSlide(Me.myPresentation.Slides(i), s)
+        Next
+    End Sub
+
+    ''' <summary>Fills myPresentation from the script and saves it as myPptFolder.</summary>
     Private Function LoadSlides(ByVal doc As Word.Document) As Boolean
         ' The slide size chosen when the script was started (frmScriptPPT).
         Select Case Common.getDocVar("SlideWide", doc)
             Case "True" : Me.myPresentation.PageSetup.SlideSize = PowerPoint.PpSlideSizeType.ppSlideSizeOnScreen16x9
             Case "False" : Me.myPresentation.PageSetup.SlideSize = PowerPoint.PpSlideSizeType.ppSlideSizeOnScreen
         End Select
-        For Each s In ScriptSlides(doc)
-            FillSlide(Me.myPresentation.Slides.Add(Me.myPresentation.Slides.Count + 1, PowerPoint.PpSlideLayout.ppLayoutText), s)
-        Next
+        FillDeck(doc)
         Me.myPresentation.SaveAs(myPptFolder)
         Return True
     End Function
 
-    ''' <summary>Opens the deck to update, gives its slides in order the script's titles, text and notes (adding
-    ''' the slides it lacks) and saves it.</summary>
+    ''' <summary>Opens the deck to update, fills it from the script and saves it.</summary>
     Private Function UpdateLoadSlides() As Boolean
         If fPPTMustBeOpen(myPptFolder) = False Then Return False
-        Dim i As Integer = 0
-        For Each s In ScriptSlides(myDoc)
-            i += 1
-            If i > Me.myPresentation.Slides.Count Then Me.myPresentation.Slides.Add(i, PowerPoint.PpSlideLayout.ppLayoutText)
-            FillSlide(Me.myPresentation.Slides(i), s)
-        Next
+        FillDeck(myDoc)
         Me.myPresentation.Save()
         Return True
     End Function

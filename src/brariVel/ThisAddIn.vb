@@ -362,24 +362,28 @@ Public NotInheritable Class ThisAddIn
         Return pWord
     End Function
 
-    Private ScriptingTaskPane As Microsoft.Office.Tools.CustomTaskPane
-
-    ''' <summary>Shows the scripting pane, creating it on first use.</summary>
+    ''' <summary>Shows the scripting pane of the active document window, creating it there on first use.</summary>
     Public Sub ShowScriptingPane()
-        If ScriptingTaskPane Is Nothing Then ScriptingTaskPane = CustomTaskPanes.Add(New ScriptingPane, ProductName)
-        ScriptingTaskPane.Visible = True
+        Dim pane = CustomTaskPanes.FirstOrDefault(Function(p) p.Window Is Application.ActiveWindow)
+        If pane Is Nothing Then pane = CustomTaskPanes.Add(New ScriptingPane, ProductName, Application.ActiveWindow)
+        pane.Visible = True
     End Sub
 
+    ''' <summary>Drops the pane whose control is being disposed.</summary>
     Public Sub RemoveDocLayoutTaskPane()
-        If ScriptingTaskPane Is Nothing Then Exit Sub
-        CustomTaskPanes.Remove(ScriptingTaskPane)
-        ScriptingTaskPane = Nothing
+        For i As Integer = CustomTaskPanes.Count - 1 To 0 Step -1
+            If CustomTaskPanes(i).Control.IsDisposed Then CustomTaskPanes.RemoveAt(i)
+        Next
     End Sub
 
-    ''' <summary>Drops the task panes whose control is gone.</summary>
+    ''' <summary>Drops the task panes whose document window has closed.</summary>
     Public Sub RemoveOrphanedTaskPanes()
+        Dim open As New List(Of Object)
+        For Each w In Application.Windows
+            open.Add(w)
+        Next
         For i As Integer = CustomTaskPanes.Count - 1 To 0 Step -1
-            If CustomTaskPanes(i).Control Is Nothing OrElse CustomTaskPanes(i).Control.IsDisposed Then CustomTaskPanes.RemoveAt(i)
+            If Not open.Contains(CustomTaskPanes(i).Window) Then CustomTaskPanes.RemoveAt(i)
         Next
     End Sub
 
