@@ -45,7 +45,7 @@ Public Class Documents1Tests
             Dim pics = doc.InlineShapes.Cast(Of Word.InlineShape)().ToList()
             Assert.Equal({"Kept", PictureStr & " 2"}, pics.Select(Function(p) p.Title).ToArray())
             Assert.Equal("", pics(0).AlternativeText)
-            Assert.Equal(Table_Str & " 3", doc.Tables(1).Title)
+            Assert.Equal(Table_Str & " 1", doc.Tables(1).Title)
             Assert.Equal("http://example.com/", doc.Hyperlinks(1).ScreenTip)
             Assert.Equal(MsgDone, f.MsgText.Text)
             f.ReplaceExisting.Checked = True
@@ -147,6 +147,7 @@ Public Class Documents1Tests
     Public Sub ListBuilderMarksAndListsParagraphsOfChosenStyles()
         Dim doc = NewDocument("Alpha", "body one", "Beta", "body two", "")
         doc.Paragraphs(1).Style = "Heading 1" : doc.Paragraphs(3).Style = "Heading 1"
+        doc.Paragraphs(1).Range.HighlightColorIndex = 7
         Dim e = doc.Content.End - 1
         Harness.Word.Selection.SetRange(e, e)
         Call New Ribbon1().NewList_Click(Nothing)
@@ -160,7 +161,8 @@ Public Class Documents1Tests
         f.Button_Next.PerformClick()
         Assert.Equal({"Alpha", "Beta", ""}, doc.Paragraphs.Cast(Of Word.Paragraph).Skip(4).Select(Function(p) p.Range.Text.TrimEnd(ChrW(13))).ToArray())
         Assert.Equal("Heading 1", CType(doc.Paragraphs(6).Style, Word.Style).NameLocal)
+        f.ListBox1.Items.Add("Normal") : f.ListBox1.SelectedIndex = 1
         f.Close()
-        Assert.Equal(0, doc.Paragraphs(3).Range.HighlightColorIndex)
+        Assert.Equal({7, 0}, {doc.Paragraphs(1).Range.HighlightColorIndex, doc.Paragraphs(3).Range.HighlightColorIndex})
     End Sub
 End Class

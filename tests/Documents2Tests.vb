@@ -34,6 +34,8 @@ Public Class Documents2Tests
         Dim doc = SavedDocument("Intro")
         Dim f = OpenExtract()
         Try
+            f.Ok_Button.PerformClick()
+            Assert.Equal(frmResources.msgSelectOption, f.MsgText.Text)
             f.RadioButton_Tables.Checked = True
             f.Ok_Button.PerformClick()
             Assert.True(IO.File.Exists(IO.Path.Combine(dir, "Source_TABLE.docx")))
@@ -127,13 +129,15 @@ Public Class Documents2Tests
         Dim desk = IO.Path.Combine(dir, "Desktop")
         IO.Directory.CreateDirectory(desk)
         ThisAddIn.UserDeskTop = desk & "\"
-        Call New Ribbon1().FileDoctor_Click(Nothing)
-        Dim f = Application.OpenForms.OfType(Of frmFileDoctor)().Last()
+        Dim f = OpenFileDoctor()
         Try
             f.Rename_All.Checked = True
             f.Rename_Checkbox_Prefix.Checked = True
             f.Rename_Textbox_Prefix.Text = "New_"
             f.Rename_Checkbox_Extension.Checked = True
+            FileAnswers.Enqueue({dir})
+            f.Rename_Button_Go.PerformClick()
+            Assert.Equal(My.Resources.NoExtension, f.MsgText.Text)
             f.Rename_Textbox_ExtFrom.Text = "txt"
             f.Rename_Textbox_ExtTo.Text = "md"
             FileAnswers.Enqueue({dir})
@@ -141,6 +145,51 @@ Public Class Documents2Tests
             Assert.Equal({"b.txt", "New_a.md", "New_b.md"}, IO.Directory.GetFiles(dir).Select(Function(p) IO.Path.GetFileName(p)).OrderBy(Function(p) p).ToArray())
             Dim errors = IO.Directory.GetFiles(desk).Single()
             Assert.Contains("New_b.md", IO.File.ReadAllText(errors))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    Private Function OpenFileDoctor() As frmFileDoctor
+        Call New Ribbon1().FileDoctor_Click(Nothing)
+        Return Application.OpenForms.OfType(Of frmFileDoctor)().Last()
+    End Function
+
+    <Fact>
+    Public Sub FileDoctorConvertsIntoSubfolderWithPrefix()
+        SavedDocument("Intro")
+        Dim f = OpenFileDoctor()
+        Try
+            f.TabControl1.SelectedTab = f.TabPage2
+            f.Convert_Button_Go.PerformClick()
+            Assert.Equal(My.Resources.SelectConvert, f.MsgText.Text)
+            f.Convert_DocxToRtf.Checked = True
+            f.Convert_CheckBox_Prefix.Checked = True : f.Convert_TextBox_Prefix.Text = "P_"
+            f.Convert_TextBox_Subfolder.Text = "Out"
+            FileAnswers.Enqueue({IO.Path.Combine(dir, "Source.docx")})
+            f.Convert_Button_Go.PerformClick()
+            Assert.Equal(My.Resources.FilesRenamed, f.MsgText.Text)
+            Assert.StartsWith("{\rtf", IO.File.ReadAllText(IO.Path.Combine(dir, "Out", "P_Source.rtf")))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FileDoctorProtectSetsOpenPassword()
+        SavedDocument("Intro")
+        Dim f = OpenFileDoctor()
+        Try
+            f.TabControl1.SelectedTab = f.TabPage3
+            f.Protect_CheckBox_OpenAccess.Checked = True : f.Protect_TextBox_Subfolder.Text = "Safe"
+            f.Protect_Button_Go.PerformClick()
+            Assert.Equal(My.Resources.NoPassword, f.MsgText.Text)
+            f.Protect_TextBox_PasswordNew.Text = "pw"
+            FileAnswers.Enqueue({IO.Path.Combine(dir, "Source.docx")})
+            f.Protect_Button_Go.PerformClick()
+            Dim file = IO.Path.Combine(dir, "Safe", "Source.docx")
+            Assert.Throws(Of Runtime.InteropServices.COMException)(Function() Harness.Word.Documents.Open(file))
+            Assert.Contains("Intro", Harness.Word.Documents.Open(file, PasswordDocument:="pw").Content.Text)
         Finally
             f.Close()
         End Try
@@ -168,14 +217,15 @@ Public Class Documents2Tests
 
     <Fact>
     Public Sub ProImproveTurnsTrackedChangesIntoCommentsAndRefusesWhatIsMissing()
-        Dim doc = NewDocument("Keep this")
+        Dim doc = NewDocument("Keep this gone")
         doc.TrackRevisions = True
-        doc.Range(9, 9).InsertAfter(" added")
+        doc.Range(9, 14).Delete()
+        doc.Range(0, 0).InsertBefore("Added ")
         Dim msgs As New List(Of String)
         Harness.OnDialog = Sub(frm)
                                Dim f = DirectCast(frm, frmProImprove)
                                f.RadioButton2.Checked = True
-                               For Each i In {0, 5}
+                               For Each i In {-1, 0, 5}
                                    f.ComboBox_DF.SelectedIndex = i
                                    f.OK_Button.PerformClick()
                                    msgs.Add(f.MsgText.Text)
@@ -185,8 +235,8 @@ Public Class Documents2Tests
                                msgs.Add(f.MsgText.Text)
                            End Sub
         Call New Ribbon1().ProImprove_Click(Nothing)
-        Assert.Equal({There_is_no_comment_text, Complete_Professional_Improve, Document_has_no_selection}, msgs.ToArray())
+        Assert.Equal({You_did_not_select_any_item_to_be_repaired, There_is_no_comment_text, Complete_Professional_Improve, Document_has_no_selection}, msgs.ToArray())
         Assert.Equal(1, doc.Comments.Count)
-        Assert.Contains("added", doc.Comments(1).Range.Text)
+        Assert.StartsWith(ProRevision_Deleted & " gone (", doc.Comments(1).Range.Text)
     End Sub
 End Class

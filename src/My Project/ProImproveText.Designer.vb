@@ -161,12 +161,6 @@ Namespace brariVel
             End Get
         End Property
 
-        Friend ReadOnly Property ProRevision_Inserted() As String
-            Get
-                Return ResourceManager.GetString("ProRevision_Inserted", resourceCulture)
-            End Get
-        End Property
-
         Friend ReadOnly Property ProRevision_Deleted() As String
             Get
                 Return ResourceManager.GetString("ProRevision_Deleted", resourceCulture)

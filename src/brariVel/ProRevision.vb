@@ -7,13 +7,10 @@ Public Class ProRevision
     Private revRange As Word.Range
     Private revText As String
 
-    ''' <summary>Keeps an inserted or a deleted text; other changes (formatting, properties) are left out.</summary>
+    ''' <summary>Keeps a deleted text; other changes (insertions, formatting, properties) are left out.</summary>
     Public Function updateGrpFromRevision(ByVal rev As Word.Revision) As Boolean
-        Select Case rev.Type
-            Case Word.WdRevisionType.wdRevisionInsert : revText = ProRevision_Inserted
-            Case Word.WdRevisionType.wdRevisionDelete : revText = ProRevision_Deleted
-            Case Else : Return False
-        End Select
+        If rev.Type <> Word.WdRevisionType.wdRevisionDelete Then Return False
+        revText = ProRevision_Deleted
         revRange = rev.Range.Duplicate
         revText &= rev.Range.Text & " (" & rev.Author & ")"
         ProKey = revRange.Start & "-" & revRange.End & "-" & rev.Type

@@ -283,10 +283,10 @@ Public Class frmAccessibility
 
     Private Sub StartProcessing()
         ' Each checked object gets a title and description made from its kind; existing texts stay unless Replace is chosen.
-        Dim n As Integer = 0
+        Dim n As New Dictionary(Of String, Integer)
         For Each item In CheckedObjects()
-            n = n + 1
-            Dim title As String = item(0) & " " & n
+            n(item(0)) = If(n.ContainsKey(item(0)), n(item(0)), 0) + 1
+            Dim title As String = item(0) & " " & n(item(0))
             Dim descr As String = title
             If TypeOf item(1) Is Word.Hyperlink Then descr = item(1).Address
             If ReplaceExisting.Checked OrElse (GetAltText(item(1))(0) = "" AndAlso GetAltText(item(1))(1) = "") Then SetAltText(item(1), title, descr)
@@ -315,6 +315,7 @@ Public Class frmAccessibility
                 found.Add({ObjListBox1.Items(5), t})
             Next
         End If
+        ' MathML (6), Equations (7) and Headings (9) get no alt text: Word has no property for it.
         If ObjListBox1.GetItemChecked(8) Then
             For Each h As Word.Hyperlink In objRange.Hyperlinks
                 found.Add({ObjListBox1.Items(8), h})

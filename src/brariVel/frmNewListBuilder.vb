@@ -13,6 +13,7 @@ Partial Public Class frmNewList
     Dim marker As String
     Dim numVar As Integer
     Dim myStyle As Style
+    Dim marked As New List(Of KeyValuePair(Of Range, WdColorIndex))
 
     Public Sub New()
         InitializeComponent()
@@ -112,12 +113,10 @@ Partial Public Class frmNewList
     End Sub
 
     Private Sub frmNewList_Disposed(sender As Object, e As EventArgs)
-        ' The marking shows only while the form is open.
-        If ListBox1.Items.Count > 0 Then
-            For Each rge In ChosenParagraphs()
-                rge.HighlightColorIndex = WdColorIndex.wdNoHighlight
-            Next
-        End If
+        ' The marking shows only while the form is open: what Apply marked gets its earlier highlight back.
+        For Each m In Enumerable.Reverse(marked)
+            m.Key.HighlightColorIndex = m.Value
+        Next
         objWorkingDoc = Nothing : objOrigRge = Nothing : objWorkingRge = Nothing
     End Sub
 
@@ -135,6 +134,7 @@ Partial Public Class frmNewList
         End If
         Dim found = ChosenParagraphs()
         For Each rge In found
+            marked.Add(New KeyValuePair(Of Range, WdColorIndex)(rge, rge.HighlightColorIndex))
             rge.HighlightColorIndex = 4
         Next
         MsgText.Text = found.Count & " paragraph(s) found."
