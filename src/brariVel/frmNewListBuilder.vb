@@ -113,7 +113,7 @@ Partial Public Class frmNewList
     End Sub
 
     Private Sub frmNewList_Disposed(sender As Object, e As EventArgs)
-        ' The marking shows only while the form is open: what Apply marked gets its earlier highlight back.
+        ' The marking shows only while the form is open: what Apply marked gets back, last first, the highlight it had before.
         For Each m In Enumerable.Reverse(marked)
             m.Key.HighlightColorIndex = m.Value
         Next
