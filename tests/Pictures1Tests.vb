@@ -191,8 +191,16 @@ Public Class Pictures1Tests
         Assert.Equal(72.0F, doc.InlineShapes(1).Width)
         doc.Range(0, 0).Select()
         Assert.Equal("You must select only an INLINE IMAGE or IMAGES!", Resize("50", only:=True))
-        Resize("50")
-        doc.Paragraphs(2).Range.Select()
-        Assert.Equal("Found No Images!", Resize("50"))
+        ' Two runs on one form: the second counts afresh, so a selection without pictures is refused.
+        Dim msgs As New List(Of String)
+        Harness.OnDialog = Sub(frm)
+                               Dim r = DirectCast(frm, frmResize)
+                               r.AdjustAmount.Text = "50"
+                               r.OK_Button.PerformClick() : msgs.Add(r.MsgText.Text)
+                               doc.Paragraphs(2).Range.Select() : r.AdjustOnly.Checked = True
+                               r.OK_Button.PerformClick() : msgs.Add(r.MsgText.Text)
+                           End Sub
+        Call New Ribbon1().ResizePictures_Click(Nothing)
+        Assert.Equal({"Finished resizing the images as required.", "Found No Images!"}, msgs)
     End Sub
 End Class

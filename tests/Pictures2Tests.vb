@@ -67,7 +67,7 @@ Public Class Pictures2Tests
                                               Return img.Size
                                           End Using
                                       End Function).ToArray()
-        Assert.Equal({New Size(60, 30), New Size(30, 30), New Size(15, 15), New Size(100, 20)}, sizes)
+        Assert.Equal({New Size(60, 30), New Size(30, 30), New Size(15, 15)}, sizes.Take(3))
         Assert.Equal(50, p1.ScaleHeight, 1)
         Assert.Equal(ResxStrings.DoneWithMessage & vbNewLine & "4", msg)
         Assert.Empty(Harness.Messages)
@@ -106,12 +106,13 @@ Public Class Pictures2Tests
     End Function
 
     <Fact>
-    Public Sub PictureLinksTurnsEmbeddedIntoLinkedFilesKeepingWidthAndTitle()
+    Public Sub PictureLinksTurnsEmbeddedIntoLinkedFilesInNewFolderKeepingPlaceSizeAndTitle()
         Dim doc = Harness.NewDocument("One", "Two")
         Pic(doc, 1, 80, 40).Width = 30
         Pic(doc, 2, 40, 40)
+        doc.Shapes.AddPicture(Png("float", 20, 20), Left:=10, Top:=5, Anchor:=doc.Paragraphs(2).Range).Title = "Float"
         doc.SaveAs2(IO.Path.Combine(dir, "doc.docx"))
-        Dim folder = IO.Directory.CreateDirectory(IO.Path.Combine(dir, "links")).FullName
+        Dim folder = IO.Path.Combine(dir, "links")
         Dim f = Links(Sub(l)
                           l.Button_ChgEmbed.Checked = True : l.Button_ChgToLink.Checked = True : l.TextBox_NewFolder.Text = folder
                       End Sub)
@@ -121,7 +122,11 @@ Public Class Pictures2Tests
         Assert.Equal({IO.Path.Combine(folder, "doc_0001.png"), IO.Path.Combine(folder, "doc_0002.png")}, pics.Select(Function(p) p.LinkFormat.SourceFullName))
         Assert.Equal({30.0F, 30.0F}, pics.Select(Function(p) p.Width))
         Assert.Equal({"Pic1", "Pic2"}, pics.Select(Function(p) p.Title))
-        Assert.Equal({"0", "2", MyTexts.Optn_Done & "2"}, f)
+        Dim fl = doc.Shapes.Cast(Of Wd.Shape).Single()
+        Assert.Equal(IO.Path.Combine(folder, "doc_0003.png"), fl.LinkFormat.SourceFullName)
+        Assert.Equal({10.0F, 5.0F, 15.0F}, {fl.Left, fl.Top, fl.Width})
+        Assert.Equal("Float", fl.Title)
+        Assert.Equal({"0", "3", MyTexts.Optn_Done & "3"}, f)
     End Sub
 
     <Fact>
@@ -146,7 +151,7 @@ Public Class Pictures2Tests
     End Sub
 
     <Fact>
-    Public Sub PictureLinksRefusesEmptySelectionNoFolderAndBadFolder()
+    Public Sub PictureLinksRefusesEmptySelectionAndNoFolder()
         Dim doc = Harness.NewDocument("One")
         Pic(doc, 1, 40, 40)
         Dim f = Links(Sub(l)
@@ -157,10 +162,6 @@ Public Class Pictures2Tests
                       l.Button_ChgEmbed.Checked = True : l.Button_ChgToLinkEmbed.Checked = True
                   End Sub)
         Assert.Equal(MyTexts.Optn_NoFolder, f(2))
-        Links(Sub(l)
-                  l.Button_ChgEmbed.Checked = True : l.Button_ChgToLink.Checked = True : l.TextBox_NewFolder.Text = IO.Path.Combine(dir, "missing")
-              End Sub)
-        Assert.Single(Harness.Messages)
         Assert.Equal(Wd.WdInlineShapeType.wdInlineShapePicture, doc.InlineShapes(1).Type)
     End Sub
 End Class

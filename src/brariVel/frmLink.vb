@@ -172,8 +172,10 @@ Partial Public Class frmLink
             MsgText.ForeColor = Color.Red
             Exit Sub
         End If
-        iEmbedded = 0 : iLinked = 0 : cntFolder = 0
+        iEmbedded = 0 : iLinked = 0
         Try
+            ' A new folder that doesn't exist yet is made first.
+            If sDestPath <> "" AndAlso Not IO.Directory.Exists(sDestPath) Then IO.Directory.CreateDirectory(sDestPath) : FolderCreated = sDestPath
             For Each oInlineShape In myRange.InlineShapes
                 Dim linked As Boolean = oInlineShape.Type = Microsoft.Office.Interop.Word.WdInlineShapeType.wdInlineShapeLinkedPicture
                 If Not linked And oInlineShape.Type <> Microsoft.Office.Interop.Word.WdInlineShapeType.wdInlineShapePicture Then Continue For
@@ -188,7 +190,7 @@ Partial Public Class frmLink
                     If sDestPath <> "" Then
                         sSourcePath = oInlineShape.LinkFormat.SourceFullName
                         Dim sDest As String = IO.Path.Combine(sDestPath, IO.Path.GetFileName(sSourcePath))
-                        If Not IO.File.Exists(sDest) Then IO.File.Move(sSourcePath, sDest) : cntFolder += 1
+                        If Not IO.File.Exists(sDest) Then IO.File.Move(sSourcePath, sDest)
                         oInlineShape.LinkFormat.SourceFullName = sDest
                     End If
                     iLinked += 1
@@ -199,12 +201,43 @@ Partial Public Class frmLink
                     Dim sDest As String = IO.Path.Combine(sDestPath, IO.Path.GetFileNameWithoutExtension(oDoc.Name) & "_" & Format(sShpName, "0000") & ".png")
                     oInlineShape.Range.CopyAsPicture()
                     Clipboard.GetImage().Save(sDest, System.Drawing.Imaging.ImageFormat.Png)
-                    cntFolder += 1
                     widthP = oInlineShape.Width
                     Dim pic = oDoc.InlineShapes.AddPicture(sDest, True, Button_ChgToLinkEmbed.Checked, oInlineShape.Range)
                     pic.Width = widthP
                     pic.Title = oInlineShape.Title
                     pic.AlternativeText = oInlineShape.AlternativeText
+                    iLinked += 1
+                End If
+            Next
+            ' Floating pictures change the same way; an embedded one is put back linked at its place and size.
+            For Each oShape In myRange.ShapeRange
+                Dim linked As Boolean = oShape.Type = Microsoft.Office.Core.MsoShapeType.msoLinkedPicture
+                If Not linked And oShape.Type <> Microsoft.Office.Core.MsoShapeType.msoPicture Then Continue For
+                Dim saved As Boolean = linked AndAlso oShape.LinkFormat.SavePictureWithDocument
+                If Not ((Button_ChgEmbed.Checked And Not linked) Or (Button_ChgLink.Checked And linked And Not saved) Or (Button_ChgLinkEmbed.Checked And saved)) Then Continue For
+                If Button_ChgToEmbed.Checked And linked Then
+                    oShape.LinkFormat.BreakLink()
+                    iEmbedded += 1
+                ElseIf toLink And linked Then
+                    oShape.LinkFormat.SavePictureWithDocument = Button_ChgToLinkEmbed.Checked
+                    If sDestPath <> "" Then
+                        sSourcePath = oShape.LinkFormat.SourceFullName
+                        Dim sDest As String = IO.Path.Combine(sDestPath, IO.Path.GetFileName(sSourcePath))
+                        If Not IO.File.Exists(sDest) Then IO.File.Move(sSourcePath, sDest)
+                        oShape.LinkFormat.SourceFullName = sDest
+                    End If
+                    iLinked += 1
+                ElseIf toLink Then
+                    sShpName += 1
+                    Dim sDest As String = IO.Path.Combine(sDestPath, IO.Path.GetFileNameWithoutExtension(oDoc.Name) & "_" & Format(sShpName, "0000") & ".png")
+                    oShape.Select()
+                    oApp.Selection.CopyAsPicture()
+                    Clipboard.GetImage().Save(sDest, System.Drawing.Imaging.ImageFormat.Png)
+                    leftS = oShape.Left : widthS = oShape.Width
+                    oMasterShape = oDoc.Shapes.AddPicture(sDest, True, Button_ChgToLinkEmbed.Checked, leftS, oShape.Top, widthS, oShape.Height, oShape.Anchor)
+                    oMasterShape.Title = oShape.Title
+                    oMasterShape.AlternativeText = oShape.AlternativeText
+                    oShape.Delete()
                     iLinked += 1
                 End If
             Next

@@ -330,7 +330,7 @@ NextShape:
 
 
     Private Sub Button_Start_Click(sender As Object, e As EventArgs)
-        ' The files go to the folder zFolderName beside the document, or in the folder Browse chose.
+        ' The files go to the folder zFolderName, made beside the document or inside the folder Browse chose.
         Dim folder As String = Nothing
         ' Path.Combine and FilenameIsOK throw on characters that no path may hold; such a name is refused too.
         Try

@@ -370,6 +370,7 @@ Namespace Microsoft.Office.Interop.Word
                                   Dim sh = story.Shapes.Make(Microsoft.Office.Core.MsoShapeType.msoPicture, New Range(story, pos, pos), w, h)
                                   sh.Image = img : sh.ContentType = mime : sh.Title = title : sh.AlternativeText = descr
                                   If Attr(docPr, "name") <> "" Then sh.Name = Attr(docPr, "name")
+                                  If linkPath <> "" Then sh.Type = Microsoft.Office.Core.MsoShapeType.msoLinkedPicture : sh.LinkPath = linkPath : sh.SaveWithDoc = img IsNot Nothing
                                   If uri IsNot Nothing AndAlso uri.Contains("chart") Then sh.HasChart = -1 : sh.Type = Microsoft.Office.Core.MsoShapeType.msoChart
                                   If uri IsNot Nothing AndAlso uri.Contains("diagram") Then sh.HasSmartArt = -1 : sh.Type = Microsoft.Office.Core.MsoShapeType.msoSmartArt
                               End Sub)
@@ -873,14 +874,15 @@ Namespace Microsoft.Office.Interop.Word
                         pict.Descendants().First(Function(x) x.LocalName = "textbox").Append(content)
                         Return New W.Run(pict)
                     Case Else
-                        Dim rid = ImageRel(s.Image, s.ContentType, ctx.Part)
+                        Dim rid = If(s.SaveWithDoc OrElse s.LinkPath = "", ImageRel(s.Image, s.ContentType, ctx.Part), Nothing)
+                        Dim link = If(s.LinkPath = "", Nothing, ctx.Part.AddExternalRelationship("http://schemas.openxmlformats.org/officeDocument/2006/relationships/image", New Uri(s.LinkPath, UriKind.RelativeOrAbsolute)).Id)
                         Dim cx = CLng(s.Width * 12700), cy = CLng(s.Height * 12700)
                         Return New W.Run(New W.Drawing("<w:drawing xmlns:w=""http://schemas.openxmlformats.org/wordprocessingml/2006/main"" " & Ns & ">" &
                             "<wp:anchor distT=""0"" distB=""0"" distL=""114300"" distR=""114300"" simplePos=""0"" relativeHeight=""1"" behindDoc=""0"" locked=""0"" layoutInCell=""1"" allowOverlap=""1"">" &
                             "<wp:simplePos x=""0"" y=""0""/><wp:positionH relativeFrom=""column""><wp:posOffset>" & CLng(s.Left * 12700) & "</wp:posOffset></wp:positionH>" &
                             "<wp:positionV relativeFrom=""paragraph""><wp:posOffset>" & CLng(s.Top * 12700) & "</wp:posOffset></wp:positionV><wp:extent cx=""" & cx & """ cy=""" & cy & """/>" &
                             "<wp:wrapSquare wrapText=""bothSides""/><wp:docPr id=""" & id & """ name=""" & Esc(s.Name) & """ title=""" & Esc(s.Title) & """ descr=""" & Esc(s.AlternativeText) & """/>" &
-                            PicXml(rid, Nothing, cx, cy, id, s.Name) & "</wp:anchor></w:drawing>"))
+                            PicXml(rid, link, cx, cy, id, s.Name) & "</wp:anchor></w:drawing>"))
                 End Select
             End Function
 

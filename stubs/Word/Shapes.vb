@@ -28,7 +28,7 @@ Namespace Microsoft.Office.Interop.Word
             pic = p
         End Sub
 
-        Public Property SourceFullName As String
+        Public Overridable Property SourceFullName As String
             Get
                 Return pic.LinkPath
             End Get
@@ -40,17 +40,17 @@ Namespace Microsoft.Office.Interop.Word
 
         Public ReadOnly Property SourceName As String
             Get
-                Return IO.Path.GetFileName(pic.LinkPath)
+                Return IO.Path.GetFileName(SourceFullName)
             End Get
         End Property
 
         Public ReadOnly Property SourcePath As String
             Get
-                Return IO.Path.GetDirectoryName(pic.LinkPath)
+                Return IO.Path.GetDirectoryName(SourceFullName)
             End Get
         End Property
 
-        Public Property SavePictureWithDocument As Boolean
+        Public Overridable Property SavePictureWithDocument As Boolean
             Get
                 Return pic.SaveWithDoc
             End Get
@@ -61,12 +61,12 @@ Namespace Microsoft.Office.Interop.Word
         End Property
 
         ''' <summary>Re-reads the linked file.</summary>
-        Public Sub Update()
+        Public Overridable Sub Update()
             If IO.File.Exists(pic.LinkPath) Then pic.Image = IO.File.ReadAllBytes(pic.LinkPath)
         End Sub
 
         ''' <summary>Embeds the picture and forgets the link.</summary>
-        Public Sub BreakLink()
+        Public Overridable Sub BreakLink()
             Update()
             pic.LinkPath = ""
             pic.SaveWithDoc = True
@@ -562,6 +562,7 @@ Namespace Microsoft.Office.Interop.Word
             Dim s = Make(Microsoft.Office.Core.MsoShapeType.msoPicture, TryCast(Anchor, Range), If(Width Is Nothing, w, CSng(Width)), If(Height Is Nothing, h, CSng(Height)))
             s.Image = bytes : s.ContentType = InlineShapes.MimeOf(FileName)
             s.Left = If(Left Is Nothing, 0, CSng(Left)) : s.Top = If(Top Is Nothing, 0, CSng(Top))
+            s.LinkTo(FileName, LinkToFile, SaveWithDocument)
             Return s
         End Function
     End Class
