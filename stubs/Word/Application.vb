@@ -313,7 +313,7 @@ Namespace Microsoft.Office.Interop.Word
     Public Class LanguageSettings
         Public ReadOnly Property LanguageID(ByVal Id As Microsoft.Office.Core.MsoAppLanguageID) As Integer
             Get
-                Return 1033
+                Return Globalization.CultureInfo.CurrentUICulture.LCID
             End Get
         End Property
     End Class

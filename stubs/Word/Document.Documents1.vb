@@ -12,7 +12,7 @@ Namespace Microsoft.Office.Interop.Word
     End Enum
 
     Partial Public Class Document
-        ''' <summary>Notes are not modelled (files are read without them), so these lists stay as the code fills them.</summary>
+        ''' <summary>Each note's text, in a story of its own; its reference mark is a ChrW(2) of the text.</summary>
         Friend ReadOnly FootnoteList As New List(Of Range), EndnoteList As New List(Of Range)
 
         Public ReadOnly Property Footnotes As Coll(Of Range)
@@ -27,9 +27,9 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
-        ''' <summary>Counts of the main story's text (field results, no codes, pictures or cell marks); lines wrap at 80 characters, as Range.Information assumes.</summary>
+        ''' <summary>Counts of the main story's text (field results, no codes, pictures, note marks or cell marks); lines wrap at 80 characters, as Range.Information assumes.</summary>
         Public Function ComputeStatistics(ByVal Statistic As WdStatistic, Optional ByVal IncludeFootnotesAndEndnotes As Object = Nothing) As Integer
-            Dim paras = Regex.Replace(Content.Text, "\x13[^\x14\x15]*\x14|[\x01\x07\x13-\x15]", "").Split(ChrW(13)).Where(Function(p) p.Trim() <> "").ToList()
+            Dim paras = Regex.Replace(Content.Text, "\x13[^\x14\x15]*\x14|[\x01\x02\x07\x13-\x15]", "").Split(ChrW(13)).Where(Function(p) p.Trim() <> "").ToList()
             Select Case Statistic
                 Case WdStatistic.wdStatisticWords : Return paras.Sum(Function(p) Regex.Matches(p, "\w\S*").Count)
                 Case WdStatistic.wdStatisticLines : Return paras.Sum(Function(p) (p.Length - 1) \ 80 + 1)

@@ -14,6 +14,7 @@ Namespace Microsoft.Office.Interop.Word
         Friend ReadOnly TableList As New List(Of Table)
         Friend ReadOnly CommentList As New List(Of Comment)
         Friend ReadOnly MathList As New List(Of OMath)
+        Friend Src As Byte()
         Friend ReadOnly SectionList As New List(Of Section)
         Friend ReadOnly Props As New Dictionary(Of String, DocumentProperty)(StringComparer.OrdinalIgnoreCase)
         Friend Sel As Selection

@@ -6,8 +6,15 @@ Imports W = DocumentFormat.OpenXml.Wordprocessing
 
 Namespace Microsoft.Office.Interop.Word
 
+    ''' <summary>XML of a file's object the model doesn't build (equation, chart, SmartArt, drawn shape), written back as read,
+    ''' with the parts it refers to taken from the file it came from (Src, the part at PartUri).</summary>
+    Friend Class Kept
+        Public El As OpenXmlElement, Src As Byte(), PartUri As String
+    End Class
+
     Friend Class Docx
         Private Const PwdOpen = "__OpenPassword", PwdWrite = "__WritePassword"
+        Private Const RelNs = "http://schemas.openxmlformats.org/officeDocument/2006/relationships"
 
         ' ================= reading =================
 
@@ -20,7 +27,8 @@ Namespace Microsoft.Office.Interop.Word
                 d.Story.Insert(0, t.TrimEnd(vbCr(0), vbLf(0)))
                 Return
             End If
-            Using pkg = WordprocessingDocument.Open(file, False)
+            d.Src = IO.File.ReadAllBytes(file)
+            Using pkg = WordprocessingDocument.Open(New IO.MemoryStream(d.Src), False)
                 Dim main = pkg.MainDocumentPart
                 Dim r As New Reader With {.Doc = d, .Part = main}
                 r.LoadStyles()
@@ -40,6 +48,12 @@ Namespace Microsoft.Office.Interop.Word
                         r.CommentText(c.Id.Value) = c
                     Next
                 End If
+                If main.FootnotesPart IsNot Nothing Then
+                    For Each n In main.FootnotesPart.Footnotes.Elements(Of W.Footnote)() : r.Notes("f" & n.Id.Value) = Tuple.Create(Of OpenXmlElement, OpenXmlPart)(n, main.FootnotesPart) : Next
+                End If
+                If main.EndnotesPart IsNot Nothing Then
+                    For Each n In main.EndnotesPart.Endnotes.Elements(Of W.Endnote)() : r.Notes("e" & n.Id.Value) = Tuple.Create(Of OpenXmlElement, OpenXmlPart)(n, main.EndnotesPart) : Next
+                End If
                 r.LoadStory(d.Story, main.Document.Body, main)
                 Dim last = main.Document.Body.Elements(Of W.SectionProperties)().LastOrDefault()
                 If last IsNot Nothing Then r.LoadSection(d.SectionList(0), last)
@@ -57,6 +71,7 @@ Namespace Microsoft.Office.Interop.Word
             Public ReadOnly IdToName As New Dictionary(Of String, String)
             Public ReadOnly NumKind As New Dictionary(Of Integer, Integer)
             Public ReadOnly CommentText As New Dictionary(Of String, W.Comment)
+            Public ReadOnly Notes As New Dictionary(Of String, Tuple(Of OpenXmlElement, OpenXmlPart))
             Private chars As List(Of Ch)
             Private ReadOnly after As New List(Of Action(Of Story))
             Private ReadOnly bmStart As New Dictionary(Of String, Tuple(Of String, Integer))
@@ -291,8 +306,22 @@ Namespace Microsoft.Office.Interop.Word
                                 Case TypeOf c Is W.FieldChar
                                     Dim t = DirectCast(c, W.FieldChar).FieldCharType.Value
                                     Add(If(t = W.FieldCharValues.Begin, ChrW(19), If(t = W.FieldCharValues.Separate, ChrW(20), ChrW(21))), f)
-                                Case TypeOf c Is W.Drawing : Drawing(DirectCast(c, W.Drawing), f, st)
+                                Case TypeOf c Is W.Drawing : Drawing(c, f, st, c)
                                 Case TypeOf c Is W.Picture : Pict(c, f, st)
+                                Case TypeOf c Is AlternateContent
+                                    ' Word's shapes and text boxes: DrawingML in the Choice, VML in the Fallback.
+                                    Dim dr = c.Elements(Of AlternateContentChoice)().SelectMany(Function(x) x.Descendants()).FirstOrDefault(Function(x) x.LocalName = "drawing")
+                                    Dim vml = c.Elements(Of AlternateContentFallback)().SelectMany(Function(x) x.Elements()).FirstOrDefault(Function(x) x.LocalName = "pict")
+                                    If dr IsNot Nothing Then Drawing(dr, f, st, c) Else If vml IsNot Nothing Then Pict(vml, f, st)
+                                Case TypeOf c Is W.FootnoteReference, TypeOf c Is W.EndnoteReference
+                                    ' A note: its reference mark ChrW(2) here, its text in a story of its own.
+                                    Dim foot = TypeOf c Is W.FootnoteReference
+                                    Dim key = If(foot, "f", "e") & DirectCast(c, W.FootnoteEndnoteReferenceType).Id.Value
+                                    Dim ns As New Story(Doc)
+                                    If Notes.ContainsKey(key) Then Child().LoadStory(ns, Notes(key).Item1, Notes(key).Item2)
+                                    Dim note As New Range(ns, 0, ns.Count - 1)
+                                    Dim list = If(foot, Doc.FootnoteList, Doc.EndnoteList) : list.Add(note)
+                                    chars.Add(New Ch With {.C = ChrW(2), .F = f.Clone(), .Rev = rev, .Note = note})
                             End Select
                         Next
                     Case TypeOf el Is W.SimpleField
@@ -335,11 +364,13 @@ Namespace Microsoft.Office.Interop.Word
                         Dim a = chars.Count
                         Add(String.Concat(el.Descendants().Where(Function(x) x.LocalName = "t").Select(Function(x) x.InnerText)), baseFmt)
                         Dim b = chars.Count
-                        after.Add(Sub(story) Doc.MathList.Add(New OMath(New Range(story, a, b))))
+                        Dim k = Keep(el)
+                        after.Add(Sub(story) Doc.MathList.Add(New OMath(New Range(story, a, b)) With {.Kept = k}))
                 End Select
             End Sub
 
-            Private Sub Drawing(ByVal dr As W.Drawing, ByVal f As CharFmt, ByVal st As Story)
+            ''' <summary>A DrawingML object; src is the element it came in (the drawing, or Word's AlternateContent for shapes).</summary>
+            Private Sub Drawing(ByVal dr As OpenXmlElement, ByVal f As CharFmt, ByVal st As Story, ByVal src As OpenXmlElement)
                 Dim cx = dr.Descendants().FirstOrDefault(Function(x) x.LocalName = "extent")
                 Dim w = EmuAttr(cx, "cx"), h = EmuAttr(cx, "cy")
                 Dim docPr = dr.Descendants().FirstOrDefault(Function(x) x.LocalName = "docPr")
@@ -364,25 +395,69 @@ Namespace Microsoft.Office.Interop.Word
                     Next
                 End If
                 Dim title = Attr(docPr, "title"), descr = Attr(docPr, "descr")
-                If dr.Anchor IsNot Nothing Then
+                Dim g = dr.Descendants().FirstOrDefault(Function(x) x.LocalName = "graphicData")?.FirstChild
+                Dim kind = KindOf(g)
+                Dim k = If(kind = Microsoft.Office.Core.MsoShapeType.msoPicture, Nothing, Keep(src))
+                If dr.Elements().Any(Function(x) x.LocalName = "anchor") Then
                     Dim pos = chars.Count
                     after.Add(Sub(story)
-                                  Dim sh = story.Shapes.Make(Microsoft.Office.Core.MsoShapeType.msoPicture, New Range(story, pos, pos), w, h)
-                                  sh.Image = img : sh.ContentType = mime : sh.Title = title : sh.AlternativeText = descr
+                                  Dim sh = story.Shapes.Make(kind, New Range(story, pos, pos), w, h)
+                                  sh.Image = img : sh.ContentType = mime : sh.Title = title : sh.AlternativeText = descr : sh.Kept = k
                                   If Attr(docPr, "name") <> "" Then sh.Name = Attr(docPr, "name")
-                                  If uri IsNot Nothing AndAlso uri.Contains("chart") Then sh.HasChart = -1 : sh.Type = Microsoft.Office.Core.MsoShapeType.msoChart
-                                  If uri IsNot Nothing AndAlso uri.Contains("diagram") Then sh.HasSmartArt = -1 : sh.Type = Microsoft.Office.Core.MsoShapeType.msoSmartArt
+                                  Build(sh, g)
                               End Sub)
                     Return
                 End If
                 Dim t = If(linkPath <> "", WdInlineShapeType.wdInlineShapeLinkedPicture, WdInlineShapeType.wdInlineShapePicture)
                 If uri IsNot Nothing AndAlso uri.Contains("chart") Then t = WdInlineShapeType.wdInlineShapeChart
                 If uri IsNot Nothing AndAlso uri.Contains("diagram") Then t = WdInlineShapeType.wdInlineShapeSmartArt
-                Dim pic As New InlineShape(st, t, w, h) With {.Image = img, .ContentType = mime, .Title = title, .AlternativeText = descr, .LinkPath = linkPath, .SaveWithDoc = img IsNot Nothing}
+                Dim pic As New InlineShape(st, t, w, h) With {.Image = img, .ContentType = mime, .Title = title, .AlternativeText = descr, .LinkPath = linkPath, .SaveWithDoc = img IsNot Nothing,
+                                                              .Kept = If(t = WdInlineShapeType.wdInlineShapeChart OrElse t = WdInlineShapeType.wdInlineShapeSmartArt, k, Nothing)}
                 pic.HasChart = If(t = WdInlineShapeType.wdInlineShapeChart, -1, 0)
                 pic.HasSmartArt = If(t = WdInlineShapeType.wdInlineShapeSmartArt, -1, 0)
                 chars.Add(New Ch With {.C = ChrW(1), .F = f.Clone(), .Shape = pic, .Rev = rev})
             End Sub
+
+            ''' <summary>The shape type of a DrawingML object (the graphicData's child, or a child of a group).</summary>
+            Private Shared Function KindOf(ByVal g As OpenXmlElement) As Microsoft.Office.Core.MsoShapeType
+                Select Case g?.LocalName
+                    Case "wsp" : Return If(g.Elements().Any(Function(x) x.LocalName = "txbx"), Microsoft.Office.Core.MsoShapeType.msoTextBox, Microsoft.Office.Core.MsoShapeType.msoAutoShape)
+                    Case "wgp", "grpSp" : Return Microsoft.Office.Core.MsoShapeType.msoGroup
+                    Case "chart" : Return Microsoft.Office.Core.MsoShapeType.msoChart
+                    Case "relIds" : Return Microsoft.Office.Core.MsoShapeType.msoSmartArt
+                    Case "graphicFrame" : Return KindOf(g.Descendants().FirstOrDefault(Function(x) x.LocalName = "graphicData")?.FirstChild)
+                    Case Else : Return Microsoft.Office.Core.MsoShapeType.msoPicture
+                End Select
+            End Function
+
+            ''' <summary>Fills a shape read from DrawingML: a text box's text, a group's items, a chart's or SmartArt's flag.</summary>
+            Private Sub Build(ByVal sh As Shape, ByVal g As OpenXmlElement)
+                Select Case sh.Type
+                    Case Microsoft.Office.Core.MsoShapeType.msoTextBox
+                        Child().LoadStory(sh.TextFrame.St, g.Descendants(Of W.TextBoxContent)().First(), Part)
+                    Case Microsoft.Office.Core.MsoShapeType.msoGroup
+                        For Each c In g.Elements().Where(Function(x) {"wsp", "pic", "grpSp", "graphicFrame"}.Contains(x.LocalName))
+                            Dim ext = c.Descendants().FirstOrDefault(Function(x) x.LocalName = "ext" AndAlso Attr(x, "cx") <> "")
+                            Dim it As New Shape(sh.Owner, KindOf(c), sh.AnchorRange, EmuAttr(ext, "cx"), EmuAttr(ext, "cy"))
+                            it.Name = Attr(c.Descendants().FirstOrDefault(Function(x) x.LocalName = "cNvPr"), "name")
+                            Build(it, c)
+                            sh.Items.Add(it)
+                        Next
+                    Case Microsoft.Office.Core.MsoShapeType.msoChart : sh.HasChart = -1
+                    Case Microsoft.Office.Core.MsoShapeType.msoSmartArt : sh.HasSmartArt = -1
+                End Select
+            End Sub
+
+            ''' <summary>A reader for a story inside this one's part (text box, note), knowing its styles.</summary>
+            Private Function Child() As Reader
+                Dim rd As New Reader With {.Doc = Doc, .Part = Part}
+                For Each kv In IdToName : rd.IdToName(kv.Key) = kv.Value : Next
+                Return rd
+            End Function
+
+            Private Function Keep(ByVal el As OpenXmlElement) As Kept
+                Return New Kept With {.El = el.CloneNode(True), .Src = Doc.Src, .PartUri = Part.Uri.ToString()}
+            End Function
 
             ''' <summary>VML: WordArt (v:textpath) and text boxes (w:txbxContent).</summary>
             Private Sub Pict(ByVal p As OpenXmlElement, ByVal f As CharFmt, ByVal st As Story)
@@ -658,6 +733,22 @@ Namespace Microsoft.Office.Interop.Word
                 End While
             End Sub
 
+            ''' <summary>The reference to a note, whose text goes into the footnotes or endnotes part (made on the first note).</summary>
+            Private Function NoteRef(ByVal note As Range, ByVal main As MainDocumentPart) As OpenXmlElement
+                Dim en = Doc.EndnoteList.Contains(note)
+                If en AndAlso main.EndnotesPart Is Nothing Then main.AddNewPart(Of EndnotesPart)().Endnotes = New W.Endnotes
+                If Not en AndAlso main.FootnotesPart Is Nothing Then main.AddNewPart(Of FootnotesPart)().Footnotes = New W.Footnotes
+                Dim part As OpenXmlPart = If(en, CType(main.EndnotesPart, OpenXmlPart), main.FootnotesPart)
+                Dim id = part.RootElement.ChildElements.Count + 1
+                Dim x As OpenXmlCompositeElement = If(en, CType(New W.Endnote With {.Id = id}, OpenXmlCompositeElement), New W.Footnote With {.Id = id})
+                WriteStory(note.St, x, part, False)
+                Dim p = x.GetFirstChild(Of W.Paragraph)()
+                Dim r As New W.Run(If(en, CType(New W.EndnoteReferenceMark, OpenXmlElement), New W.FootnoteReferenceMark))
+                If p.ParagraphProperties Is Nothing Then p.PrependChild(r) Else p.InsertAfter(r, p.ParagraphProperties)
+                part.RootElement.Append(x)
+                Return If(en, CType(New W.EndnoteReference With {.Id = id}, OpenXmlElement), New W.FootnoteReference With {.Id = id})
+            End Function
+
             Private Class StoryCtx
                 Public St As Story
                 Public Part As OpenXmlPart
@@ -759,8 +850,16 @@ Namespace Microsoft.Office.Interop.Word
                         p.Append(ShapeRun(sh, ctx))
                     Next
                     If i = b Then Exit For
+                    ' An equation read from a file goes back as its XML.
+                    Dim eq = Doc.MathList.FirstOrDefault(Function(m) m.Kept IsNot Nothing AndAlso m.Range.St Is st AndAlso m.Range.S = i AndAlso m.Range.E > i AndAlso m.Range.E <= b)
+                    If eq IsNot Nothing Then
+                        flush()
+                        p.Append(Restore(eq.Kept, ctx.Part))
+                        i = eq.Range.E - 1
+                        Continue For
+                    End If
                     Dim ch = st.Chars(i)
-                    Dim special = ch.C = ChrW(19) OrElse ch.C = ChrW(20) OrElse ch.C = ChrW(21) OrElse ch.C = ChrW(1) OrElse ch.C = ChrW(11) OrElse ch.C = ChrW(12) OrElse ch.C = vbTab(0) OrElse ch.C = ChrW(7)
+                    Dim special = ch.C = ChrW(2) OrElse ch.C = ChrW(19) OrElse ch.C = ChrW(20) OrElse ch.C = ChrW(21) OrElse ch.C = ChrW(1) OrElse ch.C = ChrW(11) OrElse ch.C = ChrW(12) OrElse ch.C = vbTab(0) OrElse ch.C = ChrW(7)
                     If special OrElse runFmt Is Nothing OrElse Not runFmt.SameAs(ch.F) OrElse runRev IsNot ch.Rev Then flush()
                     runFmt = ch.F : runRev = ch.Rev
                     If Not special Then
@@ -779,6 +878,8 @@ Namespace Microsoft.Office.Interop.Word
                         Case vbTab(0) : r.Append(New W.TabChar) : p.Append(Wrap(r, ch.Rev))
                         Case ChrW(1)
                             If ch.Shape IsNot Nothing Then r.Append(InlineXml(ch.Shape, ctx)) : p.Append(Wrap(r, ch.Rev))
+                        Case ChrW(2)
+                            If ch.Note IsNot Nothing AndAlso TypeOf ctx.Part Is MainDocumentPart Then r.Append(NoteRef(ch.Note, ctx.Part)) : p.Append(Wrap(r, ch.Rev))
                     End Select
                 Next
                 flush()
@@ -827,8 +928,10 @@ Namespace Microsoft.Office.Interop.Word
                     ip = DirectCast(part, MainDocumentPart).AddImagePart(mime)
                 ElseIf TypeOf part Is HeaderPart Then
                     ip = DirectCast(part, HeaderPart).AddImagePart(mime)
-                Else
+                ElseIf TypeOf part Is FooterPart Then
                     ip = DirectCast(part, FooterPart).AddImagePart(mime)
+                Else
+                    ip = part.AddNewPart(Of ImagePart)(mime, Nothing)
                 End If
                 Using ms As New IO.MemoryStream(bytes)
                     ip.FeedData(ms)
@@ -846,7 +949,44 @@ Namespace Microsoft.Office.Interop.Word
                        "<a:prstGeom prst=""rect""><a:avLst/></a:prstGeom></pic:spPr></pic:pic></a:graphicData></a:graphic>"
             End Function
 
-            Private Function InlineXml(ByVal s As InlineShape, ByVal ctx As StoryCtx) As W.Drawing
+            ''' <summary>A copy of kept XML, the parts it refers to copied from its file; a drawing's docPr and extent take the object's own.</summary>
+            Private Function Restore(ByVal k As Kept, ByVal part As OpenXmlPart, Optional ByVal title As String = Nothing, Optional ByVal descr As String = Nothing,
+                                     Optional ByVal w As Single = 0, Optional ByVal h As Single = 0) As OpenXmlElement
+                Dim x = k.El.CloneNode(True)
+                ' A Choice's Requires names prefixes, declared where the file had them: declare them on the Choice.
+                For Each c In x.Descendants(Of AlternateContentChoice)().ToList()
+                    For Each pf In If(c.Requires?.Value, "").Split(" "c)
+                        Dim e = c.Descendants().FirstOrDefault(Function(d) d.Prefix = pf)
+                        If e IsNot Nothing AndAlso Not c.NamespaceDeclarations.Any(Function(n) n.Key = pf) Then c.AddNamespaceDeclaration(pf, e.NamespaceUri)
+                    Next
+                Next
+                Dim docPr = x.Descendants().FirstOrDefault(Function(e) e.LocalName = "docPr"), ext = x.Descendants().FirstOrDefault(Function(e) e.LocalName = "extent")
+                If docPr IsNot Nothing AndAlso title IsNot Nothing Then docPr.SetAttribute(New OpenXmlAttribute("title", "", title)) : docPr.SetAttribute(New OpenXmlAttribute("descr", "", descr))
+                If ext IsNot Nothing AndAlso w > 0 Then ext.SetAttribute(New OpenXmlAttribute("cx", "", CLng(w * 12700).ToString())) : ext.SetAttribute(New OpenXmlAttribute("cy", "", CLng(h * 12700).ToString()))
+                Dim refs = x.Descendants().SelectMany(Function(e) e.GetAttributes().Where(Function(a) a.NamespaceUri = RelNs).Select(Function(a) Tuple.Create(e, a))).ToList()
+                If refs.Count = 0 Then Return x
+                Using ms As New IO.MemoryStream(k.Src), src = WordprocessingDocument.Open(ms, False)
+                    Dim sp As OpenXmlPart = src.MainDocumentPart
+                    If sp.Uri.ToString() <> k.PartUri Then sp = sp.Parts.Select(Function(pp) pp.OpenXmlPart).First(Function(pp) pp.Uri.ToString() = k.PartUri)
+                    For Each ea In refs
+                        Dim id = ea.Item2.Value, nid As String
+                        Dim er = sp.ExternalRelationships.FirstOrDefault(Function(r) r.Id = id)
+                        Dim hr = sp.HyperlinkRelationships.FirstOrDefault(Function(r) r.Id = id)
+                        If er IsNot Nothing Then
+                            nid = part.AddExternalRelationship(er.RelationshipType, er.Uri).Id
+                        ElseIf hr IsNot Nothing Then
+                            nid = part.AddHyperlinkRelationship(hr.Uri, hr.IsExternal).Id
+                        Else
+                            nid = part.GetIdOfPart(part.AddPart(sp.GetPartById(id)))
+                        End If
+                        ea.Item1.SetAttribute(New OpenXmlAttribute(ea.Item2.Prefix, ea.Item2.LocalName, ea.Item2.NamespaceUri, nid))
+                    Next
+                End Using
+                Return x
+            End Function
+
+            Private Function InlineXml(ByVal s As InlineShape, ByVal ctx As StoryCtx) As OpenXmlElement
+                If s.Kept IsNot Nothing Then Return Restore(s.Kept, ctx.Part, s.Title, s.AlternativeText, s.Width, s.Height)
                 Dim id = nextId : nextId += 1
                 Dim rid = If(s.SaveWithDoc OrElse s.LinkPath = "", ImageRel(s.Image, s.ContentType, ctx.Part), Nothing)
                 Dim link As String = Nothing
@@ -861,6 +1001,15 @@ Namespace Microsoft.Office.Interop.Word
             Private Function ShapeRun(ByVal s As Shape, ByVal ctx As StoryCtx) As W.Run
                 Dim id = nextId : nextId += 1
                 Dim vml = "xmlns:v=""urn:schemas-microsoft-com:vml"" xmlns:w=""http://schemas.openxmlformats.org/wordprocessingml/2006/main"""
+                If s.Kept IsNot Nothing Then
+                    Dim x = Restore(s.Kept, ctx.Part, s.Title, s.AlternativeText)
+                    ' A text box's text (in the DrawingML and its VML fallback) is written from the model.
+                    For Each tb In x.Descendants(Of W.TextBoxContent)().Where(Function(e) s.TextFrame IsNot Nothing AndAlso Not e.Ancestors(Of W.TextBoxContent)().Any()).ToList()
+                        tb.RemoveAllChildren()
+                        WriteStory(s.TextFrame.St, tb, ctx.Part, False)
+                    Next
+                    Return New W.Run(x)
+                End If
                 Dim style = String.Format(Globalization.CultureInfo.InvariantCulture, "position:absolute;margin-left:{0}pt;margin-top:{1}pt;width:{2}pt;height:{3}pt;rotation:{4}", s.Left, s.Top, s.Width, s.Height, s.Rotation)
                 Select Case s.Type
                     Case Microsoft.Office.Core.MsoShapeType.msoTextEffect
@@ -911,7 +1060,7 @@ Namespace Microsoft.Office.Interop.Word
                     Case ChrW(19) : codes.Push(inCode) : inCode = True
                     Case ChrW(20) : inCode = False
                     Case ChrW(21) : inCode = If(codes.Count > 0, codes.Pop(), False)
-                    Case ChrW(1)
+                    Case ChrW(1), ChrW(2)
                     Case ChrW(7) : sb.Append(vbTab)
                     Case Else : If Not inCode Then sb.Append(c.C)
                 End Select

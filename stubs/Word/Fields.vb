@@ -410,8 +410,9 @@ Namespace Microsoft.Office.Interop.Word
         End Sub
     End Class
 
-    ''' <summary>An equation: its text span (equations read from a file keep their text; no math layout).</summary>
+    ''' <summary>An equation: its text span (equations read from a file keep their text and XML; no math layout).</summary>
     Public Class OMath
+        Friend Kept As Kept
         Public ReadOnly Property Range As Range
 
         Friend Sub New(ByVal r As Range)

@@ -1,7 +1,7 @@
 ' Stand-in for Word's object model: the in-memory text model behind documents, headers, comments and text boxes.
 ' A story is a list of characters. Each character owns its font (CharFmt); a paragraph mark (vbCr) or a table
 ' cell/row mark (ChrW(7)) also owns its paragraph format (ParaFmt); ChrW(1) is an inline picture tied to its
-' InlineShape; ChrW(19)/ChrW(20)/ChrW(21) open a field, separate its code from its result and close it.
+' InlineShape; ChrW(2) is a foot/endnote's reference mark tied to the note's text; ChrW(19)/ChrW(20)/ChrW(21) open a field, separate its code from its result and close it.
 ' Ranges made on a story are tracked and shift when text before them is inserted or deleted.
 Namespace Microsoft.Office.Interop.Word
 
@@ -44,9 +44,10 @@ Namespace Microsoft.Office.Interop.Word
         Public Shape As InlineShape
         Public Rev As Revision
         Public Sec As Section
+        Public Note As Range
 
         Public Function Clone() As Ch
-            Return New Ch With {.C = C, .F = F.Clone(), .P = If(P Is Nothing, Nothing, P.Clone()), .Shape = If(Shape Is Nothing, Nothing, Shape.CloneFor(Me)), .Sec = Sec}
+            Return New Ch With {.C = C, .F = F.Clone(), .P = If(P Is Nothing, Nothing, P.Clone()), .Shape = If(Shape Is Nothing, Nothing, Shape.CloneFor(Me)), .Sec = Sec, .Note = Note}
         End Function
     End Class
 

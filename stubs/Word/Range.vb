@@ -306,6 +306,10 @@ Namespace Microsoft.Office.Interop.Word
                 For Each t In v.St.Doc.TableList.Where(Function(x) x.Rng.St Is v.St AndAlso x.Rng.S >= v.S AndAlso x.Rng.E <= v.E).ToList()
                     St.Doc.TableList.Add(New Table(New Range(St, a + t.Rng.S - v.S, a + t.Rng.E - v.S), t.Cols) With {.Title = t.Title, .Descr = t.Descr})
                 Next
+                ' So do equations.
+                For Each m In v.St.Doc.MathList.Where(Function(x) x.Range.St Is v.St AndAlso x.Range.S >= v.S AndAlso x.Range.E <= v.E AndAlso x.Range.E > x.Range.S).ToList()
+                    St.Doc.MathList.Add(New OMath(New Range(St, a + m.Range.S - v.S, a + m.Range.E - v.S)) With {.Kept = m.Kept})
+                Next
                 SetSpan(a, a + items.Count)
             End Set
         End Property

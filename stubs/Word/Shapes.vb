@@ -162,6 +162,7 @@ Namespace Microsoft.Office.Interop.Word
         Friend ContentType As String = "image/png"
         Friend LinkPath As String = ""
         Friend SaveWithDoc As Boolean = True
+        Friend Kept As Kept
         Friend OrigW As Single, OrigH As Single
         Private _w As Single, _h As Single
 
@@ -345,6 +346,7 @@ Namespace Microsoft.Office.Interop.Word
         Friend Image As Byte()
         Friend ContentType As String = "image/png"
         Friend Items As New List(Of Shape)
+        Friend Kept As Kept
         Private _w As Single, _h As Single
 
         Friend Sub New(ByVal o As Shapes, ByVal t As Microsoft.Office.Core.MsoShapeType, ByVal anchor As Range, ByVal w As Single, ByVal h As Single)
@@ -430,7 +432,7 @@ Namespace Microsoft.Office.Interop.Word
         Friend Function CloneAt(ByVal at As Range) As Shape
             Dim n = at.St.Shapes.Make(Type, at, _w, _h)
             n.Title = Title : n.AlternativeText = AlternativeText : n.HasChart = HasChart : n.HasSmartArt = HasSmartArt
-            n.Left = Left : n.Top = Top : n.Image = Image : n.ContentType = ContentType : n.Items.AddRange(Items)
+            n.Left = Left : n.Top = Top : n.Image = Image : n.ContentType = ContentType : n.Items.AddRange(Items) : n.Kept = Kept
             If TextFrame IsNot Nothing Then n.TextFrame.St.InsertChars(0, TextFrame.St.Slice(0, TextFrame.St.Count - 1))
             Return n
         End Function
