@@ -39,16 +39,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
             End Get
         End Property
 
-        Public ReadOnly Property Windows As DocumentWindows
-            Get
-                Dim all As New DocumentWindows
-                For Each p In Presentations.List
-                    all.List.AddRange(p.Windows.List)
-                Next
-                Return all
-            End Get
-        End Property
-
         ''' <summary>Brings PowerPoint forward: it is shown, and a minimized window is restored.</summary>
         Public Sub Activate()
             Visible = MsoTriState.msoTrue
@@ -77,12 +67,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
         End Sub
 
         Public ReadOnly Property Application As Application
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return List.Count
-            End Get
-        End Property
 
         ''' <summary>By 1-based position, or by name (the file name) or full name.</summary>
         Default Public ReadOnly Property Item(ByVal Index As Object) As Presentation
@@ -187,13 +171,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
             Shown = Pres.Slides(Index)
         End Sub
 
-        ''' <summary>The slide shown; the first slide until another is chosen.</summary>
-        Public ReadOnly Property Slide As Slide
-            Get
-                If Shown IsNot Nothing AndAlso Shown.Deleted Then Shown = Nothing
-                Return If(Shown, If(Pres.Slides.Count > 0, Pres.Slides(1), Nothing))
-            End Get
-        End Property
     End Class
 
 End Namespace

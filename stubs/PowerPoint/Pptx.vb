@@ -245,24 +245,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
             Return np
         End Function
 
-        ''' <summary>The frame (EMU) a placeholder takes from its layout or master when it has none of its own.</summary>
-        Friend Function InheritedFrame(ByVal part As OpenXmlPart, ByVal own As P.PlaceholderShape) As OpenXmlElement
-            Dim parents As New List(Of OpenXmlPart)
-            If TypeOf part Is SlidePart Then parents.Add(CType(part, SlidePart).SlideLayoutPart) : parents.Add(CType(part, SlidePart).SlideLayoutPart.SlideMasterPart)
-            If TypeOf part Is SlideLayoutPart Then parents.Add(CType(part, SlideLayoutPart).SlideMasterPart)
-            If TypeOf part Is NotesSlidePart AndAlso CType(part, NotesSlidePart).NotesMasterPart IsNot Nothing Then parents.Add(CType(part, NotesSlidePart).NotesMasterPart)
-            Dim norm = Function(x As P.PlaceholderShape) If(IsTitle(x), "title", If(PhKind(x) = "sldImg" OrElse PhKind(x) = "dt" OrElse PhKind(x) = "ftr" OrElse PhKind(x) = "sldNum", PhKind(x), "body"))
-            For Each pa In parents
-                For Each s In Tree(pa).Elements(Of P.Shape)()
-                    Dim q = Ph(s)
-                    If q Is Nothing OrElse s.ShapeProperties Is Nothing OrElse s.ShapeProperties.Transform2D Is Nothing Then Continue For
-                    Dim sameIdx = own.Index IsNot Nothing AndAlso q.Index IsNot Nothing AndAlso own.Index.Value = q.Index.Value
-                    If sameIdx OrElse (pa Is parents.Last() AndAlso norm(q) = norm(own)) OrElse (own.Index Is Nothing AndAlso PhKind(q) = PhKind(own)) Then Return s.ShapeProperties.Transform2D
-                Next
-            Next
-            Return Nothing
-        End Function
-
     End Module
 
 End Namespace

@@ -24,20 +24,17 @@ Namespace Microsoft.Office.Interop.PowerPoint
                 ms.Write(bytes, 0, bytes.Length)
                 Doc = PresentationDocument.Open(ms, True)
             End If
-            SetName(If(file = "", untitledName, file), file <> "")
+            SetName(If(file = "", untitledName, file))
             Slides = New Slides(Me)
-            Tags = New Tags(Me, Part, Function() Part.Presentation)
             PageSetup = New PageSetup(Me)
             SectionProperties = New SectionProperties(Me)
-            SlideMaster = New Master(Me, Pptx.Masters(Part).First())
         End Sub
 
-        Private Sub SetName(ByVal file As String, ByVal saved As Boolean)
+        Private Sub SetName(ByVal file As String)
             Dim cut = file.LastIndexOfAny({"/"c, "\"c})
             _Name = file.Substring(cut + 1)
             _Path = If(cut < 0, "", file.Substring(0, cut))
             _FullName = file
-            _Saved = If(saved, MsoTriState.msoTrue, MsoTriState.msoFalse)
         End Sub
 
         Friend ReadOnly Property Part As PresentationPart
@@ -50,17 +47,10 @@ Namespace Microsoft.Office.Interop.PowerPoint
         Public ReadOnly Property Name As String
         Public ReadOnly Property Path As String
         Public ReadOnly Property FullName As String
-        Public Property Saved As MsoTriState
         Public ReadOnly Property Slides As Slides
-        Public ReadOnly Property Tags As Tags
         Public ReadOnly Property PageSetup As PageSetup
         Public ReadOnly Property SectionProperties As SectionProperties
-        Public ReadOnly Property SlideMaster As Master
         Public ReadOnly Property Windows As New DocumentWindows
-
-        Friend Sub Touch()
-            _Saved = MsoTriState.msoFalse
-        End Sub
 
         ''' <summary>The slide wrapper of a slide or notes part, one per part.</summary>
         Friend Function Wrap(ByVal p As OpenXmlPart) As Slide
@@ -118,7 +108,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
                     If copy.DocumentType <> type Then copy.ChangeDocumentType(type)
                 End Using
             End Using
-            SetName(FileName, True)
+            SetName(FileName)
             IsReadOnly = False
         End Sub
 
@@ -149,7 +139,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
                 Return CSng(Size.Cx.Value / Pptx.Emu)
             End Get
             Set(ByVal value As Single)
-                Size.Cx = CInt(value * Pptx.Emu) : Size.Type = Nothing : Pres.Touch()
+                Size.Cx = CInt(value * Pptx.Emu) : Size.Type = Nothing
             End Set
         End Property
 
@@ -158,7 +148,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
                 Return CSng(Size.Cy.Value / Pptx.Emu)
             End Get
             Set(ByVal value As Single)
-                Size.Cy = CInt(value * Pptx.Emu) : Size.Type = Nothing : Pres.Touch()
+                Size.Cy = CInt(value * Pptx.Emu) : Size.Type = Nothing
             End Set
         End Property
 
@@ -195,10 +185,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
             Return ext.Descendants(Of P14.Section)().ToList()
         End Function
 
-        Private Function Ids(ByVal sectionIndex As Integer) As List(Of UInteger)
-            Return Sections()(sectionIndex - 1).Descendants(Of P14.SectionSlideIdListEntry)().Select(Function(e) e.Id.Value).ToList()
-        End Function
-
         Public ReadOnly Property Count As Integer
             Get
                 Return Sections().Count
@@ -209,60 +195,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
             Return Sections()(sectionIndex - 1).Name.Value
         End Function
 
-        Public Function SlidesCount(ByVal sectionIndex As Integer) As Integer
-            Return Ids(sectionIndex).Count
-        End Function
-
-        ''' <summary>The index of the section's first slide, or -1 for an empty section.</summary>
-        Public Function FirstSlide(ByVal sectionIndex As Integer) As Integer
-            Dim i = Ids(sectionIndex)
-            If i.Count = 0 Then Return -1
-            Return Pres.Slides.FindBySlideID(CInt(i(0))).SlideIndex
-        End Function
-    End Class
-
-    Public Class Master
-        Friend ReadOnly Part As SlideMasterPart
-
-        Friend Sub New(ByVal p As Presentation, ByVal mp As SlideMasterPart)
-            Part = mp
-            CustomLayouts = New CustomLayouts(p, mp)
-        End Sub
-
-        Public ReadOnly Property CustomLayouts As CustomLayouts
-
-    End Class
-
-    Public Class CustomLayouts
-        Implements IEnumerable
-
-        Private ReadOnly Pres As Presentation
-        Private ReadOnly Part As SlideMasterPart
-
-        Friend Sub New(ByVal p As Presentation, ByVal mp As SlideMasterPart)
-            Pres = p
-            Part = mp
-        End Sub
-
-        Private Function All() As List(Of CustomLayout)
-            Return Pptx.Layouts(Part).Select(Function(l) New CustomLayout(l)).ToList()
-        End Function
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return All().Count
-            End Get
-        End Property
-
-        Default Public ReadOnly Property Item(ByVal Index As Integer) As CustomLayout
-            Get
-                Return All()(Index - 1)
-            End Get
-        End Property
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return All().GetEnumerator()
-        End Function
     End Class
 
     Public Class CustomLayout
@@ -271,13 +203,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
         Friend Sub New(ByVal lp As SlideLayoutPart)
             Part = lp
         End Sub
-
-        Public ReadOnly Property Name As String
-            Get
-                Dim n = Part.SlideLayout.CommonSlideData.Name
-                Return If(n Is Nothing, "", n.Value)
-            End Get
-        End Property
 
     End Class
 
@@ -328,16 +253,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
             End Get
         End Property
 
-        Public ReadOnly Property Count As Integer
-            Get
-                Return Entries().Count
-            End Get
-        End Property
-
-        Public Function Name(ByVal Index As Integer) As String
-            Return Entries()(Index - 1).Name.Value
-        End Function
-
         Public Function Value(ByVal Index As Integer) As String
             Return Entries()(Index - 1).Val.Value
         End Function
@@ -345,12 +260,11 @@ Namespace Microsoft.Office.Interop.PowerPoint
         Public Sub Add(ByVal Name As String, ByVal Value As String)
             Dim t = Find(Name)
             If t Is Nothing Then List(True).Append(New P.Tag With {.Name = Name.ToUpperInvariant(), .Val = If(Value, "")}) Else t.Val = If(Value, "")
-            Pres.Touch()
         End Sub
 
         Public Sub Delete(ByVal Name As String)
             Dim t = Find(Name)
-            If t IsNot Nothing Then t.Remove() : Pres.Touch()
+            If t IsNot Nothing Then t.Remove()
         End Sub
     End Class
 

@@ -22,25 +22,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
                 TypeOf e Is P.GroupShape OrElse TypeOf e Is P.ConnectionShape).Select(Function(e) New Shape(Owner, CType(e, OpenXmlCompositeElement))).ToList()
         End Function
 
-        Public ReadOnly Property Count As Integer
-            Get
-                Return All().Count
-            End Get
-        End Property
-
-        ''' <summary>By 1-based index, or by shape name.</summary>
-        Default Public ReadOnly Property Item(ByVal Index As Object) As Shape
-            Get
-                Dim l = All()
-                If TypeOf Index Is String Then
-                    Dim s = l.FirstOrDefault(Function(x) x.Name = CStr(Index))
-                    If s Is Nothing Then Throw New COMException("Shapes.Item : Item " & CStr(Index) & " not found in the Shapes collection.")
-                    Return s
-                End If
-                Return l(CInt(Index) - 1)
-            End Get
-        End Property
-
         Public ReadOnly Property Placeholders As Placeholders
             Get
                 Return New Placeholders(All().Where(Function(s) Pptx.Ph(s.El) IsNot Nothing).ToList())
@@ -79,12 +60,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
             List = l
         End Sub
 
-        Public ReadOnly Property Count As Integer
-            Get
-                Return List.Count
-            End Get
-        End Property
-
         Default Public ReadOnly Property Item(ByVal Index As Integer) As Shape
             Get
                 If Index < 1 OrElse Index > List.Count Then Throw New COMException("Placeholders.Item : Integer out of range. " & Index & " is not in the valid range of 1 to " & List.Count & ".")
@@ -118,7 +93,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
             End Get
             Set(ByVal value As String)
                 Nv.Name = value
-                Slide.Pres.Touch()
             End Set
         End Property
 
@@ -167,93 +141,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
             End Get
         End Property
 
-        Public ReadOnly Property Tags As Tags
-            Get
-                Return New Tags(Slide.Pres, Slide.Part, Function() El.Descendants(Of P.ApplicationNonVisualDrawingProperties)().First())
-            End Get
-        End Property
-
-        ''' <summary>The shape's own frame (a:xfrm or p:xfrm), or the one its placeholder inherits.</summary>
-        Private Function Frame() As OpenXmlElement
-            For Each c In El.ChildElements
-                If c.LocalName = "xfrm" Then Return c
-                For Each g In c.ChildElements
-                    If g.LocalName = "xfrm" Then Return g
-                Next
-            Next
-            If Pptx.Ph(El) IsNot Nothing Then Return Pptx.InheritedFrame(Slide.Part, Pptx.Ph(El))
-            Return Nothing
-        End Function
-
-        ''' <summary>Value in points: 0 x, 1 y, 2 width, 3 height.</summary>
-        Private Function GetPos(ByVal i As Integer) As Single
-            Dim f = Frame()
-            If f Is Nothing Then Return 0
-            Dim v = If(i < 2, CLng(If(i = 0, f.GetFirstChild(Of A.Offset)().X.Value, f.GetFirstChild(Of A.Offset)().Y.Value)),
-                              CLng(If(i = 2, f.GetFirstChild(Of A.Extents)().Cx.Value, f.GetFirstChild(Of A.Extents)().Cy.Value)))
-            Return CSng(v / Pptx.Emu)
-        End Function
-
-        Private Sub SetPos(ByVal i As Integer, ByVal value As Single)
-            Dim f = Frame()
-            If f Is Nothing OrElse Not El.Contains(f) Then
-                Dim spPr = El.GetFirstChild(Of P.ShapeProperties)()
-                If spPr Is Nothing Then Throw New COMException("Shape : the position of this shape cannot be set.")
-                Dim x As New A.Transform2D(New A.Offset With {.X = CLng(GetPos(0) * Pptx.Emu), .Y = CLng(GetPos(1) * Pptx.Emu)},
-                                           New A.Extents With {.Cx = CLng(GetPos(2) * Pptx.Emu), .Cy = CLng(GetPos(3) * Pptx.Emu)})
-                spPr.Transform2D = x
-                f = x
-            End If
-            Dim emu = CLng(value * Pptx.Emu)
-            Select Case i
-                Case 0 : f.GetFirstChild(Of A.Offset)().X = emu
-                Case 1 : f.GetFirstChild(Of A.Offset)().Y = emu
-                Case 2 : f.GetFirstChild(Of A.Extents)().Cx = emu
-                Case 3 : f.GetFirstChild(Of A.Extents)().Cy = emu
-            End Select
-            Slide.Pres.Touch()
-        End Sub
-
-        Public Property Left As Single
-            Get
-                Return GetPos(0)
-            End Get
-            Set(ByVal value As Single)
-                SetPos(0, value)
-            End Set
-        End Property
-
-        Public Property Top As Single
-            Get
-                Return GetPos(1)
-            End Get
-            Set(ByVal value As Single)
-                SetPos(1, value)
-            End Set
-        End Property
-
-        Public Property Width As Single
-            Get
-                Return GetPos(2)
-            End Get
-            Set(ByVal value As Single)
-                SetPos(2, value)
-            End Set
-        End Property
-
-        Public Property Height As Single
-            Get
-                Return GetPos(3)
-            End Get
-            Set(ByVal value As Single)
-                SetPos(3, value)
-            End Set
-        End Property
-
-        Public Sub Delete()
-            El.Remove()
-            Slide.Pres.Touch()
-        End Sub
     End Class
 
     Public Class PlaceholderFormat
@@ -326,10 +213,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
             Return all.GetRange(First, If(Number < 0, all.Count - First, System.Math.Min(Number, all.Count - First)))
         End Function
 
-        Friend Sub Touch()
-            Frame.Shape.Slide.Pres.Touch()
-        End Sub
-
         Private Shared Function ParaText(ByVal para As A.Paragraph) As String
             Return String.Concat(para.ChildElements.Select(Function(c) If(TypeOf c Is A.Break, vbVerticalTab, If(TypeOf c Is A.Run OrElse TypeOf c Is A.Field, c.InnerText, ""))))
         End Function
@@ -380,28 +263,9 @@ Namespace Microsoft.Office.Interop.PowerPoint
                     End If
                     anchor = para
                 Next
-                Touch()
             End Set
         End Property
 
-        ''' <summary>Number of paragraphs in the range.</summary>
-        Public ReadOnly Property Count As Integer
-            Get
-                Return Paras().Count
-            End Get
-        End Property
-
-        ''' <summary>Paragraphs(): all; Paragraphs(n): paragraph n; Paragraphs(n, k): k paragraphs from n.</summary>
-        Public Function Paragraphs(Optional ByVal Start As Integer = -1, Optional ByVal Length As Integer = -1) As TextRange
-            If Start < 1 Then Return New TextRange(Frame, First, Number)
-            Return New TextRange(Frame, First + Start - 1, If(Length < 1, 1, Length))
-        End Function
-
-        Public ReadOnly Property Font As Font
-            Get
-                Return New Font(Me)
-            End Get
-        End Property
     End Class
 
     ''' <summary>Character formatting of a text range, kept on each run's a:rPr (and the paragraph end marks).</summary>
@@ -412,81 +276,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
             Range = r
         End Sub
 
-        ''' <summary>The run property elements of the range; when it has no runs, the paragraph end marks.</summary>
-        Private Function Props(ByVal create As Boolean) As List(Of A.TextCharacterPropertiesType)
-            Dim l As New List(Of A.TextCharacterPropertiesType)
-            For Each para In Range.Paras()
-                For Each r In para.Elements(Of A.Run)()
-                    If r.RunProperties Is Nothing AndAlso create Then r.PrependChild(New A.RunProperties())
-                    If r.RunProperties IsNot Nothing Then l.Add(r.RunProperties)
-                Next
-                Dim ep = para.GetFirstChild(Of A.EndParagraphRunProperties)()
-                If ep Is Nothing AndAlso create Then ep = para.AppendChild(New A.EndParagraphRunProperties())
-                If ep IsNot Nothing Then l.Add(ep)
-            Next
-            Return l
-        End Function
-
-        Private Function GetAttr(ByVal name As String) As String
-            Dim f = Props(False).FirstOrDefault()
-            If f Is Nothing Then Return Nothing
-            Return f.GetAttributes().Where(Function(a) a.LocalName = name).Select(Function(a) a.Value).FirstOrDefault()
-        End Function
-
-        Private Sub SetAttr(ByVal name As String, ByVal value As String)
-            For Each rp In Props(True)
-                rp.SetAttribute(New OpenXmlAttribute(name, "", value))
-            Next
-            Range.Touch()
-        End Sub
-
-        Private Function Flag(ByVal name As String) As MsoTriState
-            Dim v = GetAttr(name)
-            Return If(v = "1" OrElse v = "true", MsoTriState.msoTrue, MsoTriState.msoFalse)
-        End Function
-
-        Public Property Bold As MsoTriState
-            Get
-                Return Flag("b")
-            End Get
-            Set(ByVal value As MsoTriState)
-                SetAttr("b", If(value = MsoTriState.msoFalse, "0", "1"))
-            End Set
-        End Property
-
-        Public Property Italic As MsoTriState
-            Get
-                Return Flag("i")
-            End Get
-            Set(ByVal value As MsoTriState)
-                SetAttr("i", If(value = MsoTriState.msoFalse, "0", "1"))
-            End Set
-        End Property
-
-        ''' <summary>Size in points; 18 when the text sets none.</summary>
-        Public Property Size As Single
-            Get
-                Dim v = GetAttr("sz")
-                Return If(v Is Nothing, 18, CSng(CInt(v) / 100))
-            End Get
-            Set(ByVal value As Single)
-                SetAttr("sz", CInt(value * 100).ToString())
-            End Set
-        End Property
-
-        Public Property Name As String
-            Get
-                Dim f = Props(False).FirstOrDefault()
-                Dim l = If(f Is Nothing, Nothing, f.GetFirstChild(Of A.LatinFont)())
-                Return If(l Is Nothing, "", l.Typeface.Value)
-            End Get
-            Set(ByVal value As String)
-                For Each rp In Props(True)
-                    Dim l = rp.GetFirstChild(Of A.LatinFont)()
-                    If l Is Nothing Then rp.AddChild(New A.LatinFont With {.Typeface = value}) Else l.Typeface = value
-                Next
-            End Set
-        End Property
     End Class
 
 End Namespace

@@ -55,7 +55,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
 
         Public Function AddSlide(ByVal Index As Integer, ByVal pCustomLayout As CustomLayout) As Slide
             If Index < 1 OrElse Index > Count + 1 Then Throw New COMException("Slides.AddSlide : Index out of bounds.")
-            Pres.Touch()
             Return Pres.Wrap(Pptx.NewSlide(Pres.Part, Index, pCustomLayout.Part))
         End Function
 
@@ -64,12 +63,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
             If Index Is Nothing Then Return New SlideRange(All())
             If TypeOf Index Is Array AndAlso Not TypeOf Index Is String Then Return New SlideRange(CType(Index, Array).Cast(Of Object)().Select(Function(i) Item(i)).ToList())
             Return New SlideRange(New List(Of Slide) From {Item(Index)})
-        End Function
-
-        Public Function FindBySlideID(ByVal SlideID As Integer) As Slide
-            Dim s = All().FirstOrDefault(Function(x) x.SlideID = SlideID)
-            If s Is Nothing Then Throw New COMException("Slides.FindBySlideID : Item " & SlideID & " not found in the Slides collection.")
-            Return s
         End Function
 
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
@@ -87,29 +80,11 @@ Namespace Microsoft.Office.Interop.PowerPoint
             List = slides
         End Sub
 
-        Public ReadOnly Property Count As Integer
-            Get
-                Return List.Count
-            End Get
-        End Property
-
-        Default Public ReadOnly Property Item(ByVal Index As Integer) As Slide
-            Get
-                Return List(Index - 1)
-            End Get
-        End Property
-
         Public ReadOnly Property Shapes As Shapes
             Get
                 Return List(0).Shapes
             End Get
         End Property
-
-        Public Sub Delete()
-            For Each s In List
-                s.Delete()
-            Next
-        End Sub
 
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return List.GetEnumerator()
@@ -131,12 +106,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
 
         Public ReadOnly Property Shapes As Shapes
         Public ReadOnly Property Tags As Tags
-
-        Public ReadOnly Property Application As Application
-            Get
-                Return Pres.Application
-            End Get
-        End Property
 
         Private ReadOnly Property Sp As SlidePart
             Get
@@ -179,7 +148,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
             End Get
             Set(ByVal value As String)
                 Part.RootElement.GetFirstChild(Of P.CommonSlideData)().Name = value
-                Pres.Touch()
             End Set
         End Property
 
@@ -191,7 +159,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
             Set(ByVal value As PpSlideLayout)
                 If value = Layout Then Return
                 Pptx.ApplyLayout(Sp, Pptx.FindLayout(Pres.Part, value))
-                Pres.Touch()
             End Set
         End Property
 
@@ -215,20 +182,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
         Public Sub [Select]()
             If Pres.Windows.Count = 0 Then Throw New COMException("Slide.Select : Invalid request.  The window must be active.")
             Pres.Windows(1).View.GotoSlide(SlideIndex)
-        End Sub
-
-        Public Sub Delete()
-            Dim sid = Id
-            Dim secs = Pres.SectionProperties.Sections()
-            For Each e In secs.SelectMany(Function(s) s.Descendants(Of P14.SectionSlideIdListEntry)()).Where(Function(x) x.Id.Value = sid.Id.Value).ToList()
-                e.Remove()
-            Next
-            Dim part = Sp
-            sid.Remove()
-            Pres.Part.DeletePart(part)
-            Pres.Wrappers.Remove(part)
-            Deleted = True
-            Pres.Touch()
         End Sub
 
         ''' <summary>

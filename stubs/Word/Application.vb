@@ -33,9 +33,7 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
-        Public ReadOnly Property Name As String = "Microsoft Word"
         Public ReadOnly Property Version As String = "16.0"
-        Public ReadOnly Property Build As String = "16.0.4266"
         Public Property Visible As Boolean = True
         Public Property ScreenUpdating As Boolean = True
         Public Property DisplayAlerts As Integer = -1
@@ -95,25 +93,10 @@ Namespace Microsoft.Office.Interop.Word
         Public Sub ScreenRefresh()
         End Sub
 
-        Public Sub Activate()
-            Visible = True
-        End Sub
-
         Public Function InchesToPoints(ByVal Inches As Single) As Single
             Return Inches * 72
         End Function
 
-        Public Function PointsToInches(ByVal Points As Single) As Single
-            Return Points / 72
-        End Function
-
-        Public Function CentimetersToPoints(ByVal Centimeters As Single) As Single
-            Return Centimeters * 72 / 2.54F
-        End Function
-
-        Public Sub Quit(Optional ByVal SaveChanges As Object = Nothing, Optional ByVal OriginalFormat As Object = Nothing, Optional ByVal RouteDocument As Object = Nothing)
-            Documents.Close(SaveChanges)
-        End Sub
     End Class
 
     ''' <summary>The selection of a document: a range that Select, Find and the keyboard moves set.</summary>
@@ -167,58 +150,6 @@ Namespace Microsoft.Office.Interop.Word
             Return 0
         End Function
 
-        Public Function EndKey(Optional ByVal Unit As Object = WdUnits.wdLine, Optional ByVal Extend As Object = WdMovementType.wdMove) As Integer
-            Dim p = If(CInt(Unit) = WdUnits.wdStory, St.Count - 1, St.ParaEnd(E))
-            If CInt(If(Extend, 0)) = WdMovementType.wdExtend Then SetSpan(S, p) Else SetSpan(p, p)
-            ShapeSel = Nothing
-            Return 0
-        End Function
-
-        Public Function MoveDown(Optional ByVal Unit As Object = WdUnits.wdLine, Optional ByVal Count As Object = 1, Optional ByVal Extend As Object = WdMovementType.wdMove) As Integer
-            Dim p = Step1(E, WdUnits.wdParagraph, CInt(Count))
-            If CInt(If(Extend, 0)) = WdMovementType.wdExtend Then SetSpan(S, p) Else SetSpan(p, p)
-            Return CInt(Count)
-        End Function
-
-        Public Function MoveUp(Optional ByVal Unit As Object = WdUnits.wdLine, Optional ByVal Count As Object = 1, Optional ByVal Extend As Object = WdMovementType.wdMove) As Integer
-            Dim p = Step1(S, WdUnits.wdParagraph, -CInt(Count))
-            If CInt(If(Extend, 0)) = WdMovementType.wdExtend Then SetSpan(p, E) Else SetSpan(p, p)
-            Return CInt(Count)
-        End Function
-
-        Public Function MoveRight(Optional ByVal Unit As Object = WdUnits.wdCharacter, Optional ByVal Count As Object = 1, Optional ByVal Extend As Object = WdMovementType.wdMove) As Integer
-            Dim p = Step1(E, CInt(Unit), CInt(Count))
-            If CInt(If(Extend, 0)) = WdMovementType.wdExtend Then SetSpan(S, p) Else SetSpan(p, p)
-            Return CInt(Count)
-        End Function
-
-        Public Function MoveLeft(Optional ByVal Unit As Object = WdUnits.wdCharacter, Optional ByVal Count As Object = 1, Optional ByVal Extend As Object = WdMovementType.wdMove) As Integer
-            Dim p = Step1(S, CInt(Unit), -CInt(Count))
-            If CInt(If(Extend, 0)) = WdMovementType.wdExtend Then SetSpan(p, E) Else SetSpan(p, p)
-            Return CInt(Count)
-        End Function
-
-        Public Sub TypeText(ByVal Text As String)
-            Me.Text = Text
-            Collapse(WdCollapseDirection.wdCollapseEnd)
-        End Sub
-
-        Public Sub TypeParagraph()
-            TypeText(vbCr)
-        End Sub
-
-        Public Sub TypeBackspace()
-            If E > S Then
-                Delete()
-            ElseIf S > 0 Then
-                St.Remove(S - 1, S)
-            End If
-        End Sub
-
-        Public Sub WholeStory()
-            SetSpan(0, St.Count)
-        End Sub
-
         Public Overrides Sub Paste()
             MyBase.Paste()
         End Sub
@@ -229,7 +160,6 @@ Namespace Microsoft.Office.Interop.Word
         Public Property ShowAll As Boolean
         Public Property ShowBookmarks As Boolean
         Public Property ShowFieldCodes As Boolean
-        Public Property ShowHiddenText As Boolean
         Public Property ShowRevisionsAndComments As Boolean = True
         Public Property TableGridlines As Boolean = True
         Public Property FieldShading As WdFieldShading = WdFieldShading.wdFieldShadingWhenSelected
@@ -250,23 +180,7 @@ Namespace Microsoft.Office.Interop.Word
         Public ReadOnly Property View As New View
         Public Property WindowState As WdWindowState = WdWindowState.wdWindowStateMaximize
         Public Property Visible As Boolean = True
-        Public Property Caption As String
 
-        Public ReadOnly Property Document As Document
-            Get
-                Return Doc
-            End Get
-        End Property
-
-        Public ReadOnly Property Selection As Selection
-            Get
-                Return Doc.Sel
-            End Get
-        End Property
-
-        Public Sub Activate()
-            Doc.Activate()
-        End Sub
     End Class
 
     ''' <summary>Application options. File paths default to the user's folders.</summary>

@@ -63,8 +63,6 @@ Namespace Microsoft.Office.Interop.Word
         Public Property Saved As Boolean = True
         Public Property TrackRevisions As Boolean
         Public Property ActiveWindow As Window
-        Public ReadOnly Property ProtectionType As WdProtectionType = WdProtectionType.wdNoProtection
-        Public ReadOnly Property ReadOnlyRecommended As Boolean
 
         Friend ReadOnly Property Selection As Selection
             Get
@@ -88,27 +86,9 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
-        Public ReadOnly Property Characters As RangeList
-            Get
-                Return Content.Characters
-            End Get
-        End Property
-
         Public ReadOnly Property Words As RangeList
             Get
                 Return Content.Words
-            End Get
-        End Property
-
-        Public ReadOnly Property Sentences As RangeList
-            Get
-                Return Content.Sentences
-            End Get
-        End Property
-
-        Public ReadOnly Property ListParagraphs As Paragraphs
-            Get
-                Return New Paragraphs(Paragraphs.List.Where(Function(p) p.Range.ListFormat.ListType <> WdListType.wdListNoNumbering).ToList())
             End Get
         End Property
 
@@ -307,10 +287,6 @@ Namespace Microsoft.Office.Interop.Word
             End If
         End Sub
 
-        Public Sub SaveAs(Optional ByVal FileName As Object = Nothing, Optional ByVal FileFormat As Object = Nothing)
-            SaveAs2(FileName, FileFormat)
-        End Sub
-
         Friend Sub SetFile(ByVal file As String)
             _path = IO.Path.GetDirectoryName(IO.Path.GetFullPath(file))
             _name = IO.Path.GetFileName(file)
@@ -327,18 +303,8 @@ Namespace Microsoft.Office.Interop.Word
             Saved = False
         End Sub
 
-        Public Sub Protect(ByVal Type As WdProtectionType, Optional ByVal NoReset As Object = Nothing, Optional ByVal Password As Object = Nothing,
-                           Optional ByVal UseIRM As Object = Nothing, Optional ByVal EnforceStyleLock As Object = Nothing)
-            _ProtectionType = Type
-            ProtectPassword = If(Password Is Nothing, "", CStr(Password))
-        End Sub
-
         Friend ProtectPassword As String = ""
 
-        Public Sub Unprotect(Optional ByVal Password As Object = Nothing)
-            If ProtectPassword <> "" AndAlso CStr(Password) <> ProtectPassword Then Throw New System.Runtime.InteropServices.COMException("The password is incorrect.")
-            _ProtectionType = WdProtectionType.wdNoProtection
-        End Sub
     End Class
 
     Public Class Documents
@@ -401,19 +367,13 @@ Namespace Microsoft.Office.Interop.Word
             Return d
         End Function
 
-        Public Sub Close(Optional ByVal SaveChanges As Object = Nothing)
-            For Each d In List.ToList()
-                d.Close(SaveChanges)
-            Next
-        End Sub
     End Class
 
     Public Class DocumentProperty
-        Public ReadOnly Property Name As String
         Public Property Value As Object
 
         Friend Sub New(ByVal n As String, ByVal v As Object)
-            Name = n : Value = v
+            Value = v
         End Sub
     End Class
 
@@ -450,12 +410,6 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
-        Public ReadOnly Property Path As String
-            Get
-                Return IO.Path.GetDirectoryName(FullName)
-            End Get
-        End Property
-
         Public Overrides Function ToString() As String
             Return Name
         End Function
@@ -467,10 +421,6 @@ Namespace Microsoft.Office.Interop.Word
 
         Friend Sub New(ByVal n As String, ByVal v As String)
             Name = n : Value = v
-        End Sub
-
-        Public Sub Delete()
-            Doc.VariableList.Remove(Me)
         End Sub
 
         Friend Doc As Document

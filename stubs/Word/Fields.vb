@@ -61,24 +61,10 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
-        Public Property ShowCodes As Boolean
         Public Property Locked As Boolean
 
         Public Sub [Select]()
             Rng.Duplicate().Select()
-        End Sub
-
-        Public Sub Delete()
-            Rng.St.RemoveRaw(Rng.S, Rng.E)
-        End Sub
-
-        ''' <summary>Replaces the field by its result text.</summary>
-        Public Sub Unlink()
-            Dim r = Result
-            Dim items = Rng.St.Slice(r.S, r.E)
-            Dim a = Rng.S
-            Rng.St.RemoveRaw(Rng.S, Rng.E)
-            Rng.St.InsertChars(a, items)
         End Sub
 
         ''' <summary>Argument of the field code (first word after the name, quotes removed).</summary>
@@ -185,12 +171,6 @@ Namespace Microsoft.Office.Interop.Word
             Return 0
         End Function
 
-        Public Sub Unlink()
-            For Each f In List.ToList()
-                f.Unlink()
-            Next
-        End Sub
-
         ''' <summary>Inserts a field at the range and computes its result.</summary>
         Public Function Add(ByVal Range As Range, Optional ByVal Type As Object = Nothing, Optional ByVal Text As Object = Nothing, Optional ByVal PreserveFormatting As Object = Nothing) As Field
             Dim code = If(Text Is Nothing, "", CStr(Text))
@@ -227,14 +207,6 @@ Namespace Microsoft.Office.Interop.Word
 
         Public Sub Update()
             Fld.Update()
-        End Sub
-
-        Public Sub UpdatePageNumbers()
-            Fld.Update()
-        End Sub
-
-        Public Sub Delete()
-            Fld.Delete()
         End Sub
 
         ''' <summary>One line per heading (levels of the \o switch): level digit, text, tab, page.</summary>
@@ -364,18 +336,6 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
-        Public Sub Accept()
-            Dim s = Span()
-            If s.Item1 < 0 Then Return
-            If Type = WdRevisionType.wdRevisionDelete Then
-                St.RemoveRaw(s.Item1, s.Item2)
-            Else
-                For i = s.Item1 To s.Item2 - 1
-                    If St.Chars(i).Rev Is Me Then St.Chars(i).Rev = Nothing
-                Next
-            End If
-        End Sub
-
         Public Sub Reject()
             Dim s = Span()
             If s.Item1 < 0 Then Return
@@ -399,10 +359,6 @@ Namespace Microsoft.Office.Interop.Word
                 Dim r = s.Chars(i).Rev
                 If r IsNot Nothing AndAlso Not List.Contains(r) Then r.St = s : List.Add(r)
             Next
-        End Sub
-
-        Public Sub AcceptAll()
-            List.ForEach(Sub(r) r.Accept())
         End Sub
 
         Public Sub RejectAll()
@@ -439,12 +395,6 @@ Namespace Microsoft.Office.Interop.Word
             Get
                 Dim m = Regex.Match(fld.Code.Text, "HYPERLINK\s+""([^""]*)""")
                 Return If(m.Success, m.Groups(1).Value, "")
-            End Get
-        End Property
-
-        Public ReadOnly Property TextToDisplay As String
-            Get
-                Return fld.Result.Text
             End Get
         End Property
 

@@ -45,8 +45,6 @@ Namespace Microsoft.Office.Interop.Word
         Public Property MatchCase As Boolean
         Public Property MatchWholeWord As Boolean
         Public Property MatchWildcards As Boolean
-        Public Property MatchSoundsLike As Boolean
-        Public Property MatchAllWordForms As Boolean
         Public Property Style As Object
         Public Property Replacement As New Replacement
         Public ReadOnly Property Found As Boolean

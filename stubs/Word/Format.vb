@@ -35,39 +35,12 @@ Namespace Microsoft.Office.Interop.Word
             End Set
         End Property
 
-        Public Property Italic As Integer
-            Get
-                Return Get1(Function(f) B(f.Italic), 9999999)
-            End Get
-            Set(ByVal v As Integer)
-                Set1("Italic", Sub(f) f.Italic = If(v = 9999998, Not f.Italic, v <> 0))
-            End Set
-        End Property
-
         Public Property Hidden As Integer
             Get
                 Return Get1(Function(f) B(f.Hidden), 9999999)
             End Get
             Set(ByVal v As Integer)
                 Set1("Hidden", Sub(f) f.Hidden = v <> 0)
-            End Set
-        End Property
-
-        Public Property Underline As Integer
-            Get
-                Return Get1(Function(f) f.Underline, 9999999)
-            End Get
-            Set(ByVal v As Integer)
-                Set1("Underline", Sub(f) f.Underline = v)
-            End Set
-        End Property
-
-        Public Property Color As Integer
-            Get
-                Return Get1(Function(f) f.Color, 9999999)
-            End Get
-            Set(ByVal v As Integer)
-                Set1("Color", Sub(f) f.Color = v)
             End Set
         End Property
 
@@ -89,22 +62,9 @@ Namespace Microsoft.Office.Interop.Word
             End Set
         End Property
 
-        Public Property Size As Single
-            Get
-                Return Get1(Function(f) f.Size, 9999999)
-            End Get
-            Set(ByVal v As Single)
-                Set1("Size", Sub(f) f.Size = v)
-            End Set
-        End Property
-
         Public Sub Reset()
             Dim d As New CharFmt
             Set1("Reset", Sub(f) d.CopyFontTo(f))
-        End Sub
-
-        Friend Sub CopyTo(ByVal t As Font)
-            t.Bold = Bold : t.Italic = Italic : t.Underline = Underline : t.Hidden = Hidden : t.Color = Color : t.Name = Name : t.Size = Size
         End Sub
 
         ''' <summary>True when every character of the list has the values set on this (search) font.</summary>
@@ -125,64 +85,6 @@ Namespace Microsoft.Office.Interop.Word
             items = src
         End Sub
 
-        Private Function Get1(Of T)(ByVal f As Func(Of ParaFmt, T), ByVal mixed As T) As T
-            Dim v = items().Select(f).Distinct().ToList()
-            Return If(v.Count = 1, v(0), mixed)
-        End Function
-
-        Public Property Alignment As Integer
-            Get
-                Return Get1(Function(p) p.Alignment, 9999999)
-            End Get
-            Set(ByVal v As Integer)
-                items().ForEach(Sub(p) p.Alignment = v)
-            End Set
-        End Property
-
-        Public Property SpaceBefore As Single
-            Get
-                Return Get1(Function(p) p.SpaceBefore, 9999999)
-            End Get
-            Set(ByVal v As Single)
-                items().ForEach(Sub(p) p.SpaceBefore = v)
-            End Set
-        End Property
-
-        Public Property SpaceAfter As Single
-            Get
-                Return Get1(Function(p) p.SpaceAfter, 9999999)
-            End Get
-            Set(ByVal v As Single)
-                items().ForEach(Sub(p) p.SpaceAfter = v)
-            End Set
-        End Property
-
-        Public Property LeftIndent As Single
-            Get
-                Return Get1(Function(p) p.LeftIndent, 9999999)
-            End Get
-            Set(ByVal v As Single)
-                items().ForEach(Sub(p) p.LeftIndent = v)
-            End Set
-        End Property
-
-        Public Property KeepWithNext As Integer
-            Get
-                Return Get1(Function(p) If(p.KeepWithNext, -1, 0), 9999999)
-            End Get
-            Set(ByVal v As Integer)
-                items().ForEach(Sub(p) p.KeepWithNext = v <> 0)
-            End Set
-        End Property
-
-        Public Property PageBreakBefore As Integer
-            Get
-                Return Get1(Function(p) If(p.PageBreakBefore, -1, 0), 9999999)
-            End Get
-            Set(ByVal v As Integer)
-                items().ForEach(Sub(p) p.PageBreakBefore = v <> 0)
-            End Set
-        End Property
     End Class
 
     ''' <summary>A list template: the kind of numbering it applies.</summary>
@@ -250,20 +152,6 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
-        Public ReadOnly Property ListString As String
-            Get
-                Select Case ListType
-                    Case WdListType.wdListNoNumbering : Return ""
-                    Case WdListType.wdListBullet, WdListType.wdListPictureBullet : Return ChrW(&HB7)
-                    Case Else : Return ListValue & "."
-                End Select
-            End Get
-        End Property
-
-        Public Function CanContinuePreviousList(ByVal ListTemplate As ListTemplate) As Integer
-            Return If(ListTemplate IsNot Nothing AndAlso ListTemplate.Kind <> 0, 1, 0)
-        End Function
-
         Public Sub ApplyListTemplate(ByVal ListTemplate As ListTemplate, Optional ByVal ContinuePreviousList As Object = True,
                                      Optional ByVal ApplyTo As Object = Nothing, Optional ByVal DefaultListBehavior As Object = Nothing)
             Dim k = If(ListTemplate Is Nothing, WdListType.wdListSimpleNumbering, ListTemplate.Kind)
@@ -311,21 +199,6 @@ Namespace Microsoft.Office.Interop.Word
             End Set
         End Property
 
-        Public ReadOnly Property Format As ParagraphFormat
-            Get
-                Return rng.ParagraphFormat
-            End Get
-        End Property
-
-        Public Property Alignment As Integer
-            Get
-                Return rng.ParagraphFormat.Alignment
-            End Get
-            Set(ByVal v As Integer)
-                rng.ParagraphFormat.Alignment = v
-            End Set
-        End Property
-
         Public ReadOnly Property OutlineLevel As Integer
             Get
                 Dim n = rng.St.Chars(rng.St.ParaEnd(rng.S)).P.Style
@@ -339,10 +212,6 @@ Namespace Microsoft.Office.Interop.Word
             Return New Range(rng.St, rng.E, rng.E).Paragraphs(1)
         End Function
 
-        Public Function Previous(Optional ByVal Count As Object = 1) As Paragraph
-            If rng.S = 0 Then Return Nothing
-            Return New Range(rng.St, rng.S - 1, rng.S - 1).Paragraphs(1)
-        End Function
     End Class
 
     Public Class Paragraphs

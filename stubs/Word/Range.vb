@@ -44,12 +44,6 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
-        Public ReadOnly Property Application As Application
-            Get
-                Return St.Doc.Application
-            End Get
-        End Property
-
         Public Overridable ReadOnly Property Range As Range
             Get
                 Return New Range(St, S, E)
@@ -182,16 +176,6 @@ Namespace Microsoft.Office.Interop.Word
             Return CInt(Count)
         End Function
 
-        Public Function Expand(Optional ByVal Unit As Object = WdUnits.wdWord) As Integer
-            Dim old = E - S
-            Select Case CInt(Unit)
-                Case WdUnits.wdParagraph : SetSpan(St.ParaStart(S), St.ParaEnd(Math.Max(S, E - 1)) + 1)
-                Case WdUnits.wdStory : SetSpan(0, St.Count)
-                Case Else : SetSpan(UnitEnd(S + 1, CInt(Unit), False), UnitEnd(Math.Max(S, E - 1), CInt(Unit), True))
-            End Select
-            Return E - S - old
-        End Function
-
         Public Overridable Sub [Select]()
             Dim sel = St.Doc.Selection
             sel.MoveTo(St, S, E)
@@ -217,31 +201,10 @@ Namespace Microsoft.Office.Interop.Word
             Return l
         End Function
 
-        Public Property Font As Font
+        Public ReadOnly Property Font As Font
             Get
                 Return New Font(AddressOf CharList)
             End Get
-            Set(ByVal v As Font)
-                v.CopyTo(Font)
-            End Set
-        End Property
-
-        Public Property Bold As Integer
-            Get
-                Return Font.Bold
-            End Get
-            Set(ByVal v As Integer)
-                Font.Bold = v
-            End Set
-        End Property
-
-        Public Property Italic As Integer
-            Get
-                Return Font.Italic
-            End Get
-            Set(ByVal v As Integer)
-                Font.Italic = v
-            End Set
         End Property
 
         Public Property HighlightColorIndex As Integer
@@ -250,15 +213,6 @@ Namespace Microsoft.Office.Interop.Word
             End Get
             Set(ByVal v As Integer)
                 Font.Highlight = v
-            End Set
-        End Property
-
-        Public Property ParagraphFormat As ParagraphFormat
-            Get
-                Return New ParagraphFormat(AddressOf MarkList)
-            End Get
-            Set(ByVal v As ParagraphFormat)
-                ParagraphFormat.Alignment = v.Alignment
             End Set
         End Property
 
@@ -319,11 +273,6 @@ Namespace Microsoft.Office.Interop.Word
             WordClipboard.Put(St.Slice(S, E), Text)
         End Sub
 
-        Public Sub Cut()
-            Copy()
-            Delete()
-        End Sub
-
         Public Sub CopyAsPicture()
             Dim w = 100, h = 20
             Dim pics = InlineShapes
@@ -340,16 +289,6 @@ Namespace Microsoft.Office.Interop.Word
                 shp.CloneAt(New Range(St, a, a))
             Next
             SetSpan(a + items.Count, a + items.Count)
-        End Sub
-
-        Public Sub PasteSpecial(Optional ByVal IconIndex As Object = Nothing, Optional ByVal Link As Object = Nothing, Optional ByVal Placement As Object = Nothing,
-                                Optional ByVal DisplayAsIcon As Object = Nothing, Optional ByVal DataType As Object = Nothing, Optional ByVal IconFileName As Object = Nothing, Optional ByVal IconLabel As Object = Nothing)
-            If DataType IsNot Nothing AndAlso CInt(DataType) = 2 Then
-                Text = WordClipboard.PlainText()
-                Collapse(WdCollapseDirection.wdCollapseEnd)
-            Else
-                Paste()
-            End If
         End Sub
 
         ' ---- sub-collections ----
@@ -384,21 +323,9 @@ Namespace Microsoft.Office.Interop.Word
             Return l
         End Function
 
-        Public ReadOnly Property Characters As RangeList
-            Get
-                Return New RangeList(Pieces(WdUnits.wdCharacter))
-            End Get
-        End Property
-
         Public ReadOnly Property Words As RangeList
             Get
                 Return New RangeList(Pieces(WdUnits.wdWord))
-            End Get
-        End Property
-
-        Public ReadOnly Property Sentences As RangeList
-            Get
-                Return New RangeList(Pieces(WdUnits.wdSentence))
             End Get
         End Property
 
@@ -439,12 +366,6 @@ Namespace Microsoft.Office.Interop.Word
         Public ReadOnly Property Fields As Fields
             Get
                 Return New Fields(St, Me)
-            End Get
-        End Property
-
-        Public ReadOnly Property Bookmarks As Bookmarks
-            Get
-                Return New Bookmarks(St.Doc, Me)
             End Get
         End Property
 
@@ -493,11 +414,6 @@ Namespace Microsoft.Office.Interop.Word
             Return 0
         End Function
 
-        Public ReadOnly Property StoryLength As Integer
-            Get
-                Return St.Count
-            End Get
-        End Property
     End Class
 
     ''' <summary>Characters, Words or Sentences of a range.</summary>
@@ -508,17 +424,6 @@ Namespace Microsoft.Office.Interop.Word
             MyBase.New(l)
         End Sub
 
-        Public ReadOnly Property First As Range
-            Get
-                Return List(0)
-            End Get
-        End Property
-
-        Public ReadOnly Property Last As Range
-            Get
-                Return List(List.Count - 1)
-            End Get
-        End Property
     End Class
 
     ''' <summary>A 1-based Word collection over a list.</summary>

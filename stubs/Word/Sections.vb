@@ -9,7 +9,6 @@ Namespace Microsoft.Office.Interop.Word
         Public Property BottomMargin As Single = 72
         Public Property LeftMargin As Single = 72
         Public Property RightMargin As Single = 72
-        Public Property DifferentFirstPageHeaderFooter As Integer
 
         Friend Sub CopyTo(ByVal p As PageSetup)
             p.Orientation = Orientation : p.PageWidth = PageWidth : p.PageHeight = PageHeight
@@ -21,11 +20,9 @@ Namespace Microsoft.Office.Interop.Word
     Public Class HeaderFooter
         Friend ReadOnly St As Story
         Public ReadOnly Property Index As WdHeaderFooterIndex
-        Public ReadOnly Property IsHeader As Boolean
-        Public Property LinkToPrevious As Boolean
 
         Friend Sub New(ByVal d As Document, ByVal i As WdHeaderFooterIndex, ByVal header As Boolean)
-            St = New Story(d) : Index = i : IsHeader = header
+            St = New Story(d) : Index = i
             St.Chars(0).P.Style = If(header, "Header", "Footer")
         End Sub
 
@@ -88,18 +85,6 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
-        Public ReadOnly Property Footers As HeadersFooters
-            Get
-                Return New HeadersFooters(FooterList)
-            End Get
-        End Property
-
-        Public ReadOnly Property Index As Integer
-            Get
-                Return Doc.Sections.List.IndexOf(Me) + 1
-            End Get
-        End Property
-
         Public ReadOnly Property Range As Range
             Get
                 Dim st = Doc.Story
@@ -120,17 +105,6 @@ Namespace Microsoft.Office.Interop.Word
             MyBase.New(d.Story.Chars.Where(Function(c) c.Sec IsNot Nothing).Select(Function(c) c.Sec).Concat(d.SectionList).ToList())
         End Sub
 
-        Public ReadOnly Property First As Section
-            Get
-                Return List(0)
-            End Get
-        End Property
-
-        Public ReadOnly Property Last As Section
-            Get
-                Return List(List.Count - 1)
-            End Get
-        End Property
     End Class
 
 End Namespace

@@ -5,7 +5,6 @@ Namespace Microsoft.Office.Interop.Word
         Public Property Visible As Integer = Microsoft.Office.Core.MsoTriState.msoFalse
         Public Property Weight As Single = 0.75F
         Public Property Style As Integer = Microsoft.Office.Core.MsoLineStyle.msoLineSingle
-        Public ReadOnly Property ForeColor As New ColorFormat
     End Class
 
     Public Class ColorFormat
@@ -38,18 +37,6 @@ Namespace Microsoft.Office.Interop.Word
             End Set
         End Property
 
-        Public ReadOnly Property SourceName As String
-            Get
-                Return IO.Path.GetFileName(SourceFullName)
-            End Get
-        End Property
-
-        Public ReadOnly Property SourcePath As String
-            Get
-                Return IO.Path.GetDirectoryName(SourceFullName)
-            End Get
-        End Property
-
         Public Overridable Property SavePictureWithDocument As Boolean
             Get
                 Return pic.SaveWithDoc
@@ -78,7 +65,6 @@ Namespace Microsoft.Office.Interop.Word
         Public Property LineStyle As WdLineStyle = WdLineStyle.wdLineStyleNone
         Public Property LineWidth As WdLineWidth = WdLineWidth.wdLineWidth050pt
         Public Property Color As WdColor = WdColor.wdColorAutomatic
-        Public Property Visible As Boolean
     End Class
 
     ''' <summary>The four borders of a picture, table or page, with the page border placement settings.</summary>
@@ -100,39 +86,6 @@ Namespace Microsoft.Office.Interop.Word
             Set(ByVal v As Integer)
                 For Each t In {WdBorderType.wdBorderTop, WdBorderType.wdBorderLeft, WdBorderType.wdBorderBottom, WdBorderType.wdBorderRight}
                     Item(t).LineStyle = If(v <> 0, WdLineStyle.wdLineStyleSingle, WdLineStyle.wdLineStyleNone)
-                Next
-            End Set
-        End Property
-
-        Public Property OutsideLineStyle As WdLineStyle
-            Get
-                Return Item(WdBorderType.wdBorderTop).LineStyle
-            End Get
-            Set(ByVal v As WdLineStyle)
-                For Each t In {WdBorderType.wdBorderTop, WdBorderType.wdBorderLeft, WdBorderType.wdBorderBottom, WdBorderType.wdBorderRight}
-                    Item(t).LineStyle = v
-                Next
-            End Set
-        End Property
-
-        Public Property OutsideLineWidth As WdLineWidth
-            Get
-                Return Item(WdBorderType.wdBorderTop).LineWidth
-            End Get
-            Set(ByVal v As WdLineWidth)
-                For Each t In {WdBorderType.wdBorderTop, WdBorderType.wdBorderLeft, WdBorderType.wdBorderBottom, WdBorderType.wdBorderRight}
-                    Item(t).LineWidth = v
-                Next
-            End Set
-        End Property
-
-        Public Property OutsideColor As WdColor
-            Get
-                Return Item(WdBorderType.wdBorderTop).Color
-            End Get
-            Set(ByVal v As WdColor)
-                For Each t In {WdBorderType.wdBorderTop, WdBorderType.wdBorderLeft, WdBorderType.wdBorderBottom, WdBorderType.wdBorderRight}
-                    Item(t).Color = v
                 Next
             End Set
         End Property
@@ -174,7 +127,6 @@ Namespace Microsoft.Office.Interop.Word
         Friend Function CloneFor(ByVal c As Ch) As InlineShape
             Dim n = DirectCast(MemberwiseClone(), InlineShape)
             n._Line = New LineFormat With {.Visible = Line.Visible, .Weight = Line.Weight, .Style = Line.Style}
-            n._Borders = New Borders
             Return n
         End Function
 
@@ -183,7 +135,6 @@ Namespace Microsoft.Office.Interop.Word
         Public Property AlternativeText As String = ""
         Public Property LockAspectRatio As Integer = Microsoft.Office.Core.MsoTriState.msoTrue
         Public ReadOnly Property Line As New LineFormat
-        Public ReadOnly Property Borders As New Borders
         Public Property HasChart As Integer
         Public Property HasSmartArt As Integer
 
@@ -217,15 +168,6 @@ Namespace Microsoft.Office.Interop.Word
             End Set
         End Property
 
-        Public Property ScaleWidth As Single
-            Get
-                Return If(OrigW = 0, 100, _w * 100 / OrigW)
-            End Get
-            Set(ByVal v As Single)
-                Width = OrigW * v / 100
-            End Set
-        End Property
-
         Public ReadOnly Property LinkFormat As LinkFormat
             Get
                 Return If(Type = WdInlineShapeType.wdInlineShapeLinkedPicture, New LinkFormat(Me), Nothing)
@@ -243,19 +185,6 @@ Namespace Microsoft.Office.Interop.Word
             Range.Select()
         End Sub
 
-        Public Sub Delete()
-            Dim p = St.PosOf(Me)
-            If p >= 0 Then St.Remove(p, p + 1)
-        End Sub
-
-        ''' <summary>Makes a floating picture anchored where the inline one was.</summary>
-        Public Function ConvertToShape() As Shape
-            Dim p = St.PosOf(Me)
-            Dim s = St.Shapes.Make(Microsoft.Office.Core.MsoShapeType.msoPicture, New Range(St, p, p), _w, _h)
-            s.Image = Image : s.ContentType = ContentType : s.Title = Title : s.AlternativeText = AlternativeText
-            Delete()
-            Return s
-        End Function
     End Class
 
     Public Class InlineShapes
@@ -401,12 +330,6 @@ Namespace Microsoft.Office.Interop.Word
             Return AnchorRange.St Is r.St AndAlso AnchorRange.S >= r.S AndAlso AnchorRange.S <= Math.Max(r.E - 1, r.S)
         End Function
 
-        Public ReadOnly Property GroupItems As ShapeRange
-            Get
-                Return New ShapeRange(Items)
-            End Get
-        End Property
-
         Public Sub [Select](Optional ByVal Replace As Object = True)
             Dim sel = AnchorRange.St.Doc.Sel
             Dim keep = If(Replace Is Nothing OrElse CBool(Replace) OrElse sel.ShapeSel Is Nothing, New List(Of Shape), sel.ShapeSel)
@@ -437,13 +360,6 @@ Namespace Microsoft.Office.Interop.Word
             Return n
         End Function
 
-        Public Function ConvertToInlineShape() As InlineShape
-            Dim st = AnchorRange.St
-            Dim pic As New InlineShape(st, WdInlineShapeType.wdInlineShapePicture, _w, _h) With {.Image = Image, .ContentType = ContentType, .Title = Title, .AlternativeText = AlternativeText}
-            st.InsertChars(AnchorRange.S, New List(Of Ch) From {New Ch With {.C = ChrW(1), .F = st.FmtAt(AnchorRange.S).Clone(), .Shape = pic}})
-            Delete()
-            Return pic
-        End Function
     End Class
 
     Public Class ShapeRange
@@ -463,12 +379,6 @@ Namespace Microsoft.Office.Interop.Word
         Public ReadOnly Property Line As LineFormat
             Get
                 Return First.Line
-            End Get
-        End Property
-
-        Public ReadOnly Property Fill As FillFormat
-            Get
-                Return First.Fill
             End Get
         End Property
 
@@ -502,13 +412,6 @@ Namespace Microsoft.Office.Interop.Word
             Next
         End Sub
 
-        Public Sub Delete()
-            List.ToList().ForEach(Sub(s) s.Delete())
-        End Sub
-
-        Public Sub CopyAsPicture()
-            First.CopyAsPicture()
-        End Sub
     End Class
 
     Public Class Shapes

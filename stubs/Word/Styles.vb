@@ -20,58 +20,6 @@ Namespace Microsoft.Office.Interop.Word
         Public ReadOnly Property Type As WdStyleType
         Public ReadOnly Property BuiltIn As Boolean
         Public Property Description As String = ""
-        Public Property QuickStyle As Boolean
-        Public Property Visibility As Boolean
-
-        Public ReadOnly Property Font As Font
-            Get
-                Return New Font(Function() New List(Of CharFmt) From {Fmt})
-            End Get
-        End Property
-
-        Public ReadOnly Property ParagraphFormat As ParagraphFormat
-            Get
-                Return New ParagraphFormat(Function() New List(Of ParaFmt) From {Para})
-            End Get
-        End Property
-
-        Public Property BaseStyle As Object
-            Get
-                Return If(BaseName = "", Nothing, Doc.Styles.Find(BaseName))
-            End Get
-            Set(ByVal v As Object)
-                BaseName = If(v Is Nothing OrElse CStr(If(TryCast(v, Style)?.NameLocal, v)) = "", "", Doc.Styles.Resolve(v).NameLocal)
-            End Set
-        End Property
-
-        Public Property NextParagraphStyle As Object
-            Get
-                Return Doc.Styles.Find(If(NextName = "", NameLocal, NextName))
-            End Get
-            Set(ByVal v As Object)
-                NextName = Doc.Styles.Resolve(v).NameLocal
-            End Set
-        End Property
-
-        ''' <summary>True when some text of the document uses the style, or it is not a built-in one.</summary>
-        Public ReadOnly Property InUse As Boolean
-            Get
-                If Not BuiltIn Then Return True
-                For Each c In Doc.Story.Chars
-                    If c.F.CharStyle = NameLocal OrElse (c.P IsNot Nothing AndAlso c.P.Style = NameLocal) Then Return True
-                Next
-                Return False
-            End Get
-        End Property
-
-        Public Sub Delete()
-            If BuiltIn Then Throw New System.Runtime.InteropServices.COMException("Built-in styles cannot be deleted.")
-            Doc.StyleList.Remove(Me)
-            For Each c In Doc.Story.Chars
-                If c.F.CharStyle = NameLocal Then c.F.CharStyle = ""
-                If c.P IsNot Nothing AndAlso c.P.Style = NameLocal Then c.P.Style = "Normal"
-            Next
-        End Sub
 
         Public Overrides Function ToString() As String
             Return NameLocal

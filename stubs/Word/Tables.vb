@@ -16,11 +16,8 @@ Namespace Microsoft.Office.Interop.Word
 
         Public Property Title As String = ""
         Public Property Descr As String = ""
-        Public Property PreferredWidth As Single
         Public Property PreferredWidthType As Integer = 1
         Public Property AllowAutoFit As Boolean = True
-        Public Property Style As Object
-        Public ReadOnly Property Borders As New Borders
 
         Public ReadOnly Property Range As Range
             Get
@@ -61,18 +58,6 @@ Namespace Microsoft.Office.Interop.Word
             Return l
         End Function
 
-        Public ReadOnly Property Rows As Rows
-            Get
-                Return New Rows(Me)
-            End Get
-        End Property
-
-        Public ReadOnly Property Columns As Columns
-            Get
-                Return New Columns(Me)
-            End Get
-        End Property
-
         Public Sub AutoFitBehavior(ByVal Behavior As WdAutoFitBehavior)
             AllowAutoFit = Behavior <> WdAutoFitBehavior.wdAutoFitFixed
             If Behavior = WdAutoFitBehavior.wdAutoFitWindow Then
@@ -88,10 +73,6 @@ Namespace Microsoft.Office.Interop.Word
             Range.Select()
         End Sub
 
-        Public Sub Delete()
-            Rng.St.RemoveRaw(Rng.S, Rng.E)
-            Rng.St.Doc.TableList.Remove(Me)
-        End Sub
     End Class
 
     Public Class Cell
@@ -130,11 +111,6 @@ Namespace Microsoft.Office.Interop.Word
             Range.Select()
         End Sub
 
-        Public ReadOnly Property Borders As Borders
-            Get
-                Return tbl.Borders
-            End Get
-        End Property
     End Class
 
     Public Class Cells
@@ -144,11 +120,6 @@ Namespace Microsoft.Office.Interop.Word
             MyBase.New(l)
         End Sub
 
-        Public Sub SetWidth(ByVal ColumnWidth As Single, ByVal RulerStyle As WdRulerStyle)
-            For Each c In List
-                c.SetWidth(ColumnWidth, RulerStyle)
-            Next
-        End Sub
     End Class
 
     Public Class Rows
@@ -158,23 +129,6 @@ Namespace Microsoft.Office.Interop.Word
             tbl = t
         End Sub
 
-        Public ReadOnly Property Count As Integer
-            Get
-                Return tbl.RowCount
-            End Get
-        End Property
-
-        ''' <summary>Appends an empty row at the end of the table.</summary>
-        Public Sub Add()
-            Dim st = tbl.Rng.St
-            Dim items As New List(Of Ch)
-            For i = 0 To tbl.Cols
-                items.Add(New Ch With {.C = ChrW(7), .F = st.FmtAt(tbl.Rng.E - 1).Clone(), .P = New ParaFmt})
-            Next
-            Dim e = tbl.Rng.E
-            st.InsertChars(e, items)
-            tbl.Rng.E = e + items.Count
-        End Sub
     End Class
 
     Public Class Columns
@@ -184,11 +138,6 @@ Namespace Microsoft.Office.Interop.Word
             tbl = t
         End Sub
 
-        Public ReadOnly Property Count As Integer
-            Get
-                Return tbl.Cols
-            End Get
-        End Property
     End Class
 
     Public Class Tables
