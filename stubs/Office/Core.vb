@@ -22,13 +22,10 @@ Namespace Microsoft.Office.Core
     Public Enum MsoTriState
         msoTrue = -1
         msoFalse = 0
-        msoCTrue = 1
-        msoTriStateToggle = -3
         msoTriStateMixed = -2
     End Enum
 
     Public Enum MsoFileDialogType
-        msoFileDialogOpen = 1
         msoFileDialogSaveAs = 2
         msoFileDialogFilePicker = 3
         msoFileDialogFolderPicker = 4
@@ -37,50 +34,30 @@ Namespace Microsoft.Office.Core
     Public Enum MsoShapeType
         msoShapeTypeMixed = -2
         msoAutoShape = 1
-        msoCallout = 2
         msoChart = 3
-        msoComment = 4
         msoFreeform = 5
         msoGroup = 6
         msoEmbeddedOLEObject = 7
-        msoFormControl = 8
         msoLine = 9
-        msoLinkedOLEObject = 10
         msoLinkedPicture = 11
-        msoOLEControlObject = 12
         msoPicture = 13
         msoPlaceholder = 14
         msoTextEffect = 15
-        msoMedia = 16
         msoTextBox = 17
-        msoScriptAnchor = 18
         msoTable = 19
-        msoCanvas = 20
-        msoDiagram = 21
-        msoInk = 22
-        msoInkComment = 23
         msoSmartArt = 24
     End Enum
 
     Public Enum MsoLineStyle
-        msoLineStyleMixed = -2
         msoLineSingle = 1
-        msoLineThinThin = 2
     End Enum
 
     Public Enum MsoPresetTextEffect
-        msoTextEffectMixed = -2
-        msoTextEffect1 = 0
         msoTextEffect2 = 1
-        msoTextEffect3 = 2
     End Enum
 
     Public Enum MsoAppLanguageID
-        msoLanguageIDInstall = 1
         msoLanguageIDUI = 2
-        msoLanguageIDHelp = 3
-        msoLanguageIDExeMode = 4
-        msoLanguageIDUIPrevious = 5
     End Enum
 
     Public Enum MsoLanguageID
@@ -228,7 +205,6 @@ Namespace Microsoft.Office.Core
         msoCTPDockPositionTop = 1
         msoCTPDockPositionRight = 2
         msoCTPDockPositionBottom = 3
-        msoCTPDockPositionFloating = 4
     End Enum
 
 End Namespace

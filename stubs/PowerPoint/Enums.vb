@@ -86,7 +86,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
         ppSaveAsOpenXMLTemplate = 26
         ppSaveAsOpenXMLTemplateMacroEnabled = 27
         ppSaveAsOpenXMLShow = 28
-        ppSaveAsPDF = 32
     End Enum
 
     Public Enum PpSlideSizeType

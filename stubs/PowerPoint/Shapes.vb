@@ -87,13 +87,10 @@ Namespace Microsoft.Office.Interop.PowerPoint
             End Get
         End Property
 
-        Public Property Name As String
+        Public ReadOnly Property Name As String
             Get
                 Return Nv.Name.Value
             End Get
-            Set(ByVal value As String)
-                Nv.Name = value
-            End Set
         End Property
 
         Public ReadOnly Property Type As MsoShapeType
@@ -265,16 +262,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
                 Next
             End Set
         End Property
-
-    End Class
-
-    ''' <summary>Character formatting of a text range, kept on each run's a:rPr (and the paragraph end marks).</summary>
-    Public Class Font
-        Private ReadOnly Range As TextRange
-
-        Friend Sub New(ByVal r As TextRange)
-            Range = r
-        End Sub
 
     End Class
 

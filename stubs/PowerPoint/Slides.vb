@@ -141,14 +141,11 @@ Namespace Microsoft.Office.Interop.PowerPoint
             End Get
         End Property
 
-        Public Property Name As String
+        Public ReadOnly Property Name As String
             Get
                 Dim n = CType(Part.RootElement.GetFirstChild(Of P.CommonSlideData)(), P.CommonSlideData).Name
                 Return If(n Is Nothing OrElse n.Value = "", "Slide" & SlideID, n.Value)
             End Get
-            Set(ByVal value As String)
-                Part.RootElement.GetFirstChild(Of P.CommonSlideData)().Name = value
-            End Set
         End Property
 
         ''' <summary>The layout kind; setting it moves the slide to that layout, keeping title and body text.</summary>

@@ -183,13 +183,10 @@ Namespace Microsoft.Office.Interop.Word
         End Property
 
         ''' <summary>The template the document was made from (its full name), or Normal.</summary>
-        Public Property AttachedTemplate As Object
+        Public ReadOnly Property AttachedTemplate As Object
             Get
                 Return New Template(If(Template = "", App.NormalTemplate.FullName, Template))
             End Get
-            Set(ByVal v As Object)
-                Template = If(TypeOf v Is Template, DirectCast(v, Template).FullName, CStr(v))
-            End Set
         End Property
 
         ''' <summary>Every floating shape of the document: main story, headers and footers.</summary>
@@ -478,16 +475,6 @@ Namespace Microsoft.Office.Interop.Word
                 Return Doc.BookmarkList(Name).S
             End Get
         End Property
-
-        Public ReadOnly Property [End] As Integer
-            Get
-                Return Doc.BookmarkList(Name).E
-            End Get
-        End Property
-
-        Public Sub [Select]()
-            Range.Select()
-        End Sub
 
         Public Sub Delete()
             Doc.BookmarkList.Remove(Name)

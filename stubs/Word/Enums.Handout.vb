@@ -2,10 +2,6 @@
 Namespace Microsoft.Office.Interop.Word
     Public Enum WdBreakType
         wdSectionBreakNextPage = 2
-        wdSectionBreakContinuous = 3
-        wdSectionBreakEvenPage = 4
-        wdSectionBreakOddPage = 5
-        wdLineBreak = 6
         wdPageBreak = 7
     End Enum
 End Namespace

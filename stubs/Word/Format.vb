@@ -78,15 +78,6 @@ Namespace Microsoft.Office.Interop.Word
         End Function
     End Class
 
-    Public Class ParagraphFormat
-        Private ReadOnly items As Func(Of List(Of ParaFmt))
-
-        Friend Sub New(ByVal src As Func(Of List(Of ParaFmt)))
-            items = src
-        End Sub
-
-    End Class
-
     ''' <summary>A list template: the kind of numbering it applies.</summary>
     Public Class ListTemplate
         Friend ReadOnly Kind As Integer
@@ -206,11 +197,6 @@ Namespace Microsoft.Office.Interop.Word
                 Return 10
             End Get
         End Property
-
-        Public Function [Next](Optional ByVal Count As Object = 1) As Paragraph
-            If rng.E >= rng.St.Count Then Return Nothing
-            Return New Range(rng.St, rng.E, rng.E).Paragraphs(1)
-        End Function
 
     End Class
 

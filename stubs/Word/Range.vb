@@ -25,13 +25,10 @@ Namespace Microsoft.Office.Interop.Word
             End Set
         End Property
 
-        Public Property [End] As Integer
+        Public ReadOnly Property [End] As Integer
             Get
                 Return E
             End Get
-            Set(ByVal v As Integer)
-                SetSpan(Math.Min(S, v), v)
-            End Set
         End Property
 
         Public Sub SetRange(ByVal Start As Integer, ByVal [End] As Integer)

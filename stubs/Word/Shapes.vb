@@ -79,15 +79,10 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
-        Public Property Enable As Integer
+        Public ReadOnly Property Enable As Integer
             Get
                 Return If(Sides.Values.Any(Function(b) b.LineStyle <> WdLineStyle.wdLineStyleNone), -1, 0)
             End Get
-            Set(ByVal v As Integer)
-                For Each t In {WdBorderType.wdBorderTop, WdBorderType.wdBorderLeft, WdBorderType.wdBorderBottom, WdBorderType.wdBorderRight}
-                    Item(t).LineStyle = If(v <> 0, WdLineStyle.wdLineStyleSingle, WdLineStyle.wdLineStyleNone)
-                Next
-            End Set
         End Property
 
         Public Property DistanceFrom As WdBorderDistanceFrom
@@ -405,12 +400,6 @@ Namespace Microsoft.Office.Interop.Word
                 List.ForEach(Sub(s) s.AlternativeText = v)
             End Set
         End Property
-
-        Public Sub [Select]()
-            For i = 0 To List.Count - 1
-                List(i).Select(i = 0)
-            Next
-        End Sub
 
     End Class
 

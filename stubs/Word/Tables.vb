@@ -69,10 +69,6 @@ Namespace Microsoft.Office.Interop.Word
             End If
         End Sub
 
-        Public Sub [Select]()
-            Range.Select()
-        End Sub
-
     End Class
 
     Public Class Cell
@@ -85,13 +81,10 @@ Namespace Microsoft.Office.Interop.Word
             tbl = t : RowIndex = r : ColumnIndex = c : Range = rng
         End Sub
 
-        Public Property Width As Single
+        Public ReadOnly Property Width As Single
             Get
                 Return tbl.Widths(ColumnIndex - 1)
             End Get
-            Set(ByVal v As Single)
-                tbl.Widths(ColumnIndex - 1) = v
-            End Set
         End Property
 
         ''' <summary>Sets the column's width; wdAdjustProportional spreads the change over the columns to the right.</summary>
@@ -118,24 +111,6 @@ Namespace Microsoft.Office.Interop.Word
 
         Friend Sub New(ByVal l As List(Of Cell))
             MyBase.New(l)
-        End Sub
-
-    End Class
-
-    Public Class Rows
-        Private ReadOnly tbl As Table
-
-        Friend Sub New(ByVal t As Table)
-            tbl = t
-        End Sub
-
-    End Class
-
-    Public Class Columns
-        Private ReadOnly tbl As Table
-
-        Friend Sub New(ByVal t As Table)
-            tbl = t
         End Sub
 
     End Class
