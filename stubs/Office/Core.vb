@@ -104,18 +104,6 @@ Namespace Microsoft.Office.Core
 
         Friend ReadOnly List As New List(Of FileDialogFilter)
 
-        Public ReadOnly Property Count As Integer
-            Get
-                Return List.Count
-            End Get
-        End Property
-
-        Default Public ReadOnly Property Item(ByVal Index As Integer) As FileDialogFilter
-            Get
-                Return List(Index - 1)
-            End Get
-        End Property
-
         Public Function Add(ByVal Description As String, ByVal Extensions As String, Optional ByVal Position As Object = Nothing) As FileDialogFilter
             Dim f As New FileDialogFilter With {.Description = Description, .Extensions = Extensions}
             If Position Is Nothing OrElse CInt(Position) > List.Count Then List.Add(f) Else List.Insert(CInt(Position) - 1, f)
@@ -144,9 +132,7 @@ Namespace Microsoft.Office.Core
         Public Property Title As String = ""
         Public Property InitialFileName As String = ""
         Public Property AllowMultiSelect As Boolean
-        Public Property ButtonName As String = ""
         Public Property FilterIndex As Integer = 1
-        Public Property InitialView As Integer
         Public ReadOnly Property SelectedItems As New FileDialogSelectedItems
         Public ReadOnly Property Filters As New FileDialogFilters
 
@@ -169,9 +155,6 @@ Namespace Microsoft.Office.Core
             End If
             Return -1
         End Function
-
-        Public Sub Execute()
-        End Sub
 
         ''' <summary>Carries the title, folder and filters over to the Windows Forms dialog.</summary>
         Private Class FileDialogBase

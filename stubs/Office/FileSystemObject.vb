@@ -20,12 +20,6 @@ Namespace Scripting
             root = IO.DriveInfo.GetDrives().Where(Function(d) path.StartsWith(d.Name)).OrderByDescending(Function(d) d.Name.Length).First()
         End Sub
 
-        Public ReadOnly Property DriveLetter As String
-            Get
-                Return root.Name
-            End Get
-        End Property
-
         Public ReadOnly Property SerialNumber As Integer
             Get
                 Dim h As Long = 17

@@ -211,12 +211,10 @@ Namespace Microsoft.Office.Interop.PowerPoint
     ''' part. Names are stored upper-case as PowerPoint does; lookups ignore case and give "" when absent.
     ''' </summary>
     Public Class Tags
-        Private ReadOnly Pres As Presentation
         Private ReadOnly Owner As OpenXmlPart
         Private ReadOnly Holder As Func(Of OpenXmlCompositeElement)
 
         Friend Sub New(ByVal p As Presentation, ByVal part As OpenXmlPart, ByVal holderOfList As Func(Of OpenXmlCompositeElement))
-            Pres = p
             Owner = part
             Holder = holderOfList
         End Sub

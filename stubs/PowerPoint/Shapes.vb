@@ -73,11 +73,9 @@ Namespace Microsoft.Office.Interop.PowerPoint
     End Class
 
     Public Class Shape
-        Friend ReadOnly Slide As Slide
         Friend ReadOnly El As OpenXmlCompositeElement
 
         Friend Sub New(ByVal s As Slide, ByVal e As OpenXmlCompositeElement)
-            Slide = s
             El = e
         End Sub
 

@@ -8,10 +8,6 @@ Namespace Microsoft.Office.Tools
         Private ReadOnly factory As Microsoft.Office.Tools.Word.ApplicationFactory
         Private ReadOnly serviceProvider As IServiceProvider
         Private ReadOnly dataHostValue As New CachedDataHost()
-        Private initializing As Boolean
-
-        Public ReadOnly Property PrimaryCookie As String
-        Public ReadOnly Property Identifier As String
 
         Public Event Startup As EventHandler
         Public Event Shutdown As EventHandler
@@ -20,19 +16,11 @@ Namespace Microsoft.Office.Tools
                           ByVal primaryCookie As String, ByVal identifier As String)
             Me.factory = factory
             Me.serviceProvider = serviceProvider
-            Me.PrimaryCookie = primaryCookie
-            Me.Identifier = identifier
         End Sub
 
         Protected ReadOnly Property DataHost As CachedDataHost
             Get
                 Return dataHostValue
-            End Get
-        End Property
-
-        Public ReadOnly Property IsInitializing As Boolean
-            Get
-                Return initializing
             End Get
         End Property
 
@@ -69,11 +57,9 @@ Namespace Microsoft.Office.Tools
         End Function
 
         Public Sub BeginInit()
-            initializing = True
         End Sub
 
         Public Sub EndInit()
-            initializing = False
         End Sub
 
         ' Host entry points: what the VSTO loader calls, in this order, on the protected members.

@@ -37,10 +37,7 @@ Namespace Microsoft.VisualStudio.Tools.Applications.Runtime
     Public NotInheritable Class StartupObjectAttribute
         Inherits Attribute
 
-        Public ReadOnly Property Index As Integer
-
         Public Sub New(ByVal index As Integer)
-            Me.Index = index
         End Sub
     End Class
 End Namespace

@@ -171,10 +171,7 @@ Namespace Microsoft.Office.Interop.Word
     End Class
 
     Public Class Window
-        Friend ReadOnly Doc As Document
-
         Friend Sub New(ByVal d As Document)
-            Doc = d
         End Sub
 
         Public ReadOnly Property View As New View

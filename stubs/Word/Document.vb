@@ -300,7 +300,6 @@ Namespace Microsoft.Office.Interop.Word
             Saved = False
         End Sub
 
-        Friend ProtectPassword As String = ""
 
     End Class
 
@@ -420,7 +419,6 @@ Namespace Microsoft.Office.Interop.Word
             Name = n : Value = v
         End Sub
 
-        Friend Doc As Document
     End Class
 
     Public Class Variables
@@ -438,7 +436,7 @@ Namespace Microsoft.Office.Interop.Word
                     Dim v = List.FirstOrDefault(Function(x) String.Equals(x.Name, CStr(Index), StringComparison.OrdinalIgnoreCase))
                     If v Is Nothing Then
                         ' Word hands back a variable object whose Value fails until it is set.
-                        v = New Variable(CStr(Index), Nothing) With {.Doc = doc}
+                        v = New Variable(CStr(Index), Nothing)
                     End If
                     Return v
                 End If
@@ -448,7 +446,7 @@ Namespace Microsoft.Office.Interop.Word
 
         Public Function Add(ByVal Name As String, Optional ByVal Value As Object = Nothing) As Variable
             If List.Any(Function(x) String.Equals(x.Name, Name, StringComparison.OrdinalIgnoreCase)) Then Throw New System.Runtime.InteropServices.COMException("This variable already exists.")
-            Dim v As New Variable(Name, If(Value Is Nothing, "", CStr(Value))) With {.Doc = doc}
+            Dim v As New Variable(Name, If(Value Is Nothing, "", CStr(Value)))
             List.Add(v)
             doc.Saved = False
             Return v

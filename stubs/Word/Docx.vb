@@ -39,7 +39,7 @@ Namespace Microsoft.Office.Interop.Word
                         Select Case v.Name.Value
                             Case PwdOpen : d.OpenPassword = v.Val.Value
                             Case PwdWrite : d.WritePassword = v.Val.Value
-                            Case Else : d.VariableList.Add(New Variable(v.Name.Value, v.Val.Value) With {.Doc = d})
+                            Case Else : d.VariableList.Add(New Variable(v.Name.Value, v.Val.Value))
                         End Select
                     Next
                 End If

@@ -145,11 +145,9 @@ Namespace Microsoft.Office.Interop.Word
     ''' <summary>Fields of a story (or of a range of it), found by their ChrW(19)/ChrW(21) marks, outermost first.</summary>
     Public Class Fields
         Inherits Coll(Of Field)
-        Private ReadOnly st As Story
 
         Friend Sub New(ByVal s As Story, ByVal within As Range)
             MyBase.New(New List(Of Field))
-            st = s
             Dim opens As New Stack(Of Integer)
             Dim found As New List(Of Field)
             For i = 0 To s.Count - 1
@@ -306,13 +304,12 @@ Namespace Microsoft.Office.Interop.Word
 
     ''' <summary>A tracked change: the characters marked with it (inserted, or deleted but still shown).</summary>
     Public Class Revision
-        Friend ReadOnly Doc As Document
         Public ReadOnly Property Type As WdRevisionType
         Public Property Author As String
         Public Property [Date] As Date = Date.Now
 
         Friend Sub New(ByVal d As Document, ByVal t As WdRevisionType)
-            Doc = d : Type = t
+            Type = t
             Author = If(d Is Nothing, "", d.App.UserName)
         End Sub
 

@@ -29,8 +29,7 @@ Namespace Microsoft.Office.Interop.Word
         Public Style As String = "Normal"
         Public Alignment As Integer
         Public ListType As Integer, ListLevel As Integer = 1, ListRestart As Boolean
-        Public SpaceBefore As Single, SpaceAfter As Single, LeftIndent As Single, FirstLineIndent As Single
-        Public KeepWithNext As Boolean, PageBreakBefore As Boolean
+        Public PageBreakBefore As Boolean
 
         Public Function Clone() As ParaFmt
             Return DirectCast(MemberwiseClone(), ParaFmt)

@@ -111,12 +111,12 @@ Namespace Microsoft.Office.Interop.Word
         Friend LinkPath As String = ""
         Friend SaveWithDoc As Boolean = True
         Friend Kept As Kept
-        Friend OrigW As Single, OrigH As Single
+        Friend OrigH As Single
         Private _w As Single, _h As Single
 
         Friend Sub New(ByVal st As Story, ByVal t As WdInlineShapeType, ByVal w As Single, ByVal h As Single)
             Me.St = st : Type = t
-            _w = w : _h = h : OrigW = w : OrigH = h
+            _w = w : _h = h : OrigH = h
         End Sub
 
         Friend Function CloneFor(ByVal c As Ch) As InlineShape

@@ -3,7 +3,6 @@ Namespace Microsoft.Office.Interop.Word
 
     ''' <summary>A style: its font and paragraph format. Applying a paragraph style copies its font onto the text.</summary>
     Public Class Style
-        Friend ReadOnly Doc As Document
         Friend ReadOnly Fmt As New CharFmt
         Friend ReadOnly Para As New ParaFmt
         Friend Id As String
@@ -11,7 +10,7 @@ Namespace Microsoft.Office.Interop.Word
         Friend NextName As String = ""
 
         Friend Sub New(ByVal d As Document, ByVal name As String, ByVal t As WdStyleType, ByVal builtIn As Boolean)
-            Doc = d : NameLocal = name : Type = t : Me.BuiltIn = builtIn
+            NameLocal = name : Type = t : Me.BuiltIn = builtIn
             Id = name.Replace(" ", "")
             Para.Style = name
         End Sub
@@ -36,7 +35,6 @@ Namespace Microsoft.Office.Interop.Word
             For i = 1 To 9
                 Dim h = add("Heading " & i, WdStyleType.wdStyleTypeParagraph)
                 h.Fmt.Name = "Calibri Light" : h.Fmt.Size = If(i = 1, 16, If(i = 2, 13, 12)) : h.Fmt.Color = &H7F3F1F : h.BaseName = "Normal"
-                h.Para.KeepWithNext = True
             Next
             Dim ti = add("Title", WdStyleType.wdStyleTypeParagraph)
             ti.Fmt.Name = "Calibri Light" : ti.Fmt.Size = 28 : ti.BaseName = "Normal"

@@ -117,11 +117,9 @@ Namespace Microsoft.Office.Interop.Word
 
     Public Class Tables
         Inherits Coll(Of Table)
-        Private ReadOnly st As Story
 
         Friend Sub New(ByVal s As Story, ByVal l As List(Of Table))
             MyBase.New(l.OrderBy(Function(t) t.Rng.S).ToList())
-            st = s
         End Sub
 
         ''' <summary>Inserts an empty table at the range (replacing its text), starting a new paragraph after it.</summary>
