@@ -1,6 +1,3 @@
-Imports System.Drawing
-Imports Word = Microsoft.Office.Interop.Word
-
 ''' <summary>Documents (issue 9): alt text (J17), statistics (J18), editor preferences (J19), list builder (J22).</summary>
 Public Class Documents1Tests
     Private ReadOnly dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "docs1-" & Guid.NewGuid().ToString("N"))

@@ -1,6 +1,3 @@
-Imports Word = Microsoft.Office.Interop.Word
-Imports FileDialog = Microsoft.Office.Core.FileDialog
-
 ''' <summary>Documents (issue 9): extract objects and unmark (J20), file doctor (J21), professional improvement (J23).</summary>
 Public Class Documents2Tests
     Private ReadOnly dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "docs2-" & Guid.NewGuid().ToString("N"))

@@ -1,8 +1,3 @@
-Imports System.Reflection
-Imports Microsoft.Win32
-Imports PowerPoint = Microsoft.Office.Interop.PowerPoint
-Imports Wd = Microsoft.Office.Interop.Word
-
 ''' <summary>J3/J4: the Word handout from a deck, its settings, and the deck's topic markers.</summary>
 Public Class HandoutTests
     Public Sub New()

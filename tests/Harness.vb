@@ -1,7 +1,3 @@
-Imports System.Reflection
-Imports HarmonyLib
-Imports Word = Microsoft.Office.Interop.Word
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>

@@ -1,7 +1,3 @@
-Imports System.Reflection
-Imports Word = Microsoft.Office.Interop.Word
-Imports PowerPoint = Microsoft.Office.Interop.PowerPoint
-
 Public Class PaneTests
     Private Const Tpl As String = "/CyvoZa/Scripter/5.0/MASTER/Scripter5.dotx"
 

@@ -1,8 +1,3 @@
-Imports System.Drawing
-Imports Word = Microsoft.Office.Interop.Word
-Imports PowerPoint = Microsoft.Office.Interop.PowerPoint
-Imports Microsoft.Office.Core
-
 ''' <summary>J12 insert slides as pictures (frmPPT), J13 insert pictures (frmPics), J15 resize pictures (frmResize).</summary>
 Public Class Pictures1Tests
     Private ReadOnly dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "pics1-" & Guid.NewGuid().ToString("N"))

@@ -1,6 +1,3 @@
-Imports System.Drawing
-Imports Wd = Microsoft.Office.Interop.Word
-
 ''' <summary>J14 save pictures and objects as image files (frmPicSave), J16 picture links (frmLink).</summary>
 Public Class Pictures2Tests
     Private ReadOnly dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "pics2-" & Guid.NewGuid().ToString("N"))

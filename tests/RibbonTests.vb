@@ -1,7 +1,3 @@
-Imports System.Reflection
-Imports System.Xml.Linq
-Imports Microsoft.Win32
-
 Public Class RibbonTests
     Private Const LicKey As String = "HKEY_CURRENT_USER\Software\CyvoZa\DrataTro\5.0"
     Private Const ProdKey As String = "HKEY_CURRENT_USER\Software\CyvoZa\Scripter\5.0"

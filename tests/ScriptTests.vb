@@ -1,6 +1,3 @@
-Imports Microsoft.Office.Core
-Imports PowerPoint = Microsoft.Office.Interop.PowerPoint
-
 Public Class ScriptTests
     ''' <summary>Opens frmScriptPPT from its ribbon button (behind the first-click licence step) with a document active.</summary>
     Private Function OpenForm() As frmScriptPPT

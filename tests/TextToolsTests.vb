@@ -1,5 +1,3 @@
-Imports Wd = Microsoft.Office.Interop.Word
-
 ''' <summary>Text tools (issue 7): update fields, restart numbering, paste unformatted, icons, style list on open.</summary>
 Public Class TextToolsTests
 

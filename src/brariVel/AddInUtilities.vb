@@ -1,19 +1,17 @@
-Imports System.Runtime.InteropServices
-
 Namespace brariVel
 ''' <summary>
 ''' What the add-in hands to macros through COMAddIns("...").Object: the handout builder and the field update,
 ''' behind the same first-click step as the ribbon.
 ''' </summary>
-<ComVisible(True)>
-<InterfaceType(ComInterfaceType.InterfaceIsDual)>
+<System.Runtime.InteropServices.ComVisible(True)>
+<System.Runtime.InteropServices.InterfaceType(System.Runtime.InteropServices.ComInterfaceType.InterfaceIsDual)>
 Public Interface IAddInUtilities
     Sub CreateHandout()
     Sub UpdateAllFields()
 End Interface
 
-<ComVisible(True)>
-<ClassInterface(ClassInterfaceType.None)>
+<System.Runtime.InteropServices.ComVisible(True)>
+<System.Runtime.InteropServices.ClassInterface(System.Runtime.InteropServices.ClassInterfaceType.None)>
 Public Class AddInUtilities
     Implements IAddInUtilities
 

@@ -1,5 +1,3 @@
-Imports Word = Microsoft.Office.Interop.Word
-
 Namespace brariVel
 ''' <summary>The selective-extract bookmarks (ZSPL####) of frmExtract.</summary>
 Module Bookmks

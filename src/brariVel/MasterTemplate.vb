@@ -1,5 +1,3 @@
-Imports Word = Microsoft.Office.Interop.Word
-
 Namespace brariVel
 ''' <summary>The scripting template's document helpers used by the scripting pane.</summary>
 Module MasterTemplate

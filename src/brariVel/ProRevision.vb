@@ -1,5 +1,3 @@
-Imports Word = Microsoft.Office.Interop.Word
-
 Namespace brariVel
 ''' <summary>One tracked revision that ProRevCollection turns into a comment.</summary>
 Public Class ProRevision

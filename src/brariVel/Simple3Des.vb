@@ -1,5 +1,3 @@
-Imports System.Security.Cryptography
-
 Namespace brariVel
 ''' <summary>
 ''' Triple DES string encryption keyed by a pass phrase: the key and the vector are hashes of the phrase and of an
@@ -7,7 +5,7 @@ Namespace brariVel
 ''' </summary>
 Public NotInheritable Class Simple3Des
 
-    Private ReadOnly TripleDes As New TripleDESCryptoServiceProvider
+    Private ReadOnly TripleDes As New System.Security.Cryptography.TripleDESCryptoServiceProvider
 
     Public Sub New(ByVal key As String)
         TripleDes.Key = TruncateHash(key, TripleDes.KeySize \ 8)
@@ -15,7 +13,7 @@ Public NotInheritable Class Simple3Des
     End Sub
 
     Private Function TruncateHash(ByVal key As String, ByVal length As Integer) As Byte()
-        Dim hash() As Byte = New SHA1CryptoServiceProvider().ComputeHash(System.Text.Encoding.Unicode.GetBytes(If(key, "")))
+        Dim hash() As Byte = New System.Security.Cryptography.SHA1CryptoServiceProvider().ComputeHash(System.Text.Encoding.Unicode.GetBytes(If(key, "")))
         ReDim Preserve hash(length - 1)
         Return hash
     End Function
@@ -23,7 +21,7 @@ Public NotInheritable Class Simple3Des
     Public Function EncryptData(ByVal plaintext As String) As String
         Dim plaintextBytes() As Byte = System.Text.Encoding.Unicode.GetBytes(plaintext)
         Dim ms As New System.IO.MemoryStream
-        Using encStream As New CryptoStream(ms, TripleDes.CreateEncryptor(), CryptoStreamMode.Write)
+        Using encStream As New System.Security.Cryptography.CryptoStream(ms, TripleDes.CreateEncryptor(), System.Security.Cryptography.CryptoStreamMode.Write)
             encStream.Write(plaintextBytes, 0, plaintextBytes.Length)
             encStream.FlushFinalBlock()
             Return Convert.ToBase64String(ms.ToArray)
@@ -39,7 +37,7 @@ Public NotInheritable Class Simple3Des
         End Try
         If encryptedBytes.Length = 0 Then Return ""
         Dim ms As New System.IO.MemoryStream
-        Using decStream As New CryptoStream(ms, TripleDes.CreateDecryptor(), CryptoStreamMode.Write)
+        Using decStream As New System.Security.Cryptography.CryptoStream(ms, TripleDes.CreateDecryptor(), System.Security.Cryptography.CryptoStreamMode.Write)
             decStream.Write(encryptedBytes, 0, encryptedBytes.Length)
             decStream.FlushFinalBlock()
             Return System.Text.Encoding.Unicode.GetString(ms.ToArray)

@@ -1,5 +1,3 @@
-Imports Word = Microsoft.Office.Interop.Word
-
 Namespace brariVel
 ''' <summary>Lists and removes the selective-extract bookmarks (ZSPL####) of the active document.</summary>
 Public Class frmUnmark
