@@ -1,11 +1,5 @@
 ' The Word host stand-in: loads the add-in as the VSTO loader does, and makes the running Office stand-ins
 ' findable through Marshal.GetActiveObject (Mono has no COM) with a Lib.Harmony prefix.
-Imports System.Reflection
-Imports System.Runtime.InteropServices
-Imports HarmonyLib
-Imports Microsoft.Office.Tools
-Imports Word = Microsoft.Office.Interop.Word
-Imports PowerPoint = Microsoft.Office.Interop.PowerPoint
 
 Namespace WordHost
 

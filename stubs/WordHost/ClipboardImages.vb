@@ -1,7 +1,5 @@
 ' Part of the Word host stand-in: Mono's X11 clipboard reports an image put on it (ContainsImage) but cannot hand it
 ' back (GetImage gives Nothing), so the host keeps the last image set and returns it while the clipboard holds one.
-Imports System.Reflection
-Imports HarmonyLib
 
 Namespace WordHost
 

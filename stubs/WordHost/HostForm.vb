@@ -1,9 +1,5 @@
 ' The Word host stand-in: the window. A File menu, a Home tab and the add-in's ribbon tabs built from its
 ' customUI XML and callbacks, the active document's text, and the add-in's task panes docked beside it.
-Imports System.Reflection
-Imports Microsoft.Office.Core
-Imports Microsoft.Office.Tools
-Imports Word = Microsoft.Office.Interop.Word
 
 Namespace WordHost
 

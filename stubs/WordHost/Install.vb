@@ -1,5 +1,4 @@
 ' The installer stand-in of the Word host: does what the product's installer does on Windows.
-Imports Microsoft.Win32
 
 Namespace WordHost
     Public Module Installer
