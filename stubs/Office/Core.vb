@@ -1,6 +1,5 @@
 ' Stand-in for the Office shared library (Microsoft.Office.Core): the ribbon interfaces, the file dialog
 ' and the enumerations the add-in names. The file dialog shows real Windows Forms dialogs.
-Imports System.Windows.Forms
 
 Namespace Microsoft.Office.Core
 

@@ -1,7 +1,6 @@
 ' Stand-in for the Scripting runtime's FileSystemObject (ProgId "Scripting.FileSystemObject"): the drives
 ' and their serial numbers. On this system a drive is a mounted file system; its serial number is
 ' derived from the volume's identity (device and root path), as stable as the volume.
-Imports System.Runtime.InteropServices
 
 Namespace Scripting
     <ProgId("Scripting.FileSystemObject")>

@@ -1,7 +1,5 @@
 ' Stand-in for PowerPoint's object model (Microsoft.Office.Interop.PowerPoint): the application, its open
 ' presentations and their document windows.
-Imports System.Runtime.InteropServices
-Imports Microsoft.Office.Core
 
 Namespace Microsoft.Office.Interop.PowerPoint
 
@@ -50,8 +48,8 @@ Namespace Microsoft.Office.Interop.PowerPoint
         End Function
 
         Public Sub Quit()
-            For Each p In Presentations.List.ToArray()
-                p.Close()
+            For Each pres In Presentations.List.ToArray()
+                pres.Close()
             Next
             If _Running Is Me Then _Running = Nothing
         End Sub

@@ -1,10 +1,6 @@
 ' Stand-in for PowerPoint's object model: the .pptx package work behind it. A deck lives in memory as an
 ' Open XML package (DocumentFormat.OpenXml); this module builds the smallest valid parts PowerPoint needs
 ' (presentation, slide master, layouts, theme, notes master) and the slides, placeholders and notes.
-Imports DocumentFormat.OpenXml
-Imports DocumentFormat.OpenXml.Packaging
-Imports P = DocumentFormat.OpenXml.Presentation
-Imports A = DocumentFormat.OpenXml.Drawing
 
 Namespace Microsoft.Office.Interop.PowerPoint
 

@@ -1,11 +1,5 @@
 ' Stand-in for PowerPoint's object model (Microsoft.Office.Interop.PowerPoint): a presentation, held in
 ' memory as an Open XML package, with its page setup, sections, slide master layouts and tags.
-Imports System.Runtime.InteropServices
-Imports DocumentFormat.OpenXml
-Imports DocumentFormat.OpenXml.Packaging
-Imports Microsoft.Office.Core
-Imports P = DocumentFormat.OpenXml.Presentation
-Imports P14 = DocumentFormat.OpenXml.Office2010.PowerPoint
 
 Namespace Microsoft.Office.Interop.PowerPoint
 

@@ -1,10 +1,5 @@
 ' Stand-in for PowerPoint's object model (Microsoft.Office.Interop.PowerPoint): shapes, placeholders and their
 ' text (text frames, text ranges, paragraphs, font), read from and written to the slide's shape tree.
-Imports System.Runtime.InteropServices
-Imports DocumentFormat.OpenXml
-Imports Microsoft.Office.Core
-Imports P = DocumentFormat.OpenXml.Presentation
-Imports A = DocumentFormat.OpenXml.Drawing
 
 Namespace Microsoft.Office.Interop.PowerPoint
 

@@ -1,11 +1,5 @@
 ' Stand-in for PowerPoint's object model (Microsoft.Office.Interop.PowerPoint): slides, slide ranges and
 ' notes pages, each a slide (or notes) part of the in-memory package.
-Imports System.Drawing
-Imports System.Drawing.Imaging
-Imports System.Runtime.InteropServices
-Imports DocumentFormat.OpenXml.Packaging
-Imports P = DocumentFormat.OpenXml.Presentation
-Imports P14 = DocumentFormat.OpenXml.Office2010.PowerPoint
 
 Namespace Microsoft.Office.Interop.PowerPoint
 

@@ -1,6 +1,5 @@
 ' Stand-in for the VSTO runtime (Microsoft.Office.Tools): the add-in base class that Word loads, with the
 ' cached-data bookkeeping and the Host* entry points through which the host calls the loader steps.
-Imports Microsoft.Office.Core
 
 Namespace Microsoft.Office.Tools
 

@@ -1,7 +1,5 @@
 ' Stand-in for the VSTO runtime (Microsoft.Office.Tools): custom task panes and the smart tag collection.
 ' The shared PaneAdded/PaneRemoved events let the host show and drop the panes.
-Imports System.Windows.Forms
-Imports Microsoft.Office.Core
 
 Namespace Microsoft.Office.Tools
 

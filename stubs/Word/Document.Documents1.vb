@@ -1,5 +1,4 @@
 ' Stand-in for Word's object model: document statistics, foot/endnotes and hyperlink screen tips (documents issue).
-Imports System.Text.RegularExpressions
 Namespace Microsoft.Office.Interop.Word
 
     Public Enum WdStatistic

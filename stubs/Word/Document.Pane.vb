@@ -1,5 +1,4 @@
 ' Stand-in for Word's object model: copying a template's styles into a document.
-Imports DocumentFormat.OpenXml.Packaging
 
 Namespace Microsoft.Office.Interop.Word
 

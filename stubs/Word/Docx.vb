@@ -1,8 +1,5 @@
 ' Stand-in for Word's object model: reading and writing documents. .docx/.dotx/.docm/.dotm go through
 ' DocumentFormat.OpenXml; .rtf, .htm, .pdf and .txt get the document's text in that plain form.
-Imports DocumentFormat.OpenXml
-Imports DocumentFormat.OpenXml.Packaging
-Imports W = DocumentFormat.OpenXml.Wordprocessing
 
 Namespace Microsoft.Office.Interop.Word
 

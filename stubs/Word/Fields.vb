@@ -1,6 +1,5 @@
 ' Stand-in for Word's object model: fields (kept in the text as ChrW(19) code ChrW(20) result ChrW(21)), tables of
 ' contents, comments, revisions, equations and hyperlinks.
-Imports System.Text.RegularExpressions
 
 Namespace Microsoft.Office.Interop.Word
 

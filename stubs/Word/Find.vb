@@ -1,5 +1,4 @@
 ' Stand-in for Word's object model: Find and Replacement over a range or the selection.
-Imports System.Text.RegularExpressions
 
 Namespace Microsoft.Office.Interop.Word
 

@@ -123,8 +123,8 @@ Namespace Microsoft.Office.Interop.Word
             End If
             Chars.InsertRange(pos, items)
             Dim n = items.Count
-            For Each w In live
-                Dim r = TryCast(w.Target, Range)
+            For Each ref In live
+                Dim r = TryCast(ref.Target, Range)
                 If r Is Nothing Then Continue For
                 If r.S > pos Then r.S += n
                 If r.E > pos Then r.E += n
@@ -168,8 +168,8 @@ Namespace Microsoft.Office.Interop.Word
             If b <= a Then Return
             Chars.RemoveRange(a, b - a)
             Dim n = b - a
-            For Each w In live
-                Dim r = TryCast(w.Target, Range)
+            For Each ref In live
+                Dim r = TryCast(ref.Target, Range)
                 If r Is Nothing Then Continue For
                 r.S = If(r.S >= b, r.S - n, Math.Min(r.S, a))
                 r.E = If(r.E >= b, r.E - n, Math.Min(r.E, a))
