@@ -8,20 +8,12 @@ Public Class Documents1Tests
         Ribbon1.FirstTimeRibbonClick = False
     End Sub
 
-    Private Function Png() As String
-        Dim f = IO.Path.Combine(dir, Guid.NewGuid().ToString("N") & ".png")
-        Using b As New Bitmap(8, 8)
-            b.Save(f, Imaging.ImageFormat.Png)
-        End Using
-        Return f
-    End Function
-
     ''' <summary>A document with a hyperlink, two pictures (the second titled "Kept") and a table.</summary>
     Private Function ObjectsDocument() As Word.Document
         Dim doc = NewDocument("Intro", "End")
         doc.Fields.Add(doc.Range(0, 0), Microsoft.Office.Interop.Word.WdFieldType.wdFieldHyperlink, """http://example.com/""")
-        doc.InlineShapes.AddPicture(Png(), Range:=doc.Range(0, 0))
-        doc.InlineShapes.AddPicture(Png(), Range:=doc.Range(0, 0)).Title = "Kept"
+        doc.InlineShapes.AddPicture(Harness.Png(dir, Guid.NewGuid().ToString("N"), 8, 8), Range:=doc.Range(0, 0))
+        doc.InlineShapes.AddPicture(Harness.Png(dir, Guid.NewGuid().ToString("N"), 8, 8), Range:=doc.Range(0, 0)).Title = "Kept"
         doc.Tables.Add(doc.Range(doc.Content.End - 1, doc.Content.End - 1), 1, 2)
         Return doc
     End Function
@@ -102,7 +94,7 @@ Public Class Documents1Tests
         doc.Paragraphs(1).Style = "Heading 1"
         doc.Comments.Add(doc.Range(0, 3), "note")
         doc.Bookmarks.Add("here", doc.Range(0, 3))
-        doc.InlineShapes.AddPicture(Png(), Range:=doc.Range(0, 0))
+        doc.InlineShapes.AddPicture(Harness.Png(dir, Guid.NewGuid().ToString("N"), 8, 8), Range:=doc.Range(0, 0))
         doc.Tables.Add(doc.Range(doc.Content.End - 1, doc.Content.End - 1), 1, 1)
         Dim seen As New Dictionary(Of String, String)
         OnDialog = Sub(frm)

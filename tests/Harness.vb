@@ -68,6 +68,15 @@ Public Module Harness
         Return doc
     End Function
 
+    ''' <summary>A blank PNG of w x h pixels at 96 dpi (w*0.75 x h*0.75 points) in dir.</summary>
+    Public Function Png(dir As String, name As String, w As Integer, h As Integer) As String
+        Dim f = IO.Path.Combine(dir, name & ".png")
+        Using b As New Bitmap(w, h)
+            b.SetResolution(96, 96) : b.Save(f, Imaging.ImageFormat.Png)
+        End Using
+        Return f
+    End Function
+
     Private Function MsgBoxPrefix(Prompt As Object, Buttons As MsgBoxStyle, ByRef __result As MsgBoxResult) As Boolean
         Messages.Add(CStr(Prompt))
         __result = If(Answers.Count > 0, Answers.Dequeue(), If((Buttons And MsgBoxStyle.YesNo) = MsgBoxStyle.YesNo, MsgBoxResult.Yes, MsgBoxResult.Ok))

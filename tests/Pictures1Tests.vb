@@ -8,15 +8,6 @@ Public Class Pictures1Tests
         Ribbon1.FirstTimeRibbonClick = False
     End Sub
 
-    ''' <summary>A blank PNG of w x h pixels at 96 dpi (w*0.75 x h*0.75 points).</summary>
-    Private Function Png(name As String, w As Integer, h As Integer) As String
-        Dim f = IO.Path.Combine(dir, name & ".png")
-        Using b As New Bitmap(w, h)
-            b.SetResolution(96, 96) : b.Save(f, Imaging.ImageFormat.Png)
-        End Using
-        Return f
-    End Function
-
     Private Function Deck(name As String, ParamArray titles() As String) As String
         Dim p = New PowerPoint.Application().Presentations.Add()
         For i = 1 To titles.Length
@@ -127,7 +118,7 @@ Public Class Pictures1Tests
     <Fact>
     Public Sub InsertPicturesEmbedsEachPickedFileInOrder()
         Dim doc = Harness.NewDocument("Text")
-        Dim a = Png("a", 96, 48), b = Png("b", 64, 64)
+        Dim a = Harness.Png(dir, "a", 96, 48), b = Harness.Png(dir, "b", 64, 64)
         Pics("EmbedButton", a, b)
         Dim s = doc.InlineShapes.Cast(Of Word.InlineShape).ToArray()
         Assert.Equal({"a", "b"}, s.Select(Function(x) x.Title).ToArray())
@@ -143,11 +134,11 @@ Public Class Pictures1Tests
         Dim w = t.Cell(1, 1).Width
         t.Cell(1, 1).Range.Select()
         doc.Application.Selection.Collapse()
-        Pics("LinkSaveButton", Png("wide", 1200, 100))
+        Pics("LinkSaveButton", Harness.Png(dir, "wide", 1200, 100))
         Dim pic = doc.InlineShapes(1)
         Assert.Equal(w, t.Cell(1, 1).Width)
         Assert.True(pic.LinkFormat.SavePictureWithDocument)
-        Pics("LinkButton", Png("small", 10, 10))
+        Pics("LinkButton", Harness.Png(dir, "small", 10, 10))
         Assert.False(doc.InlineShapes.Cast(Of Word.InlineShape).Single(Function(x) x.Title = "small").LinkFormat.SavePictureWithDocument)
     End Sub
 
@@ -168,8 +159,8 @@ Public Class Pictures1Tests
     <Fact>
     Public Sub ResizeScalesInlinePicturesAndSetsBorders()
         Dim doc = Harness.NewDocument("One", "Two")
-        doc.Range(0, 0).InlineShapes.AddPicture(Png("p1", 96, 48))
-        doc.Range(5, 5).InlineShapes.AddPicture(Png("p2", 200, 100))
+        doc.Range(0, 0).InlineShapes.AddPicture(Harness.Png(dir, "p1", 96, 48))
+        doc.Range(5, 5).InlineShapes.AddPicture(Harness.Png(dir, "p2", 200, 100))
         Assert.Equal("Finished resizing the images as required.", Resize("50"))
         Assert.Equal({36.0F, 75.0F}, doc.InlineShapes.Cast(Of Word.InlineShape).Select(Function(s) s.Width).ToArray())
         Assert.All(doc.InlineShapes.Cast(Of Word.InlineShape), Sub(s) Assert.Equal(MsoTriState.msoTrue, CType(s.Line.Visible, MsoTriState)))
@@ -181,7 +172,7 @@ Public Class Pictures1Tests
     <Fact>
     Public Sub ResizeRefusesBadPercentageEmptySelectionAndNoPictures()
         Dim doc = Harness.NewDocument("Text", "More")
-        doc.Range(0, 0).InlineShapes.AddPicture(Png("p", 96, 48))
+        doc.Range(0, 0).InlineShapes.AddPicture(Harness.Png(dir, "p", 96, 48))
         Assert.Equal("Size adjustment Percentage must be entered!", Resize("half"))
         Assert.Equal(72.0F, doc.InlineShapes(1).Width)
         doc.Range(0, 0).Select()

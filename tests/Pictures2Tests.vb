@@ -8,20 +8,11 @@ Public Class Pictures2Tests
         Ribbon1.FirstTimeRibbonClick = False
     End Sub
 
-    ''' <summary>A blank PNG of w x h pixels at 96 dpi (w*0.75 x h*0.75 points).</summary>
-    Private Function Png(name As String, w As Integer, h As Integer) As String
-        Dim f = IO.Path.Combine(dir, name & ".png")
-        Using b As New Bitmap(w, h)
-            b.SetResolution(96, 96) : b.Save(f, Imaging.ImageFormat.Png)
-        End Using
-        Return f
-    End Function
-
     ''' <summary>An inline picture at the start of paragraph para, from a w x h pixel file.</summary>
     Private Function Pic(doc As Wd.Document, para As Integer, w As Integer, h As Integer, Optional link As Boolean = False, Optional save As Boolean = True) As Wd.InlineShape
         Dim r = doc.Paragraphs(para).Range
         r.Collapse()
-        Dim p = doc.InlineShapes.AddPicture(Png("p" & para, w, h), link, save, r)
+        Dim p = doc.InlineShapes.AddPicture(Harness.Png(dir, "p" & para, w, h), link, save, r)
         p.Title = "Pic" & para : p.AlternativeText = "alt" & para
         Return p
     End Function
@@ -49,7 +40,7 @@ Public Class Pictures2Tests
         Dim p1 = Pic(doc, 1, 80, 40)
         p1.ScaleHeight = 50
         Pic(doc, 2, 40, 40)
-        doc.Shapes.AddPicture(Png("float", 20, 20), Anchor:=doc.Paragraphs(2).Range)
+        doc.Shapes.AddPicture(Harness.Png(dir, "float", 20, 20), Anchor:=doc.Paragraphs(2).Range)
         doc.Tables.Add(doc.Paragraphs(3).Range, 1, 1)
         doc.SaveAs2(IO.Path.Combine(dir, "doc.docx"))
         Dim msg = SavePictures(Sub(s)
@@ -107,7 +98,7 @@ Public Class Pictures2Tests
         Dim doc = Harness.NewDocument("One", "Two")
         Pic(doc, 1, 80, 40).Width = 30
         Pic(doc, 2, 40, 40)
-        doc.Shapes.AddPicture(Png("float", 20, 20), Left:=10, Top:=5, Anchor:=doc.Paragraphs(2).Range).Title = "Float"
+        doc.Shapes.AddPicture(Harness.Png(dir, "float", 20, 20), Left:=10, Top:=5, Anchor:=doc.Paragraphs(2).Range).Title = "Float"
         doc.SaveAs2(IO.Path.Combine(dir, "doc.docx"))
         Dim folder = IO.Path.Combine(dir, "links")
         Dim f = Links(Sub(l)
