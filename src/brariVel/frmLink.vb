@@ -179,67 +179,32 @@ Partial Public Class frmLink
             For Each oInlineShape In myRange.InlineShapes
                 Dim linked As Boolean = oInlineShape.Type = Microsoft.Office.Interop.Word.WdInlineShapeType.wdInlineShapeLinkedPicture
                 If Not linked And oInlineShape.Type <> Microsoft.Office.Interop.Word.WdInlineShapeType.wdInlineShapePicture Then Continue For
-                Dim saved As Boolean = linked AndAlso oInlineShape.LinkFormat.SavePictureWithDocument
-                If Not ((Button_ChgEmbed.Checked And Not linked) Or (Button_ChgLink.Checked And linked And Not saved) Or (Button_ChgLinkEmbed.Checked And saved)) Then Continue For
-                If Button_ChgToEmbed.Checked And linked Then
-                    oInlineShape.LinkFormat.BreakLink()
-                    iEmbedded += 1
-                ElseIf toLink And linked Then
-                    oInlineShape.LinkFormat.SavePictureWithDocument = Button_ChgToLinkEmbed.Checked
-                    ' With a new folder the linked file moves there and the link follows it.
-                    If sDestPath <> "" Then
-                        sSourcePath = oInlineShape.LinkFormat.SourceFullName
-                        Dim sDest As String = IO.Path.Combine(sDestPath, IO.Path.GetFileName(sSourcePath))
-                        If Not IO.File.Exists(sDest) Then IO.File.Move(sSourcePath, sDest)
-                        oInlineShape.LinkFormat.SourceFullName = sDest
-                    End If
-                    iLinked += 1
-                ElseIf toLink Then
-                    ' An embedded picture is saved as a file in the new folder and put back linked to it, with its
-                    ' width, title and alt text.
-                    sShpName += 1
-                    Dim sDest As String = IO.Path.Combine(sDestPath, IO.Path.GetFileNameWithoutExtension(oDoc.Name) & "_" & Format(sShpName, "0000") & ".png")
-                    oInlineShape.Range.CopyAsPicture()
-                    Clipboard.GetImage().Save(sDest, System.Drawing.Imaging.ImageFormat.Png)
-                    widthP = oInlineShape.Width
-                    Dim pic = oDoc.InlineShapes.AddPicture(sDest, True, Button_ChgToLinkEmbed.Checked, oInlineShape.Range)
-                    pic.Width = widthP
-                    pic.Title = oInlineShape.Title
-                    pic.AlternativeText = oInlineShape.AlternativeText
-                    iLinked += 1
-                End If
+                Dim sDest As String = ChangePicture(linked, If(linked, oInlineShape.LinkFormat, Nothing), toLink)
+                If sDest Is Nothing Then Continue For
+                ' An embedded picture is saved as a file in the new folder and put back linked to it, with its
+                ' width, title and alt text.
+                oInlineShape.Range.CopyAsPicture()
+                Clipboard.GetImage().Save(sDest, System.Drawing.Imaging.ImageFormat.Png)
+                widthP = oInlineShape.Width
+                Dim pic = oDoc.InlineShapes.AddPicture(sDest, True, Button_ChgToLinkEmbed.Checked, oInlineShape.Range)
+                pic.Width = widthP
+                pic.Title = oInlineShape.Title
+                pic.AlternativeText = oInlineShape.AlternativeText
             Next
             ' Floating pictures change the same way; an embedded one is put back linked at its place and size.
             For Each oShape In myRange.ShapeRange
                 Dim linked As Boolean = oShape.Type = Microsoft.Office.Core.MsoShapeType.msoLinkedPicture
                 If Not linked And oShape.Type <> Microsoft.Office.Core.MsoShapeType.msoPicture Then Continue For
-                Dim saved As Boolean = linked AndAlso oShape.LinkFormat.SavePictureWithDocument
-                If Not ((Button_ChgEmbed.Checked And Not linked) Or (Button_ChgLink.Checked And linked And Not saved) Or (Button_ChgLinkEmbed.Checked And saved)) Then Continue For
-                If Button_ChgToEmbed.Checked And linked Then
-                    oShape.LinkFormat.BreakLink()
-                    iEmbedded += 1
-                ElseIf toLink And linked Then
-                    oShape.LinkFormat.SavePictureWithDocument = Button_ChgToLinkEmbed.Checked
-                    If sDestPath <> "" Then
-                        sSourcePath = oShape.LinkFormat.SourceFullName
-                        Dim sDest As String = IO.Path.Combine(sDestPath, IO.Path.GetFileName(sSourcePath))
-                        If Not IO.File.Exists(sDest) Then IO.File.Move(sSourcePath, sDest)
-                        oShape.LinkFormat.SourceFullName = sDest
-                    End If
-                    iLinked += 1
-                ElseIf toLink Then
-                    sShpName += 1
-                    Dim sDest As String = IO.Path.Combine(sDestPath, IO.Path.GetFileNameWithoutExtension(oDoc.Name) & "_" & Format(sShpName, "0000") & ".png")
-                    oShape.Select()
-                    oApp.Selection.CopyAsPicture()
-                    Clipboard.GetImage().Save(sDest, System.Drawing.Imaging.ImageFormat.Png)
-                    leftS = oShape.Left : widthS = oShape.Width
-                    oMasterShape = oDoc.Shapes.AddPicture(sDest, True, Button_ChgToLinkEmbed.Checked, leftS, oShape.Top, widthS, oShape.Height, oShape.Anchor)
-                    oMasterShape.Title = oShape.Title
-                    oMasterShape.AlternativeText = oShape.AlternativeText
-                    oShape.Delete()
-                    iLinked += 1
-                End If
+                Dim sDest As String = ChangePicture(linked, If(linked, oShape.LinkFormat, Nothing), toLink)
+                If sDest Is Nothing Then Continue For
+                oShape.Select()
+                oApp.Selection.CopyAsPicture()
+                Clipboard.GetImage().Save(sDest, System.Drawing.Imaging.ImageFormat.Png)
+                leftS = oShape.Left : widthS = oShape.Width
+                oMasterShape = oDoc.Shapes.AddPicture(sDest, True, Button_ChgToLinkEmbed.Checked, leftS, oShape.Top, widthS, oShape.Height, oShape.Anchor)
+                oMasterShape.Title = oShape.Title
+                oMasterShape.AlternativeText = oShape.AlternativeText
+                oShape.Delete()
             Next
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, MyTexts.Optn_Link)
@@ -259,5 +224,33 @@ Partial Public Class frmLink
         MsgText.ForeColor = Color.Blue
         Cancel_Button.Focus()
     End Sub
+    ''' <summary>
+    ''' Changes one picture, linked (with its LinkFormat) or embedded, when its status is the chosen one: breaks the
+    ''' link, or sets save-with-document and moves the linked file to the new folder. For an embedded picture that
+    ''' becomes linked it returns the file to save it as; otherwise Nothing.
+    ''' </summary>
+    Private Function ChangePicture(ByVal linked As Boolean, ByVal lf As Microsoft.Office.Interop.Word.LinkFormat, ByVal toLink As Boolean) As String
+        Dim saved As Boolean = linked AndAlso lf.SavePictureWithDocument
+        If Not ((Button_ChgEmbed.Checked And Not linked) Or (Button_ChgLink.Checked And linked And Not saved) Or (Button_ChgLinkEmbed.Checked And saved)) Then Return Nothing
+        If Button_ChgToEmbed.Checked And linked Then
+            lf.BreakLink()
+            iEmbedded += 1
+        ElseIf toLink And linked Then
+            lf.SavePictureWithDocument = Button_ChgToLinkEmbed.Checked
+            ' With a new folder the linked file moves there and the link follows it.
+            If sDestPath <> "" Then
+                sSourcePath = lf.SourceFullName
+                Dim sDest As String = IO.Path.Combine(sDestPath, IO.Path.GetFileName(sSourcePath))
+                If Not IO.File.Exists(sDest) Then IO.File.Move(sSourcePath, sDest)
+                lf.SourceFullName = sDest
+            End If
+            iLinked += 1
+        ElseIf toLink Then
+            sShpName += 1
+            iLinked += 1
+            Return IO.Path.Combine(sDestPath, IO.Path.GetFileNameWithoutExtension(oDoc.Name) & "_" & Format(sShpName, "0000") & ".png")
+        End If
+        Return Nothing
+    End Function
 End Class
 End Namespace
