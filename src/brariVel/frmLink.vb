@@ -224,6 +224,7 @@ Partial Public Class frmLink
         MsgText.ForeColor = Color.Blue
         Cancel_Button.Focus()
     End Sub
+
     ''' <summary>
     ''' Changes one picture, linked (with its LinkFormat) or embedded, when its status is the chosen one: breaks the
     ''' link, or sets save-with-document and moves the linked file to the new folder. For an embedded picture that
