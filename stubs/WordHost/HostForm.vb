@@ -20,6 +20,8 @@ Namespace WordHost
         Private ReadOnly items As New List(Of KeyValuePair(Of XElement, Control))
         Private ReadOnly pressed As New Dictionary(Of String, Boolean)
         Private ReadOnly paneViews As New Dictionary(Of CustomTaskPane, Control)
+        Private ReadOnly watch As New Timer With {.Interval = 500}
+        Private shownText As String
 
         Public Sub New(ByVal app As Word.Application, ByVal addIn As AddInBase)
             Me.app = app
@@ -47,6 +49,9 @@ Namespace WordHost
             AddHandler CustomTaskPaneCollection.PaneAdded, AddressOf PaneAdded
             AddHandler CustomTaskPaneCollection.PaneRemoved, AddressOf PaneRemoved
             AddHandler Activated, Sub() RefreshDocument()
+            ' Dialogs, macro calls and new or opened documents change Word without a click in this window.
+            AddHandler watch.Tick, AddressOf RefreshDocument
+            watch.Start()
             Try
                 LoadRibbon()
             Catch ex As Exception
@@ -54,6 +59,11 @@ Namespace WordHost
             End Try
             RefreshRibbon(Nothing)
             RefreshDocument()
+        End Sub
+
+        Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+            If disposing Then watch.Dispose()
+            MyBase.Dispose(disposing)
         End Sub
 
         Protected Overrides Sub OnFormClosed(ByVal e As FormClosedEventArgs)
@@ -219,11 +229,19 @@ Namespace WordHost
             CObj(app.Selection).Range.ListFormat.ApplyNumberDefault()
         End Sub
 
+        ''' <summary>Shows the active document's name and text when either differs from what the window shows.</summary>
         Public Sub RefreshDocument()
-            Dim doc = If(app.Documents.Count > 0, app.ActiveDocument, Nothing)
-            docText.Text = If(doc Is Nothing, "", doc.Content.Text.Replace(vbCr, vbCrLf))
+            Dim title As String = "Word host stand-in"
+            Dim content As String = ""
+            If app.Documents.Count > 0 Then
+                title = title & " - " & app.ActiveDocument.FullName
+                content = app.ActiveDocument.Content.Text
+            End If
+            If title = Text AndAlso content = shownText Then Return
+            shownText = content
+            docText.Text = content.Replace(vbCr, vbCrLf)
             docText.Select(0, 0)
-            Text = "Word host stand-in" & If(doc Is Nothing, "", " - " & doc.FullName)
+            Text = title
         End Sub
 
         ' ---- task panes ----
