@@ -1,5 +1,5 @@
 ' The Word host stand-in: loads the add-in as the VSTO loader does, and makes the running Office stand-ins
-' findable through Marshal.GetActiveObject (Mono has no COM) with a Lib.Harmony prefix.
+' findable through Marshal.GetActiveObject (Mono has no COM) and Process.GetProcessesByName with Lib.Harmony prefixes.
 
 Namespace WordHost
 
@@ -21,13 +21,16 @@ Namespace WordHost
             Return addIn
         End Function
 
-        ''' <summary>Patches Marshal.GetActiveObject(String) once; later calls only change the Word it returns.</summary>
+        ''' <summary>Patches Marshal.GetActiveObject(String) and Process.GetProcessesByName(String) once; later calls
+        ''' only change the Word it returns.</summary>
         Public Sub InstallComBridge(ByVal wordApp As Word.Application)
             AddInHost.WordApp = wordApp
             If harmony IsNot Nothing Then Return
             harmony = New Harmony("WordHost.ComBridge")
             Dim target = GetType(Marshal).GetMethod("GetActiveObject", {GetType(String)})
             harmony.Patch(target, prefix:=New HarmonyMethod(GetType(AddInHost).GetMethod(NameOf(GetActiveObjectPrefix), BindingFlags.NonPublic Or BindingFlags.Static)))
+            Dim processes = GetType(Diagnostics.Process).GetMethod("GetProcessesByName", {GetType(String)})
+            harmony.Patch(processes, prefix:=New HarmonyMethod(GetType(AddInHost).GetMethod(NameOf(GetProcessesByNamePrefix), BindingFlags.NonPublic Or BindingFlags.Static)))
             ClipboardImages.Patch(harmony)
         End Sub
 
@@ -42,6 +45,13 @@ Namespace WordHost
             ' MK_E_UNAVAILABLE, as Windows answers when no such object runs.
             If found Is Nothing Then Throw New COMException("Operation unavailable (Exception from HRESULT: 0x800401E3 (MK_E_UNAVAILABLE))", &H800401E3)
             __result = found
+            Return False
+        End Function
+
+        ''' <summary>PowerPoint runs as the process POWERPNT; its stand-in runs in this process while one is running.</summary>
+        Private Function GetProcessesByNamePrefix(ByVal __0 As String, ByRef __result As Diagnostics.Process()) As Boolean
+            If Not String.Equals(__0, "POWERPNT", StringComparison.OrdinalIgnoreCase) OrElse PowerPoint.Application.Running Is Nothing Then Return True
+            __result = {Diagnostics.Process.GetCurrentProcess()}
             Return False
         End Function
 
