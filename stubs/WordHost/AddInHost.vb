@@ -78,6 +78,16 @@ Namespace WordHost
                 Install(If(args.Length > 1, args(1), "src/MASTER"))
                 Return
             End If
+            ' As VSTO does, the add-in runs in an application domain of its own, which has no entry assembly (so
+            ' My.Application.Info reads the add-in's assembly); the whole host runs there with it.
+            Dim domain = AppDomain.CreateDomain("WordHost.AddIn", Nothing, AppDomain.CurrentDomain.SetupInformation)
+            domain.SetData("args", args)
+            domain.DoCallBack(AddressOf Run)
+        End Sub
+
+        ''' <summary>The host in the add-in's application domain: Word, the add-in, the document and the window.</summary>
+        Private Sub Run()
+            Dim args = CType(AppDomain.CurrentDomain.GetData("args"), String())
             Application.EnableVisualStyles()
             Dim app As New Word.Application()
             Dim addIn = LoadAddIn(app)
