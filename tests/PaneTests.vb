@@ -74,6 +74,13 @@ Public Class PaneTests
         p = New PowerPoint.Application().Presentations.Open(deck)
         Assert.Equal({"Opening", "Agenda", "Wrap-up"}, p.Slides.Cast(Of PowerPoint.Slide).Select(Function(s) s.Shapes.Title.TextFrame.TextRange.Text))
         Assert.Equal("", p.Slides(2).Tags("Topic"))
+
+        doc.Paragraphs(5).Style = "Normal"
+        FileAnswers.Enqueue({deck})
+        pane.Button_GoFinal.PerformClick()
+        p = New PowerPoint.Application().Presentations.Open(deck)
+        Assert.Equal({"Opening", "Wrap-up"}, p.Slides.Cast(Of PowerPoint.Slide).Select(Function(s) s.Shapes.Title.TextFrame.TextRange.Text))
+        Assert.Equal("Welcome everyone" & vbCr & "Basics" & vbCr & "Agenda", p.Slides(1).Shapes.Placeholders(2).TextFrame.TextRange.Text)
         Assert.Empty(Harness.Messages)
     End Sub
 

@@ -440,7 +440,8 @@ L0:
         If s(4) <> "" Then sld.Tags.Add("Sub Topic", s(4)) Else sld.Tags.Delete("Sub Topic")
     End Sub
 
-    ''' <summary>Gives the slides of myPresentation in order the script's slides, adding the slides it lacks.</summary>
+    ''' <summary>Gives the slides of myPresentation in order the script's slides, adding the slides it lacks and
+    ''' removing those beyond the script's.</summary>
     Private Sub FillDeck(ByVal doc As Word.Document)
         Dim i As Integer = 0
         For Each s In ScriptSlides(doc)
@@ -448,6 +449,9 @@ L0:
             If i > Me.myPresentation.Slides.Count Then Me.myPresentation.Slides.Add(i, PowerPoint.PpSlideLayout.ppLayoutText)
             FillSlide(Me.myPresentation.Slides(i), s)
         Next
+        While Me.myPresentation.Slides.Count > i
+            Me.myPresentation.Slides(i + 1).Delete()
+        End While
     End Sub
 
     ''' <summary>Fills myPresentation from the script and saves it as myPptFolder.</summary>

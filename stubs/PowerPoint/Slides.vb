@@ -169,6 +169,21 @@ Namespace Microsoft.Office.Interop.PowerPoint
             End Get
         End Property
 
+        ''' <summary>Takes the slide, its notes and its place in a section out of the deck.</summary>
+        Public Sub Delete()
+            Dim sid = Id
+            For Each sec In Pres.SectionProperties.Sections()
+                For Each e In sec.Descendants(Of P14.SectionSlideIdListEntry)().ToList()
+                    If e.Id.Value = sid.Id.Value Then e.Remove()
+                Next
+            Next
+            Dim part = Sp
+            sid.Remove()
+            Pres.Part.DeletePart(part)
+            Pres.Wrappers.Remove(part)
+            Deleted = True
+        End Sub
+
         ''' <summary>Shows the slide in the deck's window.</summary>
         Public Sub [Select]()
             If Pres.Windows.Count = 0 Then Throw New COMException("Slide.Select : Invalid request.  The window must be active.")
