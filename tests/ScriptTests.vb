@@ -49,6 +49,14 @@ Public Class ScriptTests
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "script_deck.pptx")
         deck.SaveAs(file)
         app.Quit()
+        ' Some tools give every text box of a slide, the title too, one name.
+        Using pd = DocumentFormat.OpenXml.Packaging.PresentationDocument.Open(file, True)
+            For Each sp In pd.PresentationPart.SlideParts
+                For Each nv In sp.Slide.Descendants(Of DocumentFormat.OpenXml.Presentation.NonVisualDrawingProperties)()
+                    nv.Name = "Text"
+                Next
+            Next
+        End Using
         Dim f = OpenForm()
         FileAnswers.Enqueue({file})
         f.Radio_NewFromPPT.Checked = True
@@ -77,15 +85,15 @@ Public Class ScriptTests
     End Sub
 
     <Fact>
-    Public Sub CancelledPickersLeaveNoNewDocument()
-        For Each choice In {"NewFromPPT", "EditExisting"}
+    Public Sub CancelledPickersAndAFileThatIsNoDeckLeaveNoNewDocument()
+        For Each choice In {"NewFromPPT", "EditExisting", "picture"}
             Dim f = OpenForm()
             Dim active = Harness.Word.ActiveDocument
-            FileAnswers.Enqueue(New String() {})
-            CType(If(choice = "NewFromPPT", f.Radio_NewFromPPT, f.Radio_EditExisting), RadioButton).Checked = True
+            FileAnswers.Enqueue(If(choice = "picture", {Harness.Png(IO.Path.GetTempPath(), "script_picture", 20, 20)}, New String() {}))
+            CType(If(choice = "EditExisting", f.Radio_EditExisting, f.Radio_NewFromPPT), RadioButton).Checked = True
             f.Button_Start.PerformClick()
             Assert.Same(active, Harness.Word.ActiveDocument)
-            Assert.Equal({My.Resources.cMsg_CanceledFunction}, Harness.Messages)
+            Assert.StartsWith(If(choice = "picture", "Err: OpenPPTfile", My.Resources.cMsg_CanceledFunction), Harness.Messages.Single())
         Next
     End Sub
 End Class

@@ -171,7 +171,7 @@ Module DocCreate
                 Dim sld As PowerPoint.Slide = ppt.Slides(i)
                 AddLine(If(sld.Shapes.HasTitle, sld.Shapes.Title.TextFrame.TextRange.Text.Replace(vbCr, " "), ""), "Br_SparkPostIt")
                 For Each shp As PowerPoint.Shape In sld.Shapes
-                    If shp.HasTextFrame AndAlso Not (sld.Shapes.HasTitle AndAlso shp.Name = sld.Shapes.Title.Name) Then
+                    If shp.HasTextFrame AndAlso Not (sld.Shapes.HasTitle AndAlso shp.Id = sld.Shapes.Title.Id) Then
                         For Each t As String In shp.TextFrame.TextRange.Text.Split(vbCr)
                             If t <> "" Then AddLine(t, "Br_SparkSlideText")
                         Next

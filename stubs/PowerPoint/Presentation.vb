@@ -17,6 +17,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
             Else
                 ms.Write(bytes, 0, bytes.Length)
                 Doc = PresentationDocument.Open(ms, True)
+                If Doc.PresentationPart Is Nothing Then Throw New COMException("Presentations.Open : PowerPoint can't read " & file & ", which holds no presentation.")
             End If
             SetName(If(file = "", untitledName, file))
             Slides = New Slides(Me)

@@ -80,9 +80,10 @@ Namespace Microsoft.Office.Interop.PowerPoint
             End Get
         End Property
 
-        Public ReadOnly Property Name As String
+        ''' <summary>The shape's number, one of its own on the slide.</summary>
+        Public ReadOnly Property Id As Integer
             Get
-                Return Nv.Name.Value
+                Return CInt(Nv.Id.Value)
             End Get
         End Property
 
