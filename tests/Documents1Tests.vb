@@ -152,6 +152,6 @@ Public Class Documents1Tests
         Assert.Equal("Heading 1", CType(doc.Paragraphs(6).Style, Word.Style).NameLocal)
         f.ListBox1.Items.Add("Normal") : f.ListBox1.SelectedIndex = 1
         f.Close()
-        Assert.Equal({7, 0}, {doc.Paragraphs(1).Range.HighlightColorIndex, doc.Paragraphs(3).Range.HighlightColorIndex})
+        Assert.Equal({7, 0, 7, 0}, {1, 3, 5, 6}.Select(Function(i) doc.Paragraphs(i).Range.HighlightColorIndex))
     End Sub
 End Class

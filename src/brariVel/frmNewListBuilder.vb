@@ -150,6 +150,13 @@ Partial Public Class frmNewList
         objWorkingRge.Collapse(WdCollapseDirection.wdCollapseStart)
         For Each rge In found
             objWorkingRge.FormattedText = rge.FormattedText
+            ' The copy takes the highlight its source had before Apply marked it.
+            For Each m In marked
+                If m.Key.Start = rge.Start AndAlso m.Key.End = rge.End Then
+                    objWorkingRge.HighlightColorIndex = m.Value
+                    Exit For
+                End If
+            Next
             objWorkingRge.Collapse(WdCollapseDirection.wdCollapseEnd)
         Next
         MsgText.Text = found.Count & " paragraph(s) listed."
