@@ -213,6 +213,22 @@ Public Class Documents2Tests
     End Sub
 
     <Fact>
+    Public Sub ProImproveResetsEveryTextInAFontThatIsNotInstalled()
+        Dim doc = NewDocument("Old words stay")
+        doc.Range(0, 9).Font.Name = "No Such Font"
+        Dim msg As String = Nothing
+        Harness.OnDialog = Sub(frm)
+                               Dim f = DirectCast(frm, frmProImprove)
+                               f.ComboBox_General.SelectedIndex = 2
+                               f.OK_Button.PerformClick()
+                               msg = f.MsgText.Text
+                           End Sub
+        Call New Ribbon1().ProImprove_Click(Nothing)
+        Assert.Equal(Complete_Professional_Improve, msg)
+        Assert.Equal("Calibri", doc.Content.Font.Name)
+    End Sub
+
+    <Fact>
     Public Sub ProImproveTurnsTrackedChangesIntoCommentsAndRefusesWhatIsMissing()
         Dim doc = NewDocument("Keep this gone")
         doc.TrackRevisions = True

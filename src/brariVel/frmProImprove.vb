@@ -233,8 +233,8 @@ Public Class frmProImprove
                 End With
             Else
                 Dim installed = New Drawing.Text.InstalledFontCollection().Families.Select(Function(f) f.Name).ToList()
-                For Each oWORD As Word.Range In ARG_TargetCopyRng.Words
-                    If oWORD.Font.Name <> "" AndAlso Not installed.Contains(oWORD.Font.Name) Then oWORD.Font.Reset()
+                For Each oCHAR As Word.Range In ARG_TargetCopyRng.Characters
+                    If oCHAR.Font.Name <> "" AndAlso Not installed.Contains(oCHAR.Font.Name) Then oCHAR.Font.Reset()
                 Next
             End If
         Catch ex As Exception

@@ -326,6 +326,12 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
+        Public ReadOnly Property Characters As RangeList
+            Get
+                Return New RangeList(Pieces(WdUnits.wdCharacter))
+            End Get
+        End Property
+
         Public ReadOnly Property InlineShapes As InlineShapes
             Get
                 Dim l As New List(Of InlineShape)
