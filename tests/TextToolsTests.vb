@@ -14,16 +14,33 @@ Public Class TextToolsTests
         Return doc
     End Function
 
+    ''' <summary>The document saved and opened again, its built-in style names written in lower case as Word writes them.</summary>
+    Private Function ReopenedAsWordWrites(ByVal doc As Wd.Document) As Wd.Document
+        Dim f = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".docx")
+        doc.SaveAs2(f)
+        doc.Close()
+        Using p = DocumentFormat.OpenXml.Packaging.WordprocessingDocument.Open(f, True)
+            For Each n In p.MainDocumentPart.StyleDefinitionsPart.Styles.Descendants(Of DocumentFormat.OpenXml.Wordprocessing.StyleName)()
+                If n.Val.Value.StartsWith("Heading ") OrElse n.Val.Value.StartsWith("TOC ") Then n.Val = n.Val.Value.ToLowerInvariant()
+            Next
+        End Using
+        Return Word.Documents.Open(f)
+    End Function
+
     <Fact>
     Public Sub UpdateRefreshesFieldsAndContents()
         Dim doc = WithVariableField(NewDocument("Chapter", "Body"))
         Dim e = doc.Content.End - 1
         doc.TablesOfContents.Add(doc.Range(e, e), UpperHeadingLevel:=1, LowerHeadingLevel:=3)
         doc.Paragraphs(1).Style = "Heading 1"
+        doc = ReopenedAsWordWrites(doc)
         Clicks().Update_Click(Nothing)
         Assert.StartsWith("new", doc.Paragraphs(1).Range.Fields(1).Result.Text)
-        Assert.Contains("Chapter", doc.TablesOfContents(1).Range.Text)
         Assert.False(doc.TrackRevisions)
+        doc.Save()
+        Dim back = New Wd.Application().Documents.Open(doc.FullName)
+        Assert.Contains("Chapter", back.TablesOfContents(1).Range.Text)
+        Assert.Equal(Wd.WdTabLeader.wdTabLeaderSpaces, back.TablesOfContents(1).TabLeader)
     End Sub
 
     <Fact>

@@ -80,7 +80,6 @@ Namespace Microsoft.Office.Interop.Word
                 If sp Is Nothing Then Return
                 For Each s In sp.Styles.Elements(Of W.Style)()
                     Dim name = If(s.StyleName?.Val?.Value, s.StyleId.Value)
-                    IdToName(s.StyleId.Value) = name
                     Dim t = WdStyleType.wdStyleTypeParagraph
                     If s.Type IsNot Nothing Then
                         If s.Type.Value = W.StyleValues.Character Then t = WdStyleType.wdStyleTypeCharacter
@@ -93,6 +92,8 @@ Namespace Microsoft.Office.Interop.Word
                         Doc.StyleList.Add(sty)
                     End If
                     sty.Id = s.StyleId.Value
+                    ' Word writes built-in names in lower case ("heading 1"): the style keeps its built-in name.
+                    IdToName(s.StyleId.Value) = sty.NameLocal
                 Next
                 ' Second pass, now that every id has a name: base styles and formatting (base first).
                 For Each s In sp.Styles.Elements(Of W.Style)()
@@ -255,6 +256,14 @@ Namespace Microsoft.Office.Interop.Word
                     Dim id = ppr.NumberingProperties.NumberingId.Val.Value
                     pf.ListType = If(NumKind.ContainsKey(id), NumKind(id), If(id = 0, 0, WdListType.wdListSimpleNumbering))
                     pf.ListLevel = If(ppr.NumberingProperties.NumberingLevelReference?.Val?.Value, 0) + 1
+                End If
+                If ppr?.Tabs IsNot Nothing Then
+                    For Each tb In ppr.Tabs.Elements(Of W.TabStop)()
+                        If tb.Val IsNot Nothing AndAlso tb.Val.Value = W.TabStopValues.Right Then
+                            pf.TabLeader = WdTabLeader.wdTabLeaderDots
+                            If tb.Leader Is Nothing OrElse tb.Leader.Value = W.TabStopLeaderCharValues.None Then pf.TabLeader = WdTabLeader.wdTabLeaderSpaces
+                        End If
+                    Next
                 End If
                 If ppr?.PageBreakBefore IsNot Nothing Then pf.PageBreakBefore = True
                 Dim baseFmt = sty.Fmt.Clone()
@@ -795,6 +804,12 @@ Namespace Microsoft.Office.Interop.Word
                     If pf.ListType <> 0 Then
                         ppr.Append(New W.NumberingProperties(New W.NumberingLevelReference With {.Val = pf.ListLevel - 1},
                                                              New W.NumberingId With {.Val = If(pf.ListType = WdListType.wdListBullet OrElse pf.ListType = WdListType.wdListPictureBullet, 1, 2)}))
+                    End If
+                    If pf.TabLeader >= 0 Then
+                        Dim ps = Doc.SectionList(0).PageSetup
+                        Dim tb As New W.TabStop With {.Val = W.TabStopValues.Right, .Leader = W.TabStopLeaderCharValues.Dot, .Position = CInt((ps.PageWidth - ps.LeftMargin - ps.RightMargin) * 20)}
+                        If pf.TabLeader = WdTabLeader.wdTabLeaderSpaces Then tb.Leader = W.TabStopLeaderCharValues.None
+                        ppr.Append(New W.Tabs(tb))
                     End If
                     If pf.Alignment <> 0 Then ppr.Append(New W.Justification With {.Val = JcOf(pf.Alignment)})
                     If ppr.HasChildren Then p.Append(ppr)

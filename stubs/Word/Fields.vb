@@ -126,6 +126,9 @@ Namespace Microsoft.Office.Interop.Word
             Dim r = Result
             Dim a = r.S
             Dim keepFmt = Rng.St.FmtAt(a)
+            ' TOC lines keep the tab leader of the lines they replace.
+            Dim lead = Rng.St.Chars(Rng.St.ParaEnd(a)).P.TabLeader
+            If lead < 0 Then lead = WdTabLeader.wdTabLeaderDots
             Rng.St.RemoveRaw(r.S, r.E)
             If Not toc Then
                 Rng.St.Insert(a, text, keepFmt)
@@ -137,6 +140,7 @@ Namespace Microsoft.Office.Interop.Word
                 Rng.St.Insert(pos, line.Substring(1) & vbCr, New CharFmt)
                 pos += line.Length
                 Rng.St.Chars(pos - 1).P.Style = "TOC " & lvl
+                Rng.St.Chars(pos - 1).P.TabLeader = lead
             Next
         End Sub
     End Class
@@ -192,7 +196,19 @@ Namespace Microsoft.Office.Interop.Word
             Fld = f
         End Sub
 
-        Public Property TabLeader As WdTabLeader = WdTabLeader.wdTabLeaderDots
+        ''' <summary>The leader of the page-number tab, kept on the TOC's lines.</summary>
+        Public Property TabLeader As WdTabLeader
+            Get
+                Dim v = Range.MarkList()(0).TabLeader
+                If v < 0 Then Return WdTabLeader.wdTabLeaderDots
+                Return CType(v, WdTabLeader)
+            End Get
+            Set(ByVal v As WdTabLeader)
+                For Each p In Range.MarkList()
+                    p.TabLeader = v
+                Next
+            End Set
+        End Property
         Public Property UpperHeadingLevel As Integer = 1
         Public Property LowerHeadingLevel As Integer = 9
 

@@ -30,6 +30,7 @@ Namespace Microsoft.Office.Interop.Word
         Public Alignment As Integer
         Public ListType As Integer, ListLevel As Integer = 1, ListRestart As Boolean
         Public PageBreakBefore As Boolean
+        Public TabLeader As Integer = -1    ' leader of a right tab stop at the margin (TOC lines); -1: no such stop
 
         Public Function Clone() As ParaFmt
             Return DirectCast(MemberwiseClone(), ParaFmt)
