@@ -73,6 +73,9 @@ Public Class TextToolsTests
         Clicks().EdtRestartNbrs_Click(Nothing)
         Assert.Equal("1,1,2,1,2", Numbers(doc))
         Assert.Equal({My.Resources.cMsg_ScanNumberedLists, My.Resources.cMsg_ActionSuccessful}, Messages)
+        Dim f = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".docx")
+        doc.SaveAs2(f)
+        Assert.Equal("1,1,2,1,2", Numbers(New Wd.Application().Documents.Open(f)))
     End Sub
 
     <Fact>

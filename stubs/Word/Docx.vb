@@ -67,6 +67,8 @@ Namespace Microsoft.Office.Interop.Word
             Public Part As OpenXmlPart
             Public ReadOnly IdToName As New Dictionary(Of String, String)
             Public ReadOnly NumKind As New Dictionary(Of Integer, Integer)
+            Public ReadOnly NumAbs As New Dictionary(Of Integer, Integer), NumStarts As New HashSet(Of Integer)
+            Private ReadOnly seenNums As New HashSet(Of Integer), seenAbs As New HashSet(Of Integer)
             Public ReadOnly CommentText As New Dictionary(Of String, W.Comment)
             Public ReadOnly Notes As New Dictionary(Of String, Tuple(Of OpenXmlElement, OpenXmlPart))
             Private chars As List(Of Ch)
@@ -127,6 +129,8 @@ Namespace Microsoft.Office.Interop.Word
                     Dim an = np.Numbering.Elements(Of W.AbstractNum)().FirstOrDefault(Function(a) a.AbstractNumberId.Value = n.AbstractNumId.Val.Value)
                     Dim fmt = an?.Elements(Of W.Level)().FirstOrDefault()?.NumberingFormat?.Val
                     NumKind(n.NumberID.Value) = If(fmt IsNot Nothing AndAlso fmt.Value = W.NumberFormatValues.Bullet, WdListType.wdListBullet, WdListType.wdListSimpleNumbering)
+                    NumAbs(n.NumberID.Value) = n.AbstractNumId.Val.Value
+                    If n.Descendants(Of W.StartOverrideNumberingValue)().Any() Then NumStarts.Add(n.NumberID.Value)
                 Next
             End Sub
 
@@ -256,6 +260,10 @@ Namespace Microsoft.Office.Interop.Word
                     Dim id = ppr.NumberingProperties.NumberingId.Val.Value
                     pf.ListType = If(NumKind.ContainsKey(id), NumKind(id), If(id = 0, 0, WdListType.wdListSimpleNumbering))
                     pf.ListLevel = If(ppr.NumberingProperties.NumberingLevelReference?.Val?.Value, 0) + 1
+                    ' The first paragraph of a list instance that starts again, or of a numbering not met before, starts a list.
+                    Dim first = seenNums.Add(id)
+                    Dim newAbs = NumAbs.ContainsKey(id) AndAlso seenAbs.Add(NumAbs(id))
+                    If first AndAlso (newAbs OrElse NumStarts.Contains(id)) Then pf.ListRestart = True
                 End If
                 If ppr?.Tabs IsNot Nothing Then
                     For Each tb In ppr.Tabs.Elements(Of W.TabStop)()
@@ -580,10 +588,10 @@ Namespace Microsoft.Office.Interop.Word
                     Dim main = pkg.AddMainDocumentPart()
                     Dim wr As New Writer With {.Doc = d}
                     wr.WriteStyles(main)
-                    wr.WriteNumbering(main)
                     Dim body As New W.Body
                     wr.WriteStory(d.Story, body, main, True)
                     body.Append(wr.SectionXml(d.SectionList(0), main))
+                    wr.WriteNumbering(main)
                     main.Document = New W.Document(body)
                     Dim settings As New W.Settings
                     Dim vars As New W.DocumentVariables
@@ -644,7 +652,27 @@ Namespace Microsoft.Office.Interop.Word
                 main.AddNewPart(Of StyleDefinitionsPart)().Styles = ss
             End Sub
 
-            ''' <summary>Numbering 1 is a bullet list, numbering 2 a decimal one.</summary>
+            ' The lists that start again: numbering (1 or 2) and level of each, the instances from 3 on.
+            Private ReadOnly starts As New List(Of Tuple(Of Integer, Integer))
+            Private ReadOnly curNum As New Dictionary(Of Integer, Integer)
+            Private lastType As Integer
+
+            ''' <summary>The list instance of a list paragraph: numbering 1 (bullets) or 2 (numbers), continued, or a new
+            ''' instance of it that starts at 1 where the list starts again (a restart, or after a list of another kind).</summary>
+            Private Function NumId(ByVal pf As ParaFmt) As Integer
+                Dim abs = 2
+                If pf.ListType = WdListType.wdListBullet OrElse pf.ListType = WdListType.wdListPictureBullet Then abs = 1
+                If Not curNum.ContainsKey(abs) Then
+                    curNum(abs) = abs
+                ElseIf pf.ListRestart OrElse pf.ListType <> lastType Then
+                    starts.Add(Tuple.Create(abs, pf.ListLevel))
+                    curNum(abs) = starts.Count + 2
+                End If
+                lastType = pf.ListType
+                Return curNum(abs)
+            End Function
+
+            ''' <summary>Numbering 1 is a bullet list, numbering 2 a decimal one; then the instances that start again.</summary>
             Public Sub WriteNumbering(ByVal main As MainDocumentPart)
                 Dim nb As New W.Numbering
                 For i = 1 To 2
@@ -655,6 +683,10 @@ Namespace Microsoft.Office.Interop.Word
                 Next
                 For i = 1 To 2
                     nb.Append(New W.NumberingInstance(New W.AbstractNumId With {.Val = i}) With {.NumberID = i})
+                Next
+                For i = 0 To starts.Count - 1
+                    Dim lo As New W.LevelOverride(New W.StartOverrideNumberingValue With {.Val = 1}) With {.LevelIndex = starts(i).Item2 - 1}
+                    nb.Append(New W.NumberingInstance(New W.AbstractNumId With {.Val = starts(i).Item1}, lo) With {.NumberID = i + 3})
                 Next
                 main.AddNewPart(Of NumberingDefinitionsPart)().Numbering = nb
             End Sub
@@ -802,8 +834,7 @@ Namespace Microsoft.Office.Interop.Word
                     If sty IsNot Nothing AndAlso sty.NameLocal <> "Normal" Then ppr.Append(New W.ParagraphStyleId With {.Val = sty.Id})
                     If pf.PageBreakBefore Then ppr.Append(New W.PageBreakBefore)
                     If pf.ListType <> 0 Then
-                        ppr.Append(New W.NumberingProperties(New W.NumberingLevelReference With {.Val = pf.ListLevel - 1},
-                                                             New W.NumberingId With {.Val = If(pf.ListType = WdListType.wdListBullet OrElse pf.ListType = WdListType.wdListPictureBullet, 1, 2)}))
+                        ppr.Append(New W.NumberingProperties(New W.NumberingLevelReference With {.Val = pf.ListLevel - 1}, New W.NumberingId With {.Val = NumId(pf)}))
                     End If
                     If pf.TabLeader >= 0 Then
                         Dim ps = Doc.SectionList(0).PageSetup
