@@ -161,12 +161,17 @@ Public Class Pictures1Tests
         Dim doc = Harness.NewDocument("One", "Two")
         doc.Range(0, 0).InlineShapes.AddPicture(Harness.Png(dir, "p1", 96, 48))
         doc.Range(5, 5).InlineShapes.AddPicture(Harness.Png(dir, "p2", 200, 100))
+        Dim saved = Function()
+                        Dim f = IO.Path.Combine(dir, Guid.NewGuid().ToString("N") & ".docx")
+                        doc.SaveAs2(f)
+                        Return New Word.Application().Documents.Open(f).InlineShapes.Cast(Of Word.InlineShape)
+                    End Function
         Assert.Equal("Finished resizing the images as required.", Resize("50"))
         Assert.Equal({36.0F, 75.0F}, doc.InlineShapes.Cast(Of Word.InlineShape).Select(Function(s) s.Width).ToArray())
-        Assert.All(doc.InlineShapes.Cast(Of Word.InlineShape), Sub(s) Assert.Equal(MsoTriState.msoTrue, CType(s.Line.Visible, MsoTriState)))
+        Assert.All(saved(), Sub(s) Assert.Equal(MsoTriState.msoTrue, CType(s.Line.Visible, MsoTriState)))
         Resize("200", border:=False)
         Assert.Equal({72.0F, 150.0F}, doc.InlineShapes.Cast(Of Word.InlineShape).Select(Function(s) s.Width).ToArray())
-        Assert.All(doc.InlineShapes.Cast(Of Word.InlineShape), Sub(s) Assert.Equal(MsoTriState.msoFalse, CType(s.Line.Visible, MsoTriState)))
+        Assert.All(saved(), Sub(s) Assert.Equal(MsoTriState.msoFalse, CType(s.Line.Visible, MsoTriState)))
     End Sub
 
     <Fact>

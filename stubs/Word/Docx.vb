@@ -430,6 +430,13 @@ Namespace Microsoft.Office.Interop.Word
                                                               .Kept = If(t = WdInlineShapeType.wdInlineShapeChart OrElse t = WdInlineShapeType.wdInlineShapeSmartArt, k, Nothing)}
                 pic.HasChart = If(t = WdInlineShapeType.wdInlineShapeChart, -1, 0)
                 pic.HasSmartArt = If(t = WdInlineShapeType.wdInlineShapeSmartArt, -1, 0)
+                ' The picture's outline: a:ln of its shape properties, drawn when it has a fill.
+                For Each ln In dr.Descendants()
+                    If ln.LocalName = "ln" AndAlso ln.Parent.LocalName = "spPr" AndAlso ln.FirstChild IsNot Nothing AndAlso ln.FirstChild.LocalName.EndsWith("Fill") AndAlso ln.FirstChild.LocalName <> "noFill" Then
+                        pic.Line.Visible = Microsoft.Office.Core.MsoTriState.msoTrue
+                        If Attr(ln, "w") <> "" Then pic.Line.Weight = EmuAttr(ln, "w")
+                    End If
+                Next
                 chars.Add(New Ch With {.C = ChrW(1), .F = f.Clone(), .Shape = pic, .Rev = rev})
             End Sub
 
@@ -986,11 +993,11 @@ Namespace Microsoft.Office.Interop.Word
             Private Const Ns = "xmlns:wp=""http://schemas.openxmlformats.org/drawingml/2006/wordprocessingDrawing"" xmlns:a=""http://schemas.openxmlformats.org/drawingml/2006/main"" " &
                                "xmlns:pic=""http://schemas.openxmlformats.org/drawingml/2006/picture"" xmlns:r=""http://schemas.openxmlformats.org/officeDocument/2006/relationships"""
 
-            Private Function PicXml(ByVal rid As String, ByVal link As String, ByVal cx As Long, ByVal cy As Long, ByVal id As Integer, ByVal name As String) As String
+            Private Function PicXml(ByVal rid As String, ByVal link As String, ByVal cx As Long, ByVal cy As Long, ByVal id As Integer, ByVal name As String, Optional ByVal ln As String = "") As String
                 Dim blip = "<a:blip" & If(rid IsNot Nothing, " r:embed=""" & rid & """", "") & If(link IsNot Nothing, " r:link=""" & link & """", "") & "/>"
                 Return "<a:graphic><a:graphicData uri=""http://schemas.openxmlformats.org/drawingml/2006/picture""><pic:pic><pic:nvPicPr><pic:cNvPr id=""" & id & """ name=""" & Esc(name) & """/><pic:cNvPicPr/></pic:nvPicPr>" &
                        "<pic:blipFill>" & blip & "<a:stretch><a:fillRect/></a:stretch></pic:blipFill><pic:spPr><a:xfrm><a:off x=""0"" y=""0""/><a:ext cx=""" & cx & """ cy=""" & cy & """/></a:xfrm>" &
-                       "<a:prstGeom prst=""rect""><a:avLst/></a:prstGeom></pic:spPr></pic:pic></a:graphicData></a:graphic>"
+                       "<a:prstGeom prst=""rect""><a:avLst/></a:prstGeom>" & ln & "</pic:spPr></pic:pic></a:graphicData></a:graphic>"
             End Function
 
             ''' <summary>A copy of kept XML, the parts it refers to copied from its file; a drawing's docPr and extent take the object's own.</summary>
@@ -1036,9 +1043,11 @@ Namespace Microsoft.Office.Interop.Word
                 Dim link As String = Nothing
                 If s.LinkPath <> "" Then link = ctx.Part.AddExternalRelationship("http://schemas.openxmlformats.org/officeDocument/2006/relationships/image", New Uri(s.LinkPath, UriKind.RelativeOrAbsolute)).Id
                 Dim cx = CLng(s.Width * 12700), cy = CLng(s.Height * 12700)
+                Dim ln = ""
+                If s.Line.Visible <> 0 Then ln = "<a:ln w=""" & CLng(s.Line.Weight * 12700) & """><a:solidFill><a:srgbClr val=""000000""/></a:solidFill></a:ln>"
                 Return New W.Drawing("<w:drawing xmlns:w=""http://schemas.openxmlformats.org/wordprocessingml/2006/main"" " & Ns & "><wp:inline><wp:extent cx=""" & cx & """ cy=""" & cy & """/>" &
                                      "<wp:docPr id=""" & id & """ name=""Picture " & id & """ title=""" & Esc(s.Title) & """ descr=""" & Esc(s.AlternativeText) & """/>" &
-                                     PicXml(rid, link, cx, cy, id, "Picture " & id) & "</wp:inline></w:drawing>")
+                                     PicXml(rid, link, cx, cy, id, "Picture " & id, ln) & "</wp:inline></w:drawing>")
             End Function
 
             ''' <summary>A floating shape: pictures as anchored drawings, WordArt and text boxes as VML.</summary>
