@@ -95,17 +95,23 @@ Public Class Documents1Tests
         doc.Comments.Add(doc.Range(0, 3), "note")
         doc.Bookmarks.Add("here", doc.Range(0, 3))
         doc.InlineShapes.AddPicture(Harness.Png(dir, Guid.NewGuid().ToString("N"), 8, 8), Range:=doc.Range(0, 0))
-        doc.Tables.Add(doc.Range(doc.Content.End - 1, doc.Content.End - 1), 1, 1)
+        Dim e = doc.Paragraphs(1).Range.End - 1, s = doc.Paragraphs(2).Range.Start
+        doc.Range(e, e).InsertBreak(7) : doc.Range(s + 1, s + 1).InsertBreak(2)
+        ' Two-word cells: Word counts each cell as a paragraph, and no page or section break as a character.
+        Dim tbl = doc.Tables.Add(doc.Range(doc.Content.End - 1, doc.Content.End - 1), 2, 3)
+        For Each c As Word.Cell In tbl.Range.Cells
+            c.Range.Text = "Cell " & c.RowIndex & c.ColumnIndex
+        Next
         Dim seen As New Dictionary(Of String, String)
         OnDialog = Sub(frm)
                        Dim c = DirectCast(frm, frmCounts)
-                       For Each t In {c.ctWord, c.ctChrNo, c.ctPara, c.ctComment, c.ctBookmark, c.ctPic, c.ctTable, c.ctStyle}
+                       For Each t In {c.ctWord, c.ctChrNo, c.ctChrYes, c.ctPara, c.ctComment, c.ctBookmark, c.ctPic, c.ctTable, c.ctStyle}
                            seen(t.Name) = t.Text
                        Next
                        seen("styles") = String.Join(",", c.ListBox1.Items.Cast(Of String))
                    End Sub
         Call New Ribbon1().Counts_Click(Nothing)
-        Assert.Equal({"5", "20", "2", "1", "1", "1", "1", "2"}, {seen("ctWord"), seen("ctChrNo"), seen("ctPara"), seen("ctComment"), seen("ctBookmark"), seen("ctPic"), seen("ctTable"), seen("ctStyle")})
+        Assert.Equal({"17", "56", "65", "8", "1", "1", "1", "1", "2"}, {seen("ctWord"), seen("ctChrNo"), seen("ctChrYes"), seen("ctPara"), seen("ctComment"), seen("ctBookmark"), seen("ctPic"), seen("ctTable"), seen("ctStyle")})
         Assert.Equal("Heading 1,Normal", seen("styles"))
     End Sub
 

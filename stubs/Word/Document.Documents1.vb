@@ -26,9 +26,10 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
-        ''' <summary>Counts of the main story's text (field results, no codes, pictures, note marks or cell marks); lines wrap at 80 characters, as Range.Information assumes.</summary>
+        ''' <summary>Counts of the main story's text (field results, no codes, pictures, note marks or page and section breaks), a
+        ''' cell's end ending a paragraph as Word counts it; lines wrap at 80 characters, as Range.Information assumes.</summary>
         Public Function ComputeStatistics(ByVal Statistic As WdStatistic, Optional ByVal IncludeFootnotesAndEndnotes As Object = Nothing) As Integer
-            Dim paras = Regex.Replace(Content.Text, "\x13[^\x14\x15]*\x14|[\x01\x02\x07\x13-\x15]", "").Split(ChrW(13)).Where(Function(p) p.Trim() <> "").ToList()
+            Dim paras = Regex.Replace(Content.Text, "\x13[^\x14\x15]*\x14|[\x01\x02\x0C\x13-\x15]", "").Split(ChrW(13), ChrW(7)).Where(Function(p) p.Trim() <> "").ToList()
             Select Case Statistic
                 Case WdStatistic.wdStatisticWords : Return paras.Sum(Function(p) Regex.Matches(p, "\w\S*").Count)
                 Case WdStatistic.wdStatisticLines : Return paras.Sum(Function(p) (p.Length - 1) \ 80 + 1)
