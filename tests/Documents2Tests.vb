@@ -112,6 +112,7 @@ Public Class Documents2Tests
             Assert.Equal(2, listed)
             Assert.False(doc.Bookmarks.Exists("ZSPL0000") OrElse doc.Bookmarks.Exists("ZSPL0001"))
             Assert.False(f.RadioButton_Selective.Checked)
+            Assert.Equal(0, New Word.Application().Documents.Open(IO.Path.Combine(dir, "Source.docx")).Bookmarks.Count)
         Finally
             f.Close()
         End Try

@@ -476,6 +476,7 @@ Namespace Microsoft.Office.Interop.Word
 
         Public Sub Delete()
             Doc.BookmarkList.Remove(Name)
+            Doc.Saved = False
         End Sub
     End Class
 
