@@ -85,6 +85,11 @@ Public Class TextToolsTests
         Clicks().EdtRestartNbrs_Click(Nothing)
         Assert.Equal("1,1,2,3,4", Numbers(doc))
         Assert.Equal(1, Messages.Count)
+        ' In a paragraph of no list Word refuses the missing list template: nothing is restarted or reported.
+        doc.Paragraphs(4).Range.Select()
+        Assert.Throws(Of Runtime.InteropServices.COMException)(Sub() Clicks().EdtRestartNbrs_Click(Nothing))
+        Assert.Equal(Wd.WdListType.wdListNoNumbering, doc.Paragraphs(4).Range.ListFormat.ListType)
+        Assert.Equal(1, Messages.Count)
     End Sub
 
     <Fact>

@@ -145,7 +145,8 @@ Namespace Microsoft.Office.Interop.Word
 
         Public Sub ApplyListTemplate(ByVal ListTemplate As ListTemplate, Optional ByVal ContinuePreviousList As Object = True,
                                      Optional ByVal ApplyTo As Object = Nothing, Optional ByVal DefaultListBehavior As Object = Nothing)
-            Dim k = If(ListTemplate Is Nothing, WdListType.wdListSimpleNumbering, ListTemplate.Kind)
+            If ListTemplate Is Nothing Then Throw New System.Runtime.InteropServices.COMException("Invalid procedure call or argument (no list template).")
+            Dim k = ListTemplate.Kind
             Dim ms = Marks()
             For i = 0 To ms.Count - 1
                 ms(i).ListType = k
