@@ -8,11 +8,21 @@ Public Class Pictures2Tests
         Ribbon1.FirstTimeRibbonClick = False
     End Sub
 
+    ''' <summary>A red PNG of w x h pixels at 96 dpi in dir, told apart from a blank placeholder by its colour.</summary>
+    Private Function RedPng(name As String, w As Integer, h As Integer) As String
+        Dim f = IO.Path.Combine(dir, name & ".png")
+        Using b As New Bitmap(w, h), g = Graphics.FromImage(b)
+            g.Clear(Color.Red)
+            b.SetResolution(96, 96) : b.Save(f, Imaging.ImageFormat.Png)
+        End Using
+        Return f
+    End Function
+
     ''' <summary>An inline picture at the start of paragraph para, from a w x h pixel file.</summary>
     Private Function Pic(doc As Wd.Document, para As Integer, w As Integer, h As Integer, Optional link As Boolean = False, Optional save As Boolean = True) As Wd.InlineShape
         Dim r = doc.Paragraphs(para).Range
         r.Collapse()
-        Dim p = doc.InlineShapes.AddPicture(Harness.Png(dir, "p" & para, w, h), link, save, r)
+        Dim p = doc.InlineShapes.AddPicture(RedPng("p" & para, w, h), link, save, r)
         p.Title = "Pic" & para : p.AlternativeText = "alt" & para
         Return p
     End Function
@@ -40,7 +50,7 @@ Public Class Pictures2Tests
         Dim p1 = Pic(doc, 1, 80, 40)
         p1.ScaleHeight = 50
         Pic(doc, 2, 40, 40)
-        doc.Shapes.AddPicture(Harness.Png(dir, "float", 20, 20), Anchor:=doc.Paragraphs(2).Range)
+        doc.Shapes.AddPicture(RedPng("float", 20, 20), Anchor:=doc.Paragraphs(2).Range)
         doc.Tables.Add(doc.Paragraphs(3).Range, 1, 1)
         doc.SaveAs2(IO.Path.Combine(dir, "doc.docx"))
         Dim msg = SavePictures(Sub(s)
@@ -48,14 +58,15 @@ Public Class Pictures2Tests
                                End Sub)
         Dim out = IO.Path.Combine(dir, "out")
         Assert.Equal({"Img0005.jpg", "Img0006.jpg", "Img0007.jpg", "Img0008.jpg"}, Files(out))
-        ' Pictures first (inline captured at full size, then floating), tables after them.
-        Dim sizes = Files(out).Select(Function(f)
-                                          Using img = Image.FromFile(IO.Path.Combine(out, f))
+        ' Pictures first (inline, then floating) as their own images, tables after them as blank pictures.
+        Dim shots = Files(out).Select(Function(f)
+                                          Using img = CType(Image.FromFile(IO.Path.Combine(out, f)), Bitmap)
                                               Assert.Equal(Imaging.ImageFormat.Jpeg.Guid, img.RawFormat.Guid)
-                                              Return img.Size
+                                              Return img.Width & "x" & img.Height & If(img.GetPixel(img.Width \ 2, img.Height \ 2).G < 100, " red", " white")
                                           End Using
                                       End Function).ToArray()
-        Assert.Equal({New Size(60, 30), New Size(30, 30), New Size(15, 15)}, sizes.Take(3))
+        Assert.Equal({"80x40 red", "40x40 red", "20x20 red"}, shots.Take(3))
+        Assert.EndsWith(" white", shots(3))
         Assert.Equal(50, p1.ScaleHeight, 1)
         Assert.Equal(ResxStrings.DoneWithMessage & vbNewLine & "4", msg)
         Assert.Empty(Harness.Messages)
@@ -98,7 +109,7 @@ Public Class Pictures2Tests
         Dim doc = Harness.NewDocument("One", "Two")
         Pic(doc, 1, 80, 40).Width = 30
         Pic(doc, 2, 40, 40)
-        doc.Shapes.AddPicture(Harness.Png(dir, "float", 20, 20), Left:=10, Top:=5, Anchor:=doc.Paragraphs(2).Range).Title = "Float"
+        doc.Shapes.AddPicture(RedPng("float", 20, 20), Left:=10, Top:=5, Anchor:=doc.Paragraphs(2).Range).Title = "Float"
         doc.SaveAs2(IO.Path.Combine(dir, "doc.docx"))
         Dim folder = IO.Path.Combine(dir, "links")
         Dim f = Links(Sub(l)
@@ -115,6 +126,12 @@ Public Class Pictures2Tests
         Assert.Equal({10.0F, 5.0F, 15.0F}, {fl.Left, fl.Top, fl.Width})
         Assert.Equal("Float", fl.Title)
         Assert.Equal({"0", "3", MyTexts.Optn_Done & "3"}, f)
+        ' The linked files hold the pictures' own images.
+        Assert.All({1, 2, 3}, Sub(i)
+                                  Using b As New Bitmap(IO.Path.Combine(folder, "doc_000" & i & ".png"))
+                                      Assert.Equal(Color.Red.ToArgb(), b.GetPixel(0, 0).ToArgb())
+                                  End Using
+                              End Sub)
     End Sub
 
     <Fact>

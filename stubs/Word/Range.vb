@@ -270,11 +270,14 @@ Namespace Microsoft.Office.Interop.Word
             WordClipboard.Put(St.Slice(S, E), Text)
         End Sub
 
+        ''' <summary>A range that is one picture copies the picture's image; other content a blank placeholder (nothing renders here).</summary>
         Public Sub CopyAsPicture()
             Dim w = 100, h = 20
+            Dim img As Byte() = Nothing
             Dim pics = InlineShapes
             If pics.Count > 0 Then w = CInt(pics(1).Width) : h = CInt(pics(1).Height)
-            WordClipboard.PutPicture(w, h)
+            If pics.Count = 1 AndAlso E - S = 1 AndAlso (pics(1).Type = WdInlineShapeType.wdInlineShapePicture OrElse pics(1).Type = WdInlineShapeType.wdInlineShapeLinkedPicture) Then img = pics(1).Image
+            WordClipboard.PutPicture(img, w, h)
         End Sub
 
         Public Overridable Sub Paste()
@@ -465,11 +468,19 @@ Namespace Microsoft.Office.Interop.Word
             End Try
         End Sub
 
-        Public Shared Sub PutPicture(ByVal w As Integer, ByVal h As Integer)
-            Dim bmp As New Drawing.Bitmap(Math.Max(1, w), Math.Max(1, h))
-            Using g = Drawing.Graphics.FromImage(bmp)
-                g.Clear(Drawing.Color.White)
-            End Using
+        ''' <summary>A picture's own image, or, where there is none (what needs drawing), a blank one of w x h.</summary>
+        Public Shared Sub PutPicture(ByVal img As Byte(), ByVal w As Integer, ByVal h As Integer)
+            Dim bmp As Drawing.Bitmap
+            If img IsNot Nothing Then
+                Using ms As New IO.MemoryStream(img), pic = Drawing.Image.FromStream(ms)
+                    bmp = New Drawing.Bitmap(pic)
+                End Using
+            Else
+                bmp = New Drawing.Bitmap(Math.Max(1, w), Math.Max(1, h))
+                Using g = Drawing.Graphics.FromImage(bmp)
+                    g.Clear(Drawing.Color.White)
+                End Using
+            End If
             chars = New List(Of Ch) : plain = "" : Shapes.Clear()
             Try
                 System.Windows.Forms.Clipboard.SetImage(bmp)
@@ -478,7 +489,7 @@ Namespace Microsoft.Office.Interop.Word
         End Sub
 
         Public Shared Sub PutShape(ByVal s As Shape)
-            PutPicture(CInt(s.Width), CInt(s.Height))
+            s.CopyAsPicture()
             Shapes.Add(s)
         End Sub
 

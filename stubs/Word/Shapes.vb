@@ -337,9 +337,11 @@ Namespace Microsoft.Office.Interop.Word
             Owner.List.Remove(Me)
         End Sub
 
-        ''' <summary>Puts a blank placeholder picture of the shape's size on the clipboard (nothing renders here).</summary>
+        ''' <summary>Puts a picture's own image on the clipboard; for a drawn shape, a blank placeholder of its size (nothing renders here).</summary>
         Public Sub CopyAsPicture()
-            WordClipboard.PutPicture(CInt(_w), CInt(_h))
+            Dim img As Byte() = Nothing
+            If Type = Microsoft.Office.Core.MsoShapeType.msoPicture OrElse Type = Microsoft.Office.Core.MsoShapeType.msoLinkedPicture Then img = Image
+            WordClipboard.PutPicture(img, CInt(_w), CInt(_h))
         End Sub
 
         ''' <summary>Puts the shape itself on the clipboard, as Word does; Range.Paste anchors a copy there.</summary>
