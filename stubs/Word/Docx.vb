@@ -67,6 +67,8 @@ Namespace Microsoft.Office.Interop.Word
             Public Part As OpenXmlPart
             Public ReadOnly IdToName As New Dictionary(Of String, String)
             Public ReadOnly NumKind As New Dictionary(Of Integer, Integer)
+            Public ReadOnly NumAbs As New Dictionary(Of Integer, Integer), NumStarts As New HashSet(Of Integer)
+            Private ReadOnly seenNums As New HashSet(Of Integer), seenAbs As New HashSet(Of Integer)
             Public ReadOnly CommentText As New Dictionary(Of String, W.Comment)
             Public ReadOnly Notes As New Dictionary(Of String, Tuple(Of OpenXmlElement, OpenXmlPart))
             Private chars As List(Of Ch)
@@ -80,7 +82,6 @@ Namespace Microsoft.Office.Interop.Word
                 If sp Is Nothing Then Return
                 For Each s In sp.Styles.Elements(Of W.Style)()
                     Dim name = If(s.StyleName?.Val?.Value, s.StyleId.Value)
-                    IdToName(s.StyleId.Value) = name
                     Dim t = WdStyleType.wdStyleTypeParagraph
                     If s.Type IsNot Nothing Then
                         If s.Type.Value = W.StyleValues.Character Then t = WdStyleType.wdStyleTypeCharacter
@@ -93,6 +94,8 @@ Namespace Microsoft.Office.Interop.Word
                         Doc.StyleList.Add(sty)
                     End If
                     sty.Id = s.StyleId.Value
+                    ' Word writes built-in names in lower case ("heading 1"): the style keeps its built-in name.
+                    IdToName(s.StyleId.Value) = sty.NameLocal
                 Next
                 ' Second pass, now that every id has a name: base styles and formatting (base first).
                 For Each s In sp.Styles.Elements(Of W.Style)()
@@ -126,6 +129,8 @@ Namespace Microsoft.Office.Interop.Word
                     Dim an = np.Numbering.Elements(Of W.AbstractNum)().FirstOrDefault(Function(a) a.AbstractNumberId.Value = n.AbstractNumId.Val.Value)
                     Dim fmt = an?.Elements(Of W.Level)().FirstOrDefault()?.NumberingFormat?.Val
                     NumKind(n.NumberID.Value) = If(fmt IsNot Nothing AndAlso fmt.Value = W.NumberFormatValues.Bullet, WdListType.wdListBullet, WdListType.wdListSimpleNumbering)
+                    NumAbs(n.NumberID.Value) = n.AbstractNumId.Val.Value
+                    If n.Descendants(Of W.StartOverrideNumberingValue)().Any() Then NumStarts.Add(n.NumberID.Value)
                 Next
             End Sub
 
@@ -255,6 +260,18 @@ Namespace Microsoft.Office.Interop.Word
                     Dim id = ppr.NumberingProperties.NumberingId.Val.Value
                     pf.ListType = If(NumKind.ContainsKey(id), NumKind(id), If(id = 0, 0, WdListType.wdListSimpleNumbering))
                     pf.ListLevel = If(ppr.NumberingProperties.NumberingLevelReference?.Val?.Value, 0) + 1
+                    ' The first paragraph of a list instance that starts again, or of a numbering not met before, starts a list.
+                    Dim first = seenNums.Add(id)
+                    Dim newAbs = NumAbs.ContainsKey(id) AndAlso seenAbs.Add(NumAbs(id))
+                    If first AndAlso (newAbs OrElse NumStarts.Contains(id)) Then pf.ListRestart = True
+                End If
+                If ppr?.Tabs IsNot Nothing Then
+                    For Each tb In ppr.Tabs.Elements(Of W.TabStop)()
+                        If tb.Val IsNot Nothing AndAlso tb.Val.Value = W.TabStopValues.Right Then
+                            pf.TabLeader = WdTabLeader.wdTabLeaderDots
+                            If tb.Leader Is Nothing OrElse tb.Leader.Value = W.TabStopLeaderCharValues.None Then pf.TabLeader = WdTabLeader.wdTabLeaderSpaces
+                        End If
+                    Next
                 End If
                 If ppr?.PageBreakBefore IsNot Nothing Then pf.PageBreakBefore = True
                 Dim baseFmt = sty.Fmt.Clone()
@@ -413,6 +430,13 @@ Namespace Microsoft.Office.Interop.Word
                                                               .Kept = If(t = WdInlineShapeType.wdInlineShapeChart OrElse t = WdInlineShapeType.wdInlineShapeSmartArt, k, Nothing)}
                 pic.HasChart = If(t = WdInlineShapeType.wdInlineShapeChart, -1, 0)
                 pic.HasSmartArt = If(t = WdInlineShapeType.wdInlineShapeSmartArt, -1, 0)
+                ' The picture's outline: a:ln of its shape properties, drawn when it has a fill.
+                For Each ln In dr.Descendants()
+                    If ln.LocalName = "ln" AndAlso ln.Parent.LocalName = "spPr" AndAlso ln.FirstChild IsNot Nothing AndAlso ln.FirstChild.LocalName.EndsWith("Fill") AndAlso ln.FirstChild.LocalName <> "noFill" Then
+                        pic.Line.Visible = Microsoft.Office.Core.MsoTriState.msoTrue
+                        If Attr(ln, "w") <> "" Then pic.Line.Weight = EmuAttr(ln, "w")
+                    End If
+                Next
                 chars.Add(New Ch With {.C = ChrW(1), .F = f.Clone(), .Shape = pic, .Rev = rev})
             End Sub
 
@@ -571,10 +595,10 @@ Namespace Microsoft.Office.Interop.Word
                     Dim main = pkg.AddMainDocumentPart()
                     Dim wr As New Writer With {.Doc = d}
                     wr.WriteStyles(main)
-                    wr.WriteNumbering(main)
                     Dim body As New W.Body
                     wr.WriteStory(d.Story, body, main, True)
                     body.Append(wr.SectionXml(d.SectionList(0), main))
+                    wr.WriteNumbering(main)
                     main.Document = New W.Document(body)
                     Dim settings As New W.Settings
                     Dim vars As New W.DocumentVariables
@@ -635,7 +659,27 @@ Namespace Microsoft.Office.Interop.Word
                 main.AddNewPart(Of StyleDefinitionsPart)().Styles = ss
             End Sub
 
-            ''' <summary>Numbering 1 is a bullet list, numbering 2 a decimal one.</summary>
+            ' The lists that start again: numbering (1 or 2) and level of each, the instances from 3 on.
+            Private ReadOnly starts As New List(Of Tuple(Of Integer, Integer))
+            Private ReadOnly curNum As New Dictionary(Of Integer, Integer)
+            Private lastType As Integer
+
+            ''' <summary>The list instance of a list paragraph: numbering 1 (bullets) or 2 (numbers), continued, or a new
+            ''' instance of it that starts at 1 where the list starts again (a restart, or after a list of another kind).</summary>
+            Private Function NumId(ByVal pf As ParaFmt) As Integer
+                Dim abs = 2
+                If pf.ListType = WdListType.wdListBullet OrElse pf.ListType = WdListType.wdListPictureBullet Then abs = 1
+                If Not curNum.ContainsKey(abs) Then
+                    curNum(abs) = abs
+                ElseIf pf.ListRestart OrElse pf.ListType <> lastType Then
+                    starts.Add(Tuple.Create(abs, pf.ListLevel))
+                    curNum(abs) = starts.Count + 2
+                End If
+                lastType = pf.ListType
+                Return curNum(abs)
+            End Function
+
+            ''' <summary>Numbering 1 is a bullet list, numbering 2 a decimal one; then the instances that start again.</summary>
             Public Sub WriteNumbering(ByVal main As MainDocumentPart)
                 Dim nb As New W.Numbering
                 For i = 1 To 2
@@ -646,6 +690,10 @@ Namespace Microsoft.Office.Interop.Word
                 Next
                 For i = 1 To 2
                     nb.Append(New W.NumberingInstance(New W.AbstractNumId With {.Val = i}) With {.NumberID = i})
+                Next
+                For i = 0 To starts.Count - 1
+                    Dim lo As New W.LevelOverride(New W.StartOverrideNumberingValue With {.Val = 1}) With {.LevelIndex = starts(i).Item2 - 1}
+                    nb.Append(New W.NumberingInstance(New W.AbstractNumId With {.Val = starts(i).Item1}, lo) With {.NumberID = i + 3})
                 Next
                 main.AddNewPart(Of NumberingDefinitionsPart)().Numbering = nb
             End Sub
@@ -793,8 +841,13 @@ Namespace Microsoft.Office.Interop.Word
                     If sty IsNot Nothing AndAlso sty.NameLocal <> "Normal" Then ppr.Append(New W.ParagraphStyleId With {.Val = sty.Id})
                     If pf.PageBreakBefore Then ppr.Append(New W.PageBreakBefore)
                     If pf.ListType <> 0 Then
-                        ppr.Append(New W.NumberingProperties(New W.NumberingLevelReference With {.Val = pf.ListLevel - 1},
-                                                             New W.NumberingId With {.Val = If(pf.ListType = WdListType.wdListBullet OrElse pf.ListType = WdListType.wdListPictureBullet, 1, 2)}))
+                        ppr.Append(New W.NumberingProperties(New W.NumberingLevelReference With {.Val = pf.ListLevel - 1}, New W.NumberingId With {.Val = NumId(pf)}))
+                    End If
+                    If pf.TabLeader >= 0 Then
+                        Dim ps = Doc.SectionList(0).PageSetup
+                        Dim tb As New W.TabStop With {.Val = W.TabStopValues.Right, .Leader = W.TabStopLeaderCharValues.Dot, .Position = CInt((ps.PageWidth - ps.LeftMargin - ps.RightMargin) * 20)}
+                        If pf.TabLeader = WdTabLeader.wdTabLeaderSpaces Then tb.Leader = W.TabStopLeaderCharValues.None
+                        ppr.Append(New W.Tabs(tb))
                     End If
                     If pf.Alignment <> 0 Then ppr.Append(New W.Justification With {.Val = JcOf(pf.Alignment)})
                     If ppr.HasChildren Then p.Append(ppr)
@@ -940,11 +993,11 @@ Namespace Microsoft.Office.Interop.Word
             Private Const Ns = "xmlns:wp=""http://schemas.openxmlformats.org/drawingml/2006/wordprocessingDrawing"" xmlns:a=""http://schemas.openxmlformats.org/drawingml/2006/main"" " &
                                "xmlns:pic=""http://schemas.openxmlformats.org/drawingml/2006/picture"" xmlns:r=""http://schemas.openxmlformats.org/officeDocument/2006/relationships"""
 
-            Private Function PicXml(ByVal rid As String, ByVal link As String, ByVal cx As Long, ByVal cy As Long, ByVal id As Integer, ByVal name As String) As String
+            Private Function PicXml(ByVal rid As String, ByVal link As String, ByVal cx As Long, ByVal cy As Long, ByVal id As Integer, ByVal name As String, Optional ByVal ln As String = "") As String
                 Dim blip = "<a:blip" & If(rid IsNot Nothing, " r:embed=""" & rid & """", "") & If(link IsNot Nothing, " r:link=""" & link & """", "") & "/>"
                 Return "<a:graphic><a:graphicData uri=""http://schemas.openxmlformats.org/drawingml/2006/picture""><pic:pic><pic:nvPicPr><pic:cNvPr id=""" & id & """ name=""" & Esc(name) & """/><pic:cNvPicPr/></pic:nvPicPr>" &
                        "<pic:blipFill>" & blip & "<a:stretch><a:fillRect/></a:stretch></pic:blipFill><pic:spPr><a:xfrm><a:off x=""0"" y=""0""/><a:ext cx=""" & cx & """ cy=""" & cy & """/></a:xfrm>" &
-                       "<a:prstGeom prst=""rect""><a:avLst/></a:prstGeom></pic:spPr></pic:pic></a:graphicData></a:graphic>"
+                       "<a:prstGeom prst=""rect""><a:avLst/></a:prstGeom>" & ln & "</pic:spPr></pic:pic></a:graphicData></a:graphic>"
             End Function
 
             ''' <summary>A copy of kept XML, the parts it refers to copied from its file; a drawing's docPr and extent take the object's own.</summary>
@@ -990,9 +1043,11 @@ Namespace Microsoft.Office.Interop.Word
                 Dim link As String = Nothing
                 If s.LinkPath <> "" Then link = ctx.Part.AddExternalRelationship("http://schemas.openxmlformats.org/officeDocument/2006/relationships/image", New Uri(s.LinkPath, UriKind.RelativeOrAbsolute)).Id
                 Dim cx = CLng(s.Width * 12700), cy = CLng(s.Height * 12700)
+                Dim ln = ""
+                If s.Line.Visible <> 0 Then ln = "<a:ln w=""" & CLng(s.Line.Weight * 12700) & """><a:solidFill><a:srgbClr val=""000000""/></a:solidFill></a:ln>"
                 Return New W.Drawing("<w:drawing xmlns:w=""http://schemas.openxmlformats.org/wordprocessingml/2006/main"" " & Ns & "><wp:inline><wp:extent cx=""" & cx & """ cy=""" & cy & """/>" &
                                      "<wp:docPr id=""" & id & """ name=""Picture " & id & """ title=""" & Esc(s.Title) & """ descr=""" & Esc(s.AlternativeText) & """/>" &
-                                     PicXml(rid, link, cx, cy, id, "Picture " & id) & "</wp:inline></w:drawing>")
+                                     PicXml(rid, link, cx, cy, id, "Picture " & id, ln) & "</wp:inline></w:drawing>")
             End Function
 
             ''' <summary>A floating shape: pictures as anchored drawings, WordArt and text boxes as VML.</summary>
