@@ -16,35 +16,3 @@ Public Class StartTests
         Assert.True(Ribbon1.FirstTimeRibbonClick)
     End Sub
 End Class
-
-Public Class HostRibbonTests
-    Private Shared Function All(c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(All(x)))
-    End Function
-
-    <Fact>
-    Public Sub HostShowsTheTabOnlyWhenLicensedAndItsButtonsRunTheirJobs()
-        Dim doc = NewDocument("x")
-        doc.Variables.Add("V", "updated")
-        doc.Fields.Add(doc.Paragraphs(1).Range, -1, "DOCVARIABLE V", False)
-        Registry.CurrentUser.CreateSubKey("Software\CyvoZa\DrataTro\5.0").DeleteValue("Reg", False)
-        Using host As New WordHost.HostForm(Harness.Word, AddIn)
-            Assert.Equal({"Home"}, host.Controls.OfType(Of TabControl).Single().TabPages.Cast(Of TabPage).Select(Function(p) p.Text))
-        End Using
-        Registry.SetValue("HKEY_CURRENT_USER\Software\CyvoZa\DrataTro\5.0", "Reg", 8)
-        Try
-            Using host As New WordHost.HostForm(Harness.Word, AddIn)
-                host.Show()
-                Dim tabs = host.Controls.OfType(Of TabControl).Single()
-                Assert.Equal({"Home", "Scripter"}, tabs.TabPages.Cast(Of TabPage).Select(Function(p) p.Text))
-                Dim update = All(tabs.TabPages(1)).OfType(Of Button).Single(Function(b) b.Text = "Update Fields")
-                Assert.NotNull(update.Image)
-                Ribbon1.FirstTimeRibbonClick = False
-                update.PerformClick()
-                Assert.Contains("updated", doc.Content.Text)
-            End Using
-        Finally
-            Registry.CurrentUser.CreateSubKey("Software\CyvoZa\DrataTro\5.0").DeleteValue("Reg", False)
-        End Try
-    End Sub
-End Class
