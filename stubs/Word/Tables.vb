@@ -75,11 +75,18 @@ Namespace Microsoft.Office.Interop.Word
         Private ReadOnly tbl As Table
         Public ReadOnly Property RowIndex As Integer
         Public ReadOnly Property ColumnIndex As Integer
-        Public ReadOnly Property Range As Range
+        Private ReadOnly rng As Range
 
         Friend Sub New(ByVal t As Table, ByVal r As Integer, ByVal c As Integer, ByVal rng As Range)
-            tbl = t : RowIndex = r : ColumnIndex = c : Range = rng
+            tbl = t : RowIndex = r : ColumnIndex = c : Me.rng = rng
         End Sub
+
+        ''' <summary>A new range over the cell each time, as in Word: moving it leaves the cell as it is.</summary>
+        Public ReadOnly Property Range As Range
+            Get
+                Return rng.Duplicate()
+            End Get
+        End Property
 
         Public ReadOnly Property Width As Single
             Get
