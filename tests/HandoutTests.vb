@@ -5,7 +5,7 @@ Public Class HandoutTests
     End Sub
 
     ''' <summary>Behind the licence step, with the working folder a user answers (the install step writes the rest); a saved deck of three slides with notes,
-    ''' a Topic on slide 1 and slide 2 skipped. Slide 3 has no title when blank.</summary>
+    ''' a Topic and 5 minutes on slide 1 and slide 2 skipped. Slide 3 has no title when blank.</summary>
     Private Function Prepare(ByVal name As String, Optional ByVal blank3 As Boolean = False) As String
         Harness.NewDocument()
         Ribbon1.FirstTimeRibbonClick = False
@@ -20,6 +20,7 @@ Public Class HandoutTests
             s.NotesPage.Shapes.Placeholders(2).TextFrame.TextRange.Text = "Notes " & i
         Next
         p.Slides(1).Tags.Add("Topic", "Intro")
+        p.Slides(1).Tags.Add("Minutes", "5")
         p.Slides(If(blank3, 3, 2)).Tags.Add("Skip", "Y")
         Dim f = IO.Path.Combine(IO.Path.GetTempPath(), name & ".pptx")
         p.SaveAs(f)
@@ -46,16 +47,23 @@ Public Class HandoutTests
         Return New Wd.Application().Documents.Open(f)
     End Function
 
-    <Fact>
-    Public Sub RibbonBuildsHandoutWithCoverSlidesAndNotesInOrder()
-        Dim deck = Prepare("HandoutDeck")
+    ''' <summary>A handout built through the ribbon from a new deck, with the form set up by setup; the saved file read back.</summary>
+    Private Function Build(ByVal name As String, ByVal setup As Action(Of frmDocCreate)) As Wd.Document
+        Dim deck = Prepare(name)
         FileAnswers.Enqueue({deck})
         Call New Ribbon1().DocCreate_Click(Nothing)
         Dim f = OpenForm(Of frmDocCreate)()
-        f.TextBox_Doc_Title.Text = "My Handout"
+        setup(f)
         f.Button_Continue_Settings.PerformClick()
         Assert.Empty(Harness.Messages)
-        Dim d = Saved(deck)
+        Return Saved(deck)
+    End Function
+
+    ''' <summary>Default layout # 1 in portrait: the cover carries slide 1's picture; each slide its notes below and a writing block.</summary>
+    <Fact>
+    Public Sub RibbonBuildsHandoutWithCoverSlidesAndNotesInOrder()
+        Dim d = Build("HandoutDeck", Sub(f) f.TextBox_Doc_Title.Text = "My Handout")
+        Dim ppt = PowerPoint.Application.Running.ActivePresentation
         Dim text = d.Content.Text
         Dim order = {"My Handout", "Intro", "Slide 1 Title 1", "Notes 1", "Slide 3 Title 3", "Notes 3"}.Select(Function(s) text.IndexOf(s)).ToArray()
         Assert.DoesNotContain(-1, order)
@@ -63,12 +71,48 @@ Public Class HandoutTests
         Assert.DoesNotContain("Notes 2", text)
         Assert.Equal("Title", d.Paragraphs(2).Style.NameLocal)
         Assert.Equal(3, d.InlineShapes.Count)
+        Assert.Equal(ppt.PageSetup.SlideWidth / ppt.PageSetup.SlideHeight, d.InlineShapes(1).Width / d.InlineShapes(1).Height, 2)
+        Assert.Equal(2, d.Tables.Count)
+        Assert.True(d.Tables.Cast(Of Wd.Table)().All(Function(t) t.Range.Text.Trim(ChrW(13), ChrW(7)) = "" And t.Range.Start > text.IndexOf("Notes 1")))
+        Assert.DoesNotContain(My.Resources.Doc_PresenterTime, text)
         Assert.True(d.Bookmarks.Exists("Slide3") And Not d.Bookmarks.Exists("Slide2"))
         Assert.Equal(2, d.Sections.Count)
         Assert.NotEqual(Wd.WdLineStyle.wdLineStyleNone, d.Sections(2).Borders(Wd.WdBorderType.wdBorderTop).LineStyle)
-        Dim ppt = PowerPoint.Application.Running.ActivePresentation
         Assert.Equal("1", ppt.Slides(1).Tags("pNbr"))
         Assert.EndsWith("HandoutDeck.docx", ppt.Slides(1).Tags("pAth1"))
+    End Sub
+
+    ''' <summary>Slides 1 and 3 share a page in the two- and four-slide layouts.</summary>
+    <Fact>
+    Public Sub LayoutsPlaceNotesWritingBlocksAndPresenterTimeAsTheyOffer()
+        ' # 8 (notes right, a writing block below each slide); slide 3 selectively # 4 (slides only) on a page of its own.
+        Dim d = Build("BesideDeck", Sub(f)
+                                        f.TextBox_DefaultLayout.Text = "8" : f.Button_Change_Default.PerformClick()
+                                        f.Button_Lay_Selective.Checked = True
+                                        f.TextBox_Selective_Slides.Text = "3" : f.TextBox_SelectiveLayout.Text = "4" : f.Button_Add_Selective.PerformClick()
+                                    End Sub)
+        Assert.Equal(2, d.Tables.Count)
+        Assert.Equal(1, d.Tables(1).Cell(1, 1).Range.InlineShapes.Count)
+        Assert.Equal("Notes 1", d.Tables(1).Cell(1, 2).Range.Text.Trim(ChrW(13), ChrW(7)))
+        Assert.Equal("", d.Tables(2).Range.Text.Trim(ChrW(13), ChrW(7)))
+        Dim text = d.Content.Text
+        Assert.Contains(ChrW(12) & "Slide 3 Title 3", text.Replace(ChrW(1), "").Replace(vbCr, ""))
+        Assert.DoesNotContain("Notes 3", text)
+        ' # 14 (four slides side by side, one writing block for the page) with the presenter's minutes.
+        d = Build("GridDeck", Sub(f)
+                                  f.TextBox_DefaultLayout.Text = "14" : f.Button_Change_Default.PerformClick()
+                                  f.ChkBoxTime.Checked = True
+                              End Sub)
+        Assert.Equal(2, d.Tables.Count)
+        Assert.Equal("Slide 1 Title 1" & vbCr & My.Resources.Doc_PresenterTime & " 5", d.Tables(1).Cell(1, 1).Range.Text.Trim(ChrW(1), ChrW(13), ChrW(7)))
+        Assert.Equal("Slide 3 Title 3", d.Tables(1).Cell(1, 2).Range.Text.Trim(ChrW(1), ChrW(13), ChrW(7)))
+        ' # 1 in landscape, writing space hidden: notes on the opposite page, no writing blocks, captions kept.
+        d = Build("NoWritingDeck", Sub(f)
+                                       f.Button_Orientation_Landscape.Checked = True
+                                       f.ChkBoxHideCapture.Checked = True
+                                   End Sub)
+        Assert.Equal(0, d.Tables.Count)
+        Assert.Contains("Slide 1 Title 1" & ChrW(12) & vbCr & "Slide 1 Title 1" & vbCr & "Notes 1", d.Content.Text)
     End Sub
 
     <Fact>

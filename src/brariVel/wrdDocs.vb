@@ -684,27 +684,37 @@ Module wrdDocs
 
     ''' <summary>
     ''' Builds the Word handout of pptFile from the template ThisAddIn.sFile in the MASTER folder with the settings
-    ''' frmDocCreate leaves here: the cover page, then for each slide not tagged Skip its topic headings, picture,
-    ''' caption and notes; a layout group (gPGBmkNbr 1) starts a new page. Saved in ThisAddIn.uPrefSaveFile.
+    ''' frmDocCreate leaves here: the cover page (with the picture of slide 1), then the slides not tagged Skip, page by
+    ''' page as their layout groups (gPGBmkNbr 1, 2, ...) and gPGLayout codes say. Saved in ThisAddIn.uPrefSaveFile.
     ''' </summary>
     Public Function PPTDoc_New() As Boolean
         Dim doc As Word.Document = Nothing, rng As Word.Range = Nothing
         Dim ppt As PowerPoint.Presentation, sld As PowerPoint.Slide, n As Integer
+        Dim grp As New List(Of PowerPoint.Slide)
         ' Only the notes between the chosen audience's tags go in, e.g. "[Presenter]...[/Presenter]".
-        Dim nTag As String = If(PresenterOnlyNotes, "Presenter", If(ParticipantOnlyNotes, "Participant", If(ProducerOnlyNotes, "Producer", "")))
+        Dim nTag As String = ""
+        If PresenterOnlyNotes Then
+            nTag = "Presenter"
+        ElseIf ParticipantOnlyNotes Then
+            nTag = "Participant"
+        ElseIf ProducerOnlyNotes Then
+            nTag = "Producer"
+        End If
         Try
             Call ScreenOff(wApp)
             pApp = System.Runtime.InteropServices.Marshal.GetActiveObject("PowerPoint.Application")
             ppt = pApp.Presentations.Open(pptFile)
             Call SetBookmarkValues(ppt)
             TemplateDoc = ThisAddIn.zPfMstr & ThisAddIn.sFile
-            LogoFile = ThisAddIn.uPreflogoFile
             wrkDir = IO.Path.GetTempPath()
             notesDoc = wApp.Documents.Add()
             doc = wApp.Documents.Add(Template:=TemplateDoc)
+            Landscape = doc.PageSetup.Orientation = Word.WdOrientation.wdOrientLandscape
 
             If CoverPage Then
-                If LogoOK(LogoFile) Then doc.InlineShapes.AddPicture(LogoFile, False, True, AddPara(doc, "", "Normal"))
+                With doc.PageSetup
+                    AddSlidePicture(doc, ppt.Slides(1), AddPara(doc, "", "Normal"), .PageWidth - .LeftMargin - .RightMargin, (.PageHeight - .TopMargin - .BottomMargin) / 2)
+                End With
                 AddPara(doc, PresentationName, "Title")
                 AddPara(doc, PresentationSubtitle, "Subtitle")
                 ' The cover is section 1 alone: AddPageBorder frames only the first page of section 1.
@@ -713,31 +723,16 @@ Module wrdDocs
 
             n = 0
             For Each sld In ppt.Slides
-                If sld.Tags("Skip") = "Y" Then Continue For
-                If sld.Tags("gPGBmkNbr") = "1" And n > 0 Then EndOf(doc).InsertBreak(Word.WdBreakType.wdPageBreak)
-                n += 1
-                If sld.Tags("Topic") <> "" Then AddPara(doc, sld.Tags("Topic"), "Heading 1")
-                If sld.Tags("Sub Topic") <> "" Then AddPara(doc, sld.Tags("Sub Topic"), "Heading 2")
-                rng = AddPara(doc, "", "Normal")
-                If Not HideSlide Then
-                    CurrentFile = wrkDir & "Slide" & sld.SlideNumber & extFormatName
-                    sld.Export(CurrentFile, strFormat)
-                    doc.InlineShapes.AddPicture(CurrentFile, False, True, rng)
-                    IO.File.Delete(CurrentFile)
-                End If
-                doc.Bookmarks.Add("Slide" & sld.SlideNumber, doc.Paragraphs.Last.Range)
-                slideTitle = If(sld.Shapes.HasTitle, sld.Shapes.Title.TextFrame.TextRange.Text, "")
-                If Not HideCapture Then AddPara(doc, My.Resources.cMsg_Slide & " " & sld.SlideNumber & " " & slideTitle, "Caption")
-                If Not HideNotes Then
-                    notesDoc.Content.Text = sld.NotesPage.Shapes.Placeholders(2).TextFrame.TextRange.Text
-                    rng = AddPara(doc, "", "Normal")
-                    If nTag = "" Then
-                        rng.Text = notesDoc.Content.Text
-                    Else
-                        PasteNotesSpecial(rng, sld, notesDoc.Content, "[" & nTag & "]", "[/" & nTag & "]")
+                If sld.Tags("Skip") <> "Y" Then
+                    If sld.Tags("gPGBmkNbr") = "1" And grp.Count > 0 Then
+                        AddPage(doc, grp, nTag, n > 0)
+                        n += 1
+                        grp = New List(Of PowerPoint.Slide)
                     End If
+                    grp.Add(sld)
                 End If
             Next
+            If grp.Count > 0 Then AddPage(doc, grp, nTag, n > 0)
             notesDoc.Close(SaveChanges:=Word.WdSaveOptions.wdDoNotSaveChanges)
             notesDoc = Nothing
 
@@ -755,22 +750,216 @@ Module wrdDocs
             Return True
         Catch ex As Exception
             MsgBox("PPTDoc_New" & vbCr & ex.Message, vbExclamation, ThisAddIn.ProductName)
-            If notesDoc IsNot Nothing Then notesDoc.Close(SaveChanges:=Word.WdSaveOptions.wdDoNotSaveChanges) : notesDoc = Nothing
+            If notesDoc IsNot Nothing Then
+                notesDoc.Close(SaveChanges:=Word.WdSaveOptions.wdDoNotSaveChanges)
+                notesDoc = Nothing
+            End If
             If doc IsNot Nothing Then CleanUp(doc, rng)
             Call ScreenOn(wApp)
             Return False
         End Try
     End Function
 
+    ''' <summary>
+    ''' Reads a layout code of frmDocCreate such as "07-2SVPP2NR2WB": after the option number and the dash come groups
+    ''' of a count and a kind, S slides, N note blocks and W writing blocks, each followed by where they go: B below, R
+    ''' right or L left of each slide, or "VPP"/"HPP", on a page of their own, which is given as "V" or "H" (slides
+    ''' stacked or side by side; notes and writing on the opposite page). A kind the code lacks gets 0 and "". An empty
+    ''' code is option # 1's, frmDocCreate's default.
+    ''' </summary>
+    Private Sub ReadLayout(ByVal code As String, ByRef nSlides As Integer, ByRef slidesAt As String, ByRef nNotes As Integer, ByRef notesAt As String,
+                           ByRef nWrite As Integer, ByRef writeAt As String)
+        Dim p As Integer = 4, n As Integer, at As String
+        If Len(code) < 5 Then code = "00-1SVPP1NB1WB"
+        nSlides = 1
+        slidesAt = "V"
+        nNotes = 0
+        notesAt = ""
+        nWrite = 0
+        writeAt = ""
+        While p + 2 <= Len(code)
+            n = CInt(Mid(code, p, 1))
+            at = Mid(code, p + 2, 1)
+            Select Case Mid(code, p + 1, 1)
+                Case "S"
+                    nSlides = n
+                    slidesAt = at
+                Case "N"
+                    nNotes = n
+                    notesAt = at
+                Case "W"
+                    nWrite = n
+                    writeAt = at
+            End Select
+            p = p + 3
+            If Mid(code, p, 2) = "PP" Then p = p + 2
+        End While
+    End Sub
+
+    ''' <summary>
+    ''' Writes the slides of one layout group on a new page (after a page break unless it is the first): the group's
+    ''' topic headings, then each slide's picture, caption, presenter time and notes placed as its gPGLayout code says,
+    ''' a note or writing block beside a slide as a cell of a two-column table row, a writing block as an empty bordered
+    ''' box (a one-cell table), side-by-side slides as a table of two or three columns. Notes and writing blocks that go
+    ''' on the opposite page follow on the next page. In landscape a one-slide layout puts them there too. Hide Notes
+    ''' leaves the notes out, Hide Writing Space the writing blocks.
+    ''' </summary>
+    Private Sub AddPage(ByVal doc As Word.Document, ByVal grp As List(Of PowerPoint.Slide), ByVal nTag As String, ByVal newPage As Boolean)
+        Dim nSlides As Integer, nNotes As Integer, nWrite As Integer, cols As Integer, rows As Integer, beside As Integer
+        Dim slidesAt As String = "", notesAt As String = "", writeAt As String = ""
+        Dim i As Integer, k As Integer, r As Integer, c As Integer, w As Single, h As Single
+        Dim tbl As Word.Table, sld As PowerPoint.Slide
+        Const LineH As Single = 15
+
+        ReadLayout(grp(0).Tags("gPGLayout"), nSlides, slidesAt, nNotes, notesAt, nWrite, writeAt)
+        If HideNotes Then notesAt = ""
+        If HideCapture Then writeAt = ""
+        If Landscape And nSlides = 1 Then
+            If notesAt = "B" Then notesAt = "V"
+            If writeAt = "B" Then writeAt = "V"
+        End If
+        ' One writing block for the page when the code gives fewer than one a slide.
+        Dim pageWrite As Boolean = writeAt = "B" And nWrite < nSlides
+        If notesAt = "L" Or notesAt = "R" Then beside = beside + 1
+        If writeAt = "L" Or writeAt = "R" Then beside = beside + 1
+        cols = 1
+        If slidesAt = "H" Then cols = System.Math.Max(2, Int(System.Math.Sqrt(nSlides)))
+        rows = (nSlides + cols - 1) \ cols
+
+        ' The picture size leaves room on the page for the headings, the captions and what goes below the slides.
+        With doc.PageSetup
+            w = (.PageWidth - .LeftMargin - .RightMargin) / cols / (1 + beside) - 12
+            h = .PageHeight - .TopMargin - .BottomMargin - 3 * LineH
+        End With
+        If pageWrite Then h = h - 7 * LineH
+        h = h / rows - 2 * LineH
+        If PresenterTime Then h = h - LineH
+        If notesAt = "B" Then h = h - 4 * LineH
+        If writeAt = "B" And Not pageWrite Then h = h - 5 * LineH
+
+        If newPage Then EndOf(doc).InsertBreak(Word.WdBreakType.wdPageBreak)
+        ' Topics start a group (SetBookmarkValues), so only its first slide carries them.
+        If grp(0).Tags("Topic") <> "" Then AddPara(doc, grp(0).Tags("Topic"), "Heading 1")
+        If grp(0).Tags("Sub Topic") <> "" Then AddPara(doc, grp(0).Tags("Sub Topic"), "Heading 2")
+
+        If slidesAt = "H" Then
+            ' A row of slides, then under it a row of their writing blocks when each slide has one: k table rows for
+            ' each row of slides.
+            If writeAt = "B" And Not pageWrite Then k = 2 Else k = 1
+            tbl = doc.Tables.Add(AddPara(doc, "", "Normal"), ((grp.Count + cols - 1) \ cols) * k, cols)
+            tbl.AutoFitBehavior(Word.WdAutoFitBehavior.wdAutoFitWindow)
+            For i = 0 To grp.Count - 1
+                r = (i \ cols) * k + 1
+                c = i Mod cols + 1
+                AddSlideBlock(doc, grp(i), tbl.Cell(r, c), w, h, notesAt = "B", nTag)
+                If k = 2 Then tbl.Cell(r + 1, c).Range.Text = StrDup(3, vbCr)
+            Next
+        Else
+            For Each sld In grp
+                If beside > 0 Then
+                    tbl = doc.Tables.Add(AddPara(doc, "", "Normal"), 1, 1 + beside)
+                    tbl.AutoFitBehavior(Word.WdAutoFitBehavior.wdAutoFitWindow)
+                    ' The cells from left to right: what goes left, the slide, what goes right. A writing
+                    ' block's cell stays empty.
+                    c = 1
+                    If notesAt = "L" Then AddNotes(doc, sld, nTag, tbl.Cell(1, c))
+                    If notesAt = "L" Or writeAt = "L" Then c = c + 1
+                    AddSlideBlock(doc, sld, tbl.Cell(1, c), w, h, notesAt = "B", nTag)
+                    If notesAt = "R" Then AddNotes(doc, sld, nTag, tbl.Cell(1, c + 1))
+                Else
+                    AddSlideBlock(doc, sld, Nothing, w, h, notesAt = "B", nTag)
+                End If
+                If writeAt = "B" And Not pageWrite Then AddWritingBlock(doc, 4)
+            Next
+        End If
+        If pageWrite Then AddWritingBlock(doc, 6)
+
+        If notesAt = "V" Or writeAt = "V" Then
+            EndOf(doc).InsertBreak(Word.WdBreakType.wdPageBreak)
+            If notesAt = "V" Then
+                For Each sld In grp
+                    AddPara(doc, CaptionOf(sld), "Normal")
+                    AddNotes(doc, sld, nTag, Nothing)
+                Next
+            End If
+            If writeAt = "V" Then AddWritingBlock(doc, 20)
+        End If
+    End Sub
+
+    ''' <summary>"Slide 3 Title", the slide's caption.</summary>
+    Private Function CaptionOf(ByVal sld As PowerPoint.Slide) As String
+        CaptionOf = My.Resources.cMsg_Slide & " " & sld.SlideNumber
+        If sld.Shapes.HasTitle Then CaptionOf = CaptionOf & " " & sld.Shapes.Title.TextFrame.TextRange.Text
+    End Function
+
+    ''' <summary>
+    ''' Writes a slide at the end of the cell (or of the document when cel is Nothing): its picture (unless Hide Slide)
+    ''' no larger than w x h points, bookmarked "Slide" and its number, its caption, its minutes (tag Minutes) when
+    ''' Presenter Time is ticked, and its notes when they go below it.
+    ''' </summary>
+    Private Sub AddSlideBlock(ByVal doc As Word.Document, ByVal sld As PowerPoint.Slide, ByVal cel As Word.Cell, ByVal w As Single, ByVal h As Single,
+                              ByVal notesBelow As Boolean, ByVal nTag As String)
+        Dim rng As Word.Range = AddPara(doc, "", "Normal", cel)
+        If Not HideSlide Then AddSlidePicture(doc, sld, rng, w, h)
+        doc.Bookmarks.Add("Slide" & sld.SlideNumber, rng.Paragraphs.First.Range)
+        AddPara(doc, CaptionOf(sld), "Caption", cel)
+        If PresenterTime And sld.Tags("Minutes") <> "" Then AddPara(doc, My.Resources.Doc_PresenterTime & " " & sld.Tags("Minutes"), "Caption", cel)
+        If notesBelow Then AddNotes(doc, sld, nTag, cel)
+    End Sub
+
+    ''' <summary>Puts the picture of the slide at rng, as large as fits in w x h points.</summary>
+    Private Sub AddSlidePicture(ByVal doc As Word.Document, ByVal sld As PowerPoint.Slide, ByVal rng As Word.Range, ByVal w As Single, ByVal h As Single)
+        Dim pic As Word.InlineShape
+        CurrentFile = wrkDir & "Slide" & sld.SlideNumber & extFormatName
+        sld.Export(CurrentFile, strFormat)
+        pic = doc.InlineShapes.AddPicture(CurrentFile, False, True, rng)
+        IO.File.Delete(CurrentFile)
+        pic.LockAspectRatio = MsoTriState.msoTrue
+        pic.Width = w
+        If pic.Height > h Then pic.Height = h
+    End Sub
+
+    ''' <summary>Writes the slide's notes (only the audience's part when nTag names one) at the end of the cell or document.</summary>
+    Private Sub AddNotes(ByVal doc As Word.Document, ByVal sld As PowerPoint.Slide, ByVal nTag As String, ByVal cel As Word.Cell)
+        Dim rng As Word.Range
+        notesDoc.Content.Text = sld.NotesPage.Shapes.Placeholders(2).TextFrame.TextRange.Text
+        rng = AddPara(doc, "", "Normal", cel)
+        If nTag = "" Then
+            rng.Text = notesDoc.Range(0, notesDoc.Content.End - 1).Text
+        Else
+            PasteNotesSpecial(rng, sld, notesDoc.Content, "[" & nTag & "]", "[/" & nTag & "]")
+        End If
+    End Sub
+
+    ''' <summary>A writing block: an empty bordered box (a one-cell table) of the given number of lines.</summary>
+    Private Sub AddWritingBlock(ByVal doc As Word.Document, ByVal lines As Integer)
+        Dim tbl As Word.Table = doc.Tables.Add(AddPara(doc, "", "Normal"), 1, 1)
+        tbl.AutoFitBehavior(Word.WdAutoFitBehavior.wdAutoFitWindow)
+        tbl.Cell(1, 1).Range.Text = StrDup(lines - 1, vbCr)
+    End Sub
+
     ''' <summary>The end of the document: an empty range before its last paragraph mark.</summary>
     Private Function EndOf(ByVal doc As Word.Document) As Word.Range
         Return doc.Range(doc.Content.End - 1, doc.Content.End - 1)
     End Function
 
-    ''' <summary>Writes text as the last paragraph (a new one unless the last is empty) in the style; returns its range.</summary>
-    Private Function AddPara(ByVal doc As Word.Document, ByVal text As String, ByVal style As String) As Word.Range
-        Dim r As Word.Range = EndOf(doc)
-        If Len(doc.Paragraphs.Last.Range.Text) > 1 Then r.InsertParagraphAfter() : r = EndOf(doc)
+    ''' <summary>
+    ''' Writes text as the last paragraph of the cell, or of the document when cel is Nothing (a new paragraph unless
+    ''' the last is empty), in the style; returns its range.
+    ''' </summary>
+    Private Function AddPara(ByVal doc As Word.Document, ByVal text As String, ByVal style As String, Optional ByVal cel As Word.Cell = Nothing) As Word.Range
+        Dim r As Word.Range
+        If cel Is Nothing Then
+            r = EndOf(doc)
+        Else
+            r = cel.Range
+            r.MoveEnd(Word.WdUnits.wdCharacter, -1)
+            r.Collapse(Word.WdCollapseDirection.wdCollapseEnd)
+        End If
+        If r.Start > r.Paragraphs.First.Range.Start Then
+            r.InsertParagraphAfter()
+            r.Collapse(Word.WdCollapseDirection.wdCollapseEnd)
+        End If
         r.InsertAfter(text)
         r.Style = style
         Return r
