@@ -68,12 +68,14 @@ Public Class PaneTests
         MasterTemplate.SetParaText(doc.Paragraphs(1), "Opening")
         doc.Paragraphs(4).Style = "Normal"
         Sel(doc, 7) : pane.Button_MarkTitle.PerformClick()
+        Sel(doc, 1) : pane.TextBox_Minutes.Text = "4" : Click(pane.Pic_Time)
         FileAnswers.Enqueue({deck})
         pane.Radio_UpdatePPT.Checked = True
         pane.Button_GoFinal.PerformClick()
         p = New PowerPoint.Application().Presentations.Open(deck)
         Assert.Equal({"Opening", "Agenda", "Wrap-up"}, p.Slides.Cast(Of PowerPoint.Slide).Select(Function(s) s.Shapes.Title.TextFrame.TextRange.Text))
         Assert.Equal("", p.Slides(2).Tags("Topic"))
+        Assert.Equal({"4", ""}, {p.Slides(1).Tags("Minutes"), p.Slides(2).Tags("Minutes")})
         Assert.Empty(Harness.Messages)
     End Sub
 

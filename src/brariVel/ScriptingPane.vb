@@ -405,22 +405,24 @@ L0:
         Return False
     End Function
 
-    ''' <summary>The scripted slides in order: {title, slide text, notes, topic, subtopic}. A topic or subtopic
+    ''' <summary>The scripted slides in order: {title, slide text, notes, topic, subtopic, minutes}. A topic or subtopic
     ''' marker goes to the next title; presenter, participant and producer notes go to the notes page between
-    ''' their audience's tags ("[Presenter]...[/Presenter]"), which the handout reads; the timing lines stay out.</summary>
+    ''' their audience's tags ("[Presenter]...[/Presenter]"), which the handout reads; of the timing lines only the
+    ''' slide's minutes, when above 0, go with it.</summary>
     Private Function ScriptSlides(ByVal doc As Word.Document) As List(Of String())
         Dim l As New List(Of String()), cur As String() = Nothing, sTopic As String = "", sSub As String = ""
         For Each p As Word.Paragraph In doc.Paragraphs
             Dim t As String = p.Range.Text.TrimEnd(ChrW(13), ChrW(7)).Trim()
             Select Case CType(p.Style, Word.Style).NameLocal
                 Case "Br_SparkPostIt"
-                    cur = {t, "", "", sTopic, sSub} : l.Add(cur) : sTopic = "" : sSub = ""
+                    cur = {t, "", "", sTopic, sSub, ""} : l.Add(cur) : sTopic = "" : sSub = ""
                 Case "Br_SparkExhibitTopicFlat" : sTopic = t
                 Case "Br_SparkExhibitSubtopicFlat" : sSub = t
                 Case "Br_SparkExhibitNarratorNotes" : AddNote(cur, "Presenter", t)
                 Case "Br_SparkExhibitParticipantNotes" : AddNote(cur, "Participant", t)
                 Case "NotesProducerKey" : AddNote(cur, "Producer", t)
-                Case "sp_ChgMinutes", "sp_ShowTotalIncrementalMinutes"
+                Case "sp_ChgMinutes" : If cur IsNot Nothing AndAlso Val(t) > 0 Then cur(5) = t
+                Case "sp_ShowTotalIncrementalMinutes"
                 Case Else
                     If cur IsNot Nothing AndAlso t <> "" Then cur(1) = (cur(1) & vbCr & t).TrimStart(ChrW(13))
             End Select
@@ -438,6 +440,7 @@ L0:
         sld.NotesPage.Shapes.Placeholders(2).TextFrame.TextRange.Text = s(2)
         If s(3) <> "" Then sld.Tags.Add("Topic", s(3)) Else sld.Tags.Delete("Topic")
         If s(4) <> "" Then sld.Tags.Add("Sub Topic", s(4)) Else sld.Tags.Delete("Sub Topic")
+        If s(5) <> "" Then sld.Tags.Add("Minutes", s(5)) Else sld.Tags.Delete("Minutes")
     End Sub
 
     ''' <summary>Gives the slides of myPresentation in order the script's slides, adding the slides it lacks.</summary>
