@@ -163,13 +163,16 @@ Module DocCreate
     ''' </summary>
     Public Sub CreateScriptDocFromPPT()
         Try
-            newPPT = False : opnPPT = False
+            newPPT = False
+            opnPPT = False
             If Not OpenPPTfile(fName) Then Exit Sub
             doc = wApp.Documents.Add(ThisAddIn.zPfMstr & ThisAddIn.ProductTemplate)
             sldCnt = ppt.Slides.Count
             For i As Integer = 1 To sldCnt
                 Dim sld As PowerPoint.Slide = ppt.Slides(i)
-                AddLine(If(sld.Shapes.HasTitle, sld.Shapes.Title.TextFrame.TextRange.Text.Replace(vbCr, " "), ""), "Br_SparkPostIt")
+                Dim sTitle As String = ""
+                If sld.Shapes.HasTitle Then sTitle = sld.Shapes.Title.TextFrame.TextRange.Text.Replace(vbCr, " ")
+                AddLine(sTitle, "Br_SparkPostIt")
                 For Each shp As PowerPoint.Shape In sld.Shapes
                     If shp.HasTextFrame AndAlso Not (sld.Shapes.HasTitle AndAlso shp.Id = sld.Shapes.Title.Id) Then
                         For Each t As String In shp.TextFrame.TextRange.Text.Split(vbCr)
@@ -187,7 +190,7 @@ Module DocCreate
     End Sub
 
     ''' <summary>Appends a paragraph in the given style; the template's empty first paragraph takes the first.</summary>
-    Private Sub AddLine(ByVal txt As String, ByVal styName As String)
+    Private Sub AddLine(ByRef txt As String, ByRef styName As String)
         rng = doc.Paragraphs.Last.Range
         If rng.Text <> vbCr Then
             rng.InsertParagraphAfter()

@@ -80,11 +80,17 @@ Public Class Ribbon1
     End Sub
 
     Public Sub ViewTags_Click(control As Office.IRibbonControl)
-        If JobMayStart() Then Call New frmViewTags().Show()
+        If JobMayStart() Then
+            Dim f As New frmViewTags
+            f.Show()
+        End If
     End Sub
 
     Public Sub PPTscript_Click(control As Office.IRibbonControl)
-        If JobMayStart() Then Call New frmScriptPPT().Show()
+        If JobMayStart() Then
+            Dim f As New frmScriptPPT
+            f.Show()
+        End If
     End Sub
 
     Public Sub ScriptingPane_Click(control As Office.IRibbonControl)
@@ -112,51 +118,87 @@ Public Class Ribbon1
     End Sub
 
     Public Sub InsertSlides_Click(control As Office.IRibbonControl)
-        If JobMayStart() Then Call New frmPPT().Show()
+        If JobMayStart() Then
+            Dim f As New frmPPT
+            f.Show()
+        End If
     End Sub
 
     Public Sub InsertPictures_Click(control As Office.IRibbonControl)
-        If JobMayStart() Then Call New frmPics().ShowDialog()
+        If JobMayStart() Then
+            Dim f As New frmPics
+            f.ShowDialog()
+        End If
     End Sub
 
     Public Sub SavePictures_Click(control As Office.IRibbonControl)
-        If JobMayStart() Then Call New frmPicSave().ShowDialog()
+        If JobMayStart() Then
+            Dim f As New frmPicSave
+            f.ShowDialog()
+        End If
     End Sub
 
     Public Sub ResizePictures_Click(control As Office.IRibbonControl)
-        If JobMayStart() Then Call New frmResize().ShowDialog()
+        If JobMayStart() Then
+            Dim f As New frmResize
+            f.ShowDialog()
+        End If
     End Sub
 
     Public Sub PictureLinks_Click(control As Office.IRibbonControl)
-        If JobMayStart() Then Call New frmLink().Show()
+        If JobMayStart() Then
+            Dim f As New frmLink
+            f.Show()
+        End If
     End Sub
 
     Public Sub Accessibility_Click(control As Office.IRibbonControl)
-        If JobMayStart() Then Call New frmAccessibility().Show()
+        If JobMayStart() Then
+            Dim f As New frmAccessibility
+            f.Show()
+        End If
     End Sub
 
     Public Sub Counts_Click(control As Office.IRibbonControl)
-        If JobMayStart() Then Call New frmCounts().ShowDialog()
+        If JobMayStart() Then
+            Dim f As New frmCounts
+            f.ShowDialog()
+        End If
     End Sub
 
     Public Sub EditorPref_Click(control As Office.IRibbonControl)
-        If JobMayStart() Then Call New frmEditorPref().ShowDialog()
+        If JobMayStart() Then
+            Dim f As New frmEditorPref
+            f.ShowDialog()
+        End If
     End Sub
 
     Public Sub Extract_Click(control As Office.IRibbonControl)
-        If JobMayStart() Then Call New frmExtract().Show()
+        If JobMayStart() Then
+            Dim f As New frmExtract
+            f.Show()
+        End If
     End Sub
 
     Public Sub FileDoctor_Click(control As Office.IRibbonControl)
-        If JobMayStart() Then Call New frmFileDoctor().Show()
+        If JobMayStart() Then
+            Dim f As New frmFileDoctor
+            f.Show()
+        End If
     End Sub
 
     Public Sub NewList_Click(control As Office.IRibbonControl)
-        If JobMayStart() Then Call New frmNewList().Show()
+        If JobMayStart() Then
+            Dim f As New frmNewList
+            f.Show()
+        End If
     End Sub
 
     Public Sub ProImprove_Click(control As Office.IRibbonControl)
-        If JobMayStart() Then Call New frmProImprove().ShowDialog()
+        If JobMayStart() Then
+            Dim f As New frmProImprove
+            f.ShowDialog()
+        End If
     End Sub
 
     Public Sub About_Click(control As Office.IRibbonControl)

@@ -364,7 +364,13 @@ Public NotInheritable Class ThisAddIn
 
     ''' <summary>Shows the scripting pane of the active document window, creating it there on first use.</summary>
     Public Sub ShowScriptingPane()
-        Dim pane = CustomTaskPanes.FirstOrDefault(Function(p) p.Window Is Application.ActiveWindow)
+        Dim pane As Microsoft.Office.Tools.CustomTaskPane = Nothing
+        For Each p As Microsoft.Office.Tools.CustomTaskPane In CustomTaskPanes
+            If p.Window Is Application.ActiveWindow Then
+                pane = p
+                Exit For
+            End If
+        Next
         If pane Is Nothing Then pane = CustomTaskPanes.Add(New ScriptingPane, ProductName, Application.ActiveWindow)
         pane.Visible = True
     End Sub

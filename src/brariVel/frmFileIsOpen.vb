@@ -29,7 +29,11 @@ Public Class frmFileIsOpen
             RadioButton1.Checked = False
             Exit Sub
         End If
-        frmPPT.existingPPT = If(RadioButton1.Checked, ListBox1.SelectedItem.ToString(), Nothing)
+        If RadioButton1.Checked Then
+            frmPPT.existingPPT = ListBox1.SelectedItem.ToString()
+        Else
+            frmPPT.existingPPT = Nothing
+        End If
         Me.DialogResult = DialogResult.OK
         Me.Close()
     End Sub
