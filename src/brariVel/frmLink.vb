@@ -154,10 +154,14 @@ Partial Public Class frmLink
         myhint.Show()
     End Sub
 
-    Private Sub OK_Button_Click(sender As Object, e As EventArgs)
+    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' The scope buttons only set blnAction; the range is taken again here.
         If blnAction Then
-            myRange = If(Button_All.Checked, oApp.ActiveDocument.Content, oApp.Selection.Range)
+            If Button_All.Checked Then
+                myRange = oApp.ActiveDocument.Content
+            Else
+                myRange = oApp.Selection.Range
+            End If
             If Button_Selective.Checked And myRange.Start = myRange.End Then
                 MsgText.Text = MyTexts.Optn_NoSelection
                 MsgText.ForeColor = Color.Red
@@ -172,39 +176,52 @@ Partial Public Class frmLink
             MsgText.ForeColor = Color.Red
             Exit Sub
         End If
-        iEmbedded = 0 : iLinked = 0
+        iEmbedded = 0
+        iLinked = 0
         Try
             ' A new folder that doesn't exist yet is made first.
-            If sDestPath <> "" AndAlso Not IO.Directory.Exists(sDestPath) Then IO.Directory.CreateDirectory(sDestPath) : FolderCreated = sDestPath
+            If sDestPath <> "" AndAlso Not IO.Directory.Exists(sDestPath) Then
+                IO.Directory.CreateDirectory(sDestPath)
+                FolderCreated = sDestPath
+            End If
             For Each oInlineShape In myRange.InlineShapes
                 Dim linked As Boolean = oInlineShape.Type = Microsoft.Office.Interop.Word.WdInlineShapeType.wdInlineShapeLinkedPicture
-                If Not linked And oInlineShape.Type <> Microsoft.Office.Interop.Word.WdInlineShapeType.wdInlineShapePicture Then Continue For
-                Dim sDest As String = ChangePicture(linked, If(linked, oInlineShape.LinkFormat, Nothing), toLink)
-                If sDest Is Nothing Then Continue For
-                ' An embedded picture is saved as a file in the new folder and put back linked to it, with its
-                ' width, title and alt text.
-                oInlineShape.Range.CopyAsPicture()
-                Clipboard.GetImage().Save(sDest, System.Drawing.Imaging.ImageFormat.Png)
-                widthP = oInlineShape.Width
-                Dim pic = oDoc.InlineShapes.AddPicture(sDest, True, Button_ChgToLinkEmbed.Checked, oInlineShape.Range)
-                pic.Width = widthP
-                pic.Title = oInlineShape.Title
-                pic.AlternativeText = oInlineShape.AlternativeText
+                If linked Or oInlineShape.Type = Microsoft.Office.Interop.Word.WdInlineShapeType.wdInlineShapePicture Then
+                    Dim lf As Microsoft.Office.Interop.Word.LinkFormat = Nothing
+                    If linked Then lf = oInlineShape.LinkFormat
+                    Dim sDest As String = ChangePicture(linked, lf, toLink)
+                    If sDest IsNot Nothing Then
+                        ' An embedded picture is saved as a file in the new folder and put back linked to it, with its
+                        ' width, title and alt text.
+                        oInlineShape.Range.CopyAsPicture()
+                        Clipboard.GetImage().Save(sDest, System.Drawing.Imaging.ImageFormat.Png)
+                        widthP = oInlineShape.Width
+                        Dim pic As Microsoft.Office.Interop.Word.InlineShape = oDoc.InlineShapes.AddPicture(sDest, True, Button_ChgToLinkEmbed.Checked, oInlineShape.Range)
+                        pic.Width = widthP
+                        pic.Title = oInlineShape.Title
+                        pic.AlternativeText = oInlineShape.AlternativeText
+                    End If
+                End If
             Next
             ' Floating pictures change the same way; an embedded one is put back linked at its place and size.
             For Each oShape In myRange.ShapeRange
                 Dim linked As Boolean = oShape.Type = Microsoft.Office.Core.MsoShapeType.msoLinkedPicture
-                If Not linked And oShape.Type <> Microsoft.Office.Core.MsoShapeType.msoPicture Then Continue For
-                Dim sDest As String = ChangePicture(linked, If(linked, oShape.LinkFormat, Nothing), toLink)
-                If sDest Is Nothing Then Continue For
-                oShape.Select()
-                oApp.Selection.CopyAsPicture()
-                Clipboard.GetImage().Save(sDest, System.Drawing.Imaging.ImageFormat.Png)
-                leftS = oShape.Left : widthS = oShape.Width
-                oMasterShape = oDoc.Shapes.AddPicture(sDest, True, Button_ChgToLinkEmbed.Checked, leftS, oShape.Top, widthS, oShape.Height, oShape.Anchor)
-                oMasterShape.Title = oShape.Title
-                oMasterShape.AlternativeText = oShape.AlternativeText
-                oShape.Delete()
+                If linked Or oShape.Type = Microsoft.Office.Core.MsoShapeType.msoPicture Then
+                    Dim lf As Microsoft.Office.Interop.Word.LinkFormat = Nothing
+                    If linked Then lf = oShape.LinkFormat
+                    Dim sDest As String = ChangePicture(linked, lf, toLink)
+                    If sDest IsNot Nothing Then
+                        oShape.Select()
+                        oApp.Selection.CopyAsPicture()
+                        Clipboard.GetImage().Save(sDest, System.Drawing.Imaging.ImageFormat.Png)
+                        leftS = oShape.Left
+                        widthS = oShape.Width
+                        oMasterShape = oDoc.Shapes.AddPicture(sDest, True, Button_ChgToLinkEmbed.Checked, leftS, oShape.Top, widthS, oShape.Height, oShape.Anchor)
+                        oMasterShape.Title = oShape.Title
+                        oMasterShape.AlternativeText = oShape.AlternativeText
+                        oShape.Delete()
+                    End If
+                End If
             Next
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, MyTexts.Optn_Link)
@@ -213,10 +230,20 @@ Partial Public Class frmLink
         Dim _cntEmbedded As Long = 0
         Dim _cntLinked As Long = 0
         For Each sh As Microsoft.Office.Interop.Word.Shape In myRange.ShapeRange
-            If sh.Type = Microsoft.Office.Core.MsoShapeType.msoPicture Then _cntEmbedded += 1 Else If sh.Type = Microsoft.Office.Core.MsoShapeType.msoLinkedPicture Then _cntLinked += 1
+            Select Case sh.Type
+                Case Microsoft.Office.Core.MsoShapeType.msoPicture
+                    _cntEmbedded += 1
+                Case Microsoft.Office.Core.MsoShapeType.msoLinkedPicture
+                    _cntLinked += 1
+            End Select
         Next
         For Each ilsh As Microsoft.Office.Interop.Word.InlineShape In myRange.InlineShapes
-            If ilsh.Type = Microsoft.Office.Interop.Word.WdInlineShapeType.wdInlineShapePicture Then _cntEmbedded += 1 Else If ilsh.Type = Microsoft.Office.Interop.Word.WdInlineShapeType.wdInlineShapeLinkedPicture Then _cntLinked += 1
+            Select Case ilsh.Type
+                Case Microsoft.Office.Interop.Word.WdInlineShapeType.wdInlineShapePicture
+                    _cntEmbedded += 1
+                Case Microsoft.Office.Interop.Word.WdInlineShapeType.wdInlineShapeLinkedPicture
+                    _cntLinked += 1
+            End Select
         Next
         cntEmbedded.Text = _cntEmbedded.ToString
         cntLinked.Text = _cntLinked.ToString

@@ -329,7 +329,7 @@ NextShape:
     End Sub
 
 
-    Private Sub Button_Start_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Start_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         ' The files go to the folder zFolderName, made beside the document or inside the folder Browse chose.
         Dim folder As String = Nothing
         ' Path.Combine and FilenameIsOK throw on characters that no path may hold; such a name is refused too.
@@ -344,17 +344,32 @@ NextShape:
             Exit Sub
         End If
         Directory.CreateDirectory(folder)
-        Select Case True
-            Case fmtBMP.Checked : extension = ".bmp" : imgFormat = System.Drawing.Imaging.ImageFormat.Bmp
-            Case fmtEMF.Checked : extension = ".emf" : imgFormat = System.Drawing.Imaging.ImageFormat.Emf
-            Case fmtTIF.Checked : extension = ".tif" : imgFormat = System.Drawing.Imaging.ImageFormat.Tiff
-            Case fmtGIF.Checked : extension = ".gif" : imgFormat = System.Drawing.Imaging.ImageFormat.Gif
-            Case fmtJPG.Checked : extension = ".jpg" : imgFormat = System.Drawing.Imaging.ImageFormat.Jpeg
-            Case Else : extension = ".png" : imgFormat = System.Drawing.Imaging.ImageFormat.Png
-        End Select
+        If fmtBMP.Checked Then
+            extension = ".bmp"
+            imgFormat = System.Drawing.Imaging.ImageFormat.Bmp
+        ElseIf fmtEMF.Checked Then
+            extension = ".emf"
+            imgFormat = System.Drawing.Imaging.ImageFormat.Emf
+        ElseIf fmtTIF.Checked Then
+            extension = ".tif"
+            imgFormat = System.Drawing.Imaging.ImageFormat.Tiff
+        ElseIf fmtGIF.Checked Then
+            extension = ".gif"
+            imgFormat = System.Drawing.Imaging.ImageFormat.Gif
+        ElseIf fmtJPG.Checked Then
+            extension = ".jpg"
+            imgFormat = System.Drawing.Imaging.ImageFormat.Jpeg
+        Else
+            extension = ".png"
+            imgFormat = System.Drawing.Imaging.ImageFormat.Png
+        End If
         i = CInt(Val(zPicNumber.Text))
         TotalPics = 0
-        oTR1 = If(extSelective.Checked, oApp.Selection.Range, oDoc.Content)
+        If extSelective.Checked Then
+            oTR1 = oApp.Selection.Range
+        Else
+            oTR1 = oDoc.Content
+        End If
         ' A caller that set extType gets only that kind of item; otherwise every kind is saved.
         Select Case extType
             Case "Picture" : DeleteTexBoxesFrames()
@@ -364,7 +379,12 @@ NextShape:
             Case "Table" : GetTables()
             Case "Group" : GetGroups()
             Case Else
-                DeleteTexBoxesFrames() : GetOMaths() : GetPictures() : GetSmartArts() : GetTables() : GetGroups()
+                DeleteTexBoxesFrames()
+                GetOMaths()
+                GetPictures()
+                GetSmartArts()
+                GetTables()
+                GetGroups()
         End Select
         MsgText.Text = ResxStrings.DoneWithMessage & vbNewLine & TotalPics.ToString
     End Sub
