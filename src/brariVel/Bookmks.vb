@@ -19,7 +19,11 @@ Module Bookmks
         Dim iMax As Integer = -1
         For Each bOOK As Word.Bookmark In doc.Bookmarks
             Dim sNum As String = Mid(bOOK.Name, Len(sPrefix) + 1)
-            If bOOK.Name.StartsWith(sPrefix) AndAlso sNum <> "" AndAlso sNum.All(AddressOf Char.IsDigit) Then iMax = Math.Max(iMax, CInt(sNum))
+            Dim bDigits As Boolean = sNum <> ""
+            For Each c As Char In sNum
+                If Not Char.IsDigit(c) Then bDigits = False
+            Next
+            If bOOK.Name.StartsWith(sPrefix) AndAlso bDigits Then iMax = Math.Max(iMax, CInt(sNum))
         Next
         If iMax < 0 Then Return Nothing
         Return CStr(iMax)
@@ -27,7 +31,11 @@ Module Bookmks
 
     ''' <summary>Word's bookmark naming rule: a letter first, then letters, digits or _, 40 characters at most.</summary>
     Public Function TextnameVerify(ByVal sName As String) As Boolean
-        Return sName Like "[A-Za-z]*" AndAlso Len(sName) <= 40 AndAlso sName.All(Function(c) Char.IsLetterOrDigit(c) OrElse c = "_"c)
+        If Not (sName Like "[A-Za-z]*" AndAlso Len(sName) <= 40) Then Return False
+        For Each c As Char In sName
+            If Not (Char.IsLetterOrDigit(c) OrElse c = "_"c) Then Return False
+        Next
+        Return True
     End Function
 
     ''' <summary>Bookmarks the selection as prefix and number and tells whether the bookmark is there.</summary>

@@ -285,7 +285,11 @@ Public Class frmAccessibility
         ' Each checked object gets a title and description made from its kind; existing texts stay unless Replace is chosen.
         Dim n As New Dictionary(Of String, Integer)
         For Each item In CheckedObjects()
-            n(item(0)) = If(n.ContainsKey(item(0)), n(item(0)), 0) + 1
+            If n.ContainsKey(item(0)) Then
+                n(item(0)) = n(item(0)) + 1
+            Else
+                n(item(0)) = 1
+            End If
             Dim title As String = item(0) & " " & n(item(0))
             Dim descr As String = title
             If TypeOf item(1) Is Word.Hyperlink Then descr = item(1).Address
@@ -297,7 +301,14 @@ Public Class frmAccessibility
     Private Function CheckedObjects() As List(Of Object())
         Dim found As New List(Of Object())
         For Each s As Word.InlineShape In objRange.InlineShapes
-            Dim kind As Integer = If(s.HasChart = -1, 2, If(s.HasSmartArt = -1, 4, If(s.Type = Word.WdInlineShapeType.wdInlineShapePicture OrElse s.Type = Word.WdInlineShapeType.wdInlineShapeLinkedPicture, 1, 0)))
+            Dim kind As Integer = 0
+            If s.HasChart = -1 Then
+                kind = 2
+            ElseIf s.HasSmartArt = -1 Then
+                kind = 4
+            ElseIf s.Type = Word.WdInlineShapeType.wdInlineShapePicture OrElse s.Type = Word.WdInlineShapeType.wdInlineShapeLinkedPicture Then
+                kind = 1
+            End If
             If kind > 0 AndAlso ObjListBox1.GetItemChecked(kind) Then found.Add({ObjListBox1.Items(kind), s})
         Next
         For Each s As Word.Shape In objRange.ShapeRange
@@ -325,19 +336,21 @@ Public Class frmAccessibility
     End Function
 
     ''' <summary>{title, description} of a shape, table or hyperlink (a hyperlink has only its screen tip).</summary>
-    Private Function GetAltText(o As Object) As String()
+    Private Function GetAltText(ByVal o As Object) As String()
         If TypeOf o Is Word.Table Then Return {o.Title, o.Descr}
         If TypeOf o Is Word.Hyperlink Then Return {"", o.ScreenTip}
         Return {o.Title, o.AlternativeText}
     End Function
 
-    Private Sub SetAltText(o As Object, title As String, descr As String)
+    Private Sub SetAltText(ByVal o As Object, ByVal title As String, ByVal descr As String)
         If TypeOf o Is Word.Table Then
-            o.Title = title : o.Descr = descr
+            o.Title = title
+            o.Descr = descr
         ElseIf TypeOf o Is Word.Hyperlink Then
             o.ScreenTip = descr
         Else
-            o.Title = title : o.AlternativeText = descr
+            o.Title = title
+            o.AlternativeText = descr
         End If
     End Sub
 
@@ -354,7 +367,8 @@ Public Class frmAccessibility
             startLoopCount = startLoopCount + 1
         Else
             startLoopCount = reviewObjects.Count + 1
-            TextBox_Title.Text = "" : TextBox_Description.Text = ""
+            TextBox_Title.Text = ""
+            TextBox_Description.Text = ""
             Beep()
             MsgText.Text = MsgDone
         End If

@@ -38,18 +38,55 @@ Public Class frmCounts
         ctEquations.Text = doc.OMaths.Count
         ctShape.Text = doc.Shapes.Count
 
-        Dim inl = doc.InlineShapes.Cast(Of Word.InlineShape)()
-        Dim shp = doc.Shapes.Cast(Of Word.Shape)()
-        ctPic.Text = inl.Count(Function(s) s.Type = Word.WdInlineShapeType.wdInlineShapePicture) + shp.Count(Function(s) s.Type = Microsoft.Office.Core.MsoShapeType.msoPicture)
-        ctPicLink.Text = inl.Count(Function(s) s.Type = Word.WdInlineShapeType.wdInlineShapeLinkedPicture) + shp.Count(Function(s) s.Type = Microsoft.Office.Core.MsoShapeType.msoLinkedPicture)
-        ctChart.Text = inl.Count(Function(s) s.HasChart = -1) + shp.Count(Function(s) s.HasChart = -1)
-        ctSmartArt.Text = inl.Count(Function(s) s.HasSmartArt = -1) + shp.Count(Function(s) s.HasSmartArt = -1)
-        ctVideo.Text = inl.Count(Function(s) s.Type = Word.WdInlineShapeType.wdInlineShapeWebVideo)
-        ctTextBox.Text = shp.Count(Function(s) s.Type = Microsoft.Office.Core.MsoShapeType.msoTextBox)
-        ctGroupedShapes.Text = shp.Count(Function(s) s.Type = Microsoft.Office.Core.MsoShapeType.msoGroup)
+        Dim nPic As Integer = 0
+        Dim nPicLink As Integer = 0
+        Dim nChart As Integer = 0
+        Dim nSmartArt As Integer = 0
+        Dim nVideo As Integer = 0
+        Dim nTextBox As Integer = 0
+        Dim nGroup As Integer = 0
+        For Each s As Word.InlineShape In doc.InlineShapes
+            Select Case s.Type
+                Case Word.WdInlineShapeType.wdInlineShapePicture
+                    nPic += 1
+                Case Word.WdInlineShapeType.wdInlineShapeLinkedPicture
+                    nPicLink += 1
+                Case Word.WdInlineShapeType.wdInlineShapeWebVideo
+                    nVideo += 1
+            End Select
+            If s.HasChart = -1 Then nChart += 1
+            If s.HasSmartArt = -1 Then nSmartArt += 1
+        Next
+        For Each s As Word.Shape In doc.Shapes
+            Select Case s.Type
+                Case Microsoft.Office.Core.MsoShapeType.msoPicture
+                    nPic += 1
+                Case Microsoft.Office.Core.MsoShapeType.msoLinkedPicture
+                    nPicLink += 1
+                Case Microsoft.Office.Core.MsoShapeType.msoTextBox
+                    nTextBox += 1
+                Case Microsoft.Office.Core.MsoShapeType.msoGroup
+                    nGroup += 1
+            End Select
+            If s.HasChart = -1 Then nChart += 1
+            If s.HasSmartArt = -1 Then nSmartArt += 1
+        Next
+        ctPic.Text = nPic
+        ctPicLink.Text = nPicLink
+        ctChart.Text = nChart
+        ctSmartArt.Text = nSmartArt
+        ctVideo.Text = nVideo
+        ctTextBox.Text = nTextBox
+        ctGroupedShapes.Text = nGroup
 
         ' The styles in use: those of the paragraphs, sorted by name.
-        For Each styleName In doc.Paragraphs.Cast(Of Word.Paragraph)().Select(Function(p) CType(p.Style, Word.Style).NameLocal).Distinct().OrderBy(Function(n) n)
+        Dim styleNames As New List(Of String)
+        For Each p As Word.Paragraph In doc.Paragraphs
+            Dim styleName As String = CType(p.Style, Word.Style).NameLocal
+            If Not styleNames.Contains(styleName) Then styleNames.Add(styleName)
+        Next
+        styleNames.Sort()
+        For Each styleName As String In styleNames
             ListBox1.Items.Add(styleName)
         Next
         ctStyle.Text = ListBox1.Items.Count

@@ -276,30 +276,30 @@ Public Class frmExtract
     ''' the source as "name_KIND.docx", or into the existing document at its selection.
     ''' </summary>
     Private Sub ExtractObjects(ByVal kind As String)
-        Dim ranges As New List(Of Word.Range)
-        Dim floats As New List(Of Word.Shape)
+        ' The ranges to copy, then the floating objects.
+        Dim oOBJS As New List(Of Object)
         Select Case kind
             Case "TABLE"
                 For Each oTBL As Word.Table In currentDoc.Tables
-                    ranges.Add(oTBL.Range)
+                    oOBJS.Add(oTBL.Range)
                 Next
             Case "EQUATION"
                 For Each oMTH As Word.OMath In currentDoc.OMaths
-                    ranges.Add(oMTH.Range)
+                    oOBJS.Add(oMTH.Range)
                 Next
             Case "SELECTIVE"
                 For Each bOOK As Word.Bookmark In currentDoc.Bookmarks
-                    If bOOK.Name.StartsWith("ZSPL") Then ranges.Add(bOOK.Range)
+                    If bOOK.Name.StartsWith("ZSPL") Then oOBJS.Add(bOOK.Range)
                 Next
             Case Else
                 For Each oISH As Word.InlineShape In currentDoc.InlineShapes
-                    If ObjectKind(oISH) = kind Then ranges.Add(oISH.Range)
+                    If ObjectKind(oISH) = kind Then oOBJS.Add(oISH.Range)
                 Next
                 For Each oSHP As Word.Shape In currentDoc.Shapes
-                    If ObjectKind(oSHP) = kind Then floats.Add(oSHP)
+                    If ObjectKind(oSHP) = kind Then oOBJS.Add(oSHP)
                 Next
         End Select
-        If ranges.Count + floats.Count = 0 Then
+        If oOBJS.Count = 0 Then
             Beep()
             MsgText.Text = frmResources.msgNoObjects
             MsgText.ForeColor = Color.Red
@@ -307,14 +307,14 @@ Public Class frmExtract
         End If
         fProgress = New frmProgress
         fProgress.Label1.Text = frmResources.msgWait
-        fProgress.ProgressBar1.Maximum = ranges.Count + floats.Count
+        fProgress.ProgressBar1.Maximum = oOBJS.Count
         fProgress.Show()
         If RadioButton_New.Checked Then
             targetDoc = wordApp.Documents.Add()
             targetRange = targetDoc.Content
             targetRange.Collapse(Word.WdCollapseDirection.wdCollapseStart)
         End If
-        For Each oOBJ As Object In ranges.Cast(Of Object).Concat(floats)
+        For Each oOBJ As Object In oOBJS
             If TypeOf oOBJ Is Word.Range Then
                 targetRange.FormattedText = oOBJ.FormattedText
             Else

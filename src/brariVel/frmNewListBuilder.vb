@@ -104,54 +104,66 @@ Partial Public Class frmNewList
         End Sub
 
 
-    
-    Private Sub frmNewList_Load(sender As Object, e As EventArgs)
+    Private Sub frmNewList_Load(sender As System.Object, e As System.EventArgs)
         ' The list goes where the selection is when the form opens; Add Paragraph makes room there.
         objWorkingDoc = Globals.ThisAddIn.Application.ActiveDocument
         objOrigRge = Globals.ThisAddIn.Application.Selection.Range
         objWorkingRge = objOrigRge.Duplicate
     End Sub
 
-    Private Sub frmNewList_Disposed(sender As Object, e As EventArgs)
+    Private Sub frmNewList_Disposed(sender As System.Object, e As System.EventArgs)
         ' The marking shows only while the form is open: what Apply marked gets back, last first, the highlight it had before.
-        For Each m In Enumerable.Reverse(marked)
-            m.Key.HighlightColorIndex = m.Value
+        For i As Integer = marked.Count - 1 To 0 Step -1
+            marked(i).Key.HighlightColorIndex = marked(i).Value
         Next
-        objWorkingDoc = Nothing : objOrigRge = Nothing : objWorkingRge = Nothing
+        objWorkingDoc = Nothing
+        objOrigRge = Nothing
+        objWorkingRge = Nothing
     End Sub
 
     ''' <summary>The ranges of the paragraphs whose style is chosen: the selected styles, or all listed ones when none is selected.</summary>
     Private Function ChosenParagraphs() As List(Of Range)
-        Dim names = If(ListBox1.SelectedItems.Count > 0, ListBox1.SelectedItems.Cast(Of String)(), ListBox1.Items.Cast(Of String)()).ToList()
-        Return objWorkingDoc.Paragraphs.Cast(Of Paragraph)().Where(Function(p) names.Contains(CType(p.Style, Style).NameLocal, StringComparer.OrdinalIgnoreCase)).Select(Function(p) p.Range).ToList()
+        Dim names As IList = ListBox1.Items
+        If ListBox1.SelectedItems.Count > 0 Then names = ListBox1.SelectedItems
+        Dim found As New List(Of Range)
+        For Each p As Paragraph In objWorkingDoc.Paragraphs
+            Dim styleName As String = CType(p.Style, Style).NameLocal
+            For Each sName As String In names
+                If String.Equals(sName, styleName, StringComparison.OrdinalIgnoreCase) Then
+                    found.Add(p.Range)
+                    Exit For
+                End If
+            Next
+        Next
+        Return found
     End Function
 
-    Private Sub Button_Apply_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Apply_Click(sender As System.Object, e As System.EventArgs)
         ' Marks the paragraphs of the chosen styles.
         If ListBox1.Items.Count = 0 Then
             MsgBox("Add a paragraph style to the list first.", MsgBoxStyle.OkOnly, "List Builder")
             Exit Sub
         End If
-        Dim found = ChosenParagraphs()
-        For Each rge In found
+        Dim found As List(Of Range) = ChosenParagraphs()
+        For Each rge As Range In found
             marked.Add(New KeyValuePair(Of Range, WdColorIndex)(rge, rge.HighlightColorIndex))
             rge.HighlightColorIndex = 4
         Next
         MsgText.Text = found.Count & " paragraph(s) found."
     End Sub
 
-    Private Sub Button_Next_Click(sender As Object, e As EventArgs)
+    Private Sub Button_Next_Click(sender As System.Object, e As System.EventArgs)
         ' Copies the paragraphs of the chosen styles, in document order, to the list place.
         If ListBox1.Items.Count = 0 Then
             MsgBox("Add a paragraph style to the list first.", MsgBoxStyle.OkOnly, "List Builder")
             Exit Sub
         End If
-        Dim found = ChosenParagraphs()
+        Dim found As List(Of Range) = ChosenParagraphs()
         objWorkingRge.Collapse(WdCollapseDirection.wdCollapseStart)
-        For Each rge In found
+        For Each rge As Range In found
             objWorkingRge.FormattedText = rge.FormattedText
             ' The copy takes the highlight its source had before Apply marked it.
-            For Each m In marked
+            For Each m As KeyValuePair(Of Range, WdColorIndex) In marked
                 If m.Key.Start = rge.Start AndAlso m.Key.End = rge.End Then
                     objWorkingRge.HighlightColorIndex = m.Value
                     Exit For
@@ -161,6 +173,6 @@ Partial Public Class frmNewList
         Next
         MsgText.Text = found.Count & " paragraph(s) listed."
     End Sub
-End Class
+    End Class
 
 End Namespace

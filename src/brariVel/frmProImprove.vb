@@ -194,7 +194,7 @@ Public Class frmProImprove
     ''' Fills the repair lists, the styles and fonts in use (ComboBox1, ComboBox3) and the document's
     ''' styles (ComboBox2), and starts with General repairs on the whole document.
     ''' </summary>
-    Private Sub frmProImprove_Load(sender As Object, e As EventArgs)
+    Private Sub frmProImprove_Load(sender As System.Object, e As System.EventArgs)
         ComboBox_General.Items.AddRange({General_CopyFormat, General_PasteFormat, General_ResetFonts})
         ComboBox_DF.Items.AddRange({DF_DeleteComments, DF_RemoveAuthors, DF_CommentFont, DF_HighlightComments, DF_CommentsToText, DF_RevisionsToComments})
         For Each oPARA As Word.Paragraph In ARG_Document.Paragraphs
@@ -221,7 +221,9 @@ Public Class frmProImprove
     ''' </summary>
     Private Function Default_Formats() As Boolean
         Dim iITEM As Integer = ComboBox_General.SelectedIndex
-        If iITEM < 2 AndAlso (ComboBox2.Text = "" OrElse If(iITEM = 0, ComboBox1.Text, ComboBox3.Text) = "") Then Return Refused(You_did_not_select_any_item_to_be_repaired)
+        Dim sFROM As String = ComboBox3.Text
+        If iITEM = 0 Then sFROM = ComboBox1.Text
+        If iITEM < 2 AndAlso (ComboBox2.Text = "" OrElse sFROM = "") Then Return Refused(You_did_not_select_any_item_to_be_repaired)
         Try
             If iITEM < 2 Then
                 With ARG_TargetCopyRng.Duplicate.Find
@@ -232,7 +234,11 @@ Public Class frmProImprove
                     .Execute(FindText:="", ReplaceWith:="", Format:=True, Wrap:=Word.WdFindWrap.wdFindStop, Replace:=Word.WdReplace.wdReplaceAll)
                 End With
             Else
-                Dim installed = New Drawing.Text.InstalledFontCollection().Families.Select(Function(f) f.Name).ToList()
+                Dim installed As New List(Of String)
+                Dim oFONTS As New Drawing.Text.InstalledFontCollection
+                For Each oFAMILY As Drawing.FontFamily In oFONTS.Families
+                    installed.Add(oFAMILY.Name)
+                Next
                 For Each oCHAR As Word.Range In ARG_TargetCopyRng.Characters
                     If oCHAR.Font.Name <> "" AndAlso Not installed.Contains(oCHAR.Font.Name) Then oCHAR.Font.Reset()
                 Next
@@ -258,10 +264,17 @@ Public Class frmProImprove
             Return True
         End If
         If ARG_TargetCopyRng.Comments.Count = 0 Then Return Refused(There_is_no_comment_text)
-        For Each oCMT As Word.Comment In ARG_TargetCopyRng.Comments.Cast(Of Word.Comment).ToList()
+        ' The comments are listed first, as deleting one changes the collection.
+        Dim oCMTS As New List(Of Word.Comment)
+        For Each oCMT As Word.Comment In ARG_TargetCopyRng.Comments
+            oCMTS.Add(oCMT)
+        Next
+        For Each oCMT As Word.Comment In oCMTS
             Select Case iITEM
                 Case 0 : oCMT.Delete()
-                Case 1 : oCMT.Author = "" : oCMT.Initial = ""
+                Case 1
+                    oCMT.Author = ""
+                    oCMT.Initial = ""
                 Case 2 : oCMT.Range.Font.Reset()
                 Case 3 : oCMT.Scope.HighlightColorIndex = Word.WdColorIndex.wdYellow
                 Case 4
@@ -272,7 +285,7 @@ Public Class frmProImprove
         Return True
     End Function
 
-    Private Function Refused(ByVal sMsg As String) As Boolean
+    Private Function Refused(sMsg As String) As Boolean
         MsgText.Text = sMsg
         MsgText.ForeColor = Color.Red
         Return False

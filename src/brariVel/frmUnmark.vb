@@ -16,12 +16,16 @@ Public Class frmUnmark
         For Each bOOK As Word.Bookmark In Globals.ThisAddIn.Application.ActiveDocument.Bookmarks
             If bOOK.Name.StartsWith(sPREFIX) Then ListBox1.Items.Add(bOOK.Name)
         Next
-        MsgText.Text = If(ListBox1.Items.Count = 0, frmResources.msgNoMarks, frmResources.msgSelectMarks)
+        If ListBox1.Items.Count = 0 Then
+            MsgText.Text = frmResources.msgNoMarks
+        Else
+            MsgText.Text = frmResources.msgSelectMarks
+        End If
     End Sub
 
-    Private Sub RemoveMarks(ByVal names As IEnumerable(Of Object))
+    Private Sub RemoveMarks(ByVal names As IList)
         Bookmks.Constants()
-        For Each sName As String In names.ToList()
+        For Each sName As String In names
             RemoveMark(sName)
         Next
         Bookmks.Variables()
@@ -34,11 +38,11 @@ Public Class frmUnmark
             MsgText.Text = frmResources.msgSelectMarks
             Exit Sub
         End If
-        RemoveMarks(ListBox1.SelectedItems.Cast(Of Object))
+        RemoveMarks(ListBox1.SelectedItems)
     End Sub
 
     Private Sub Button_RemoveAll_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_RemoveAll.Click
-        RemoveMarks(ListBox1.Items.Cast(Of Object))
+        RemoveMarks(ListBox1.Items)
     End Sub
 
     Private Sub OK_Button_Click(ByVal sender As Object, ByVal e As EventArgs) Handles OK_Button.Click
