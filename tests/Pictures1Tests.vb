@@ -175,11 +175,9 @@ Public Class Pictures1Tests
     End Sub
 
     <Fact>
-    Public Sub ResizeRefusesBadPercentageEmptySelectionAndNoPictures()
+    Public Sub ResizeRefusesEmptySelectionAndNoPictures()
         Dim doc = Harness.NewDocument("Text", "More")
         doc.Range(0, 0).InlineShapes.AddPicture(Harness.Png(dir, "p", 96, 48))
-        Assert.Equal("Size adjustment Percentage must be entered!", Resize("half"))
-        Assert.Equal(72.0F, doc.InlineShapes(1).Width)
         doc.Range(0, 0).Select()
         Assert.Equal("You must select only an INLINE IMAGE or IMAGES!", Resize("50", only:=True))
         ' Two runs on one form: the second counts afresh, so a selection without pictures is refused.

@@ -54,7 +54,7 @@ Public Class frmResize
     ''' </summary>
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
 
-        If String.IsNullOrEmpty(AdjustAmount.Text) OrElse Not IsNumeric(AdjustAmount.Text) Then
+        If String.IsNullOrEmpty(AdjustAmount.Text) Then
             Beep()
             MsgText.Text = "Size adjustment Percentage must be entered!"
             ' Set as an error message
