@@ -66,48 +66,37 @@ Namespace Microsoft.Office.Interop.PowerPoint
 
         Public ReadOnly Property Application As Application
 
-        ''' <summary>By 1-based position, or by name (the file name) or full name.</summary>
-        Default Public ReadOnly Property Item(ByVal Index As Object) As Presentation
+        ''' <summary>By name (the file name).</summary>
+        Default Public ReadOnly Property Item(ByVal Index As String) As Presentation
             Get
-                If TypeOf Index Is String Then
-                    Dim p = List.FirstOrDefault(Function(x) String.Equals(x.Name, CStr(Index), StringComparison.OrdinalIgnoreCase) OrElse
-                                                            String.Equals(x.FullName, CStr(Index), StringComparison.OrdinalIgnoreCase))
-                    If p Is Nothing Then Throw New COMException("Presentations.Item : Item " & CStr(Index) & " not found in the Presentations collection.")
-                    Return p
-                End If
-                Return List(CInt(Index) - 1)
+                Dim p = List.FirstOrDefault(Function(x) String.Equals(x.Name, Index, StringComparison.OrdinalIgnoreCase))
+                If p Is Nothing Then Throw New COMException("Presentations.Item : Item " & Index & " not found in the Presentations collection.")
+                Return p
             End Get
         End Property
 
-        ''' <summary>A new, untitled deck (Presentation1, 2, ...) with no slides.</summary>
+        ''' <summary>A new, untitled deck (Presentation1, 2, ...) with no slides, in a window (the add-in asks no other way).</summary>
         Public Function Add(Optional ByVal WithWindow As MsoTriState = MsoTriState.msoTrue) As Presentation
             Application.NewCount += 1
-            Return Register(New Presentation(Application, Nothing, "Presentation" & Application.NewCount, ""), WithWindow)
+            Return Register(New Presentation(Application, Nothing, "Presentation" & Application.NewCount, ""))
         End Function
 
-        ''' <summary>Opens a .pptx/.pptm/.potx file; a file already open is returned as it is.</summary>
+        ''' <summary>
+        ''' Opens a deck file read-write, titled and in a window (the add-in passes no other values); a file already
+        ''' open is returned as it is.
+        ''' </summary>
         Public Function Open(ByVal FileName As String, Optional ByVal [ReadOnly] As MsoTriState = MsoTriState.msoFalse,
                              Optional ByVal Untitled As MsoTriState = MsoTriState.msoFalse, Optional ByVal WithWindow As MsoTriState = MsoTriState.msoTrue) As Presentation
             Dim already = List.FirstOrDefault(Function(x) String.Equals(x.FullName, FileName, StringComparison.OrdinalIgnoreCase))
             If already IsNot Nothing Then Return already
             If Not IO.File.Exists(FileName) Then Throw New COMException("Presentations.Open : PowerPoint can't open the file " & FileName & ".")
-            Dim p As Presentation
-            If Untitled = MsoTriState.msoTrue Then
-                Application.NewCount += 1
-                p = New Presentation(Application, IO.File.ReadAllBytes(FileName), "Presentation" & Application.NewCount, "")
-            Else
-                p = New Presentation(Application, IO.File.ReadAllBytes(FileName), "", FileName)
-                p.IsReadOnly = ([ReadOnly] = MsoTriState.msoTrue)
-            End If
-            Return Register(p, WithWindow)
+            Return Register(New Presentation(Application, IO.File.ReadAllBytes(FileName), "", FileName))
         End Function
 
-        Private Function Register(ByVal p As Presentation, ByVal withWindow As MsoTriState) As Presentation
+        Private Function Register(ByVal p As Presentation) As Presentation
             List.Add(p)
-            If withWindow <> MsoTriState.msoFalse Then
-                p.Windows.List.Add(New DocumentWindow(p))
-                Application.Active = p
-            End If
+            p.Windows.List.Add(New DocumentWindow(p))
+            Application.Active = p
             Return p
         End Function
 
@@ -117,15 +106,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
     End Class
 
     Public Class DocumentWindows
-        Implements IEnumerable
-
         Friend ReadOnly List As New List(Of DocumentWindow)
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return List.Count
-            End Get
-        End Property
 
         Default Public ReadOnly Property Item(ByVal Index As Integer) As DocumentWindow
             Get
@@ -133,20 +114,14 @@ Namespace Microsoft.Office.Interop.PowerPoint
                 Return List(Index - 1)
             End Get
         End Property
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return List.GetEnumerator()
-        End Function
     End Class
 
     Public Class DocumentWindow
         Friend Sub New(ByVal p As Presentation)
             Presentation = p
-            View = New View(p)
         End Sub
 
         Public ReadOnly Property Presentation As Presentation
-        Public ReadOnly Property View As View
         Public Property WindowState As PpWindowState = PpWindowState.ppWindowNormal
 
         ''' <summary>Makes this window's presentation the active one.</summary>
@@ -154,21 +129,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
             Presentation.Application.Active = Presentation
             If WindowState = PpWindowState.ppWindowMinimized Then WindowState = PpWindowState.ppWindowNormal
         End Sub
-    End Class
-
-    ''' <summary>The window's view: which slide it shows.</summary>
-    Public Class View
-        Private ReadOnly Pres As Presentation
-        Private Shown As Slide
-
-        Friend Sub New(ByVal p As Presentation)
-            Pres = p
-        End Sub
-
-        Public Sub GotoSlide(ByVal Index As Integer)
-            Shown = Pres.Slides(Index)
-        End Sub
-
     End Class
 
 End Namespace

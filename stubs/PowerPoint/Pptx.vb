@@ -71,31 +71,25 @@ Namespace Microsoft.Office.Interop.PowerPoint
             Return doc
         End Function
 
-        ''' <summary>Adds to a master a layout of the given kind with the placeholders PowerPoint gives it.</summary>
+        ''' <summary>Adds to a master a layout of the given kind (title, text or blank) with the placeholders PowerPoint gives it.</summary>
         Friend Function AddLayout(ByVal mp As SlideMasterPart, ByVal kind As PpSlideLayout) As SlideLayoutPart
             Dim pp = CType(mp.GetParentParts().OfType(Of PresentationPart)().First(), PresentationPart)
             Dim w = CDbl(pp.Presentation.SlideSize.Cx.Value), h = CDbl(pp.Presentation.SlideSize.Cy.Value)
-            Dim k = If(kind >= 1 AndAlso kind <= LayoutKinds.Length, LayoutKinds(kind - 1), "obj")
-            Dim names As New Dictionary(Of String, String) From {{"title", "Title Slide"}, {"tx", "Title and Text"}, {"obj", "Title and Content"},
-                {"titleOnly", "Title Only"}, {"blank", "Blank"}, {"secHead", "Section Header"}, {"twoObj", "Two Content"}, {"vertTitleAndTx", "Vertical Title and Text"}}
+            Dim k = LayoutKinds(kind - 1)
+            Dim names As New Dictionary(Of String, String) From {{"title", "Title Slide"}, {"tx", "Title and Text"}, {"blank", "Blank"}}
             Dim sps As String
             Select Case k
                 Case "title"
                     sps = PhShape(2, "Title 1", "<p:ph type=""ctrTitle""/>", Xfrm(w * 0.125, h * 0.16, w * 0.75, h * 0.34)) &
                           PhShape(3, "Subtitle 2", "<p:ph type=""subTitle"" idx=""1""/>", Xfrm(w * 0.125, h * 0.52, w * 0.75, h * 0.24))
-                Case "titleOnly"
-                    sps = PhShape(2, "Title 1", "<p:ph type=""title""/>", Xfrm(w * 0.07, h * 0.05, w * 0.86, h * 0.2))
                 Case "blank"
                     sps = ""
-                Case "vertTitleAndTx", "vertTitleAndTxOverChart"
-                    sps = PhShape(2, "Vertical Title 1", "<p:ph type=""title"" orient=""vert""/>", Xfrm(w * 0.72, h * 0.05, w * 0.2, h * 0.87)) &
-                          PhShape(3, "Vertical Text Placeholder 2", "<p:ph type=""body"" orient=""vert"" idx=""1""/>", Xfrm(w * 0.07, h * 0.05, w * 0.63, h * 0.87))
                 Case Else
                     sps = PhShape(2, "Title 1", "<p:ph type=""title""/>", Xfrm(w * 0.07, h * 0.05, w * 0.86, h * 0.2)) &
-                          PhShape(3, "Content Placeholder 2", "<p:ph" & If(k = "obj", "", " type=""body""") & " idx=""1""/>", Xfrm(w * 0.07, h * 0.27, w * 0.86, h * 0.65))
+                          PhShape(3, "Content Placeholder 2", "<p:ph type=""body"" idx=""1""/>", Xfrm(w * 0.07, h * 0.27, w * 0.86, h * 0.65))
             End Select
             Dim lp = mp.AddNewPart(Of SlideLayoutPart)()
-            lp.SlideLayout = New P.SlideLayout(Xml("p:sldLayout", "<p:cSld name=""" & If(names.ContainsKey(k), names(k), k) & """><p:spTree>" & NvGroup & sps &
+            lp.SlideLayout = New P.SlideLayout(Xml("p:sldLayout", "<p:cSld name=""" & names(k) & """><p:spTree>" & NvGroup & sps &
                 "</p:spTree></p:cSld><p:clrMapOvr><a:masterClrMapping/></p:clrMapOvr>", "type=""" & k & """ preserve=""1"""))
             lp.AddPart(mp)
             Dim ids = pp.Presentation.SlideMasterIdList.Elements(Of P.SlideMasterId)().Select(Function(m) CLng(m.Id.Value)).ToList()
@@ -115,9 +109,8 @@ Namespace Microsoft.Office.Interop.PowerPoint
         Friend Function FindLayout(ByVal pp As PresentationPart, ByVal kind As PpSlideLayout) As SlideLayoutPart
             Dim mp = Masters(pp).First()
             Dim lp = Layouts(mp).FirstOrDefault(Function(l) LayoutKind(l) = kind)
-            ' Since PowerPoint 2007 "Title and Content" (obj) serves for Text too, and the other way round.
-            Dim twin = If(kind = PpSlideLayout.ppLayoutText, PpSlideLayout.ppLayoutObject, If(kind = PpSlideLayout.ppLayoutObject, PpSlideLayout.ppLayoutText, kind))
-            If lp Is Nothing Then lp = Layouts(mp).FirstOrDefault(Function(l) LayoutKind(l) = twin)
+            ' Since PowerPoint 2007 "Title and Content" (obj) serves for Text too.
+            If lp Is Nothing AndAlso kind = PpSlideLayout.ppLayoutText Then lp = Layouts(mp).FirstOrDefault(Function(l) LayoutKind(l) = PpSlideLayout.ppLayoutObject)
             Return If(lp, AddLayout(mp, kind))
         End Function
 

@@ -1,12 +1,11 @@
 ' Stand-in for PowerPoint's object model (Microsoft.Office.Interop.PowerPoint): a presentation, held in
-' memory as an Open XML package, with its page setup, sections, slide master layouts and tags.
+' memory as an Open XML package, with its page setup, sections and slide tags.
 
 Namespace Microsoft.Office.Interop.PowerPoint
 
     Public Class Presentation
         Friend ReadOnly Doc As PresentationDocument
         Friend ReadOnly Wrappers As New Dictionary(Of OpenXmlPart, Slide)
-        Friend IsReadOnly As Boolean
 
         ''' <summary>bytes: a .pptx file's content, or Nothing for a new deck.</summary>
         Friend Sub New(ByVal app As Application, ByVal bytes As Byte(), ByVal untitledName As String, ByVal file As String)
@@ -56,40 +55,14 @@ Namespace Microsoft.Office.Interop.PowerPoint
 
         ''' <summary>Saves to the file it came from; a deck never saved goes to My Documents under its name.</summary>
         Public Sub Save()
-            If IsReadOnly Then Throw New COMException("Presentation.Save : " & Name & " is read-only.")
             SaveAs(If(Path = "", IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), Name & ".pptx"), FullName))
         End Sub
 
-        ''' <summary>
-        ''' Writes the deck as .pptx/.pptm/.potx/.potm/.ppsx by the format (or the file's extension), or, for the
-        ''' picture formats, a folder named after the file with one blank image per slide (Slide1.JPG, ...).
-        ''' </summary>
-        Public Sub SaveAs(ByVal FileName As String, Optional ByVal FileFormat As PpSaveAsFileType = PpSaveAsFileType.ppSaveAsDefault,
-                          Optional ByVal EmbedTrueTypeFonts As MsoTriState = MsoTriState.msoTriStateMixed)
-            Dim pictures As New Dictionary(Of PpSaveAsFileType, String) From {{PpSaveAsFileType.ppSaveAsGIF, "GIF"}, {PpSaveAsFileType.ppSaveAsJPG, "JPG"},
-                {PpSaveAsFileType.ppSaveAsPNG, "PNG"}, {PpSaveAsFileType.ppSaveAsBMP, "BMP"}, {PpSaveAsFileType.ppSaveAsTIF, "TIF"}, {PpSaveAsFileType.ppSaveAsEMF, "EMF"}}
-            Dim ext = IO.Path.GetExtension(FileName).ToLowerInvariant()
-            If pictures.ContainsKey(FileFormat) Then
-                Dim folder = If(ext = "", FileName, FileName.Substring(0, FileName.Length - ext.Length))
-                IO.Directory.CreateDirectory(folder)
-                For Each s As Slide In Slides
-                    s.Export(folder & IO.Path.DirectorySeparatorChar & "Slide" & s.SlideIndex & "." & pictures(FileFormat), pictures(FileFormat))
-                Next
-                Return
-            End If
-            Dim kinds As New Dictionary(Of PpSaveAsFileType, String) From {{PpSaveAsFileType.ppSaveAsOpenXMLPresentation, ".pptx"},
-                {PpSaveAsFileType.ppSaveAsPresentation, ".pptx"}, {PpSaveAsFileType.ppSaveAsOpenXMLPresentationMacroEnabled, ".pptm"},
-                {PpSaveAsFileType.ppSaveAsOpenXMLTemplate, ".potx"}, {PpSaveAsFileType.ppSaveAsTemplate, ".potx"},
-                {PpSaveAsFileType.ppSaveAsOpenXMLTemplateMacroEnabled, ".potm"}, {PpSaveAsFileType.ppSaveAsOpenXMLShow, ".ppsx"}}
-            If kinds.ContainsKey(FileFormat) Then
-                If ext <> kinds(FileFormat) Then FileName &= kinds(FileFormat) : ext = kinds(FileFormat)
-            ElseIf FileFormat <> PpSaveAsFileType.ppSaveAsDefault Then
-                Throw New COMException("Presentation.SaveAs : this file format cannot be written here (no renderer).")
-            ElseIf ext = "" Then
-                FileName &= ".pptx" : ext = ".pptx"
-            End If
+        ''' <summary>Writes the deck as .pptx/.pptm/.potx/.potm/.ppsx by the file's extension; a name without one gets .pptx.</summary>
+        Public Sub SaveAs(ByVal FileName As String)
+            If IO.Path.GetExtension(FileName) = "" Then FileName &= ".pptx"
             Dim type As PresentationDocumentType
-            Select Case ext
+            Select Case IO.Path.GetExtension(FileName).ToLowerInvariant()
                 Case ".pptm" : type = PresentationDocumentType.MacroEnabledPresentation
                 Case ".potx" : type = PresentationDocumentType.Template
                 Case ".potm" : type = PresentationDocumentType.MacroEnabledTemplate
@@ -104,13 +77,11 @@ Namespace Microsoft.Office.Interop.PowerPoint
                 End Using
             End Using
             SetName(FileName)
-            IsReadOnly = False
         End Sub
 
         Public Sub Close()
             Application.Presentations.List.Remove(Me)
-            Windows.List.Clear()
-            If Application.Active Is Me Then Application.Active = Application.Presentations.List.LastOrDefault(Function(x) x.Windows.Count > 0)
+            If Application.Active Is Me Then Application.Active = Application.Presentations.List.LastOrDefault()
             Doc.Dispose()
         End Sub
     End Class
@@ -129,27 +100,20 @@ Namespace Microsoft.Office.Interop.PowerPoint
             End Get
         End Property
 
-        Public Property SlideWidth As Single
+        Friend ReadOnly Property SlideWidth As Single
             Get
                 Return CSng(Size.Cx.Value / Pptx.Emu)
             End Get
-            Set(ByVal value As Single)
-                Size.Cx = CInt(value * Pptx.Emu) : Size.Type = Nothing
-            End Set
         End Property
 
-        Public Property SlideHeight As Single
+        Friend ReadOnly Property SlideHeight As Single
             Get
                 Return CSng(Size.Cy.Value / Pptx.Emu)
             End Get
-            Set(ByVal value As Single)
-                Size.Cy = CInt(value * Pptx.Emu) : Size.Type = Nothing
-            End Set
         End Property
 
         Private Shared ReadOnly Kinds As New Dictionary(Of PpSlideSizeType, String) From {{PpSlideSizeType.ppSlideSizeOnScreen, "screen4x3:720:540"},
-            {PpSlideSizeType.ppSlideSizeLetterPaper, "letter:720:540"}, {PpSlideSizeType.ppSlideSizeA4Paper, "A4:780:540"},
-            {PpSlideSizeType.ppSlideSizeOnScreen16x9, "screen16x9:720:405"}, {PpSlideSizeType.ppSlideSizeOnScreen16x10, "screen16x10:720:450"}}
+            {PpSlideSizeType.ppSlideSizeOnScreen16x9, "screen16x9:720:405"}}
 
         Public Property SlideSize As PpSlideSizeType
             Get
@@ -158,9 +122,9 @@ Namespace Microsoft.Office.Interop.PowerPoint
                 Return If(t = "" OrElse k.Value Is Nothing, PpSlideSizeType.ppSlideSizeCustom, k.Key)
             End Get
             Set(ByVal value As PpSlideSizeType)
-                If Not Kinds.ContainsKey(value) Then Return
                 Dim f = Kinds(value).Split(":"c)
-                SlideWidth = CSng(f(1)) : SlideHeight = CSng(f(2))
+                Size.Cx = CInt(CSng(f(1)) * Pptx.Emu)
+                Size.Cy = CInt(CSng(f(2)) * Pptx.Emu)
                 Size.SetAttribute(New OpenXmlAttribute("type", "", f(0)))
             End Set
         End Property
@@ -192,24 +156,15 @@ Namespace Microsoft.Office.Interop.PowerPoint
 
     End Class
 
-    Public Class CustomLayout
-        Friend ReadOnly Part As SlideLayoutPart
-
-        Friend Sub New(ByVal lp As SlideLayoutPart)
-            Part = lp
-        End Sub
-
-    End Class
-
     ''' <summary>
-    ''' Tags of a presentation, slide or shape, kept in the element's p:custDataLst and its user-defined tags
-    ''' part. Names are stored upper-case as PowerPoint does; lookups ignore case and give "" when absent.
+    ''' Tags of a slide, kept in its p:custDataLst and its user-defined tags part. Names are stored upper-case
+    ''' as PowerPoint does; lookups ignore case and give "" when absent.
     ''' </summary>
     Public Class Tags
         Private ReadOnly Owner As OpenXmlPart
         Private ReadOnly Holder As Func(Of OpenXmlCompositeElement)
 
-        Friend Sub New(ByVal p As Presentation, ByVal part As OpenXmlPart, ByVal holderOfList As Func(Of OpenXmlCompositeElement))
+        Friend Sub New(ByVal part As OpenXmlPart, ByVal holderOfList As Func(Of OpenXmlCompositeElement))
             Owner = part
             Holder = holderOfList
         End Sub
@@ -245,10 +200,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
                 Return If(t Is Nothing, "", t.Val.Value)
             End Get
         End Property
-
-        Public Function Value(ByVal Index As Integer) As String
-            Return Entries()(Index - 1).Val.Value
-        End Function
 
         Public Sub Add(ByVal Name As String, ByVal Value As String)
             Dim t = Find(Name)

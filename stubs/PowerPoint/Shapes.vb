@@ -1,5 +1,5 @@
 ' Stand-in for PowerPoint's object model (Microsoft.Office.Interop.PowerPoint): shapes, placeholders and their
-' text (text frames, text ranges, paragraphs, font), read from and written to the slide's shape tree.
+' text (text frames and text ranges), read from and written to the slide's shape tree.
 
 Namespace Microsoft.Office.Interop.PowerPoint
 
@@ -14,7 +14,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
 
         Friend Function All() As List(Of Shape)
             Return Pptx.Tree(Owner.Part).Elements().Where(Function(e) TypeOf e Is P.Shape OrElse TypeOf e Is P.Picture OrElse TypeOf e Is P.GraphicFrame OrElse
-                TypeOf e Is P.GroupShape OrElse TypeOf e Is P.ConnectionShape).Select(Function(e) New Shape(Owner, CType(e, OpenXmlCompositeElement))).ToList()
+                TypeOf e Is P.GroupShape OrElse TypeOf e Is P.ConnectionShape).Select(Function(e) New Shape(CType(e, OpenXmlCompositeElement))).ToList()
         End Function
 
         Public ReadOnly Property Placeholders As Placeholders
@@ -47,8 +47,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
     End Class
 
     Public Class Placeholders
-        Implements IEnumerable
-
         Private ReadOnly List As List(Of Shape)
 
         Friend Sub New(ByVal l As List(Of Shape))
@@ -61,16 +59,12 @@ Namespace Microsoft.Office.Interop.PowerPoint
                 Return List(Index - 1)
             End Get
         End Property
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return List.GetEnumerator()
-        End Function
     End Class
 
     Public Class Shape
         Friend ReadOnly El As OpenXmlCompositeElement
 
-        Friend Sub New(ByVal s As Slide, ByVal e As OpenXmlCompositeElement)
+        Friend Sub New(ByVal e As OpenXmlCompositeElement)
             El = e
         End Sub
 
@@ -164,7 +158,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
 
         Public ReadOnly Property TextRange As TextRange
             Get
-                Return New TextRange(Me, 0, -1)
+                Return New TextRange(Me)
             End Get
         End Property
     End Class
@@ -179,52 +173,39 @@ Namespace Microsoft.Office.Interop.PowerPoint
     End Class
 
     ''' <summary>
-    ''' Text of a whole frame or of a run of its paragraphs (first paragraph 0-based, count -1 = to the end).
-    ''' Paragraphs are separated by vbCr and line breaks are vbVerticalTab, as in PowerPoint.
+    ''' The text of a whole frame. Paragraphs are separated by vbCr and line breaks are vbVerticalTab, as in PowerPoint.
     ''' </summary>
     Public Class TextRange
         Private ReadOnly Frame As TextFrame
-        Private ReadOnly First As Integer
-        Private ReadOnly Number As Integer
 
-        Friend Sub New(ByVal f As TextFrame, ByVal start As Integer, ByVal count As Integer)
+        Friend Sub New(ByVal f As TextFrame)
             Frame = f
-            First = start
-            Number = count
         End Sub
 
-        Private Function AllParas() As List(Of A.Paragraph)
+        Private Function Paras() As List(Of A.Paragraph)
             Dim b = Frame.Body(False)
             Return If(b Is Nothing, New List(Of A.Paragraph), b.Elements(Of A.Paragraph)().ToList())
-        End Function
-
-        Friend Function Paras() As List(Of A.Paragraph)
-            Dim all = AllParas()
-            If First >= all.Count Then Return New List(Of A.Paragraph)
-            Return all.GetRange(First, If(Number < 0, all.Count - First, System.Math.Min(Number, all.Count - First)))
         End Function
 
         Private Shared Function ParaText(ByVal para As A.Paragraph) As String
             Return String.Concat(para.ChildElements.Select(Function(c) If(TypeOf c Is A.Break, vbVerticalTab, If(TypeOf c Is A.Run OrElse TypeOf c Is A.Field, c.InnerText, ""))))
         End Function
 
-        ''' <summary>The text; a range that stops before the last paragraph ends with its paragraph mark.</summary>
+        ''' <summary>The text; setting it keeps the first paragraph's formatting for every new paragraph.</summary>
         Public Property Text As String
             Get
-                Dim l = Paras()
-                Dim t = String.Join(vbCr, l.Select(Function(para) ParaText(para)))
-                If l.Count > 0 AndAlso First + l.Count < AllParas().Count Then t &= vbCr
-                Return t
+                Return String.Join(vbCr, Paras().Select(Function(para) ParaText(para)))
             End Get
             Set(ByVal value As String)
                 Dim body = Frame.Body(True)
                 Dim old = Paras()
-                Dim all = AllParas()
                 value = If(value, "").Replace(vbCrLf, vbCr).Replace(vbLf, vbCr)
-                If old.Count > 0 AndAlso First + old.Count < all.Count AndAlso value.EndsWith(vbCr) Then value = value.Substring(0, value.Length - 1)
-                Dim model = If(old.Count > 0, old(0), If(all.Count > 0, all.Last(), New A.Paragraph()))
+                Dim model = If(old.Count > 0, old(0), New A.Paragraph())
                 Dim runProps = model.Descendants(Of A.RunProperties)().FirstOrDefault()
-                Dim made As New List(Of A.Paragraph)
+                Dim anchor As OpenXmlElement = If(CType(body.GetFirstChild(Of A.ListStyle)(), OpenXmlElement), body.GetFirstChild(Of A.BodyProperties)())
+                For Each para In old
+                    para.Remove()
+                Next
                 For Each line In value.Split(CChar(vbCr))
                     Dim para As New A.Paragraph()
                     If model.ParagraphProperties IsNot Nothing Then para.Append(model.ParagraphProperties.CloneNode(True))
@@ -239,19 +220,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
                     Next
                     Dim ep = model.GetFirstChild(Of A.EndParagraphRunProperties)()
                     If ep IsNot Nothing Then para.Append(ep.CloneNode(True))
-                    made.Add(para)
-                Next
-                Dim anchor As OpenXmlElement = If(old.Count > 0, old(0).PreviousSibling(), If(First > 0 AndAlso all.Count > 0, all.Last(), Nothing))
-                For Each para In old
-                    para.Remove()
-                Next
-                For Each para In made
-                    If anchor Is Nothing Then
-                        Dim after = If(CType(body.GetFirstChild(Of A.ListStyle)(), OpenXmlElement), body.GetFirstChild(Of A.BodyProperties)())
-                        If after Is Nothing Then body.PrependChild(para) Else after.InsertAfterSelf(para)
-                    Else
-                        anchor.InsertAfterSelf(para)
-                    End If
+                    If anchor Is Nothing Then body.PrependChild(para) Else anchor.InsertAfterSelf(para)
                     anchor = para
                 Next
             End Set

@@ -1,5 +1,5 @@
-' Stand-in for PowerPoint's object model (Microsoft.Office.Interop.PowerPoint): slides, slide ranges and
-' notes pages, each a slide (or notes) part of the in-memory package.
+' Stand-in for PowerPoint's object model (Microsoft.Office.Interop.PowerPoint): slides and their notes
+' pages, each a slide (or notes) part of the in-memory package.
 
 Namespace Microsoft.Office.Interop.PowerPoint
 
@@ -27,36 +27,18 @@ Namespace Microsoft.Office.Interop.PowerPoint
             End Get
         End Property
 
-        ''' <summary>By 1-based index, or by slide name.</summary>
-        Default Public ReadOnly Property Item(ByVal Index As Object) As Slide
+        Default Public ReadOnly Property Item(ByVal Index As Integer) As Slide
             Get
                 Dim all = Me.All()
-                If TypeOf Index Is String Then
-                    Dim s = all.FirstOrDefault(Function(x) String.Equals(x.Name, CStr(Index), StringComparison.OrdinalIgnoreCase))
-                    If s Is Nothing Then Throw New COMException("Slides.Item : Item " & CStr(Index) & " not found in the Slides collection.")
-                    Return s
-                End If
-                Dim i = CInt(Index)
-                If i < 1 OrElse i > all.Count Then Throw New COMException("Slides.Item : Integer out of range. " & i & " is not in the valid range of 1 to " & all.Count & ".")
-                Return all(i - 1)
+                If Index < 1 OrElse Index > all.Count Then Throw New COMException("Slides.Item : Integer out of range. " & Index & " is not in the valid range of 1 to " & all.Count & ".")
+                Return all(Index - 1)
             End Get
         End Property
 
         ''' <summary>A new slide at Index on the first master's layout of that kind (added to the master if missing).</summary>
         Public Function Add(ByVal Index As Integer, ByVal Layout As PpSlideLayout) As Slide
-            Return AddSlide(Index, New CustomLayout(Pptx.FindLayout(Pres.Part, Layout)))
-        End Function
-
-        Public Function AddSlide(ByVal Index As Integer, ByVal pCustomLayout As CustomLayout) As Slide
-            If Index < 1 OrElse Index > Count + 1 Then Throw New COMException("Slides.AddSlide : Index out of bounds.")
-            Return Pres.Wrap(Pptx.NewSlide(Pres.Part, Index, pCustomLayout.Part))
-        End Function
-
-        ''' <summary>All slides, or those at an index, a name, or an array of them.</summary>
-        Public Function Range(Optional ByVal Index As Object = Nothing) As SlideRange
-            If Index Is Nothing Then Return New SlideRange(All())
-            If TypeOf Index Is Array AndAlso Not TypeOf Index Is String Then Return New SlideRange(CType(Index, Array).Cast(Of Object)().Select(Function(i) Item(i)).ToList())
-            Return New SlideRange(New List(Of Slide) From {Item(Index)})
+            If Index < 1 OrElse Index > Count + 1 Then Throw New COMException("Slides.Add : Index out of bounds.")
+            Return Pres.Wrap(Pptx.NewSlide(Pres.Part, Index, Pptx.FindLayout(Pres.Part, Layout)))
         End Function
 
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
@@ -64,25 +46,19 @@ Namespace Microsoft.Office.Interop.PowerPoint
         End Function
     End Class
 
-    ''' <summary>A set of slides (also what NotesPage returns); with one slide its shapes and tags are that slide's.</summary>
+    ''' <summary>A set of slides; here what NotesPage returns: the notes page, whose shapes it gives.</summary>
     Public Class SlideRange
-        Implements IEnumerable
+        Private ReadOnly Page As Slide
 
-        Private ReadOnly List As List(Of Slide)
-
-        Friend Sub New(ByVal slides As List(Of Slide))
-            List = slides
+        Friend Sub New(ByVal notes As Slide)
+            Page = notes
         End Sub
 
         Public ReadOnly Property Shapes As Shapes
             Get
-                Return List(0).Shapes
+                Return Page.Shapes
             End Get
         End Property
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return List.GetEnumerator()
-        End Function
     End Class
 
     ''' <summary>A slide, or a notes page (a slide wrapper over the notes part).</summary>
@@ -95,7 +71,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
             Pres = p
             Part = slidePart
             Shapes = New Shapes(Me)
-            Tags = New Tags(p, slidePart, Function() Part.RootElement.GetFirstChild(Of P.CommonSlideData)())
+            Tags = New Tags(slidePart, Function() Part.RootElement.GetFirstChild(Of P.CommonSlideData)())
         End Sub
 
         Public ReadOnly Property Shapes As Shapes
@@ -116,29 +92,10 @@ Namespace Microsoft.Office.Interop.PowerPoint
             End Get
         End Property
 
-        Public ReadOnly Property SlideIndex As Integer
-            Get
-                Return Pres.Slides.Ids().IndexOf(Id) + 1
-            End Get
-        End Property
-
         Public ReadOnly Property SlideNumber As Integer
             Get
                 Dim first = Pres.Part.Presentation.FirstSlideNum
-                Return SlideIndex + If(first Is Nothing, 1, first.Value) - 1
-            End Get
-        End Property
-
-        Public ReadOnly Property SlideID As Integer
-            Get
-                Return CInt(Id.Id.Value)
-            End Get
-        End Property
-
-        Public ReadOnly Property Name As String
-            Get
-                Dim n = CType(Part.RootElement.GetFirstChild(Of P.CommonSlideData)(), P.CommonSlideData).Name
-                Return If(n Is Nothing OrElse n.Value = "", "Slide" & SlideID, n.Value)
+                Return Pres.Slides.Ids().IndexOf(Id) + If(first Is Nothing, 1, first.Value)
             End Get
         End Property
 
@@ -156,7 +113,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
         ''' <summary>The notes page: Shapes.Placeholders(2) holds the notes text.</summary>
         Public ReadOnly Property NotesPage As SlideRange
             Get
-                Return New SlideRange(New List(Of Slide) From {Pres.Wrap(Pptx.Notes(Pres.Part, Sp))})
+                Return New SlideRange(Pres.Wrap(Pptx.Notes(Pres.Part, Sp)))
             End Get
         End Property
 
@@ -164,7 +121,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
         Public ReadOnly Property SectionIndex As Integer
             Get
                 Dim secs = Pres.SectionProperties.Sections()
-                Dim sid = CUInt(SlideID)
+                Dim sid = Id.Id.Value
                 Return secs.FindIndex(Function(s) s.Descendants(Of P14.SectionSlideIdListEntry)().Any(Function(e) e.Id.Value = sid)) + 1
             End Get
         End Property
@@ -184,39 +141,28 @@ Namespace Microsoft.Office.Interop.PowerPoint
             Deleted = True
         End Sub
 
-        ''' <summary>Shows the slide in the deck's window.</summary>
+        ''' <summary>Selects the slide in its deck's window; no window is drawn here, so nothing shows it.</summary>
         Public Sub [Select]()
-            If Pres.Windows.Count = 0 Then Throw New COMException("Slide.Select : Invalid request.  The window must be active.")
-            Pres.Windows(1).View.GotoSlide(SlideIndex)
         End Sub
 
         ''' <summary>
         ''' Writes a picture of the slide. No renderer is rebuilt: the picture is blank white, of the slide's
-        ''' aspect, sized by ScaleWidth/ScaleHeight in pixels or else at PowerPoint's ExportBitmapResolution
-        ''' (registry, 96 dpi by default), in the format FilterName names (JPG, PNG, GIF, BMP, TIF; others PNG).
+        ''' size at PowerPoint's ExportBitmapResolution (registry, 96 dpi by default), in the format FilterName
+        ''' names (JPG, PNG or TIF). The add-in passes no scale (0, 0), so the picture keeps that size.
         ''' </summary>
         Public Sub Export(ByVal FileName As String, ByVal FilterName As String, Optional ByVal ScaleWidth As Integer = 0, Optional ByVal ScaleHeight As Integer = 0)
-            Dim w = Pres.PageSetup.SlideWidth, h = Pres.PageSetup.SlideHeight
-            If ScaleWidth <= 0 AndAlso ScaleHeight <= 0 Then
-                Dim dpi = 96
-                Try
-                    Dim v = Microsoft.Win32.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Office\" & Pres.Application.Version & "\PowerPoint\Options", "ExportBitmapResolution", Nothing)
-                    If v IsNot Nothing Then dpi = CInt(v)
-                Catch
-                End Try
-                ScaleWidth = CInt(w * dpi / 72)
-            End If
-            If ScaleWidth <= 0 Then ScaleWidth = CInt(ScaleHeight * w / h)
-            If ScaleHeight <= 0 Then ScaleHeight = CInt(ScaleWidth * h / w)
-            Dim formats As New Dictionary(Of String, ImageFormat)(StringComparer.OrdinalIgnoreCase) From {{"JPG", ImageFormat.Jpeg}, {"JPEG", ImageFormat.Jpeg},
-                {"PNG", ImageFormat.Png}, {"GIF", ImageFormat.Gif}, {"BMP", ImageFormat.Bmp}, {"TIF", ImageFormat.Tiff}, {"TIFF", ImageFormat.Tiff}}
-            Dim key = If(FilterName, "").Trim().TrimStart("."c)
-            If Not formats.ContainsKey(key) Then key = IO.Path.GetExtension(FileName).TrimStart("."c)
-            Using bmp As New Bitmap(ScaleWidth, ScaleHeight)
+            Dim dpi = 96
+            Try
+                Dim v = Microsoft.Win32.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Office\" & Pres.Application.Version & "\PowerPoint\Options", "ExportBitmapResolution", Nothing)
+                If v IsNot Nothing Then dpi = CInt(v)
+            Catch
+            End Try
+            Dim formats As New Dictionary(Of String, ImageFormat)(StringComparer.OrdinalIgnoreCase) From {{"JPG", ImageFormat.Jpeg}, {"PNG", ImageFormat.Png}, {"TIF", ImageFormat.Tiff}}
+            Using bmp As New Bitmap(CInt(Pres.PageSetup.SlideWidth * dpi / 72), CInt(Pres.PageSetup.SlideHeight * dpi / 72))
                 Using g = Graphics.FromImage(bmp)
                     g.Clear(Color.White)
                 End Using
-                bmp.Save(FileName, If(formats.ContainsKey(key), formats(key), ImageFormat.Png))
+                bmp.Save(FileName, formats(FilterName))
             End Using
         End Sub
     End Class
