@@ -14,14 +14,11 @@ Namespace Microsoft.Office.Core
 
     Public Interface IRibbonControl
         ReadOnly Property Id As String
-        ReadOnly Property Context As Object
-        ReadOnly Property Tag As String
     End Interface
 
     Public Enum MsoTriState
         msoTrue = -1
         msoFalse = 0
-        msoTriStateMixed = -2
     End Enum
 
     Public Enum MsoFileDialogType
@@ -59,15 +56,9 @@ Namespace Microsoft.Office.Core
         msoLanguageIDUI = 2
     End Enum
 
+    ''' <summary>The add-in names only the type (a variable it gives no value).</summary>
     Public Enum MsoLanguageID
-        msoLanguageIDMixed = -2
         msoLanguageIDNone = 0
-        msoLanguageIDEnglishUS = 1033
-        msoLanguageIDEnglishUK = 2057
-        msoLanguageIDFrench = 1036
-        msoLanguageIDGerman = 1031
-        msoLanguageIDSpanish = 3082
-        msoLanguageIDDutch = 1043
     End Enum
 
     ''' <summary>The items a file dialog returns; 1-based like every Office collection.</summary>
@@ -131,7 +122,6 @@ Namespace Microsoft.Office.Core
         Public Property Title As String = ""
         Public Property InitialFileName As String = ""
         Public Property AllowMultiSelect As Boolean
-        Public Property FilterIndex As Integer = 1
         Public ReadOnly Property SelectedItems As New FileDialogSelectedItems
         Public ReadOnly Property Filters As New FileDialogFilters
 
@@ -173,7 +163,7 @@ Namespace Microsoft.Office.Core
                 For Each f As FileDialogFilter In owner.Filters
                     parts.Add(f.Description & "|" & f.Extensions.Replace(",", ";").Replace(" ", ""))
                 Next
-                If parts.Count > 0 Then d.Filter = String.Join("|", parts) : d.FilterIndex = owner.FilterIndex
+                If parts.Count > 0 Then d.Filter = String.Join("|", parts)
             End Sub
 
             Public Sub Dispose() Implements IDisposable.Dispose
@@ -181,12 +171,5 @@ Namespace Microsoft.Office.Core
             End Sub
         End Class
     End Class
-
-    Public Enum MsoCTPDockPosition
-        msoCTPDockPositionLeft = 0
-        msoCTPDockPositionTop = 1
-        msoCTPDockPositionRight = 2
-        msoCTPDockPositionBottom = 3
-    End Enum
 
 End Namespace

@@ -4,7 +4,6 @@
 Namespace Microsoft.Office.Tools
 
     Public MustInherit Class AddInBase
-        Private ReadOnly factory As Microsoft.Office.Tools.Word.ApplicationFactory
         Private ReadOnly serviceProvider As IServiceProvider
         Private ReadOnly dataHostValue As New CachedDataHost()
 
@@ -13,7 +12,6 @@ Namespace Microsoft.Office.Tools
 
         Protected Sub New(ByVal factory As Microsoft.Office.Tools.Word.ApplicationFactory, ByVal serviceProvider As IServiceProvider,
                           ByVal primaryCookie As String, ByVal identifier As String)
-            Me.factory = factory
             Me.serviceProvider = serviceProvider
         End Sub
 

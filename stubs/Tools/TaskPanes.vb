@@ -10,8 +10,6 @@ Namespace Microsoft.Office.Tools
         Public ReadOnly Property Title As String
         Public ReadOnly Property Window As Object
         Public Property Width As Integer
-        Public Property Height As Integer
-        Public Property DockPosition As MsoCTPDockPosition = MsoCTPDockPosition.msoCTPDockPositionRight
 
         Public Event VisibleChanged As EventHandler
 
@@ -20,7 +18,6 @@ Namespace Microsoft.Office.Tools
             Me.Title = title
             Me.Window = window
             Width = control.Width
-            Height = control.Height
         End Sub
 
         Public Property Visible As Boolean
@@ -43,10 +40,6 @@ Namespace Microsoft.Office.Tools
         ''' <summary>Raised for every pane added to or removed from any collection (the host listens).</summary>
         Public Shared Event PaneAdded As EventHandler
         Public Shared Event PaneRemoved As EventHandler
-
-        Public Function Add(ByVal control As UserControl, ByVal title As String) As CustomTaskPane
-            Return Add(control, title, Nothing)
-        End Function
 
         Public Function Add(ByVal control As UserControl, ByVal title As String, ByVal window As Object) As CustomTaskPane
             Dim pane As New CustomTaskPane(control, title, window)

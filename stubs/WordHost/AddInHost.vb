@@ -1,4 +1,4 @@
-' The Word host stand-in: loads the add-in as the VSTO loader does, and makes the running Office stand-ins
+' The Word host stand-in: loads the add-in as the VSTO loader does, and makes the running PowerPoint stand-in
 ' findable through Marshal.GetActiveObject (Mono has no COM) and Process.GetProcessesByName with Lib.Harmony prefixes.
 
 Namespace WordHost
@@ -6,7 +6,7 @@ Namespace WordHost
     Public Module AddInHost
         Private harmony As Harmony
 
-        ''' <summary>The Word the host runs; GetActiveObject("Word.Application") returns it.</summary>
+        ''' <summary>The Word the host runs.</summary>
         Public Property WordApp As Word.Application
 
         ''' <summary>Finds brariVel.ThisAddIn in App.dll, builds it with (factory, serviceProvider) and runs
@@ -22,7 +22,7 @@ Namespace WordHost
         End Function
 
         ''' <summary>Patches Marshal.GetActiveObject(String) and Process.GetProcessesByName(String) once; later calls
-        ''' only change the Word it returns.</summary>
+        ''' only change WordApp.</summary>
         Public Sub InstallComBridge(ByVal wordApp As Word.Application)
             AddInHost.WordApp = wordApp
             If harmony IsNot Nothing Then Return
@@ -36,12 +36,7 @@ Namespace WordHost
 
         Private Function GetActiveObjectPrefix(ByVal __0 As String, ByRef __result As Object) As Boolean
             Dim found As Object = Nothing
-            Select Case If(__0, "").ToLowerInvariant()
-                Case "powerpoint.application"
-                    found = PowerPoint.Application.Running
-                Case "word.application"
-                    found = WordApp
-            End Select
+            If String.Equals(__0, "PowerPoint.Application", StringComparison.OrdinalIgnoreCase) Then found = PowerPoint.Application.Running
             ' MK_E_UNAVAILABLE, as Windows answers when no such object runs.
             If found Is Nothing Then Throw New COMException("Operation unavailable (Exception from HRESULT: 0x800401E3 (MK_E_UNAVAILABLE))", &H800401E3)
             __result = found

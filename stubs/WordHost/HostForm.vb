@@ -18,7 +18,6 @@ Namespace WordHost
         Private ReadOnly commands As New Dictionary(Of String, XElement)(StringComparer.OrdinalIgnoreCase)
         Private ReadOnly ribbonTabs As New List(Of KeyValuePair(Of XElement, TabPage))
         Private ReadOnly items As New List(Of KeyValuePair(Of XElement, Control))
-        Private ReadOnly pressed As New Dictionary(Of String, Boolean)
         Private ReadOnly paneViews As New Dictionary(Of CustomTaskPane, Control)
         Private ReadOnly watch As New Timer With {.Interval = 500}
         Private shownText As String
@@ -85,46 +84,36 @@ Namespace WordHost
                 commands(cmd.@idMso) = cmd
             Next
             For Each tabEl In root.Descendants().Where(Function(x) x.Name.LocalName = "tab")
-                Dim page = If(tabEl.@idMso = "TabHome", home, NewPage(""))
+                Dim page = NewPage("")
                 For Each grp In tabEl.Elements().Where(Function(x) x.Name.LocalName = "group")
                     Dim box = NewGroup("")
                     Dim flow = NewFlow()
                     box.Controls.Add(flow)
-                    AddItems(grp, flow)
-                    page.Controls(0).Controls.Add(box)
-                    items.Add(New KeyValuePair(Of XElement, Control)(grp, box))
-                Next
-                If page IsNot home Then ribbonTabs.Add(New KeyValuePair(Of XElement, TabPage)(tabEl, page))
-            Next
-            If root.@onLoad <> "" Then Callback(root.@onLoad, New RibbonUI(Me))
-        End Sub
-
-        Private Sub AddItems(ByVal parent As XElement, ByVal flow As FlowLayoutPanel)
-            For Each el In parent.Elements()
-                Select Case el.Name.LocalName
-                    Case "button", "toggleButton"
+                    For Each el In grp.Elements()
                         Dim item = el
                         Dim btn = NewButton("", Sub() RunAction(item))
                         flow.Controls.Add(btn)
                         items.Add(New KeyValuePair(Of XElement, Control)(el, btn))
-                    Case "menu", "splitButton", "box", "buttonGroup"
-                        AddItems(el, flow)
-                End Select
+                    Next
+                    page.Controls(0).Controls.Add(box)
+                    items.Add(New KeyValuePair(Of XElement, Control)(grp, box))
+                Next
+                ribbonTabs.Add(New KeyValuePair(Of XElement, TabPage)(tabEl, page))
             Next
+            If root.@onLoad <> "" Then Callback(root.@onLoad, New RibbonUI(Me))
         End Sub
 
-        ''' <summary>Re-reads labels, images, tips, visibility and enabled state (one control, or all and the tabs).</summary>
+        ''' <summary>Re-reads labels, images, tips and visibility (one control, or all and the tabs).</summary>
         Private Sub RefreshRibbon(ByVal id As String)
             For Each item In items
                 Dim el = item.Key, ctl = item.Value
                 If id IsNot Nothing AndAlso el.@id <> id Then Continue For
-                ctl.Visible = AsBoolean(Value(el, "visible", "getVisible"), True)
-                ctl.Enabled = AsBoolean(Value(el, "enabled", "getEnabled"), True)
-                ctl.Text = CStr(Value(el, "label", "getLabel"))
+                ctl.Visible = AsBoolean(Value(el, "getVisible"), True)
+                ctl.Text = CStr(Value(el, "getLabel"))
                 If TypeOf ctl Is Button Then
-                    Dim img = TryCast(If(Value(el, Nothing, "getImage"), If(el.@image <> "" AndAlso loadImage <> "", SafeCallback(loadImage, el.@image), Nothing)), Image)
+                    Dim img = TryCast(If(el.@image <> "" AndAlso loadImage <> "", SafeCallback(loadImage, el.@image), Nothing), Image)
                     CType(ctl, Button).Image = If(img Is Nothing, Nothing, New Bitmap(img, 32, 32))
-                    tips.SetToolTip(ctl, String.Join(vbCrLf, {CStr(Value(el, "screentip", "getScreentip")), CStr(Value(el, "supertip", "getSupertip"))}.Where(Function(s) s <> "")))
+                    tips.SetToolTip(ctl, String.Join(vbCrLf, {CStr(Value(el, "getScreentip")), CStr(Value(el, "getSupertip"))}.Where(Function(s) s <> "")))
                 End If
             Next
             If id IsNot Nothing Then Return
@@ -132,16 +121,16 @@ Namespace WordHost
             tabs.TabPages.Clear()
             tabs.TabPages.Add(home)
             For Each t In ribbonTabs
-                t.Value.Text = CStr(Value(t.Key, "label", "getLabel"))
-                If AsBoolean(Value(t.Key, "visible", "getVisible"), True) Then tabs.TabPages.Add(t.Value)
+                t.Value.Text = CStr(Value(t.Key, "getLabel"))
+                If AsBoolean(Value(t.Key, "getVisible"), True) Then tabs.TabPages.Add(t.Value)
             Next
             If selected IsNot Nothing AndAlso tabs.TabPages.Contains(selected) Then tabs.SelectedTab = selected
         End Sub
 
-        ''' <summary>The static attribute, or what the callback the XML names answers for the control.</summary>
-        Private Function Value(ByVal el As XElement, ByVal attribute As String, ByVal getter As String) As Object
+        ''' <summary>What the callback the XML names answers for the control; Nothing when it names none.</summary>
+        Private Function Value(ByVal el As XElement, ByVal getter As String) As Object
             Dim callbackName = el.Attribute(getter)?.Value
-            If callbackName Is Nothing Then Return If(attribute Is Nothing, Nothing, el.Attribute(attribute)?.Value)
+            If callbackName Is Nothing Then Return Nothing
             Return SafeCallback(callbackName, New RibbonControl(el.@id))
         End Function
 
@@ -170,13 +159,7 @@ Namespace WordHost
         Private Sub RunAction(ByVal el As XElement)
             Try
                 If el.@onAction = "" Then Return
-                Dim id = el.@id
-                If el.Name.LocalName = "toggleButton" Then
-                    pressed(id) = Not (pressed.ContainsKey(id) AndAlso pressed(id))
-                    Callback(el.@onAction, New RibbonControl(id), pressed(id))
-                Else
-                    Callback(el.@onAction, New RibbonControl(id))
-                End If
+                Callback(el.@onAction, New RibbonControl(el.@id))
             Catch ex As Exception
                 ShowError(ex)
             End Try
@@ -260,13 +243,7 @@ Namespace WordHost
         Private Sub PaneVisibleChanged(ByVal sender As Object, ByVal e As EventArgs)
             Dim pane = CType(sender, CustomTaskPane)
             If pane.Visible AndAlso Not paneViews.ContainsKey(pane) Then
-                Dim view As New Panel With {.Width = If(pane.Width > 0, pane.Width, 300), .Height = If(pane.Height > 0, pane.Height, 200)}
-                Select Case pane.DockPosition
-                    Case MsoCTPDockPosition.msoCTPDockPositionLeft : view.Dock = DockStyle.Left
-                    Case MsoCTPDockPosition.msoCTPDockPositionTop : view.Dock = DockStyle.Top
-                    Case MsoCTPDockPosition.msoCTPDockPositionBottom : view.Dock = DockStyle.Bottom
-                    Case Else : view.Dock = DockStyle.Right
-                End Select
+                Dim view As New Panel With {.Width = If(pane.Width > 0, pane.Width, 300), .Dock = DockStyle.Right}
                 pane.Control.Dock = DockStyle.Fill
                 view.Controls.Add(pane.Control)
                 view.Controls.Add(New Label With {.Text = pane.Title, .Dock = DockStyle.Top, .Font = New Font(Font, FontStyle.Bold)})
@@ -335,8 +312,6 @@ Namespace WordHost
             End Sub
 
             Public ReadOnly Property Id As String Implements IRibbonControl.Id
-            Public ReadOnly Property Context As Object Implements IRibbonControl.Context
-            Public ReadOnly Property Tag As String Implements IRibbonControl.Tag
         End Class
     End Class
 
