@@ -70,7 +70,7 @@ Namespace WordHost
         <STAThread>
         Sub Main(ByVal args() As String)
             If args.Length > 0 AndAlso args(0) = "--install" Then
-                Install(If(args.Length > 1, args(1), "src/MASTER"))
+                Install("src/MASTER")
                 Return
             End If
             ' As VSTO does, the add-in runs in an application domain of its own, which has no entry assembly (so
