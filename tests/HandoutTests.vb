@@ -71,7 +71,7 @@ Public Class HandoutTests
         Assert.DoesNotContain("Notes 2", text)
         Assert.Equal("Title", d.Paragraphs(2).Style.NameLocal)
         Assert.Equal(3, d.InlineShapes.Count)
-        Assert.Equal(ppt.PageSetup.SlideWidth / ppt.PageSetup.SlideHeight, d.InlineShapes(1).Width / d.InlineShapes(1).Height, 2)
+        Assert.Equal(16 / 9, d.InlineShapes(1).Width / d.InlineShapes(1).Height, 2) ' the cover's picture of the 16:9 slide 1
         Assert.Equal(2, d.Tables.Count)
         Assert.True(d.Tables.Cast(Of Wd.Table)().All(Function(t) t.Range.Text.Trim(ChrW(13), ChrW(7)) = "" And t.Range.Start > text.IndexOf("Notes 1")))
         Assert.DoesNotContain(My.Resources.Doc_PresenterTime, text)
