@@ -384,7 +384,7 @@ L0:
 #End Region
 
     ''' <summary>Gives the paragraphs of the selected text a marker style (title, topic, subtopic).</summary>
-    Private Sub MarkText(ByVal slTargetStyle As String)
+    Private Sub MarkText(ByRef slTargetStyle As String)
         Me.MsgText.ForeColor = Color.Blue
         Me.MsgText.Text = ""
         If OneTextIsSelected() = False Then Exit Sub
@@ -392,7 +392,7 @@ L0:
     End Sub
 
     ''' <summary>Marks the selected paragraphs as presenter, participant or producer notes.</summary>
-    Private Sub ApplyNote(ByVal slTargetStyle As String)
+    Private Sub ApplyNote(ByRef slTargetStyle As String)
         MarkText(slTargetStyle)
     End Sub
 
@@ -409,19 +409,23 @@ L0:
     ''' marker goes to the next title; presenter, participant and producer notes go to the notes page between
     ''' their audience's tags ("[Presenter]...[/Presenter]"), which the handout reads; of the timing lines only the
     ''' slide's minutes, when above 0, go with it.</summary>
-    Private Function ScriptSlides(ByVal doc As Word.Document) As List(Of String())
+    Private Function ScriptSlides(ByRef doc As Word.Document) As List(Of String())
         Dim l As New List(Of String()), cur As String() = Nothing, sTopic As String = "", sSub As String = ""
         For Each p As Word.Paragraph In doc.Paragraphs
             Dim t As String = p.Range.Text.TrimEnd(ChrW(13), ChrW(7)).Trim()
             Select Case CType(p.Style, Word.Style).NameLocal
                 Case "Br_SparkPostIt"
-                    cur = {t, "", "", sTopic, sSub, ""} : l.Add(cur) : sTopic = "" : sSub = ""
+                    cur = {t, "", "", sTopic, sSub, ""}
+                    l.Add(cur)
+                    sTopic = ""
+                    sSub = ""
                 Case "Br_SparkExhibitTopicFlat" : sTopic = t
                 Case "Br_SparkExhibitSubtopicFlat" : sSub = t
                 Case "Br_SparkExhibitNarratorNotes" : AddNote(cur, "Presenter", t)
                 Case "Br_SparkExhibitParticipantNotes" : AddNote(cur, "Participant", t)
                 Case "NotesProducerKey" : AddNote(cur, "Producer", t)
-                Case "sp_ChgMinutes" : If cur IsNot Nothing AndAlso Val(t) > 0 Then cur(5) = t
+                Case "sp_ChgMinutes"
+                    If cur IsNot Nothing AndAlso Val(t) > 0 Then cur(5) = t
                 Case "sp_ShowTotalIncrementalMinutes"
                 Case Else
                     If cur IsNot Nothing AndAlso t <> "" Then cur(1) = (cur(1) & vbCr & t).TrimStart(ChrW(13))
@@ -430,24 +434,36 @@ L0:
         Return l
     End Function
 
-    Private Sub AddNote(ByVal cur As String(), ByVal who As String, ByVal t As String)
+    Private Sub AddNote(ByRef cur As String(), ByRef who As String, ByRef t As String)
         If cur IsNot Nothing AndAlso t <> "" Then cur(2) = (cur(2) & vbCr & "[" & who & "]" & t & "[/" & who & "]").TrimStart(ChrW(13))
     End Sub
 
-    Private Sub FillSlide(ByVal sld As PowerPoint.Slide, ByVal s As String())
+    Private Sub FillSlide(ByRef sld As PowerPoint.Slide, ByRef s As String())
         sld.Shapes.Title.TextFrame.TextRange.Text = s(0)
         sld.Shapes.Placeholders(2).TextFrame.TextRange.Text = s(1)
         sld.NotesPage.Shapes.Placeholders(2).TextFrame.TextRange.Text = s(2)
-        If s(3) <> "" Then sld.Tags.Add("Topic", s(3)) Else sld.Tags.Delete("Topic")
-        If s(4) <> "" Then sld.Tags.Add("Sub Topic", s(4)) Else sld.Tags.Delete("Sub Topic")
-        If s(5) <> "" Then sld.Tags.Add("Minutes", s(5)) Else sld.Tags.Delete("Minutes")
+        If s(3) <> "" Then
+            sld.Tags.Add("Topic", s(3))
+        Else
+            sld.Tags.Delete("Topic")
+        End If
+        If s(4) <> "" Then
+            sld.Tags.Add("Sub Topic", s(4))
+        Else
+            sld.Tags.Delete("Sub Topic")
+        End If
+        If s(5) <> "" Then
+            sld.Tags.Add("Minutes", s(5))
+        Else
+            sld.Tags.Delete("Minutes")
+        End If
     End Sub
 
     ''' <summary>Gives the slides of myPresentation in order the script's slides, adding the slides it lacks and
     ''' removing those beyond the script's.</summary>
-    Private Sub FillDeck(ByVal doc As Word.Document)
+    Private Sub FillDeck(ByRef doc As Word.Document)
         Dim i As Integer = 0
-        For Each s In ScriptSlides(doc)
+        For Each s As String() In ScriptSlides(doc)
             i += 1
             If i > Me.myPresentation.Slides.Count Then Me.myPresentation.Slides.Add(i, PowerPoint.PpSlideLayout.ppLayoutText)
             FillSlide(Me.myPresentation.Slides(i), s)
@@ -458,7 +474,7 @@ L0:
     End Sub
 
     ''' <summary>Fills myPresentation from the script and saves it as myPptFolder.</summary>
-    Private Function LoadSlides(ByVal doc As Word.Document) As Boolean
+    Private Function LoadSlides(ByRef doc As Word.Document) As Boolean
         ' The slide size chosen when the script was started (frmScriptPPT).
         Select Case Common.getDocVar("SlideWide", doc)
             Case "True" : Me.myPresentation.PageSetup.SlideSize = PowerPoint.PpSlideSizeType.ppSlideSizeOnScreen16x9
@@ -479,7 +495,7 @@ L0:
 
     ''' <summary>Gives the slide at the cursor the minutes typed in TextBox_Minutes, adding its timing lines when
     ''' it has none, and recomputes the running totals.</summary>
-    Private Sub TimeAllocation(ByVal args As String)
+    Private Sub TimeAllocation(ByRef args As String)
         Me.MsgText.ForeColor = Color.Blue
         Me.MsgText.Text = ""
         If IsNumeric(Me.TextBox_Minutes.Text) = False Then
@@ -495,7 +511,8 @@ L0:
             Dim n As String = CType(p.Style, Word.Style).NameLocal
             If n = "Br_SparkPostIt" Then
                 If p.Range.Start > pos Then Exit For
-                pTitle = p : pMinutes = Nothing
+                pTitle = p
+                pMinutes = Nothing
             ElseIf n = "sp_ChgMinutes" AndAlso pTitle IsNot Nothing AndAlso pMinutes Is Nothing Then
                 pMinutes = p
             End If
@@ -513,7 +530,7 @@ L0:
 
     ''' <summary>Puts the cue named by the pane's label of the clicked picture ("Say: ", "Do: "...) in front of the
     ''' paragraph at the cursor, in the cue style.</summary>
-    Private Sub ApplyToc(ByVal args As String)
+    Private Sub ApplyToc(ByRef args As String)
         Me.MsgText.ForeColor = Color.Blue
         Me.MsgText.Text = ""
         Dim cue As Label
@@ -535,7 +552,7 @@ L0:
     End Sub
 
     ''' <summary>Adds a new slide (title and timing lines) after the paragraph at the cursor.</summary>
-    Private Sub Button_AddSlide_Click(sender As Object, e As EventArgs)
+    Private Sub Button_AddSlide_Click(ByVal o As System.Object, ByVal s As System.EventArgs)
         Me.MsgText.ForeColor = Color.Blue
         Me.MsgText.Text = ""
         MasterTemplate.InsertNewSlide("sp_ChgMinutes", "sp_ShowTotalIncrementalMinutes", MasterTemplate.WordApp.ActiveDocument)
