@@ -713,10 +713,10 @@ Module wrdDocs
 
             If CoverPage Then
                 With doc.PageSetup
-                    AddSlidePicture(doc, ppt.Slides(1), AddPara(doc, "", "Normal"), .PageWidth - .LeftMargin - .RightMargin, (.PageHeight - .TopMargin - .BottomMargin) / 2)
+                    AddSlidePicture(doc, ppt.Slides(1), AddPara(doc, "", "Normal", Nothing), .PageWidth - .LeftMargin - .RightMargin, (.PageHeight - .TopMargin - .BottomMargin) / 2)
                 End With
-                AddPara(doc, PresentationName, "Title")
-                AddPara(doc, PresentationSubtitle, "Subtitle")
+                AddPara(doc, PresentationName, "Title", Nothing)
+                AddPara(doc, PresentationSubtitle, "Subtitle", Nothing)
                 ' The cover is section 1 alone: AddPageBorder frames only the first page of section 1.
                 EndOf(doc).InsertBreak(Word.WdBreakType.wdSectionBreakNextPage)
             End If
@@ -839,14 +839,18 @@ Module wrdDocs
 
         If newPage Then EndOf(doc).InsertBreak(Word.WdBreakType.wdPageBreak)
         ' Topics start a group (SetBookmarkValues), so only its first slide carries them.
-        If grp(0).Tags("Topic") <> "" Then AddPara(doc, grp(0).Tags("Topic"), "Heading 1")
-        If grp(0).Tags("Sub Topic") <> "" Then AddPara(doc, grp(0).Tags("Sub Topic"), "Heading 2")
+        If grp(0).Tags("Topic") <> "" Then AddPara(doc, grp(0).Tags("Topic"), "Heading 1", Nothing)
+        If grp(0).Tags("Sub Topic") <> "" Then AddPara(doc, grp(0).Tags("Sub Topic"), "Heading 2", Nothing)
 
         If slidesAt = "H" Then
             ' A row of slides, then under it a row of their writing blocks when each slide has one: k table rows for
             ' each row of slides.
-            If writeAt = "B" And Not pageWrite Then k = 2 Else k = 1
-            tbl = doc.Tables.Add(AddPara(doc, "", "Normal"), ((grp.Count + cols - 1) \ cols) * k, cols)
+            If writeAt = "B" And Not pageWrite Then
+                k = 2
+            Else
+                k = 1
+            End If
+            tbl = doc.Tables.Add(AddPara(doc, "", "Normal", Nothing), ((grp.Count + cols - 1) \ cols) * k, cols)
             tbl.AutoFitBehavior(Word.WdAutoFitBehavior.wdAutoFitWindow)
             For i = 0 To grp.Count - 1
                 r = (i \ cols) * k + 1
@@ -857,7 +861,7 @@ Module wrdDocs
         Else
             For Each sld In grp
                 If beside > 0 Then
-                    tbl = doc.Tables.Add(AddPara(doc, "", "Normal"), 1, 1 + beside)
+                    tbl = doc.Tables.Add(AddPara(doc, "", "Normal", Nothing), 1, 1 + beside)
                     tbl.AutoFitBehavior(Word.WdAutoFitBehavior.wdAutoFitWindow)
                     ' The cells from left to right: what goes left, the slide, what goes right. A writing
                     ' block's cell stays empty.
@@ -878,7 +882,7 @@ Module wrdDocs
             EndOf(doc).InsertBreak(Word.WdBreakType.wdPageBreak)
             If notesAt = "V" Then
                 For Each sld In grp
-                    AddPara(doc, CaptionOf(sld), "Normal")
+                    AddPara(doc, CaptionOf(sld), "Normal", Nothing)
                     AddNotes(doc, sld, nTag, Nothing)
                 Next
             End If
@@ -933,7 +937,7 @@ Module wrdDocs
 
     ''' <summary>A writing block: an empty bordered box (a one-cell table) of the given number of lines.</summary>
     Private Sub AddWritingBlock(ByVal doc As Word.Document, ByVal lines As Integer)
-        Dim tbl As Word.Table = doc.Tables.Add(AddPara(doc, "", "Normal"), 1, 1)
+        Dim tbl As Word.Table = doc.Tables.Add(AddPara(doc, "", "Normal", Nothing), 1, 1)
         tbl.AutoFitBehavior(Word.WdAutoFitBehavior.wdAutoFitWindow)
         tbl.Cell(1, 1).Range.Text = StrDup(lines - 1, vbCr)
     End Sub
@@ -947,7 +951,7 @@ Module wrdDocs
     ''' Writes text as the last paragraph of the cell, or of the document when cel is Nothing (a new paragraph unless
     ''' the last is empty), in the style; returns its range.
     ''' </summary>
-    Private Function AddPara(ByVal doc As Word.Document, ByVal text As String, ByVal style As String, Optional ByVal cel As Word.Cell = Nothing) As Word.Range
+    Private Function AddPara(ByVal doc As Word.Document, ByVal text As String, ByVal style As String, ByVal cel As Word.Cell) As Word.Range
         Dim r As Word.Range
         If cel Is Nothing Then
             r = EndOf(doc)
