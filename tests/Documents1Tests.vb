@@ -35,7 +35,7 @@ Public Class Documents1Tests
             Assert.Equal({"Kept", PictureStr & " 2"}, pics.Select(Function(p) p.Title).ToArray())
             Assert.Equal("", pics(0).AlternativeText)
             Assert.Equal(Table_Str & " 1", doc.Tables(1).Title)
-            Assert.Equal("http://example.com/", doc.Hyperlinks(1).ScreenTip)
+            Assert.Equal("http://example.com/", doc.Content.Hyperlinks(1).ScreenTip)
             Assert.Equal(MsgDone, f.MsgText.Text)
             f.ReplaceExisting.Checked = True
             f.OK_Button.PerformClick()

@@ -27,13 +27,13 @@ Namespace Microsoft.Office.Interop.Word
         End Property
 
         ''' <summary>Counts of the main story's text (field results, no codes, pictures, note marks or page and section breaks), a
-        ''' cell's end ending a paragraph as Word counts it; lines wrap at 80 characters, as Range.Information assumes.</summary>
-        Public Function ComputeStatistics(ByVal Statistic As WdStatistic, Optional ByVal IncludeFootnotesAndEndnotes As Object = Nothing) As Integer
+        ''' cell's end ending a paragraph as Word counts it; lines wrap at 80 characters.</summary>
+        Public Function ComputeStatistics(ByVal Statistic As WdStatistic) As Integer
             Dim paras = Regex.Replace(Content.Text, "\x13[^\x14\x15]*\x14|[\x01\x02\x0C\x13-\x15]", "").Split(ChrW(13), ChrW(7)).Where(Function(p) p.Trim() <> "").ToList()
             Select Case Statistic
                 Case WdStatistic.wdStatisticWords : Return paras.Sum(Function(p) Regex.Matches(p, "\w\S*").Count)
                 Case WdStatistic.wdStatisticLines : Return paras.Sum(Function(p) (p.Length - 1) \ 80 + 1)
-                Case WdStatistic.wdStatisticPages : Return CInt(Content.Information(WdInformation.wdNumberOfPagesInDocument))
+                Case WdStatistic.wdStatisticPages : Return PageAt(Story, Story.Count)
                 Case WdStatistic.wdStatisticCharacters : Return paras.Sum(Function(p) Regex.Replace(p, "\s", "").Length)
                 Case WdStatistic.wdStatisticParagraphs : Return paras.Count
                 Case Else : Return paras.Sum(Function(p) p.Length)

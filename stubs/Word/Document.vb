@@ -170,12 +170,6 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
-        Public ReadOnly Property Hyperlinks As Hyperlinks
-            Get
-                Return Content.Hyperlinks
-            End Get
-        End Property
-
         Public ReadOnly Property BuiltInDocumentProperties As Object
             Get
                 Return New DocumentProperties(Props)
@@ -231,42 +225,28 @@ Namespace Microsoft.Office.Interop.Word
             Saved = True
         End Sub
 
+        ''' <summary>The Open XML package kind of a file's extension: templates and macro-enabled files keep theirs.</summary>
         Private Shared Function FormatOf(ByVal file As String) As WdSaveFormat
             Select Case IO.Path.GetExtension(file).ToLowerInvariant()
                 Case ".dotx" : Return WdSaveFormat.wdFormatXMLTemplate
                 Case ".dotm" : Return WdSaveFormat.wdFormatXMLTemplateMacroEnabled
                 Case ".docm" : Return WdSaveFormat.wdFormatXMLDocumentMacroEnabled
-                Case ".rtf" : Return WdSaveFormat.wdFormatRTF
-                Case ".htm", ".html" : Return WdSaveFormat.wdFormatHTML
-                Case ".pdf" : Return WdSaveFormat.wdFormatPDF
-                Case ".txt" : Return WdSaveFormat.wdFormatText
                 Case Else : Return WdSaveFormat.wdFormatXMLDocument
             End Select
         End Function
 
         Private Shared Function ExtOf(ByVal f As WdSaveFormat) As String
             Select Case f
-                Case WdSaveFormat.wdFormatXMLTemplate : Return ".dotx"
-                Case WdSaveFormat.wdFormatXMLTemplateMacroEnabled : Return ".dotm"
-                Case WdSaveFormat.wdFormatXMLDocumentMacroEnabled : Return ".docm"
                 Case WdSaveFormat.wdFormatRTF : Return ".rtf"
-                Case WdSaveFormat.wdFormatHTML, WdSaveFormat.wdFormatFilteredHTML : Return ".htm"
+                Case WdSaveFormat.wdFormatHTML : Return ".htm"
                 Case WdSaveFormat.wdFormatPDF : Return ".pdf"
-                Case WdSaveFormat.wdFormatXPS : Return ".xps"
-                Case WdSaveFormat.wdFormatText, WdSaveFormat.wdFormatUnicodeText : Return ".txt"
-                Case WdSaveFormat.wdFormatDocument : Return ".doc"
-                Case WdSaveFormat.wdFormatTemplate : Return ".dot"
                 Case Else : Return ".docx"
             End Select
         End Function
 
         ''' <summary>Saves under a new name; a name without an extension gets the one of the format, as Word does.</summary>
-        Public Sub SaveAs2(Optional ByVal FileName As Object = Nothing, Optional ByVal FileFormat As Object = Nothing, Optional ByVal LockComments As Object = Nothing,
-                           Optional ByVal Password As Object = Nothing, Optional ByVal AddToRecentFiles As Object = Nothing, Optional ByVal WritePassword As Object = Nothing,
-                           Optional ByVal ReadOnlyRecommended As Object = Nothing, Optional ByVal EmbedTrueTypeFonts As Object = Nothing, Optional ByVal SaveNativePictureFormat As Object = Nothing,
-                           Optional ByVal SaveFormsData As Object = Nothing, Optional ByVal SaveAsAOCELetter As Object = Nothing, Optional ByVal Encoding As Object = Nothing,
-                           Optional ByVal InsertLineBreaks As Object = Nothing, Optional ByVal AllowSubstitutions As Object = Nothing, Optional ByVal LineEnding As Object = Nothing,
-                           Optional ByVal AddBiDiMarks As Object = Nothing, Optional ByVal CompatibilityMode As Object = Nothing)
+        Public Sub SaveAs2(Optional ByVal FileName As Object = Nothing, Optional ByVal FileFormat As Object = Nothing, Optional ByVal Password As Object = Nothing,
+                           Optional ByVal AddToRecentFiles As Object = Nothing, Optional ByVal WritePassword As Object = Nothing)
             Dim file = If(FileName Is Nothing, FullName, CStr(FileName))
             Dim fmt As WdSaveFormat = If(FileFormat Is Nothing, FormatOf(file), CType(CInt(FileFormat), WdSaveFormat))
             If IO.Path.GetExtension(file) = "" Then file &= ExtOf(fmt)
@@ -277,7 +257,7 @@ Namespace Microsoft.Office.Interop.Word
             If Password IsNot Nothing Then OpenPassword = CStr(Password)
             If WritePassword IsNot Nothing Then Me.WritePassword = CStr(WritePassword)
             Docx.Save(Me, file, fmt)
-            If fmt <> WdSaveFormat.wdFormatPDF AndAlso fmt <> WdSaveFormat.wdFormatXPS Then
+            If fmt <> WdSaveFormat.wdFormatPDF Then
                 _path = IO.Path.GetDirectoryName(IO.Path.GetFullPath(file))
                 _name = IO.Path.GetFileName(file)
                 Saved = True
@@ -289,8 +269,8 @@ Namespace Microsoft.Office.Interop.Word
             _name = IO.Path.GetFileName(file)
         End Sub
 
-        Public Sub Close(Optional ByVal SaveChanges As Object = Nothing, Optional ByVal OriginalFormat As Object = Nothing, Optional ByVal RouteDocument As Object = Nothing)
-            If SaveChanges IsNot Nothing AndAlso CInt(SaveChanges) = WdSaveOptions.wdSaveChanges AndAlso Not Saved Then Save()
+        ''' <summary>Closes the document without saving it: the add-in passes wdDoNotSaveChanges or closes a saved document.</summary>
+        Public Sub Close(Optional ByVal SaveChanges As Object = Nothing)
             App.DocList.Remove(Me)
             If App.ActiveDoc Is Me Then App.ActiveDoc = App.DocList.LastOrDefault()
         End Sub
@@ -299,8 +279,6 @@ Namespace Microsoft.Office.Interop.Word
         Public Sub Convert()
             Saved = False
         End Sub
-
-
     End Class
 
     Public Class Documents
@@ -312,19 +290,8 @@ Namespace Microsoft.Office.Interop.Word
             app = a
         End Sub
 
-        Default Public Overrides ReadOnly Property Item(ByVal Index As Object) As Document
-            Get
-                If TypeOf Index Is String Then
-                    Return List.First(Function(d) String.Equals(d.Name, CStr(Index), StringComparison.OrdinalIgnoreCase) OrElse
-                                                  String.Equals(d.FullName, CStr(Index), StringComparison.OrdinalIgnoreCase))
-                End If
-                Return List(CInt(Index) - 1)
-            End Get
-        End Property
-
         ''' <summary>A new document: blank, or a copy of the template file's content and styles.</summary>
-        Public Function Add(Optional ByVal Template As Object = Nothing, Optional ByVal NewTemplate As Object = Nothing,
-                            Optional ByVal DocumentType As Object = Nothing, Optional ByVal Visible As Object = Nothing) As Document
+        Public Function Add(Optional ByVal Template As Object = Nothing) As Document
             Dim n = 1 + app.NewCount
             app.NewCount = n
             Dim d As New Document(app, "Document" & n)
@@ -339,12 +306,8 @@ Namespace Microsoft.Office.Interop.Word
             Return d
         End Function
 
-        Public Function Open(ByVal FileName As Object, Optional ByVal ConfirmConversions As Object = Nothing, Optional ByVal [ReadOnly] As Object = Nothing,
-                             Optional ByVal AddToRecentFiles As Object = Nothing, Optional ByVal PasswordDocument As Object = Nothing, Optional ByVal PasswordTemplate As Object = Nothing,
-                             Optional ByVal Revert As Object = Nothing, Optional ByVal WritePasswordDocument As Object = Nothing, Optional ByVal WritePasswordTemplate As Object = Nothing,
-                             Optional ByVal Format As Object = Nothing, Optional ByVal Encoding As Object = Nothing, Optional ByVal Visible As Object = Nothing,
-                             Optional ByVal OpenAndRepair As Object = Nothing, Optional ByVal DocumentDirection As Object = Nothing, Optional ByVal NoEncodingDialog As Object = Nothing,
-                             Optional ByVal XMLTransform As Object = Nothing) As Document
+        Public Function Open(ByVal FileName As Object, Optional ByVal AddToRecentFiles As Object = Nothing, Optional ByVal PasswordDocument As Object = Nothing,
+                             Optional ByVal WritePasswordDocument As Object = Nothing, Optional ByVal Visible As Object = Nothing) As Document
             Dim file = IO.Path.GetFullPath(CStr(FileName))
             Dim already = List.FirstOrDefault(Function(x) String.Equals(x.FullName, file, StringComparison.OrdinalIgnoreCase))
             If already IsNot Nothing Then
@@ -405,10 +368,6 @@ Namespace Microsoft.Office.Interop.Word
                 Return IO.Path.GetFileName(FullName)
             End Get
         End Property
-
-        Public Overrides Function ToString() As String
-            Return Name
-        End Function
     End Class
 
     Public Class Variable
@@ -465,12 +424,6 @@ Namespace Microsoft.Office.Interop.Word
             Get
                 Dim r = Doc.BookmarkList(Name)
                 Return New Range(r.St, r.S, r.E)
-            End Get
-        End Property
-
-        Public ReadOnly Property Start As Integer
-            Get
-                Return Doc.BookmarkList(Name).S
             End Get
         End Property
 

@@ -1,5 +1,5 @@
 ' Stand-in for Word's object model: reading and writing documents. .docx/.dotx/.docm/.dotm go through
-' DocumentFormat.OpenXml; .rtf, .htm, .pdf and .txt get the document's text in that plain form.
+' DocumentFormat.OpenXml; another file is read as plain text; .rtf, .htm and .pdf get the document's text in that plain form.
 
 Namespace Microsoft.Office.Interop.Word
 
@@ -19,8 +19,6 @@ Namespace Microsoft.Office.Interop.Word
             Dim ext = IO.Path.GetExtension(file).ToLowerInvariant()
             If Not {".docx", ".dotx", ".docm", ".dotm"}.Contains(ext) Then
                 Dim t = IO.File.ReadAllText(file)
-                If ext = ".rtf" Then t = Text.RegularExpressions.Regex.Replace(t.Replace("\par", vbCr), "\\[a-z0-9]+ ?|[{}]", "")
-                If ext.StartsWith(".htm") Then t = Text.RegularExpressions.Regex.Replace(t.Replace("</p>", vbCr), "<[^>]*>", "")
                 d.Story.Insert(0, t.TrimEnd(vbCr(0), vbLf(0)))
                 Return
             End If
@@ -440,31 +438,22 @@ Namespace Microsoft.Office.Interop.Word
                 chars.Add(New Ch With {.C = ChrW(1), .F = f.Clone(), .Shape = pic, .Rev = rev})
             End Sub
 
-            ''' <summary>The shape type of a DrawingML object (the graphicData's child, or a child of a group).</summary>
+            ''' <summary>The shape type of a DrawingML object (the graphicData's child).</summary>
             Private Shared Function KindOf(ByVal g As OpenXmlElement) As Microsoft.Office.Core.MsoShapeType
                 Select Case g?.LocalName
                     Case "wsp" : Return If(g.Elements().Any(Function(x) x.LocalName = "txbx"), Microsoft.Office.Core.MsoShapeType.msoTextBox, Microsoft.Office.Core.MsoShapeType.msoAutoShape)
-                    Case "wgp", "grpSp" : Return Microsoft.Office.Core.MsoShapeType.msoGroup
+                    Case "wgp" : Return Microsoft.Office.Core.MsoShapeType.msoGroup
                     Case "chart" : Return Microsoft.Office.Core.MsoShapeType.msoChart
                     Case "relIds" : Return Microsoft.Office.Core.MsoShapeType.msoSmartArt
-                    Case "graphicFrame" : Return KindOf(g.Descendants().FirstOrDefault(Function(x) x.LocalName = "graphicData")?.FirstChild)
                     Case Else : Return Microsoft.Office.Core.MsoShapeType.msoPicture
                 End Select
             End Function
 
-            ''' <summary>Fills a shape read from DrawingML: a text box's text, a group's items, a chart's or SmartArt's flag.</summary>
+            ''' <summary>Fills a shape read from DrawingML: a text box's text, a chart's or SmartArt's flag.</summary>
             Private Sub Build(ByVal sh As Shape, ByVal g As OpenXmlElement)
                 Select Case sh.Type
                     Case Microsoft.Office.Core.MsoShapeType.msoTextBox
                         Child().LoadStory(sh.TextFrame.St, g.Descendants(Of W.TextBoxContent)().First(), Part)
-                    Case Microsoft.Office.Core.MsoShapeType.msoGroup
-                        For Each c In g.Elements().Where(Function(x) {"wsp", "pic", "grpSp", "graphicFrame"}.Contains(x.LocalName))
-                            Dim ext = c.Descendants().FirstOrDefault(Function(x) x.LocalName = "ext" AndAlso Attr(x, "cx") <> "")
-                            Dim it As New Shape(sh.Owner, KindOf(c), sh.AnchorRange, EmuAttr(ext, "cx"), EmuAttr(ext, "cy"))
-                            it.Name = Attr(c.Descendants().FirstOrDefault(Function(x) x.LocalName = "cNvPr"), "name")
-                            Build(it, c)
-                            sh.Items.Add(it)
-                        Next
                     Case Microsoft.Office.Core.MsoShapeType.msoChart : sh.HasChart = -1
                     Case Microsoft.Office.Core.MsoShapeType.msoSmartArt : sh.HasSmartArt = -1
                 End Select
@@ -580,13 +569,12 @@ Namespace Microsoft.Office.Interop.Word
             If Not IO.Directory.Exists(dir) Then Throw New System.Runtime.InteropServices.COMException("The folder does not exist: " & dir)
             Select Case fmt
                 Case WdSaveFormat.wdFormatRTF : IO.File.WriteAllText(file, PlainRtf(d)) : Return
-                Case WdSaveFormat.wdFormatHTML, WdSaveFormat.wdFormatFilteredHTML, WdSaveFormat.wdFormatWebArchive : IO.File.WriteAllText(file, PlainHtml(d)) : Return
-                Case WdSaveFormat.wdFormatPDF, WdSaveFormat.wdFormatXPS : IO.File.WriteAllBytes(file, PlainPdf(d)) : Return
-                Case WdSaveFormat.wdFormatText, WdSaveFormat.wdFormatUnicodeText, WdSaveFormat.wdFormatDOSText : IO.File.WriteAllText(file, PlainLines(d).Aggregate("", Function(a, l) a & l & vbCrLf)) : Return
+                Case WdSaveFormat.wdFormatHTML : IO.File.WriteAllText(file, PlainHtml(d)) : Return
+                Case WdSaveFormat.wdFormatPDF : IO.File.WriteAllBytes(file, PlainPdf(d)) : Return
             End Select
             Dim kind = WordprocessingDocumentType.Document
             Select Case fmt
-                Case WdSaveFormat.wdFormatXMLTemplate, WdSaveFormat.wdFormatTemplate : kind = WordprocessingDocumentType.Template
+                Case WdSaveFormat.wdFormatXMLTemplate : kind = WordprocessingDocumentType.Template
                 Case WdSaveFormat.wdFormatXMLTemplateMacroEnabled : kind = WordprocessingDocumentType.MacroEnabledTemplate
                 Case WdSaveFormat.wdFormatXMLDocumentMacroEnabled : kind = WordprocessingDocumentType.MacroEnabledDocument
             End Select
@@ -668,7 +656,7 @@ Namespace Microsoft.Office.Interop.Word
             ''' instance of it that starts at 1 where the list starts again (a restart, or after a list of another kind).</summary>
             Private Function NumId(ByVal pf As ParaFmt) As Integer
                 Dim abs = 2
-                If pf.ListType = WdListType.wdListBullet OrElse pf.ListType = WdListType.wdListPictureBullet Then abs = 1
+                If pf.ListType = WdListType.wdListBullet Then abs = 1
                 If Not curNum.ContainsKey(abs) Then
                     curNum(abs) = abs
                 ElseIf pf.ListRestart OrElse pf.ListType <> lastType Then
