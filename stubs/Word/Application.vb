@@ -34,11 +34,7 @@ Namespace Microsoft.Office.Interop.Word
         End Property
 
         Public ReadOnly Property Version As String = "16.0"
-        Public Property Visible As Boolean = True
         Public Property ScreenUpdating As Boolean = True
-        Public Property DisplayAlerts As Integer = -1
-        Public Property WindowState As WdWindowState = WdWindowState.wdWindowStateNormal
-        Public Property Caption As String = "Word"
         Public Property UserName As String = Environment.UserName
         Public ReadOnly Property Options As New Options
         Public ReadOnly Property Browser As New Browser
@@ -118,14 +114,11 @@ Namespace Microsoft.Office.Interop.Word
             SetSpan(a, b)
         End Sub
 
-        Public Overrides ReadOnly Property Range As Range
+        Public ReadOnly Property Range As Range
             Get
                 Return New Range(St, S, E)
             End Get
         End Property
-
-        Public Overrides Sub [Select]()
-        End Sub
 
         Public ReadOnly Property Type As WdSelectionType
             Get
@@ -143,16 +136,12 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
-        Public Function HomeKey(Optional ByVal Unit As Object = WdUnits.wdLine, Optional ByVal Extend As Object = WdMovementType.wdMove) As Integer
-            Dim p = If(CInt(Unit) = WdUnits.wdStory, 0, St.ParaStart(S))
-            If CInt(If(Extend, 0)) = WdMovementType.wdExtend Then SetSpan(p, E) Else SetSpan(p, p)
+        ''' <summary>Moves to the start of the story (the add-in asks for no other unit).</summary>
+        Public Function HomeKey(ByVal Unit As Object) As Integer
+            SetSpan(0, 0)
             ShapeSel = Nothing
             Return 0
         End Function
-
-        Public Overrides Sub Paste()
-            MyBase.Paste()
-        End Sub
     End Class
 
     Public Class View
@@ -160,14 +149,8 @@ Namespace Microsoft.Office.Interop.Word
         Public Property ShowAll As Boolean
         Public Property ShowBookmarks As Boolean
         Public Property ShowFieldCodes As Boolean
-        Public Property ShowRevisionsAndComments As Boolean = True
         Public Property TableGridlines As Boolean = True
         Public Property FieldShading As WdFieldShading = WdFieldShading.wdFieldShadingWhenSelected
-        Public Property Zoom As New Zoom
-    End Class
-
-    Public Class Zoom
-        Public Property Percentage As Integer = 100
     End Class
 
     Public Class Window
@@ -176,7 +159,6 @@ Namespace Microsoft.Office.Interop.Word
 
         Public ReadOnly Property View As New View
         Public Property WindowState As WdWindowState = WdWindowState.wdWindowStateMaximize
-        Public Property Visible As Boolean = True
 
     End Class
 
@@ -189,10 +171,7 @@ Namespace Microsoft.Office.Interop.Word
                 If Not paths.ContainsKey(Path) Then
                     Select Case Path
                         Case WdDefaultFilePath.wdDocumentsPath : paths(Path) = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
-                        Case WdDefaultFilePath.wdPicturesPath : paths(Path) = Environment.GetFolderPath(Environment.SpecialFolder.MyPictures)
                         Case WdDefaultFilePath.wdUserTemplatesPath : paths(Path) = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Microsoft", "Templates")
-                        Case WdDefaultFilePath.wdStartupPath : paths(Path) = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Microsoft", "Word", "STARTUP")
-                        Case Else : paths(Path) = ""
                     End Select
                 End If
                 Return paths(Path)
@@ -203,13 +182,9 @@ Namespace Microsoft.Office.Interop.Word
         End Property
 
         Public Property LabelSmartTags As Boolean
-        Public Property CheckSpellingAsYouType As Boolean = True
-        Public Property CheckGrammarAsYouType As Boolean = True
         Public Property DefaultBorderLineStyle As WdLineStyle = WdLineStyle.wdLineStyleSingle
         Public Property DefaultBorderLineWidth As WdLineWidth = WdLineWidth.wdLineWidth050pt
         Public Property DefaultBorderColor As WdColor = WdColor.wdColorAutomatic
-        Public Property PictureWrapType As Integer = WdWrapType.wdWrapInline
-        Public Property ReplaceSelection As Boolean = True
     End Class
 
     Public Class Browser
@@ -218,7 +193,6 @@ Namespace Microsoft.Office.Interop.Word
 
     Public Class AutoCorrect
         Public Property ReplaceText As Boolean = True
-        Public Property CorrectSentenceCaps As Boolean = True
     End Class
 
     Public Class LanguageSettings
@@ -246,7 +220,6 @@ Namespace Microsoft.Office.Interop.Word
         Friend Sub New()
             MyBase.New(New List(Of Language))
             For Each id As WdLanguageID In [Enum].GetValues(GetType(WdLanguageID))
-                If id = WdLanguageID.wdLanguageNone Then Continue For
                 If id = WdLanguageID.wdNoProofing Then
                     List.Add(New Language(id, "(no proofing)", "(no proofing)"))
                 Else
@@ -255,34 +228,21 @@ Namespace Microsoft.Office.Interop.Word
                 End If
             Next
         End Sub
-
-        Default Public Overrides ReadOnly Property Item(ByVal Index As Object) As Language
-            Get
-                If TypeOf Index Is WdLanguageID Then Return List.First(Function(l) l.ID = CType(Index, WdLanguageID))
-                Return List(CInt(Index) - 1)
-            End Get
-        End Property
     End Class
 
-    ''' <summary>A built-in dialog. File Save As shows the Office save dialog and saves the active document.</summary>
+    ''' <summary>The built-in File Save As dialog, the one the add-in shows: the Office save dialog, then the active document saved there.</summary>
     Public Class Dialog
         Private ReadOnly app As Application
-        Public ReadOnly Property Type As WdWordDialog
 
-        Friend Sub New(ByVal a As Application, ByVal t As WdWordDialog)
-            app = a : Type = t
+        Friend Sub New(ByVal a As Application)
+            app = a
         End Sub
 
-        Public Function Show(Optional ByVal TimeOut As Object = Nothing) As Integer
-            Dim kind = If(Type = WdWordDialog.wdDialogFileSaveAs, Microsoft.Office.Core.MsoFileDialogType.msoFileDialogSaveAs, Microsoft.Office.Core.MsoFileDialogType.msoFileDialogFilePicker)
-            Dim fd As New Microsoft.Office.Core.FileDialog(kind)
-            If Type = WdWordDialog.wdDialogFileSaveAs Then fd.InitialFileName = app.ActiveDocument.FullName
+        Public Function Show() As Integer
+            Dim fd As New Microsoft.Office.Core.FileDialog(Microsoft.Office.Core.MsoFileDialogType.msoFileDialogSaveAs)
+            fd.InitialFileName = app.ActiveDocument.FullName
             If fd.Show() <> -1 Then Return 0
-            Select Case Type
-                Case WdWordDialog.wdDialogFileSaveAs : app.ActiveDocument.SaveAs2(fd.SelectedItems(1))
-                Case WdWordDialog.wdDialogFileOpen : app.Documents.Open(fd.SelectedItems(1))
-                Case WdWordDialog.wdDialogInsertPicture : app.Selection.InlineShapes.AddPicture(fd.SelectedItems(1))
-            End Select
+            app.ActiveDocument.SaveAs2(fd.SelectedItems(1))
             Return -1
         End Function
     End Class
@@ -296,7 +256,7 @@ Namespace Microsoft.Office.Interop.Word
 
         Default Public ReadOnly Property Item(ByVal Index As WdWordDialog) As Dialog
             Get
-                Return New Dialog(app, Index)
+                Return New Dialog(app)
             End Get
         End Property
     End Class

@@ -31,23 +31,12 @@ Namespace Microsoft.Office.Interop.Word
     End Enum
 
     Public Enum WdColorIndex
-        wdAuto = 0
-        wdNoHighlight = 0
-        wdBlack = 1
-        wdBlue = 2
-        wdTurquoise = 3
-        wdBrightGreen = 4
-        wdPink = 5
-        wdRed = 6
         wdYellow = 7
-        wdWhite = 8
     End Enum
 
     Public Enum WdDefaultFilePath
         wdDocumentsPath = 0
-        wdPicturesPath = 1
         wdUserTemplatesPath = 2
-        wdStartupPath = 8
     End Enum
 
     Public Enum WdFieldShading
@@ -69,11 +58,9 @@ Namespace Microsoft.Office.Interop.Word
 
     Public Enum WdFindWrap
         wdFindStop = 0
-        wdFindContinue = 1
     End Enum
 
     Public Enum WdReplace
-        wdReplaceNone = 0
         wdReplaceAll = 2
     End Enum
 
@@ -84,16 +71,7 @@ Namespace Microsoft.Office.Interop.Word
     End Enum
 
     Public Enum WdInformation
-        wdActiveEndAdjustedPageNumber = 1
-        wdActiveEndSectionNumber = 2
-        wdActiveEndPageNumber = 3
-        wdNumberOfPagesInDocument = 4
-        wdFirstCharacterLineNumber = 10
         wdWithInTable = 12
-        wdStartOfRangeRowNumber = 13
-        wdEndOfRangeRowNumber = 14
-        wdStartOfRangeColumnNumber = 16
-        wdEndOfRangeColumnNumber = 17
     End Enum
 
     Public Enum WdInlineShapeType
@@ -105,7 +83,6 @@ Namespace Microsoft.Office.Interop.Word
     End Enum
 
     Public Enum WdLanguageID
-        wdLanguageNone = 0
         wdNoProofing = 1024
         wdGerman = 1031
         wdEnglishUS = 1033
@@ -123,23 +100,12 @@ Namespace Microsoft.Office.Interop.Word
     Public Enum WdLineWidth
         wdLineWidth025pt = 2
         wdLineWidth050pt = 4
-        wdLineWidth075pt = 6
-        wdLineWidth100pt = 8
-        wdLineWidth150pt = 12
-        wdLineWidth225pt = 18
-        wdLineWidth300pt = 24
-        wdLineWidth450pt = 36
-        wdLineWidth600pt = 48
     End Enum
 
     Public Enum WdListType
         wdListNoNumbering = 0
-        wdListListNumOnly = 1
         wdListBullet = 2
         wdListSimpleNumbering = 3
-        wdListOutlineNumbering = 4
-        wdListMixedNumbering = 5
-        wdListPictureBullet = 6
     End Enum
 
     Public Enum WdOrientation
@@ -156,12 +122,10 @@ Namespace Microsoft.Office.Interop.Word
 
     Public Enum WdRelativeHorizontalPosition
         wdRelativeHorizontalPositionMargin = 0
-        wdRelativeHorizontalPositionColumn = 2
     End Enum
 
     Public Enum WdRelativeVerticalPosition
         wdRelativeVerticalPositionMargin = 0
-        wdRelativeVerticalPositionParagraph = 2
     End Enum
 
     Public Enum WdRevisionType
@@ -175,26 +139,17 @@ Namespace Microsoft.Office.Interop.Word
     End Enum
 
     Public Enum WdSaveFormat
-        wdFormatDocument = 0
-        wdFormatTemplate = 1
-        wdFormatText = 2
-        wdFormatDOSText = 4
         wdFormatRTF = 6
-        wdFormatUnicodeText = 7
         wdFormatHTML = 8
-        wdFormatWebArchive = 9
-        wdFormatFilteredHTML = 10
         wdFormatXMLDocument = 12
         wdFormatXMLDocumentMacroEnabled = 13
         wdFormatXMLTemplate = 14
         wdFormatXMLTemplateMacroEnabled = 15
         wdFormatPDF = 17
-        wdFormatXPS = 18
     End Enum
 
     Public Enum WdSaveOptions
         wdDoNotSaveChanges = 0
-        wdSaveChanges = -1
     End Enum
 
     Public Enum WdSelectionType
@@ -223,15 +178,8 @@ Namespace Microsoft.Office.Interop.Word
     Public Enum WdUnits
         wdCharacter = 1
         wdWord = 2
-        wdSentence = 3
         wdParagraph = 4
-        wdLine = 5
         wdStory = 6
-    End Enum
-
-    Public Enum WdMovementType
-        wdMove = 0
-        wdExtend = 1
     End Enum
 
     Public Enum WdViewType
@@ -239,15 +187,12 @@ Namespace Microsoft.Office.Interop.Word
     End Enum
 
     Public Enum WdWindowState
-        wdWindowStateNormal = 0
         wdWindowStateMaximize = 1
         wdWindowStateMinimize = 2
     End Enum
 
     Public Enum WdWordDialog
-        wdDialogFileOpen = 80
         wdDialogFileSaveAs = 84
-        wdDialogInsertPicture = 163
     End Enum
 
     Public Enum WdWrapSideType
@@ -255,9 +200,7 @@ Namespace Microsoft.Office.Interop.Word
     End Enum
 
     Public Enum WdWrapType
-        wdWrapSquare = 0
         wdWrapNone = 3
-        wdWrapInline = 7
     End Enum
 
 End Namespace

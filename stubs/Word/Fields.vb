@@ -60,8 +60,6 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
-        Public Property Locked As Boolean
-
         Public Sub [Select]()
             Rng.Duplicate().Select()
         End Sub
@@ -79,7 +77,6 @@ Namespace Microsoft.Office.Interop.Word
 
         ''' <summary>Computes the result of PAGE, NUMPAGES, DATE, REF, DOCVARIABLE, SEQ and TOC; others keep theirs.</summary>
         Public Function Update() As Boolean
-            If Locked Then Return True
             Dim d = Rng.St.Doc
             Dim value As String = Nothing
             Select Case Type
@@ -176,7 +173,7 @@ Namespace Microsoft.Office.Interop.Word
         Public Function Add(ByVal Range As Range, Optional ByVal Type As Object = Nothing, Optional ByVal Text As Object = Nothing, Optional ByVal PreserveFormatting As Object = Nothing) As Field
             Dim code = If(Text Is Nothing, "", CStr(Text))
             If Type IsNot Nothing AndAlso CInt(Type) <> WdFieldType.wdFieldEmpty Then
-                Dim names As New Dictionary(Of Integer, String) From {{3, "REF"}, {12, "SEQ"}, {13, "TOC"}, {26, "NUMPAGES"}, {31, "DATE"}, {33, "PAGE"}, {64, "DOCVARIABLE"}, {88, "HYPERLINK"}}
+                Dim names As New Dictionary(Of Integer, String) From {{13, "TOC"}, {64, "DOCVARIABLE"}, {88, "HYPERLINK"}}
                 code = names(CInt(Type)) & If(code = "", "", " " & code)
             End If
             Dim a = Range.S
@@ -209,9 +206,6 @@ Namespace Microsoft.Office.Interop.Word
                 Next
             End Set
         End Property
-        Public Property UpperHeadingLevel As Integer = 1
-        Public Property LowerHeadingLevel As Integer = 9
-
         Public ReadOnly Property Range As Range
             Get
                 Return Fld.Result
@@ -255,12 +249,9 @@ Namespace Microsoft.Office.Interop.Word
             Next
         End Sub
 
-        Public Function Add(ByVal Range As Range, Optional ByVal UseHeadingStyles As Object = True, Optional ByVal UpperHeadingLevel As Object = 1,
-                            Optional ByVal LowerHeadingLevel As Object = 3, Optional ByVal UseFields As Object = Nothing, Optional ByVal TableID As Object = Nothing,
-                            Optional ByVal RightAlignPageNumbers As Object = Nothing, Optional ByVal IncludePageNumbers As Object = Nothing, Optional ByVal AddedStyles As Object = Nothing,
-                            Optional ByVal UseHyperlinks As Object = Nothing, Optional ByVal HidePageNumbersInWeb As Object = Nothing, Optional ByVal UseOutlineLevels As Object = Nothing) As TableOfContents
+        Public Function Add(ByVal Range As Range, Optional ByVal UpperHeadingLevel As Object = 1, Optional ByVal LowerHeadingLevel As Object = 3) As TableOfContents
             Dim f = New Fields(doc.Story, Nothing).Add(Range, WdFieldType.wdFieldTOC, "\o """ & CInt(UpperHeadingLevel) & "-" & CInt(LowerHeadingLevel) & """ \h \z \u")
-            Dim t As New TableOfContents(f) With {.UpperHeadingLevel = CInt(UpperHeadingLevel), .LowerHeadingLevel = CInt(LowerHeadingLevel)}
+            Dim t As New TableOfContents(f)
             List.Add(t)
             Return t
         End Function
@@ -407,12 +398,6 @@ Namespace Microsoft.Office.Interop.Word
             Get
                 Dim m = Regex.Match(fld.Code.Text, "HYPERLINK\s+""([^""]*)""")
                 Return If(m.Success, m.Groups(1).Value, "")
-            End Get
-        End Property
-
-        Public ReadOnly Property Range As Range
-            Get
-                Return fld.Result
             End Get
         End Property
     End Class

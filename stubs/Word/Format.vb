@@ -31,7 +31,7 @@ Namespace Microsoft.Office.Interop.Word
                 Return Get1(Function(f) B(f.Bold), 9999999)
             End Get
             Set(ByVal v As Integer)
-                Set1("Bold", Sub(f) f.Bold = If(v = 9999998, Not f.Bold, v <> 0))
+                Set1("Bold", Sub(f) f.Bold = v <> 0)
             End Set
         End Property
 
@@ -143,8 +143,7 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
-        Public Sub ApplyListTemplate(ByVal ListTemplate As ListTemplate, Optional ByVal ContinuePreviousList As Object = True,
-                                     Optional ByVal ApplyTo As Object = Nothing, Optional ByVal DefaultListBehavior As Object = Nothing)
+        Public Sub ApplyListTemplate(ByVal ListTemplate As ListTemplate, Optional ByVal ContinuePreviousList As Object = True)
             If ListTemplate Is Nothing Then Throw New System.Runtime.InteropServices.COMException("Invalid procedure call or argument (no list template).")
             Dim k = ListTemplate.Kind
             Dim ms = Marks()
@@ -162,7 +161,7 @@ Namespace Microsoft.Office.Interop.Word
             ApplyListTemplate(New ListTemplate(WdListType.wdListBullet))
         End Sub
 
-        Public Sub RemoveNumbers(Optional ByVal NumberType As Object = Nothing)
+        Public Sub RemoveNumbers()
             For Each p In Marks()
                 p.ListType = 0 : p.ListRestart = False
             Next
@@ -220,8 +219,9 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
-        Public Function Add(Optional ByVal Range As Object = Nothing) As Paragraph
-            Dim r As Range = If(TryCast(Range, Range), New Range(List(0).Range.St, List.Last().Range.E - 1, List.Last().Range.E - 1))
+        ''' <summary>A new paragraph after the last one.</summary>
+        Public Function Add() As Paragraph
+            Dim r As New Range(List(0).Range.St, List(List.Count - 1).Range.E - 1, List(List.Count - 1).Range.E - 1)
             r.InsertParagraphAfter()
             Dim p = r.St.ParaEnd(r.S) + 1
             Return New Range(r.St, p, p).Paragraphs(1)

@@ -16,13 +16,10 @@ Namespace Microsoft.Office.Interop.Word
             S = Math.Max(0, Math.Min(a, n)) : E = Math.Max(S, Math.Min(b, n))
         End Sub
 
-        Public Property Start As Integer
+        Public ReadOnly Property Start As Integer
             Get
                 Return S
             End Get
-            Set(ByVal v As Integer)
-                SetSpan(v, Math.Max(v, E))
-            End Set
         End Property
 
         Public ReadOnly Property [End] As Integer
@@ -38,12 +35,6 @@ Namespace Microsoft.Office.Interop.Word
         Public ReadOnly Property Document As Document
             Get
                 Return St.Doc
-            End Get
-        End Property
-
-        Public Overridable ReadOnly Property Range As Range
-            Get
-                Return New Range(St, S, E)
             End Get
         End Property
 
@@ -93,11 +84,10 @@ Namespace Microsoft.Office.Interop.Word
             Text = vbCr
         End Sub
 
-        ''' <summary>A page break (7), line break (6) or a section break (2 to 5): a paragraph end and a ChrW(12)
+        ''' <summary>A page break (7), or a next-page section break (2): a paragraph end and a ChrW(12)
         ''' carrying the new section that ends there, with the page setup of the section it splits.</summary>
         Public Sub InsertBreak(Optional ByVal Type As Object = 7)
-            Dim t = CInt(Type)
-            If t >= 2 AndAlso t <= 5 Then
+            If CInt(Type) = WdBreakType.wdSectionBreakNextPage Then
                 Dim cur = St.Doc.Sections.List.First(Function(x) x.Range.E > S)
                 Dim sec As New Section(St.Doc)
                 cur.PageSetup.CopyTo(sec.PageSetup)
@@ -108,11 +98,11 @@ Namespace Microsoft.Office.Interop.Word
                 SetSpan(a + 2, a + 2)
                 Return
             End If
-            Text = If(t = 6, ChrW(11), ChrW(12))
+            Text = ChrW(12)
             Collapse(WdCollapseDirection.wdCollapseEnd)
         End Sub
 
-        Public Function Delete(Optional ByVal Unit As Object = Nothing, Optional ByVal Count As Object = Nothing) As Integer
+        Public Function Delete() As Integer
             If E = S Then E = Math.Min(S + 1, St.Count - 1)
             If E > S AndAlso St.Chars(E - 1).C = ChrW(7) Then E -= 1
             Dim n = E - S
@@ -122,30 +112,31 @@ Namespace Microsoft.Office.Interop.Word
         End Function
 
         ' ---- moving ----
+        ''' <summary>Where a move by one unit from pos ends: story, paragraph and word forward, a character either way.</summary>
         Friend Function UnitEnd(ByVal pos As Integer, ByVal unit As Integer, ByVal forward As Boolean) As Integer
-            Dim txt = St.AllText()
             Select Case unit
                 Case WdUnits.wdStory
-                    Return If(forward, St.Count - 1, 0)
+                    Return St.Count - 1
                 Case WdUnits.wdParagraph
-                    If forward Then Return Math.Min(St.ParaEnd(pos) + 1, St.Count)
-                    Return If(pos > 0, St.ParaStart(pos - 1), 0)
-                Case WdUnits.wdWord, WdUnits.wdSentence
+                    Return Math.Min(St.ParaEnd(pos) + 1, St.Count)
+                Case WdUnits.wdWord
+                    Dim txt = St.AllText()
                     Dim p = pos
-                    Dim stopAt As Func(Of Char, Boolean) = If(unit = WdUnits.wdWord, Function(c) Char.IsWhiteSpace(c) OrElse Char.IsPunctuation(c), Function(c) ".!?".Contains(c) OrElse Story.IsMark(c))
-                    If forward Then
-                        While p < txt.Length - 1 AndAlso Not stopAt(txt(p)) : p += 1 : End While
-                        While p < txt.Length - 1 AndAlso stopAt(txt(p)) AndAlso Not Story.IsMark(txt(p)) : p += 1 : End While
-                        If p < txt.Length - 1 AndAlso Story.IsMark(txt(p)) AndAlso p = pos Then p += 1
-                    Else
-                        If p > 0 Then p -= 1
-                        While p > 0 AndAlso stopAt(txt(p)) : p -= 1 : End While
-                        While p > 0 AndAlso Not stopAt(txt(p - 1)) : p -= 1 : End While
-                    End If
+                    While p < txt.Length - 1 AndAlso Not EndsWord(txt(p))
+                        p += 1
+                    End While
+                    While p < txt.Length - 1 AndAlso EndsWord(txt(p)) AndAlso Not Story.IsMark(txt(p))
+                        p += 1
+                    End While
+                    If p < txt.Length - 1 AndAlso Story.IsMark(txt(p)) AndAlso p = pos Then p += 1
                     Return p
                 Case Else
                     Return If(forward, Math.Min(pos + 1, St.Count), Math.Max(pos - 1, 0))
             End Select
+        End Function
+
+        Private Shared Function EndsWord(ByVal c As Char) As Boolean
+            Return Char.IsWhiteSpace(c) OrElse Char.IsPunctuation(c)
         End Function
 
         Friend Function Step1(ByVal pos As Integer, ByVal unit As Integer, ByVal count As Integer) As Integer
@@ -173,7 +164,7 @@ Namespace Microsoft.Office.Interop.Word
             Return CInt(Count)
         End Function
 
-        Public Overridable Sub [Select]()
+        Public Sub [Select]()
             Dim sel = St.Doc.Selection
             sel.MoveTo(St, S, E)
         End Sub
@@ -280,7 +271,7 @@ Namespace Microsoft.Office.Interop.Word
             WordClipboard.PutPicture(img, w, h)
         End Sub
 
-        Public Overridable Sub Paste()
+        Public Sub Paste()
             Dim items = WordClipboard.Items()
             Dim a = S
             St.Remove(S, E)
@@ -403,26 +394,13 @@ Namespace Microsoft.Office.Interop.Word
             Select Case Type
                 Case WdInformation.wdWithInTable
                     Return Tables.Count > 0
-                Case WdInformation.wdActiveEndPageNumber, WdInformation.wdActiveEndAdjustedPageNumber
-                    Return St.Doc.PageAt(St, E)
-                Case WdInformation.wdNumberOfPagesInDocument
-                    Return St.Doc.PageAt(St.Doc.Story, St.Doc.Story.Count)
-                Case WdInformation.wdActiveEndSectionNumber
-                    Return 1
-                Case WdInformation.wdFirstCharacterLineNumber
-                    Return St.Text(St.ParaStart(S), S).Length \ 80 + 1
-                Case WdInformation.wdStartOfRangeRowNumber, WdInformation.wdEndOfRangeRowNumber, WdInformation.wdStartOfRangeColumnNumber, WdInformation.wdEndOfRangeColumnNumber
-                    Dim cs = Cells
-                    If cs.Count = 0 Then Return -1
-                    Dim c = If(Type = WdInformation.wdStartOfRangeRowNumber OrElse Type = WdInformation.wdStartOfRangeColumnNumber, cs(1), cs(cs.Count))
-                    Return If(Type = WdInformation.wdStartOfRangeRowNumber OrElse Type = WdInformation.wdEndOfRangeRowNumber, c.RowIndex, c.ColumnIndex)
             End Select
             Return 0
         End Function
 
     End Class
 
-    ''' <summary>Characters, Words or Sentences of a range.</summary>
+    ''' <summary>Characters or Words of a range.</summary>
     Public Class RangeList
         Inherits Coll(Of Range)
 

@@ -26,12 +26,6 @@ Namespace Microsoft.Office.Interop.Word
             St.Chars(0).P.Style = If(header, "Header", "Footer")
         End Sub
 
-        Public ReadOnly Property Range As Range
-            Get
-                Return New Range(St, 0, St.Count)
-            End Get
-        End Property
-
         Public ReadOnly Property Shapes As Shapes
             Get
                 Return St.Shapes

@@ -69,7 +69,6 @@ Namespace Microsoft.Office.Interop.Word
 
     ''' <summary>The four borders of a picture, table or page, with the page border placement settings.</summary>
     Public Class Borders
-        Implements IEnumerable
         Friend ReadOnly Sides As New Dictionary(Of Integer, Border)
 
         Default Public ReadOnly Property Item(ByVal Index As WdBorderType) As Border
@@ -97,10 +96,6 @@ Namespace Microsoft.Office.Interop.Word
         Public Property DistanceFromRight As Integer
         Public Property EnableFirstPageInSection As Boolean
         Public Property EnableOtherPagesInSection As Boolean
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return Sides.Values.ToList().GetEnumerator()
-        End Function
     End Class
 
     ''' <summary>An inline picture (or chart, SmartArt): one ChrW(1) character of a story; the image bytes are kept.</summary>
@@ -249,17 +244,11 @@ Namespace Microsoft.Office.Interop.Word
                 Return New Range(St, 0, St.Count)
             End Get
         End Property
-
-        Public ReadOnly Property HasText As Boolean
-            Get
-                Return St.Count > 1
-            End Get
-        End Property
     End Class
 
     Public Class WrapFormat
-        Public Property Type As WdWrapType = WdWrapType.wdWrapSquare
-        Public Property Side As WdWrapSideType = WdWrapSideType.wdWrapBoth
+        Public Property Type As WdWrapType
+        Public Property Side As WdWrapSideType
         Public Property AllowOverlap As Integer = -1
     End Class
 
@@ -269,7 +258,6 @@ Namespace Microsoft.Office.Interop.Word
         Friend AnchorRange As Range
         Friend Image As Byte()
         Friend ContentType As String = "image/png"
-        Friend Items As New List(Of Shape)
         Friend Kept As Kept
         Private _w As Single, _h As Single
 
@@ -286,11 +274,10 @@ Namespace Microsoft.Office.Interop.Word
         Public Property Top As Single
         Public Property Rotation As Single
         Public Property LockAspectRatio As Integer
-        Public Property RelativeHorizontalPosition As WdRelativeHorizontalPosition = WdRelativeHorizontalPosition.wdRelativeHorizontalPositionColumn
-        Public Property RelativeVerticalPosition As WdRelativeVerticalPosition = WdRelativeVerticalPosition.wdRelativeVerticalPositionParagraph
+        Public Property RelativeHorizontalPosition As WdRelativeHorizontalPosition
+        Public Property RelativeVerticalPosition As WdRelativeVerticalPosition
         Public Property HasChart As Integer
         Public Property HasSmartArt As Integer
-        Public Property Visible As Integer = -1
         Public ReadOnly Property Line As New LineFormat With {.Visible = -1}
         Public ReadOnly Property Fill As New FillFormat
         Public ReadOnly Property WrapFormat As New WrapFormat
@@ -325,12 +312,10 @@ Namespace Microsoft.Office.Interop.Word
             Return AnchorRange.St Is r.St AndAlso AnchorRange.S >= r.S AndAlso AnchorRange.S <= Math.Max(r.E - 1, r.S)
         End Function
 
-        Public Sub [Select](Optional ByVal Replace As Object = True)
+        Public Sub [Select]()
             Dim sel = AnchorRange.St.Doc.Sel
-            Dim keep = If(Replace Is Nothing OrElse CBool(Replace) OrElse sel.ShapeSel Is Nothing, New List(Of Shape), sel.ShapeSel)
             sel.MoveTo(AnchorRange.St, AnchorRange.S, AnchorRange.S)
-            keep.Add(Me)
-            sel.ShapeSel = keep
+            sel.ShapeSel = New List(Of Shape) From {Me}
         End Sub
 
         Public Sub Delete()
@@ -352,7 +337,7 @@ Namespace Microsoft.Office.Interop.Word
         Friend Function CloneAt(ByVal at As Range) As Shape
             Dim n = at.St.Shapes.Make(Type, at, _w, _h)
             n.Title = Title : n.AlternativeText = AlternativeText : n.HasChart = HasChart : n.HasSmartArt = HasSmartArt
-            n.Left = Left : n.Top = Top : n.Image = Image : n.ContentType = ContentType : n.Items.AddRange(Items) : n.Kept = Kept
+            n.Left = Left : n.Top = Top : n.Image = Image : n.ContentType = ContentType : n.Kept = Kept
             If TextFrame IsNot Nothing Then n.TextFrame.St.InsertChars(0, TextFrame.St.Slice(0, TextFrame.St.Count - 1))
             Return n
         End Function
@@ -379,30 +364,6 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
-        Public ReadOnly Property Type As Microsoft.Office.Core.MsoShapeType
-            Get
-                Return If(List.Count = 1, First.Type, Microsoft.Office.Core.MsoShapeType.msoShapeTypeMixed)
-            End Get
-        End Property
-
-        Public Property Title As String
-            Get
-                Return First.Title
-            End Get
-            Set(ByVal v As String)
-                List.ForEach(Sub(s) s.Title = v)
-            End Set
-        End Property
-
-        Public Property AlternativeText As String
-            Get
-                Return First.AlternativeText
-            End Get
-            Set(ByVal v As String)
-                List.ForEach(Sub(s) s.AlternativeText = v)
-            End Set
-        End Property
-
     End Class
 
     Public Class Shapes
@@ -414,13 +375,6 @@ Namespace Microsoft.Office.Interop.Word
             St = s
         End Sub
 
-        Default Public Overrides ReadOnly Property Item(ByVal Index As Object) As Shape
-            Get
-                If TypeOf Index Is String Then Return List.First(Function(s) s.Name = CStr(Index))
-                Return List(CInt(Index) - 1)
-            End Get
-        End Property
-
         Friend Function Make(ByVal t As Microsoft.Office.Core.MsoShapeType, ByVal anchor As Range, ByVal w As Single, ByVal h As Single) As Shape
             If anchor Is Nothing Then anchor = New Range(St, 0, 0)
             Dim s As New Shape(Me, t, New Range(anchor.St, anchor.S, anchor.S), w, h)
@@ -430,9 +384,8 @@ Namespace Microsoft.Office.Interop.Word
         End Function
 
         Public Function AddTextEffect(ByVal PresetTextEffect As Microsoft.Office.Core.MsoPresetTextEffect, ByVal Text As String, ByVal FontName As String, ByVal FontSize As Single,
-                                      ByVal FontBold As Microsoft.Office.Core.MsoTriState, ByVal FontItalic As Microsoft.Office.Core.MsoTriState, ByVal Left As Single, ByVal Top As Single,
-                                      Optional ByVal Anchor As Object = Nothing) As Shape
-            Dim s = Make(Microsoft.Office.Core.MsoShapeType.msoTextEffect, TryCast(Anchor, Range), Text.Length * FontSize * 0.6F, FontSize * 1.2F)
+                                      ByVal FontBold As Microsoft.Office.Core.MsoTriState, ByVal FontItalic As Microsoft.Office.Core.MsoTriState, ByVal Left As Single, ByVal Top As Single) As Shape
+            Dim s = Make(Microsoft.Office.Core.MsoShapeType.msoTextEffect, Nothing, Text.Length * FontSize * 0.6F, FontSize * 1.2F)
             s.Left = Left : s.Top = Top
             With s.TextEffect
                 .Text = Text : .FontName = FontName : .FontSize = FontSize : .FontBold = FontBold : .FontItalic = FontItalic : .PresetTextEffect = PresetTextEffect

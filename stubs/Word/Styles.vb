@@ -18,11 +18,6 @@ Namespace Microsoft.Office.Interop.Word
         Public Property NameLocal As String
         Public ReadOnly Property Type As WdStyleType
         Public ReadOnly Property BuiltIn As Boolean
-        Public Property Description As String = ""
-
-        Public Overrides Function ToString() As String
-            Return NameLocal
-        End Function
 
         ''' <summary>Built-in styles every document has, with the Office defaults that matter here.</summary>
         Friend Shared Sub AddBuiltIns(ByVal d As Document)
@@ -66,35 +61,14 @@ Namespace Microsoft.Office.Interop.Word
             doc = d
         End Sub
 
-        ''' <summary>Word's WdBuiltinStyle numbers for the styles above.</summary>
-        Private Shared Function BuiltinName(ByVal n As Integer) As String
-            Select Case n
-                Case -1 : Return "Normal"
-                Case -10 To -2 : Return "Heading " & (-n - 1)
-                Case -63 : Return "Title"
-                Case -75 : Return "Subtitle"
-                Case -180 : Return "List Paragraph"
-                Case -35 : Return "Caption"
-                Case -28 To -20 : Return "TOC " & (-n - 19)
-                Case -32 : Return "Header"
-                Case -33 : Return "Footer"
-                Case -66 : Return "Default Paragraph Font"
-                Case -86 : Return "Hyperlink"
-                Case -88 : Return "Strong"
-                Case -89 : Return "Emphasis"
-                Case -155 : Return "Table Grid"
-            End Select
-            Return ""
-        End Function
-
         Friend Function Find(ByVal name As String) As Style
             Return doc.StyleList.FirstOrDefault(Function(s) String.Equals(s.NameLocal, name, StringComparison.OrdinalIgnoreCase))
         End Function
 
-        ''' <summary>A style from a Style, a name or a WdBuiltinStyle number; an unknown one is an error as in Word.</summary>
+        ''' <summary>A style from a Style or a name; an unknown one is an error as in Word.</summary>
         Friend Function Resolve(ByVal v As Object) As Style
             If TypeOf v Is Style Then Return DirectCast(v, Style)
-            Dim name = If(TypeOf v Is String, CStr(v), BuiltinName(CInt(v)))
+            Dim name = CStr(v)
             Dim s = Find(name)
             If s Is Nothing Then Throw New System.Runtime.InteropServices.COMException("The requested member of the collection does not exist. (style " & name & ")")
             Return s
@@ -102,14 +76,15 @@ Namespace Microsoft.Office.Interop.Word
 
         Default Public Overrides ReadOnly Property Item(ByVal Index As Object) As Style
             Get
-                If TypeOf Index Is Integer AndAlso CInt(Index) > 0 Then Return List(CInt(Index) - 1)
                 Return Resolve(Index)
             End Get
         End Property
 
-        Public Function Add(ByVal Name As String, Optional ByVal Type As Object = WdStyleType.wdStyleTypeParagraph) As Style
+        ''' <summary>A new paragraph style based on Normal.</summary>
+        Public Function Add(ByVal Name As String) As Style
             If Find(Name) IsNot Nothing Then Throw New System.Runtime.InteropServices.COMException("A style with this name already exists.")
-            Dim s As New Style(doc, Name, CType(CInt(Type), WdStyleType), False) With {.BaseName = If(CInt(Type) = WdStyleType.wdStyleTypeParagraph, "Normal", "")}
+            Dim s As New Style(doc, Name, WdStyleType.wdStyleTypeParagraph, False)
+            s.BaseName = "Normal"
             Find("Normal").Fmt.CopyFontTo(s.Fmt)
             doc.StyleList.Add(s)
             Return s

@@ -16,8 +16,6 @@ Namespace Microsoft.Office.Interop.Word
 
         Public Property Title As String = ""
         Public Property Descr As String = ""
-        Public Property PreferredWidthType As Integer = 1
-        Public Property AllowAutoFit As Boolean = True
 
         Public ReadOnly Property Range As Range
             Get
@@ -59,7 +57,6 @@ Namespace Microsoft.Office.Interop.Word
         End Function
 
         Public Sub AutoFitBehavior(ByVal Behavior As WdAutoFitBehavior)
-            AllowAutoFit = Behavior <> WdAutoFitBehavior.wdAutoFitFixed
             If Behavior = WdAutoFitBehavior.wdAutoFitWindow Then
                 Dim sec = Rng.St.Doc.PageSetup
                 Dim total = sec.PageWidth - sec.LeftMargin - sec.RightMargin
@@ -130,8 +127,7 @@ Namespace Microsoft.Office.Interop.Word
         End Sub
 
         ''' <summary>Inserts an empty table at the range (replacing its text), starting a new paragraph after it.</summary>
-        Public Function Add(ByVal Range As Range, ByVal NumRows As Integer, ByVal NumColumns As Integer, Optional ByVal DefaultTableBehavior As Object = Nothing,
-                            Optional ByVal AutoFitBehavior As Object = Nothing) As Table
+        Public Function Add(ByVal Range As Range, ByVal NumRows As Integer, ByVal NumColumns As Integer) As Table
             Dim a = Range.S
             Range.St.Remove(Range.S, Range.E)
             If a > 0 AndAlso Not Story.IsMark(Range.St.Chars(a - 1).C) Then Range.St.Insert(a, vbCr) : a += 1
