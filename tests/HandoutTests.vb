@@ -59,7 +59,8 @@ Public Class HandoutTests
         Return Saved(deck)
     End Function
 
-    ''' <summary>Default layout # 1 in portrait: the cover carries slide 1's picture; each slide its notes below and a writing block.</summary>
+    ''' <summary>Default layout # 1 in portrait: the cover carries slide 1's picture (only when its box is ticked), the logo and
+    ''' the title; each slide its notes below and a writing block.</summary>
     <Fact>
     Public Sub RibbonBuildsHandoutWithCoverSlidesAndNotesInOrder()
         Dim d = Build("HandoutDeck", Sub(f) f.TextBox_Doc_Title.Text = "My Handout")
@@ -69,9 +70,10 @@ Public Class HandoutTests
         Assert.DoesNotContain(-1, order)
         Assert.Equal(order.OrderBy(Function(i) i), order)
         Assert.DoesNotContain("Notes 2", text)
-        Assert.Equal("Title", d.Paragraphs(2).Style.NameLocal)
-        Assert.Equal(3, d.InlineShapes.Count)
+        Assert.Equal("Title", d.Paragraphs(3).Style.NameLocal)
+        Assert.Equal(4, d.InlineShapes.Count)
         Assert.Equal(16 / 9, d.InlineShapes(1).Width / d.InlineShapes(1).Height, 2) ' the cover's picture of the 16:9 slide 1
+        Assert.Equal(200 / 60, d.InlineShapes(2).Width / d.InlineShapes(2).Height, 2) ' the 200x60 logo
         Assert.Equal(2, d.Tables.Count)
         Assert.True(d.Tables.Cast(Of Wd.Table)().All(Function(t) t.Range.Text.Trim(ChrW(13), ChrW(7)) = "" And t.Range.Start > text.IndexOf("Notes 1")))
         Assert.DoesNotContain(My.Resources.Doc_PresenterTime, text)
@@ -80,6 +82,11 @@ Public Class HandoutTests
         Assert.NotEqual(Wd.WdLineStyle.wdLineStyleNone, d.Sections(2).Borders(Wd.WdBorderType.wdBorderTop).LineStyle)
         Assert.Equal("1", ppt.Slides(1).Tags("pNbr"))
         Assert.EndsWith("HandoutDeck.docx", ppt.Slides(1).Tags("pAth1"))
+        d = Build("NoCopyDeck", Sub(f) f.ChkBoxCoverPage.Checked = False)
+        Assert.Equal("Title", d.Paragraphs(2).Style.NameLocal)
+        Assert.Equal(3, d.InlineShapes.Count)
+        Assert.Equal(200 / 60, d.InlineShapes(1).Width / d.InlineShapes(1).Height, 2)
+        Assert.Equal(2, d.Sections.Count)
     End Sub
 
     ''' <summary>Slides 1 and 3 share a page in the two- and four-slide layouts.</summary>

@@ -684,8 +684,9 @@ Module wrdDocs
 
     ''' <summary>
     ''' Builds the Word handout of pptFile from the template ThisAddIn.sFile in the MASTER folder with the settings
-    ''' frmDocCreate leaves here: the cover page (with the picture of slide 1), then the slides not tagged Skip, page by
-    ''' page as their layout groups (gPGBmkNbr 1, 2, ...) and gPGLayout codes say. Saved in ThisAddIn.uPrefSaveFile.
+    ''' frmDocCreate leaves here: the cover page (the picture of slide 1 when CoverPage, the logo, the title and the
+    ''' subtitle), then the slides not tagged Skip, page by page as their layout groups (gPGBmkNbr 1, 2, ...) and
+    ''' gPGLayout codes say. Saved in ThisAddIn.uPrefSaveFile.
     ''' </summary>
     Public Function PPTDoc_New() As Boolean
         Dim doc As Word.Document = Nothing, rng As Word.Range = Nothing
@@ -706,6 +707,7 @@ Module wrdDocs
             ppt = pApp.Presentations.Open(pptFile)
             Call SetBookmarkValues(ppt)
             TemplateDoc = ThisAddIn.zPfMstr & ThisAddIn.sFile
+            LogoFile = ThisAddIn.uPreflogoFile
             wrkDir = IO.Path.GetTempPath()
             notesDoc = wApp.Documents.Add()
             doc = wApp.Documents.Add(Template:=TemplateDoc)
@@ -715,11 +717,12 @@ Module wrdDocs
                 With doc.PageSetup
                     AddSlidePicture(doc, ppt.Slides(1), AddPara(doc, "", "Normal", Nothing), .PageWidth - .LeftMargin - .RightMargin, (.PageHeight - .TopMargin - .BottomMargin) / 2)
                 End With
-                AddPara(doc, PresentationName, "Title", Nothing)
-                AddPara(doc, PresentationSubtitle, "Subtitle", Nothing)
-                ' The cover is section 1 alone: AddPageBorder frames only the first page of section 1.
-                EndOf(doc).InsertBreak(Word.WdBreakType.wdSectionBreakNextPage)
             End If
+            If LogoOK(LogoFile) Then doc.InlineShapes.AddPicture(LogoFile, False, True, AddPara(doc, "", "Normal", Nothing))
+            AddPara(doc, PresentationName, "Title", Nothing)
+            AddPara(doc, PresentationSubtitle, "Subtitle", Nothing)
+            ' The cover is section 1 alone: AddPageBorder frames only the first page of section 1.
+            EndOf(doc).InsertBreak(Word.WdBreakType.wdSectionBreakNextPage)
 
             n = 0
             For Each sld In ppt.Slides
