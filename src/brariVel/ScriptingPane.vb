@@ -442,21 +442,14 @@ L0:
         sld.Shapes.Title.TextFrame.TextRange.Text = s(0)
         sld.Shapes.Placeholders(2).TextFrame.TextRange.Text = s(1)
         sld.NotesPage.Shapes.Placeholders(2).TextFrame.TextRange.Text = s(2)
-        If s(3) <> "" Then
-            sld.Tags.Add("Topic", s(3))
-        Else
-            sld.Tags.Delete("Topic")
-        End If
-        If s(4) <> "" Then
-            sld.Tags.Add("Sub Topic", s(4))
-        Else
-            sld.Tags.Delete("Sub Topic")
-        End If
-        If s(5) <> "" Then
-            sld.Tags.Add("Minutes", s(5))
-        Else
-            sld.Tags.Delete("Minutes")
-        End If
+        Dim tagNames As String() = {"Topic", "Sub Topic", "Minutes"}
+        For i As Integer = 0 To 2
+            If s(i + 3) <> "" Then
+                sld.Tags.Add(tagNames(i), s(i + 3))
+            Else
+                sld.Tags.Delete(tagNames(i))
+            End If
+        Next
     End Sub
 
     ''' <summary>Gives the slides of myPresentation in order the script's slides, adding the slides it lacks and

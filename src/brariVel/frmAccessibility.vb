@@ -293,7 +293,8 @@ Public Class frmAccessibility
             Dim title As String = item(0) & " " & n(item(0))
             Dim descr As String = title
             If TypeOf item(1) Is Word.Hyperlink Then descr = item(1).Address
-            If ReplaceExisting.Checked OrElse (GetAltText(item(1))(0) = "" AndAlso GetAltText(item(1))(1) = "") Then SetAltText(item(1), title, descr)
+            Dim alt As String() = GetAltText(item(1))
+            If ReplaceExisting.Checked OrElse (alt(0) = "" AndAlso alt(1) = "") Then SetAltText(item(1), title, descr)
         Next
     End Sub
 
@@ -361,8 +362,9 @@ Public Class frmAccessibility
         If startLoopCount = 0 Then reviewObjects = CheckedObjects()
         If startLoopCount < reviewObjects.Count Then
             Dim item = reviewObjects(startLoopCount)
-            TextBox_Title.Text = GetAltText(item(1))(0)
-            TextBox_Description.Text = GetAltText(item(1))(1)
+            Dim alt As String() = GetAltText(item(1))
+            TextBox_Title.Text = alt(0)
+            TextBox_Description.Text = alt(1)
             MsgText.Text = item(0) & " " & (startLoopCount + 1) & " / " & reviewObjects.Count
             startLoopCount = startLoopCount + 1
         Else

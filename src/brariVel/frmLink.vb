@@ -79,40 +79,11 @@ Partial Public Class frmLink
             Button_Selective.Checked = True
         End If
 
-        Dim _cntEmbedded As Long = 0
-        Dim _cntLinked As Long = 0
-        Dim _cntOther As Long = 0
         ' Setting Checked above raises CheckedChanged, which sets blnAction. Resetting it here,
         ' after the scope is chosen, means blnAction becomes True only when the user changes the
         ' scope.
         blnAction = False
-        ' Floating shapes come from ShapeRange and in-line pictures from InlineShapes, so both
-        ' loops are needed for a full count.
-        For Each sh As Microsoft.Office.Interop.Word.Shape In myRange.ShapeRange
-            Select Case sh.Type
-                Case Microsoft.Office.Core.MsoShapeType.msoPicture
-                    _cntEmbedded += 1
-                Case Microsoft.Office.Core.MsoShapeType.msoLinkedPicture
-                    _cntLinked += 1
-                Case Else
-                    _cntOther += 1
-            End Select
-        Next
-
-        For Each ilsh As Microsoft.Office.Interop.Word.InlineShape In myRange.InlineShapes
-            Select Case ilsh.Type
-                Case Microsoft.Office.Interop.Word.WdInlineShapeType.wdInlineShapePicture
-                    _cntEmbedded += 1
-                Case Microsoft.Office.Interop.Word.WdInlineShapeType.wdInlineShapeLinkedPicture
-                    _cntLinked += 1
-                Case Else
-                    _cntOther += 1
-            End Select
-        Next
-
-        ' These counts are taken at load; OK counts again after its changes.
-        cntLinked.Text = _cntLinked.ToString
-        cntEmbedded.Text = _cntEmbedded.ToString
+        CountPictures()
         MsgText.Text = MyTexts.Optn_Link_Info
         MsgText.ForeColor = Color.Blue
 
@@ -227,29 +198,46 @@ Partial Public Class frmLink
             MsgBox(ex.Message, MsgBoxStyle.Critical, MyTexts.Optn_Link)
         End Try
 
+        CountPictures()
+        MsgText.Text = MyTexts.Optn_Done & (iEmbedded + iLinked).ToString
+        MsgText.ForeColor = Color.Blue
+        Cancel_Button.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Counts the embedded and linked pictures of myRange into cntEmbedded and cntLinked: at load, and again by OK
+    ''' after its changes.
+    ''' </summary>
+    Private Sub CountPictures()
         Dim _cntEmbedded As Long = 0
         Dim _cntLinked As Long = 0
+        Dim _cntOther As Long = 0
+        ' Floating shapes come from ShapeRange and in-line pictures from InlineShapes, so both
+        ' loops are needed for a full count.
         For Each sh As Microsoft.Office.Interop.Word.Shape In myRange.ShapeRange
             Select Case sh.Type
                 Case Microsoft.Office.Core.MsoShapeType.msoPicture
                     _cntEmbedded += 1
                 Case Microsoft.Office.Core.MsoShapeType.msoLinkedPicture
                     _cntLinked += 1
+                Case Else
+                    _cntOther += 1
             End Select
         Next
+
         For Each ilsh As Microsoft.Office.Interop.Word.InlineShape In myRange.InlineShapes
             Select Case ilsh.Type
                 Case Microsoft.Office.Interop.Word.WdInlineShapeType.wdInlineShapePicture
                     _cntEmbedded += 1
                 Case Microsoft.Office.Interop.Word.WdInlineShapeType.wdInlineShapeLinkedPicture
                     _cntLinked += 1
+                Case Else
+                    _cntOther += 1
             End Select
         Next
-        cntEmbedded.Text = _cntEmbedded.ToString
+
         cntLinked.Text = _cntLinked.ToString
-        MsgText.Text = MyTexts.Optn_Done & (iEmbedded + iLinked).ToString
-        MsgText.ForeColor = Color.Blue
-        Cancel_Button.Focus()
+        cntEmbedded.Text = _cntEmbedded.ToString
     End Sub
 
     ''' <summary>

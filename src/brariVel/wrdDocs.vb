@@ -928,12 +928,11 @@ Module wrdDocs
 
     ''' <summary>Writes the slide's notes (only the audience's part when nTag names one) at the end of the cell or document.</summary>
     Private Sub AddNotes(ByVal doc As Word.Document, ByVal sld As PowerPoint.Slide, ByVal nTag As String, ByVal cel As Word.Cell)
-        Dim rng As Word.Range
-        notesDoc.Content.Text = sld.NotesPage.Shapes.Placeholders(2).TextFrame.TextRange.Text
-        rng = AddPara(doc, "", "Normal", cel)
+        Dim rng As Word.Range = AddPara(doc, "", "Normal", cel)
         If nTag = "" Then
-            rng.Text = notesDoc.Range(0, notesDoc.Content.End - 1).Text
+            rng.Text = sld.NotesPage.Shapes.Placeholders(2).TextFrame.TextRange.Text
         Else
+            notesDoc.Content.Text = sld.NotesPage.Shapes.Placeholders(2).TextFrame.TextRange.Text
             PasteNotesSpecial(rng, sld, notesDoc.Content, "[" & nTag & "]", "[/" & nTag & "]")
         End If
     End Sub
