@@ -157,6 +157,21 @@ Public Class HandoutTests
         Assert.False(wrdDocs.ProducerOnlyNotes)
     End Sub
 
+    ''' <summary>A layout number past the list's 18, left in its box while switching between default and selective layouts.</summary>
+    <Fact>
+    Public Sub LayoutSwitchLeavesANumberPastTheListUnselected()
+        OpenDeck(Prepare("SwitchDeck"))
+        Dim f As New frmDocCreate
+        f.Show()
+        f.TextBox_DefaultLayout.Text = "19"
+        f.Button_Lay_Selective.Checked = True
+        f.TextBox_SelectiveLayout.Text = "20"
+        f.Button_Lay_Default.Checked = True
+        f.Button_Lay_Selective.Checked = True
+        Assert.Equal(0, f.ListBox2.SelectedIndex)
+        f.Close()
+    End Sub
+
     <Fact>
     Public Sub TagEditsAreSavedAndListedByViewTags()
         Dim deck = Prepare("TagsDeck", blank3:=True)

@@ -504,7 +504,7 @@ selledor:
             Button_Add_Selective.Enabled = False
             TextBox_Selective_Slides.Enabled = False
             TextBox_SelectiveLayout.Enabled = False
-            If IsNumeric(TextBox_DefaultLayout.Text) Then
+            If IsNumeric(TextBox_DefaultLayout.Text) AndAlso (TextBox_DefaultLayout.Text >= 1 And TextBox_DefaultLayout.Text <= 18) Then
                 selectedIndex = CInt(TextBox_DefaultLayout.Text)
                 selectedIndex = selectedIndex - 1
                 ListBox2.SelectedIndex = selectedIndex
@@ -522,7 +522,7 @@ selledor:
             Button_Add_Selective.Enabled = True
             TextBox_Selective_Slides.Enabled = True
             TextBox_SelectiveLayout.Enabled = True
-            If IsNumeric(TextBox_SelectiveLayout.Text) Then
+            If IsNumeric(TextBox_SelectiveLayout.Text) AndAlso (TextBox_SelectiveLayout.Text >= 1 And TextBox_SelectiveLayout.Text <= 18) Then
                 selectedIndex = CInt(TextBox_SelectiveLayout.Text)
                 selectedIndex = selectedIndex - 1
                 ListBox2.SelectedIndex = selectedIndex
@@ -620,7 +620,7 @@ selledor:
         MsgText.Text = Nothing
         MsgText.ForeColor = Color.Blue
 
-        TextBox_DefaultLayout.Text.Replace("#", "")
+        TextBox_DefaultLayout.Text = TextBox_DefaultLayout.Text.Replace("#", "")
         If TextBox_DefaultLayout.Text = Nothing Then
             Beep()
             MsgText.Text = My.Resources.Doc_LayoutMissing
@@ -661,7 +661,7 @@ selledor:
         MsgText.Text = Nothing
         MsgText.ForeColor = Color.Blue
 
-        TextBox_SelectiveLayout.Text.Replace("#", "")
+        TextBox_SelectiveLayout.Text = TextBox_SelectiveLayout.Text.Replace("#", "")
         If TextBox_SelectiveLayout.Text = Nothing Then
             Beep()
             MsgText.Text = My.Resources.Doc_LayoutMissing
