@@ -2139,16 +2139,16 @@ namespace brariVel
                     Button_Org_Selledor.Checked = true;
                     ListBox1.Items.Add(Resources2.Text44() + ": " + Button_Org_Selledor.Text);
                     int num;
-                    // The layout tag is read by its first two characters. If they form a number,
-                    // the list position is that number plus one; otherwise the first layout is
-                    // used. For example, a tag starting with "4" selects "Slide Layout # 5".
-                    if (!Information.IsNumeric(Strings.Left(settings[5], 2)))
+                    // The layout tag holds a layout name. Its position in layoutNames plus one is
+                    // the list position; a name not found there selects the first layout. For
+                    // example, "Mesa Blue" selects "Slide Layout # 5".
+                    if (Array.IndexOf(layoutNames, settings[5]) < 0)
                     {
                         num = 1;
                     }
                     else
                     {
-                        num = (int)Math.Round(Conversions.ToDouble(Strings.Left(settings[5], 2)) + 1.0);
+                        num = Array.IndexOf(layoutNames, settings[5]) + 1;
                     }
                     TextBox_DefaultLayout.Text = num.ToString();
                     // ListBox2 is zero-based, while the text box shows the one-based layout
@@ -2299,12 +2299,10 @@ namespace brariVel
                     {
                         TextBox_Doc_Title.Text = pptSource.Slides[1].Tags["DocTitle"];
                         settings[0] = TextBox_Doc_Title.Text;
-                        ListBox1.Items.Add(Resources2.Text16() + ": " + settings[0]);
                         if (Operators.CompareString(pptSource.Slides[1].Tags["DocSubtitle"], "", false) != 0)
                         {
                             TextBox_Doc_Subtitle.Text = pptSource.Slides[1].Tags["DocSubtitle"];
                             settings[1] = TextBox_Doc_Subtitle.Text;
-                            ListBox1.Items.Add(Resources2.Text15() + ": " + settings[1]);
                         }
                     }
                     else
@@ -2326,7 +2324,6 @@ namespace brariVel
                                     }
                                     TextBox_Doc_Title.Text = shape.TextFrame.TextRange.Text;
                                     settings[0] = TextBox_Doc_Title.Text;
-                                    ListBox1.Items.Add(Resources2.Text16() + ": " + settings[0]);
                                 }
                                 else if (ppPlaceholderType == PPT.PpPlaceholderType.ppPlaceholderSubtitle)
                                 {
@@ -2336,20 +2333,21 @@ namespace brariVel
                                         {
                                             TextBox_Doc_Subtitle.Text = shape.TextFrame.TextRange.Text;
                                             settings[1] = TextBox_Doc_Subtitle.Text;
-                                            ListBox1.Items.Add(Resources2.Text15() + ": " + settings[1]);
                                         }
                                         else
                                         {
-                                            // An empty subtitle placeholder still adds a list row,
-                                            // using whatever the subtitle box already holds.
+                                            // An empty subtitle placeholder takes whatever the
+                                            // subtitle box already holds.
                                             settings[1] = TextBox_Doc_Subtitle.Text;
-                                            ListBox1.Items.Add(Resources2.Text15() + ": " + settings[1]);
                                         }
                                     }
                                 }
                             }
                         }
                     }
+                    // Rows 0 and 1 are the title and subtitle, as in the saved-settings branch.
+                    ListBox1.Items.Add(Resources2.Text16() + ": " + settings[0]);
+                    ListBox1.Items.Add(Resources2.Text15() + ": " + settings[1]);
                     if (!ChkBoxCoverPage.Checked)
                     {
                         settings[2] = Resources2.StringResource1404();
@@ -2403,6 +2401,7 @@ namespace brariVel
                     // A new presentation starts with the first layout as its default.
                     settings[5] = layoutNames[0];
                     ListBox2.SelectedIndex = 0;
+                    ListBox1.Items.Add(Resources2.Text32() + ": " + 1);
                     settings[6] = Resources2.StringResource1404();
                     ListBox1.Items.Add(Resources2.Text27() + ": " + settings[6]);
                     settings[7] = Resources2.StringResource1404();
@@ -2445,6 +2444,8 @@ namespace brariVel
                     ListBox1.Items.Add(Resources2.Text47() + ": " + settings[12]);
                     settings[13] = Resources2.StringResource1404();
                     ListBox1.Items.Add(Resources2.Text52() + ": " + settings[13]);
+                    settings[14] = Resources2.StringResource1404();
+                    ListBox1.Items.Add(Resources2.Text53() + ": " + settings[14]);
                 }
                 isLoading = false;
                 // This resets the selection sentinel after the SelectedIndex changes made during
@@ -2539,7 +2540,7 @@ namespace brariVel
                 TextBox_SelectiveLayout.Enabled = false;
                 // The box holds a one-based layout number, and it is converted to a zero-based
                 // list index before the list selection is moved.
-                if (Information.IsNumeric(TextBox_DefaultLayout.Text))
+                if (Information.IsNumeric(TextBox_DefaultLayout.Text) && !(Conversions.ToDouble(TextBox_DefaultLayout.Text) < 1.0 | Conversions.ToDouble(TextBox_DefaultLayout.Text) > 18.0))
                 {
                     layoutIndex = Conversions.ToInteger(TextBox_DefaultLayout.Text);
                     layoutIndex--;
@@ -2565,7 +2566,7 @@ namespace brariVel
                 TextBox_SelectiveLayout.Enabled = true;
                 // This mirrors the default-layout handler, using the selective layout number
                 // instead.
-                if (Information.IsNumeric(TextBox_SelectiveLayout.Text))
+                if (Information.IsNumeric(TextBox_SelectiveLayout.Text) && !(Conversions.ToDouble(TextBox_SelectiveLayout.Text) < 1.0 | Conversions.ToDouble(TextBox_SelectiveLayout.Text) > 18.0))
                 {
                     layoutIndex = Conversions.ToInteger(TextBox_SelectiveLayout.Text);
                     layoutIndex--;
@@ -2612,8 +2613,10 @@ namespace brariVel
                     TextBox_DefaultLayout.Text = null;
                     return;
                 }
-                // layoutIndex here is the value last set elsewhere in the form, not the number
-                // typed in the box. The stored setting is the layout's name, not its number.
+                // The typed layout number (1 to 18) becomes a zero-based index into layoutNames.
+                // The stored setting is the layout's name, not its number.
+                layoutIndex = Conversions.ToInteger(TextBox_DefaultLayout.Text);
+                layoutIndex--;
                 settings[5] = layoutNames[layoutIndex];
                 TextBox_DefaultLayout.Text = Conversions.ToString(layoutIndex + 1);
                 // Row 5 of ListBox1 holds the default-layout line, following the fixed row order
@@ -2694,8 +2697,8 @@ namespace brariVel
             {
                 MsgText.Text = null;
                 MsgText.ForeColor = Color.Blue;
-                // Only the list row is removed. The settings array keeps its entries at their
-                // original indexes while selectiveCount drops by one.
+                // The slots follow the rows, so the entries after the removed one move up a slot.
+                Array.Copy(settings, ListBox1.SelectedIndex + 1, settings, ListBox1.SelectedIndex, settings.Length - ListBox1.SelectedIndex - 1);
                 ListBox1.Items.Remove(RuntimeHelpers.GetObjectValue(ListBox1.Items[ListBox1.SelectedIndex]));
                 TextBox_SelectiveLayout.Text = "";
                 MsgText.Text = Resources2.StringResource934();
@@ -2799,8 +2802,7 @@ namespace brariVel
                 pptSource.Slides[1].Tags.Add("DocHideNotes", settings[7]);
                 pptSource.Slides[1].Tags.Add("DocHideCapture", settings[8]);
                 // These flags are reset to false before the checkboxes set them, so a value left
-                // over from an earlier run does not carry over. IsTracking is set to true when
-                // checked but is not reset here.
+                // over from an earlier run does not carry over.
                 OfficeTools.OfficeDocumentTools.IsSlideHidden = false;
                 OfficeTools.OfficeDocumentTools.KeepFormatting = false;
                 OfficeTools.OfficeDocumentTools.ShowWarnings = false;
@@ -2821,6 +2823,7 @@ namespace brariVel
                 pptSource.Slides[1].Tags.Add("DocProducer", settings[14]);
                 OfficeTools.OfficeDocumentTools.HasErrors = false;
                 OfficeTools.OfficeDocumentTools.IsSaved = false;
+                OfficeTools.OfficeDocumentTools.IsTracking = false;
                 if (ChkBoxPresenter.Checked)
                 {
                     OfficeTools.OfficeDocumentTools.HasErrors = true;
