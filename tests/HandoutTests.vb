@@ -165,6 +165,8 @@ Public Class HandoutTests
                                Dim t = CType(frm, frmTags)
                                Dim last = CStr(t.ListBox1.Items(t.ListBox1.Items.Count - 1)) ' the untitled skipped slide's own row
                                Assert.True(last.Contains(My.Resources.Tags_DoNotExtract) And last.Contains("<" & My.Resources.cMsg_Slide & " 3>"))
+                               t.ListBox1.SelectedIndex = t.ListBox1.Items.Count - 1 ' selecting that row shows slide 3
+                               Assert.Equal(3, PowerPoint.Application.Running.ActiveWindow.View.Slide.SlideNumber)
                                t.ListBox1.SelectedIndex = 2
                                t.TopicName.Text = "Middle"
                                Click(t.AddTopic)
@@ -180,6 +182,28 @@ Public Class HandoutTests
         Dim items = OpenForm(Of frmViewTags)().ListBox1.Items.Cast(Of String)().ToList()
         Assert.Contains("      Topic = Middle", items)
         Assert.Equal("      Skip = Y", items.Last())
+    End Sub
+
+    ''' <summary>Without a deck the dialog shows why and Word comes back; a save that fails leaves the deck's file as it was.</summary>
+    <Fact>
+    Public Sub TagsDialogWithoutDeckOrFailedSaveKeepsWordAndSavedTags()
+        Dim deck = Prepare("KeptTagsDeck", blank3:=True)
+        Dim idle As New PowerPoint.Application ' running, no presentation
+        Harness.OnDialog = Sub(frm) Assert.Equal(Color.Red, CType(frm, frmTags).MsgText.ForeColor)
+        Call New frmTags().ShowDialog()
+        Assert.Equal(Wd.WdWindowState.wdWindowStateMaximize, Harness.Word.ActiveDocument.ActiveWindow.WindowState)
+        Dim ppt = OpenDeck(deck)
+        ppt.Slides(1).Tags.Add("selledorDocTopics", "1")
+        Harness.OnDialog = Sub(frm)
+                               ppt.Slides(2).Delete() ' meanwhile in PowerPoint
+                               Click(CType(frm, frmTags).SaveChanges)
+                           End Sub
+        Call New frmTags().ShowDialog()
+        Assert.Single(Harness.Messages, Function(m) m.StartsWith("Err: Tag Load"))
+        Dim saved = OpenDeck(deck)
+        Assert.Equal(3, saved.Slides.Count)
+        Assert.Equal("Intro", saved.Slides(1).Tags("Topic"))
+        Assert.Equal("Y", saved.Slides(3).Tags("Skip"))
     End Sub
 
     <Fact>

@@ -46,21 +46,20 @@ Public Class frmTags
         ' disposed.
         oWindow.WindowState = Word.WdWindowState.wdWindowStateMinimize
 
-        ' Needs PowerPoint running with an active presentation; this runs before the Try, so a
-        ' failure here is not shown in MsgText.
-        pApp = System.Runtime.InteropServices.Marshal.GetActiveObject("PowerPoint.Application")
-        ppt = pApp.ActivePresentation
-        ' Slide 1 tags act as deck-wide flags.
-        gSettings = ppt.Slides(1).Tags("selledorSettingsExist")
-        gTopics = ppt.Slides(1).Tags("selledorDocTopics")
-        ' The doc-topics flag is written by Save whenever at least one marker tag exists, so its
-        ' presence means saved tags can be read back.
-        If gTopics <> "" Then gSkipEntireTopic = True
-
-        Dim SectionCount As Integer = 0
-        Dim tName, tSub, tSkip As String
-
         Try
+            ' Needs PowerPoint running with an active presentation that has slides; a failure
+            ' here is shown in MsgText.
+            pApp = System.Runtime.InteropServices.Marshal.GetActiveObject("PowerPoint.Application")
+            ppt = pApp.ActivePresentation
+            ' Slide 1 tags act as deck-wide flags.
+            gSettings = ppt.Slides(1).Tags("selledorSettingsExist")
+            gTopics = ppt.Slides(1).Tags("selledorDocTopics")
+            ' The doc-topics flag is written by Save whenever at least one marker tag exists, so its
+            ' presence means saved tags can be read back.
+            If gTopics <> "" Then gSkipEntireTopic = True
+
+            Dim SectionCount As Integer = 0
+            Dim tName, tSub, tSkip As String
 
             Cursor.Current = Cursors.WaitCursor
             If MsgText.Text = "111" Then MsgText.Text = ""
@@ -192,7 +191,8 @@ nextone2:
     End Sub
 
     Private Sub frmTags_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
-        pApp.ActiveWindow.WindowState = PowerPoint.PpWindowState.ppWindowMinimized
+        ' PowerPoint has a window to minimize only when Load found an active presentation.
+        If ppt IsNot Nothing Then pApp.ActiveWindow.WindowState = PowerPoint.PpWindowState.ppWindowMinimized
         Dim oDocument As Word.Document = Common.wApp.ActiveDocument
         Dim oWindow As Word.Window = oDocument.ActiveWindow
         oWindow.WindowState = Word.WdWindowState.wdWindowStateMaximize
@@ -209,12 +209,14 @@ nextone2:
         If iSelected.Contains("<" + My.Resources.cMsg_Slide) Then
             On Error Resume Next
             iSelected = Trim(iSelected)
+            iSelected = Replace(iSelected, My.Resources.Tags_DoNotExtract + " ", "")
             iSelected = Replace(iSelected, "<" + My.Resources.cMsg_Slide, "")     ' remove tag
             i = iSelected.IndexOf(">")       ' find end of # between <Slide zz>
             iSelected = Strings.Left(iSelected, i) ' remove stuff from ">" onwards
             ' The leftover number text converts implicitly, e.g. " 12" becomes 12.
             i = iSelected
-            ppt.Slides(i).Select()
+            ' The row shows the slide's number; the deck's first number gives its place in Slides.
+            ppt.Slides(i - ppt.PageSetup.FirstSlideNumber + 1).Select()
             ' Clearing the name field matters: the move handlers refuse to run when it is empty,
             ' so only topic and subtopic rows can be moved.
             TopicName.Text = Nothing
@@ -371,8 +373,8 @@ nextone2:
             MsgText.Text = Nothing
             MsgText.ForeColor = Color.Blue
             Dim x As Integer = ListBox1.SelectedIndex
-            ' Row 0 and no selection are rejected here too.
-            If x < 1 Then
+            ' No selection is rejected here; row 0 can move down.
+            If x < 0 Then
                 Beep()
                 MsgText.Text = My.Resources.frmTags_Invalid
                 MsgText.ForeColor = Color.Red
@@ -439,7 +441,7 @@ nextone2:
         Try
 
             Dim x As Integer = ListBox1.SelectedIndex
-            If x < 1 Then
+            If x < 0 Then
                 Beep()
                 MsgText.Text = My.Resources.frmTags_Invalid
                 MsgText.ForeColor = Color.Red
@@ -487,8 +489,8 @@ nextone2:
 
         Try
 
-            ' Clears and saves every slide's marker tags first, so rows removed from the list
-            ' leave no stale tags behind.
+            ' Clears every slide's marker tags first, so rows removed from the list leave no stale
+            ' tags behind; the file is saved only below, once the new tags are all written.
             TagReset(True)
 
             ' A topic or subtopic row stays pending until the next slide row and is tagged onto
@@ -516,7 +518,9 @@ nextone2:
                     ' Intro", and ">" is found at index 3.
                     SlideNumber = iSelected.IndexOf(">")       ' find end of # between <Slide zz>
                     iSelected = Strings.Left(iSelected, SlideNumber) ' remove stuff from ">" onwards
-                    SlideNumber = iSelected
+                    ' The number shown becomes the slide's place in Slides, as the deck may number
+                    ' its first slide other than 1.
+                    SlideNumber = iSelected - ppt.PageSetup.FirstSlideNumber + 1
                     ' An empty string equals Nothing in VB string comparison, so blank names are
                     ' never written as tags.
                     If topic <> Nothing Then
@@ -578,7 +582,8 @@ nextone2:
     End Sub
 
     ''' <summary>
-    ''' NoMessage True skips both the confirmation and the closing message box and is used by Save.
+    ''' NoMessage True skips both the confirmation and the closing message box, and the saving of
+    ''' the file, which Save does itself once the new tags are written; it is used by Save.
     ''' </summary>
     Sub TagReset(ByRef NoMessage As Boolean)
         Dim i As Integer = 1
@@ -605,7 +610,7 @@ nextone2:
         Loop
         ' Clears any error left by the deletes before the save.
         If Err.Number <> 0 Then Err.Clear()
-        ppt.Save()
+        If NoMessage = False Then ppt.Save()
         Cursor.Current = Cursors.Default
         If NoMessage = False Then MessageBox.Show(My.Resources.TagReset_OutlineRemoved, ThisAddIn.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub

@@ -123,12 +123,18 @@ Namespace Microsoft.Office.Interop.PowerPoint
 
         Public ReadOnly Property Presentation As Presentation
         Public Property WindowState As PpWindowState = PpWindowState.ppWindowNormal
+        Public ReadOnly Property View As New View
 
         ''' <summary>Makes this window's presentation the active one.</summary>
         Public Sub Activate()
             Presentation.Application.Active = Presentation
             If WindowState = PpWindowState.ppWindowMinimized Then WindowState = PpWindowState.ppWindowNormal
         End Sub
+    End Class
+
+    ''' <summary>A window's view: the slide selected in it.</summary>
+    Public Class View
+        Public Property Slide As Slide
     End Class
 
 End Namespace

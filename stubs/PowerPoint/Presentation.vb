@@ -86,7 +86,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
         End Sub
     End Class
 
-    ''' <summary>Slide size in points (1 point = 12700 EMU) and its named kind.</summary>
+    ''' <summary>Slide size in points (1 point = 12700 EMU) and its named kind; the first slide's number.</summary>
     Public Class PageSetup
         Private ReadOnly Pres As Presentation
 
@@ -109,6 +109,14 @@ Namespace Microsoft.Office.Interop.PowerPoint
         Friend ReadOnly Property SlideHeight As Single
             Get
                 Return CSng(Size.Cy.Value / Pptx.Emu)
+            End Get
+        End Property
+
+        ''' <summary>The number the first slide shows: the file's firstSlideNum, 1 when it has none.</summary>
+        Public ReadOnly Property FirstSlideNumber As Integer
+            Get
+                Dim first = Pres.Part.Presentation.FirstSlideNum
+                Return If(first Is Nothing, 1, first.Value)
             End Get
         End Property
 

@@ -94,8 +94,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
 
         Public ReadOnly Property SlideNumber As Integer
             Get
-                Dim first = Pres.Part.Presentation.FirstSlideNum
-                Return Pres.Slides.Ids().IndexOf(Id) + If(first Is Nothing, 1, first.Value)
+                Return Pres.Slides.Ids().IndexOf(Id) + Pres.PageSetup.FirstSlideNumber
             End Get
         End Property
 
@@ -141,8 +140,9 @@ Namespace Microsoft.Office.Interop.PowerPoint
             Deleted = True
         End Sub
 
-        ''' <summary>Selects the slide in its deck's window; no window is drawn here, so nothing shows it.</summary>
+        ''' <summary>Selects the slide in its deck's window, whose View.Slide then gives it; no window is drawn here.</summary>
         Public Sub [Select]()
+            Pres.Windows(1).View.Slide = Me
         End Sub
 
         ''' <summary>
