@@ -569,12 +569,13 @@ namespace brariVel
 		}
 		private void frmMain_FormClosing(object sender, System.Windows.Forms.FormClosingEventArgs e)
 		{
-			// Closing is cancelled only when there are unsaved edits and the user answers No. A
-			// Yes answer closes without saving.
+			// With unsaved edits a Yes answer saves them before closing; a save that fails leaves
+			// xtMade set and keeps the form open. A No answer closes without saving.
 			if (xtMade) {
 				DialogResult response = System.Windows.Forms.MessageBox.Show("Do you wish to save your changes?", "Table of Contents", System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question);
-				if (response == DialogResult.No) {
-					e.Cancel = true;
+				if (response == DialogResult.Yes) {
+					SaveChanges_Click(sender, e);
+					e.Cancel = xtMade;
 				}
 			}
 		}
@@ -599,26 +600,28 @@ namespace brariVel
 		{
 			WordAddIn.Core.WordMacros.WordApp.ActiveDocument.ActiveWindow.WindowState = WdWindowState.wdWindowStateMinimize;
 
-			pptApp = (PowerPoint.Application)Marshal.GetActiveObject("PowerPoint.Application");
-			pptPres = pptApp.ActivePresentation;
-
-			string msgTag;
-			// Tags returns an empty string for a missing name, so this test compares against ""
-			// and not null.
-			msgTag = ((PowerPoint.Slide)pptPres.Slides[1]).Tags["21_Topic_Filters_Mixed"];
-
-			bool hasForcedFilters = false;
-			if (((PowerPoint.Slide)pptPres.Slides[1]).Tags["20_Topic_Filters_Text"] != "") {
-				hasForcedFilters = true;
-			}
-
-			string msg;
-			string msg1;
-			string msg2;
-			bool hasTitle = false;
-
-			int nowSection = 0;
 			try {
+				// PowerPoint must run with an active presentation that has slides; a failure here
+				// shows in MsgText.
+				pptApp = (PowerPoint.Application)Marshal.GetActiveObject("PowerPoint.Application");
+				pptPres = pptApp.ActivePresentation;
+
+				string msgTag;
+				// Tags returns an empty string for a missing name, so this test compares against ""
+				// and not null.
+				msgTag = ((PowerPoint.Slide)pptPres.Slides[1]).Tags["21_Topic_Filters_Mixed"];
+
+				bool hasForcedFilters = false;
+				if (((PowerPoint.Slide)pptPres.Slides[1]).Tags["20_Topic_Filters_Text"] != "") {
+					hasForcedFilters = true;
+				}
+
+				string msg;
+				string msg1;
+				string msg2;
+				bool hasTitle = false;
+
+				int nowSection = 0;
 
 				Cursor.Current = Cursors.WaitCursor;
 				if (MsgText.Text == "Please wait...") {
@@ -662,17 +665,16 @@ namespace brariVel
 							}
 						}
 
-						// An extract mark goes on the last row added for this slide. When a title
-						// was found, that row is the title row.
-						if (msg2 != "") {
-							tpc = Convert.ToString(ListBox1.Items[ListBox1.Items.Count - 1]);
-							ListBox1.Items[ListBox1.Items.Count - 1] = "Extract:   " + "\t" + tpc;
-						}
-
 						// Every slide gets exactly one title row, even when it has no title text.
 						// SaveChanges needs that row to map list positions back to slides.
 						if (!hasTitle) {
 							ListBox1.Items.Add("T:   " + "\t" + "#" + cursl.SlideNumber + "-");
+						}
+
+						// An extract mark goes on the last row added for this slide, its title row.
+						if (msg2 != "") {
+							tpc = Convert.ToString(ListBox1.Items[ListBox1.Items.Count - 1]);
+							ListBox1.Items[ListBox1.Items.Count - 1] = "Extract:   " + "\t" + tpc;
 						}
 						hasTitle = false;
 					}
@@ -775,7 +777,10 @@ namespace brariVel
 		private void frmTags_Disposed(object sender, System.EventArgs e)
 		{
 			// This runs at dispose and brings back the window states changed in frmMain_Shown.
-			pptApp.ActiveWindow.WindowState = PowerPoint.PpWindowState.ppWindowMinimized;
+			// PowerPoint has a window only when frmMain_Shown found an active presentation.
+			if (pptPres != null) {
+				pptApp.ActiveWindow.WindowState = PowerPoint.PpWindowState.ppWindowMinimized;
+			}
 			WordAddIn.Core.WordMacros.WordApp.ActiveDocument.ActiveWindow.WindowState = WdWindowState.wdWindowStateMaximize;
 		}
 
@@ -935,9 +940,8 @@ namespace brariVel
 				MsgText.Text = null;
 				MsgText.ForeColor = Color.Blue;
 				int index = ListBox1.SelectedIndex;
-				// The first row and a missing selection are both turned away here, just as in
-				// MoveUp.
-				if (index < 1) {
+				// A missing selection is turned away here; the first row can move down.
+				if (index < 0) {
 					Interaction.Beep();
 					MsgText.Text = "Cannot move that up one more!";
 					MsgText.ForeColor = Color.Red;
@@ -1010,10 +1014,10 @@ namespace brariVel
 		{
 			try {
 				int index = ListBox1.SelectedIndex;
-				// Index 0 is refused, and so is no selection.
-				if (index < 1) {
+				// No selection is refused.
+				if (index < 0) {
 					Interaction.Beep();
-					MsgText.Text = "Cannot use that on an item listed at position 0 - 'Test' page - Ignoring command.";
+					MsgText.Text = "Nothing is selected - Ignoring command.";
 					MsgText.ForeColor = Color.Red;
 					ListBox1.SelectedItems.Clear();
 					return;
@@ -1099,10 +1103,10 @@ namespace brariVel
 						// by the load code.
 						slideIndex = msgt.IndexOf("-");
 						msgt = Strings.Left(msgt, slideIndex);
-						// The number is the 1-based SlideNumber written at load time. It is used
-						// as an index into Slides, so it only lands on the right slide while the
-						// slide order has not changed since the list was built.
-						slideIndex = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(msgt);
+						// The number is the SlideNumber written at load time; the deck's first
+						// slide number turns it into the index into Slides, so it only lands on the
+						// right slide while the slide order has not changed since the list was built.
+						slideIndex = Microsoft.VisualBasic.CompilerServices.Conversions.ToInteger(msgt) - pptPres.PageSetup.FirstSlideNumber + 1;
 
 						// A Topic or S: name is held until the next slide row and then written to
 						// that slide. Placing a topic row above a slide row is therefore what ties
