@@ -51,6 +51,10 @@ Public Class TextToolsTests
         Assert.Equal("new", doc.Fields(1).Result.Text)
         Assert.True(doc.TrackRevisions)
         Assert.Equal(0, doc.Revisions.Count)
+        ' A read-only document refuses the update; tracking is on again all the same.
+        doc.Protect(Wd.WdProtectionType.wdAllowOnlyReading)
+        Assert.Throws(Of Runtime.InteropServices.COMException)(Sub() Clicks().Update_Click(Nothing))
+        Assert.True(doc.TrackRevisions)
     End Sub
 
     ''' <summary>Items a, b, c | note | d, e all in one numbered list; b is selected.</summary>

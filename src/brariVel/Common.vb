@@ -17,15 +17,17 @@ Module Common
         Dim doc As Word.Document = wApp.ActiveDocument
 
         TrkChgOff()
+        Try
+            doc.Fields.Update()
 
-        doc.Fields.Update()
+            For Each toc As Word.TableOfContents In doc.TablesOfContents
+                toc.Update()
+                toc.TabLeader = Word.WdTabLeader.wdTabLeaderSpaces
 
-        For Each toc As Word.TableOfContents In doc.TablesOfContents
-            toc.Update()
-            toc.TabLeader = Word.WdTabLeader.wdTabLeaderSpaces
-
-        Next
-        TrkChgReset()
+            Next
+        Finally
+            TrkChgReset()
+        End Try
         wApp.ScreenRefresh()
     End Sub
 

@@ -20,6 +20,7 @@ Namespace Microsoft.Office.Interop.Word
         Friend Sel As Selection
         Friend Template As String = ""
         Friend OpenPassword As String = "", WritePassword As String = ""
+        Friend Protection As WdProtectionType = WdProtectionType.wdNoProtection
         Private _name As String
         Private _path As String = ""
 
@@ -205,6 +206,11 @@ Namespace Microsoft.Office.Interop.Word
             Next
             Return n
         End Function
+
+        ''' <summary>Protection against edits; a read-only document refuses field updates, as Word does.</summary>
+        Public Sub Protect(ByVal Type As WdProtectionType)
+            Protection = Type
+        End Sub
 
         Public Sub Activate()
             App.ActiveDoc = Me

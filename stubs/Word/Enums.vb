@@ -120,6 +120,11 @@ Namespace Microsoft.Office.Interop.Word
         wdAlignParagraphJustify = 3
     End Enum
 
+    Public Enum WdProtectionType
+        wdNoProtection = -1
+        wdAllowOnlyReading = 3
+    End Enum
+
     Public Enum WdRelativeHorizontalPosition
         wdRelativeHorizontalPositionMargin = 0
     End Enum

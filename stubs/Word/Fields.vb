@@ -78,6 +78,7 @@ Namespace Microsoft.Office.Interop.Word
         ''' <summary>Computes the result of PAGE, NUMPAGES, DATE, REF, DOCVARIABLE, SEQ and TOC; others keep theirs.</summary>
         Public Function Update() As Boolean
             Dim d = Rng.St.Doc
+            If d.Protection = WdProtectionType.wdAllowOnlyReading Then Throw New System.Runtime.InteropServices.COMException("This method or property is not available because the document is locked for editing.")
             Dim value As String = Nothing
             Select Case Type
                 Case WdFieldType.wdFieldPage : value = d.PageAt(Rng.St, Rng.S).ToString()

@@ -46,30 +46,34 @@ namespace WordAddIn.Core
         {
             var activeDocument = WordApp.ActiveDocument;
             DisableTrackRevisions();
-            // Fields are updated before the contents tables, so headings built from fields are
-            // current when the tables are rebuilt.
-            activeDocument.Fields.Update();
-            IEnumerator enumerator = null;
             try
             {
-                enumerator = activeDocument.TablesOfContents.GetEnumerator();
-                while (enumerator.MoveNext())
+                // Fields are updated before the contents tables, so headings built from fields are
+                // current when the tables are rebuilt.
+                activeDocument.Fields.Update();
+                IEnumerator enumerator = null;
+                try
                 {
-                    var current = (TableOfContents)enumerator.Current;
-                    current.Update();
-                    current.TabLeader = WdTabLeader.wdTabLeaderSpaces;
+                    enumerator = activeDocument.TablesOfContents.GetEnumerator();
+                    while (enumerator.MoveNext())
+                    {
+                        var current = (TableOfContents)enumerator.Current;
+                        current.Update();
+                        current.TabLeader = WdTabLeader.wdTabLeaderSpaces;
+                    }
+                }
+                finally
+                {
+                    if (enumerator is IDisposable)
+                    {
+                        (enumerator as IDisposable).Dispose();
+                    }
                 }
             }
             finally
             {
-                if (enumerator is IDisposable)
-                {
-                    (enumerator as IDisposable).Dispose();
-                }
+                RestoreTrackRevisions();
             }
-            // No try/finally wraps the updates, so if one throws, tracking stays off and
-            // TrackWasOn keeps its value until the next Restore.
-            RestoreTrackRevisions();
             WordApp.ScreenRefresh();
         }
 
