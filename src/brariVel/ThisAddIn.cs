@@ -730,12 +730,12 @@ public sealed class ThisAddIn : Microsoft.Office.Tools.AddInBase
 				// separators. For example, "C:\Users\A\Documents\" becomes "C:\Users\A\Documents",
 				// and LGPMasters becomes "C:\Users\A\Documents\pririNo2100\Scripter\3\Masters\".
 				userProfileDefaultPath = Strings.Left(userProfileDefaultPath, checked(Strings.Len(userProfileDefaultPath) - 1));
-				Strings.Replace(userProfileDefaultPath, @"/", @"\", 1, -1, CompareMethod.Binary);
+				userProfileDefaultPath = Strings.Replace(userProfileDefaultPath, @"/", @"\", 1, -1, CompareMethod.Binary);
 				global::brariVel.ThisAddIn.LGPMasters = userProfileDefaultPath + @"\" + global::brariVel.ThisAddIn.Publisher + @"\" + global::brariVel.ThisAddIn.ProductName + @"\" + global::brariVel.ThisAddIn.ProductVersion + @"\Masters\";
 				// CommonSubPath starts and ends with a backslash, so this gives
 				// "...\Documents\pririNo2100\Scripter\3\Templates\".
 				global::brariVel.ThisAddIn.LGPTemplate = userProfileDefaultPath + global::brariVel.ThisAddIn.CommonSubPath + @"Templates\";
-				Strings.Replace(global::brariVel.ThisAddIn.LGPTemplate, @"/", @"\", 1, -1, CompareMethod.Binary);
+				global::brariVel.ThisAddIn.LGPTemplate = Strings.Replace(global::brariVel.ThisAddIn.LGPTemplate, @"/", @"\", 1, -1, CompareMethod.Binary);
 				// The collection folder defaults to LGPDefault until the preferences file below
 				// names another one. ControlCollectionValue is rebuilt from that default.
 				uPrefCollectionFile = global::brariVel.ThisAddIn.LGPDefault;
@@ -869,6 +869,7 @@ public sealed class ThisAddIn : Microsoft.Office.Tools.AddInBase
 				}
 				if (!File.Exists(global::brariVel.ThisAddIn.LGPMasters + @"Preferences\ControlFreakPrefs.chs"))
 				{
+					Directory.CreateDirectory(global::brariVel.ThisAddIn.LGPMasters + @"Preferences\");
 					File.Copy(global::brariVel.ThisAddIn.ProfileMasterPath + @"Preferences\ControlFreakPrefs.chs", global::brariVel.ThisAddIn.LGPMasters + @"Preferences\ControlFreakPrefs.chs");
 				}
 				if (!Directory.Exists(global::brariVel.ThisAddIn.selledorDirectory))

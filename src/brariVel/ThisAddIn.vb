@@ -332,7 +332,7 @@ Public NotInheritable Class ThisAddIn
             LGPMasters = My.Computer.Registry.GetValue(HKEY_CU_Path, "DORLETOR_MasterPath", Nothing) & "MASTER\"
             ScripterTemplatePath = LGPMasters & "Templates\"
 
-            Replace(ScripterTemplatePath, "\\", "\")
+            ScripterTemplatePath = Replace(ScripterTemplatePath, "\\", "\")
 
 
             ' Falls back to the My Documents folder computed when the class loaded.
@@ -460,8 +460,8 @@ Public NotInheritable Class ThisAddIn
         If Ribbon1.addinRegisteredOk = False Then
             Exit Sub
         End If
-        If Not Common.getDocVariable("PririnoLinkList", Common.wApp.ActiveDocument) = "" Then
-            Common.styString = Common.getDocVariable("PririnoLinkList", Common.wApp.ActiveDocument)
+        If Not Common.getDocVariable("PririnoLinkList", Doc) = "" Then
+            Common.styString = Common.getDocVariable("PririnoLinkList", Doc)
         End If
     End Sub
 

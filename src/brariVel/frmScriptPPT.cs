@@ -33,7 +33,7 @@ namespace brariVel
             this.DontSaveWord = false;
             this.saveScripterInit = false;
             this.myDocumentsPath = System.Environment.GetFolderPath(System.Environment.SpecialFolder.Personal);
-            this.desktopPath = Environment.GetFolderPath(Environment.SpecialFolder.Personal) + "\\Desktop\\";
+            this.desktopPath = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory) + "\\";
         }
 
         [DebuggerNonUserCode()]
