@@ -87,6 +87,34 @@ Public Class PaneTests
     End Sub
 
     <Fact>
+    Public Sub UpdateTakesTheDeckPickedEachTime()
+        Dim doc As Word.Document = Nothing
+        Dim pane = Open(doc, "Intro")
+        Sel(doc, 1) : pane.Button_MarkTitle.PerformClick()
+        Dim dir = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "panetest" & Guid.NewGuid().ToString("N"))).FullName
+        Dim two = IO.Path.Combine(dir, "Two.pptx")
+        Call New PowerPoint.Application().Presentations.Add().SaveAs(two)
+        Dim ppt As New PowerPoint.Application()
+        Dim one = ppt.Presentations.Add()
+        one.SaveAs(IO.Path.Combine(dir, "One.pptx"))
+        ' First the open deck from the list, then "open another file" and the file Two.
+        Dim pick = "ListBox1"
+        Harness.OnDialog = Sub(frm)
+                               Dim o = DirectCast(frm, frmFileIsOpen)
+                               If pick = "ListBox1" Then o.ListBox1.SelectedIndex = 0 Else o.RadioButton2.Checked = True
+                               o.OK_Button.PerformClick()
+                           End Sub
+        pane.Radio_UpdatePPT.Checked = True
+        pane.Button_GoFinal.PerformClick()
+        Assert.Equal("Intro", one.Slides(1).Shapes.Title.TextFrame.TextRange.Text)
+        pick = "RadioButton2"
+        FileAnswers.Enqueue({two})
+        pane.Button_GoFinal.PerformClick()
+        Assert.Equal("Intro", ppt.Presentations("Two.pptx").Slides(1).Shapes.Title.TextFrame.TextRange.Text)
+        ppt.Quit()
+    End Sub
+
+    <Fact>
     Public Sub FormattingCuesTimeAndNewSlidesChangeTheScript()
         Dim doc As Word.Document = Nothing
         Dim pane = Open(doc, "Slide A", "Point one", "Point two")

@@ -262,8 +262,10 @@ L0:
 
     Private Function fPPTMustBeOpen(ByRef sFile As String) As Boolean
         Try
-
-
+            ' Cleared on each call, so a deck picked or a PowerPoint started by an earlier call does not skip the
+            ' list or the file picker.
+            Me.bPPTOpen = False
+            Me.bPPTtarget = False
             If (Process.GetProcessesByName("powerpnt").Count > 0) Then
                 Me.myPPT = CType(System.Runtime.InteropServices.Marshal.GetActiveObject("PowerPoint.Application"), PowerPoint.Application)
                 Me.myPPT.Visible = MsoTriState.msoTrue
