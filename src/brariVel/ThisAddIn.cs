@@ -1001,7 +1001,7 @@ public sealed class ThisAddIn : Microsoft.Office.Tools.AddInBase
 		}
 		
 		/// <summary>
-		/// This runs only after a successful load. When the active document holds a non-empty value
+		/// This runs only after a successful load. When the opened document holds a non-empty value
 		/// for the variable, that value is stored as SavedDocumentName.
 		/// </summary>
 		private void Application_DocumentOpen(Microsoft.Office.Interop.Word.Document mydoc)
@@ -1009,11 +1009,11 @@ public sealed class ThisAddIn : Microsoft.Office.Tools.AddInBase
             if (Ribbon1.addinLoadedOk)
 			{
 				String saveDocName = "";
-				Microsoft.Office.Interop.Word.Document actDoc = ((Microsoft.Office.Interop.Word._Application)global::WordAddIn.Core.WordMacros.WordApplication).ActiveDocument;
+				Microsoft.Office.Interop.Word.Document actDoc = mydoc;
 				if (Operators.CompareString(global::WordAddIn.Core.WordMacros.GetVariableValue(ref saveDocName, ref actDoc), "", false) != 0)
 				{
 					saveDocName = "";
-					actDoc = ((Microsoft.Office.Interop.Word._Application)global::WordAddIn.Core.WordMacros.WordApplication).ActiveDocument;
+					actDoc = mydoc;
 					global::WordAddIn.Core.WordMacros.SavedDocumentName = global::WordAddIn.Core.WordMacros.GetVariableValue(ref saveDocName, ref actDoc);
 				}
 			}
