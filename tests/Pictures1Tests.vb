@@ -73,24 +73,36 @@ Public Class Pictures1Tests
     End Function
 
     <Fact>
-    Public Sub InsertSlidesFromOpenDeckThenFromAFile()
+    Public Sub InsertSlidesFromOpenDeckThenFromAFileDialogBackAfterFailedPick()
         Dim h As New HarmonyLib.Harmony("pics1.processes")
         h.Patch(GetType(Process).GetMethod("GetProcessesByName", {GetType(String)}),
                 prefix:=New HarmonyLib.HarmonyMethod(GetType(Pictures1Tests).GetMethod(NameOf(ProcessesPrefix), Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)))
         Dim one = Deck("one", "A", "B"), two = Deck("two", "C")
-        Dim ppt As New PowerPoint.Application()
-        ppt.Presentations.Open(one)
+        Call New PowerPoint.Application().Quit()
         Dim doc = Harness.NewDocument("Intro")
         Dim pick = "ListBox1"
         Harness.OnDialog = Sub(frm)
                                Dim o = DirectCast(frm, frmFileIsOpen)
+                               ' The list reports a failure as its Load does.
+                               If pick = "fail" Then frmPPT.bErr = True : Exit Sub
                                If pick = "ListBox1" Then o.ListBox1.SelectedIndex = 0 Else o.RadioButton2.Checked = True
                                o.OK_Button.PerformClick()
                            End Sub
         powerPntRuns = True
         Dim f As frmPPT = Nothing
+        Dim ppt As PowerPoint.Application = Nothing
         Try
+            ' PowerPoint's process runs but its object can't be had yet: the message shows and so does the dialog again.
             f = OpenPPT(Nothing)
+            Assert.StartsWith(getString.enterPPTDirectoryError, Harness.Messages.Single())
+            Assert.True(f.Visible)
+            ppt = New PowerPoint.Application()
+            ppt.Presentations.Open(one)
+            pick = "fail"
+            f.Button1.PerformClick()
+            Assert.True(f.Visible)
+            pick = "ListBox1"
+            f.Button1.PerformClick()
             Assert.Equal("one.pptx", f.TextBox1.Text)
             f.OK_Button.PerformClick()
             pick = "RadioButton2"
@@ -101,7 +113,7 @@ Public Class Pictures1Tests
         Finally
             powerPntRuns = False
             h.UnpatchAll("pics1.processes")
-            ppt.Quit()
+            If ppt IsNot Nothing Then ppt.Quit()
             If f IsNot Nothing AndAlso Not f.IsDisposed Then f.Close()
         End Try
     End Sub
@@ -175,9 +187,12 @@ Public Class Pictures1Tests
     End Sub
 
     <Fact>
-    Public Sub ResizeRefusesEmptySelectionAndNoPictures()
+    Public Sub ResizeRefusesBadPercentageEmptySelectionAndNoPictures()
         Dim doc = Harness.NewDocument("Text", "More")
         doc.Range(0, 0).InlineShapes.AddPicture(Harness.Png(dir, "p", 96, 48))
+        Assert.Equal("Size adjustment Percentage must be entered!", Resize("half"))
+        Assert.Equal("Size adjustment Percentage must be entered!", Resize("-50"))
+        Assert.Equal(72.0F, doc.InlineShapes(1).Width)
         doc.Range(0, 0).Select()
         Assert.Equal("You must select only an INLINE IMAGE or IMAGES!", Resize("50", only:=True))
         ' Two runs on one form: the second counts afresh, so a selection without pictures is refused.

@@ -37,8 +37,7 @@ Partial Public Class frmLink
     Private Sub Button_NewFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_NewFolder.Click
 
         ' The first click picks a folder and the next one clears it. If the picker is cancelled,
-        ' blnLink stays True, so the following click clears the box instead of opening the picker
-        ' again.
+        ' blnLink goes back to False, so the following click opens the picker again.
         If blnLink = False Then
             blnLink = True
             Dim fdialog As Microsoft.Office.Core.FileDialog
@@ -48,6 +47,7 @@ Partial Public Class frmLink
                 .AllowMultiSelect = False
                 ' Show returns 0 when the user cancels the picker.
                 If .Show() = 0 Then
+                    blnLink = False
                     Me.Show()
                     Exit Sub
                 End If

@@ -349,8 +349,8 @@ Public Class frmPPT
 
         Try
             Dim frm2 As New frmFileIsOpen
-            ' The form stays hidden while a presentation is being chosen. Each normal exit below
-            ' shows it again.
+            ' The form stays hidden while a presentation is being chosen. Every exit below shows
+            ' it again.
             Me.Hide()
             ' start by asking if a specific PPT is already open
             If Process.GetProcessesByName("powerpnt").Count > 0 Then
@@ -376,6 +376,7 @@ Public Class frmPPT
                 ' may want to check to see how the sub-form ended then key off results
                 If bErr = True Then
                     bErr = False
+                    Me.Show()
                     Exit Sub
                 Else
                     If frmPPT.existingPPT = vbNullString Then
@@ -413,6 +414,7 @@ Public Class frmPPT
 
         Catch ex As Exception
             MsgBox(getString.enterPPTDirectoryError & getString.NewLine & ex.Message, MsgBoxStyle.Critical, ThisAddIn.ALVOVOVersion)
+            Me.Show()
             Me.Button1.Focus()
             Exit Sub
         End Try

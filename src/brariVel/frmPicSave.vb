@@ -209,6 +209,8 @@ NextShape:
             ' DoEvents lets pending window messages be handled before the clipboard is read.
             System.Windows.Forms.Application.DoEvents()
 
+            ' The bitmap of the previous capture is released before the next one takes its place.
+            If oWMF1 IsNot Nothing Then oWMF1.Dispose()
             oWMF1 = Forms.Clipboard.GetImage()
             System.Windows.Forms.Application.DoEvents()
 

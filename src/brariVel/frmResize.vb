@@ -54,7 +54,9 @@ Public Class frmResize
     ''' </summary>
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
 
-        If String.IsNullOrEmpty(AdjustAmount.Text) Then
+        ' ImageResize turns the percentage into a whole number with CInt, so text that is no number, below 1 or past
+        ' what CInt holds is refused as well.
+        If String.IsNullOrEmpty(AdjustAmount.Text) OrElse Not IsNumeric(AdjustAmount.Text) OrElse CDbl(AdjustAmount.Text) < 1 OrElse CDbl(AdjustAmount.Text) > Integer.MaxValue Then
             Beep()
             MsgText.Text = "Size adjustment Percentage must be entered!"
             ' Set as an error message
