@@ -80,8 +80,15 @@ Public Class Pictures2Tests
         doc.Tables.Add(doc.Paragraphs(3).Range, 1, 1)
         doc.SaveAs2(IO.Path.Combine(dir, "doc.docx"))
         doc.Range(doc.Paragraphs(2).Range.Start, doc.Content.End).Select()
-        SavePictures(Sub(s) s.extSelective.Checked = True, "Picture")
-        Assert.Equal({"Picture0000.png", "doc.docx", "p1.png", "p2.png"}, Files(dir))
+        ' Browse puts the files in the folder picked.
+        Dim chosen = IO.Directory.CreateDirectory(IO.Path.Combine(dir, "chosen")).FullName
+        FileAnswers.Enqueue({chosen})
+        SavePictures(Sub(s)
+                         s.extSelective.Checked = True
+                         s.Button_Browse.PerformClick()
+                     End Sub, "Picture")
+        Assert.Equal({"Picture0000.png"}, Files(chosen))
+        Assert.Equal({"doc.docx", "p1.png", "p2.png"}, Files(dir))
     End Sub
 
     <Fact>
