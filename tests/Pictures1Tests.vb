@@ -64,6 +64,21 @@ Public Class Pictures1Tests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub InsertSlidesFromAPastedPath()
+        Dim file = Deck("deck", "A", "B")
+        Dim doc = Harness.NewDocument("Intro")
+        Call New Ribbon1().InsertSlides_Click(Nothing)
+        Dim f = Application.OpenForms.OfType(Of frmPPT)().Last()
+        Try
+            f.TextBox1.Text = file
+            f.OK_Button.PerformClick()
+            Assert.Equal(2, doc.InlineShapes.Count)
+        Finally
+            If Not f.IsDisposed Then f.Close()
+        End Try
+    End Sub
+
     Private Shared powerPntRuns As Boolean
 
     Private Shared Function ProcessesPrefix(processName As String, ByRef __result As Process()) As Boolean

@@ -129,6 +129,9 @@ Public Class frmPPT
             End If
         End If
 
+        ' A path pasted into the box without Browse leaves PowerPoint still to be had.
+        If PowerPnt Is Nothing Then PowerPnt = New PowerPoint.Application
+
         ' process PowerPoint images to width of window
         If Me.BestButton.Checked Then
             ' Stores 300, 200 or 100 for the chosen quality as a DWord, as the resolution
