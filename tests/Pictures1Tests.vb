@@ -124,7 +124,12 @@ Public Class Pictures1Tests
             FileAnswers.Enqueue({two})
             f.Button1.PerformClick()
             f.OK_Button.PerformClick()
-            Assert.Equal({two, one, one}, doc.InlineShapes.Cast(Of Word.InlineShape).Select(Function(s) s.AlternativeText).ToArray())
+            ' An open deck picked, then a path pasted over it: the file is opened.
+            pick = "ListBox1"
+            f.Button1.PerformClick()
+            f.TextBox1.Text = two
+            f.OK_Button.PerformClick()
+            Assert.Equal({two, two, one, one}, doc.InlineShapes.Cast(Of Word.InlineShape).Select(Function(s) s.AlternativeText).ToArray())
         Finally
             powerPntRuns = False
             h.UnpatchAll("pics1.processes")

@@ -424,11 +424,13 @@ Public Class frmPPT
     End Sub
 
     ''' <summary>
-    ''' Any change to the path moves focus to OK.
+    ''' Any change to the path moves focus to OK. The box then holds a file to open, until Button1_Click marks the
+    ''' name of an open presentation after setting it.
     ''' </summary>
     Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
         ' set the cursor in the place for a copy paste
         Me.OK_Button.Focus()
+        PptAlreadyOpened = False
     End Sub
 
     Private Sub RadioButton1_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles RadioButton1.CheckedChanged
