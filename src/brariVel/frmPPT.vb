@@ -129,6 +129,9 @@ Public Class frmPPT
             End If
         End If
 
+        ' A path pasted into the box without Browse leaves PowerPoint still to be had.
+        If PowerPnt Is Nothing Then PowerPnt = New PowerPoint.Application
+
         ' process PowerPoint images to width of window
         If Me.BestButton.Checked Then
             ' Stores 300, 200 or 100 for the chosen quality as a DWord, as the resolution
@@ -349,8 +352,8 @@ Public Class frmPPT
 
         Try
             Dim frm2 As New frmFileIsOpen
-            ' The form stays hidden while a presentation is being chosen. Each normal exit below
-            ' shows it again.
+            ' The form stays hidden while a presentation is being chosen. Every exit below shows
+            ' it again.
             Me.Hide()
             ' start by asking if a specific PPT is already open
             If Process.GetProcessesByName("powerpnt").Count > 0 Then
@@ -376,6 +379,7 @@ Public Class frmPPT
                 ' may want to check to see how the sub-form ended then key off results
                 If bErr = True Then
                     bErr = False
+                    Me.Show()
                     Exit Sub
                 Else
                     If frmPPT.existingPPT = vbNullString Then
@@ -413,17 +417,20 @@ Public Class frmPPT
 
         Catch ex As Exception
             MsgBox(getString.enterPPTDirectoryError & getString.NewLine & ex.Message, MsgBoxStyle.Critical, ThisAddIn.ALVOVOVersion)
+            Me.Show()
             Me.Button1.Focus()
             Exit Sub
         End Try
     End Sub
 
     ''' <summary>
-    ''' Any change to the path moves focus to OK.
+    ''' Any change to the path moves focus to OK. The box then holds a file to open, until Button1_Click marks the
+    ''' name of an open presentation after setting it.
     ''' </summary>
     Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
         ' set the cursor in the place for a copy paste
         Me.OK_Button.Focus()
+        PptAlreadyOpened = False
     End Sub
 
     Private Sub RadioButton1_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles RadioButton1.CheckedChanged
