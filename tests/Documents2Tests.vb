@@ -127,6 +127,10 @@ Public Class Documents2Tests
         Dim desk = IO.Path.Combine(dir, "Desktop")
         IO.Directory.CreateDirectory(desk)
         ThisAddIn.UserDeskTop = desk & "\"
+        ' File Doctor works on files alone, so it opens while no document is open too.
+        For Each d In Harness.Word.Documents.Cast(Of Word.Document)().ToList()
+            d.Close()
+        Next
         Dim f = OpenFileDoctor()
         Try
             f.Rename_All.Checked = True
@@ -145,6 +149,7 @@ Public Class Documents2Tests
             Assert.Contains("New_b.md", IO.File.ReadAllText(errors))
         Finally
             f.Close()
+            Harness.Word.Documents.Add()
         End Try
     End Sub
 
@@ -178,6 +183,7 @@ Public Class Documents2Tests
         SavedDocument("Intro")
         Dim f = OpenFileDoctor()
         Try
+            f.MsgText.Text = ""
             f.TabControl1.SelectedTab = f.TabPage3
             f.Protect_CheckBox_OpenAccess.Checked = True : f.Protect_TextBox_Subfolder.Text = "Safe"
             f.Protect_Button_Go.PerformClick()
@@ -188,6 +194,46 @@ Public Class Documents2Tests
             Dim file = IO.Path.Combine(dir, "Safe", "Source.docx")
             Assert.Throws(Of Runtime.InteropServices.COMException)(Function() Harness.Word.Documents.Open(file))
             Assert.Contains("Intro", Harness.Word.Documents.Open(file, PasswordDocument:="pw").Content.Text)
+            ' With a prefix and no subfolder, a file of the new name is another file: it stays.
+            IO.File.WriteAllText(IO.Path.Combine(dir, "P_Source.docx"), "other")
+            ThisAddIn.UserDeskTop = dir & "\"
+            f.Protect_CheckBox_Subfolder.Checked = False
+            f.Protect_CheckBox_Prefix.Checked = True : f.Protect_TextBox_Prefix.Text = "P_"
+            FileAnswers.Enqueue({IO.Path.Combine(dir, "Source.docx")})
+            f.Protect_Button_Go.PerformClick()
+            Assert.Equal("other", IO.File.ReadAllText(IO.Path.Combine(dir, "P_Source.docx")))
+            Assert.Equal(My.Resources.ErrorFile & " " & My.Resources.SeeDeskTop, f.MsgText.Text)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FileDoctorListsConvertAndProtectThatWordCannotSave()
+        SavedDocument("Intro")
+        Dim desk = IO.Path.Combine(dir, "Desktop")
+        IO.Directory.CreateDirectory(desk)
+        ThisAddIn.UserDeskTop = desk & "\"
+        Dim ro = IO.Path.Combine(dir, "RO")
+        IO.Directory.CreateDirectory(ro)
+        IO.File.SetAttributes(ro, IO.FileAttributes.Directory Or IO.FileAttributes.ReadOnly)
+        Dim f = OpenFileDoctor()
+        Try
+            f.TabControl1.SelectedTab = f.TabPage2
+            f.Convert_DocxToRtf.Checked = True
+            f.Convert_TextBox_Subfolder.Text = "RO"
+            FileAnswers.Enqueue({IO.Path.Combine(dir, "Source.docx")})
+            f.Convert_Button_Go.PerformClick()
+            Assert.Equal(My.Resources.ErrorFile & " " & My.Resources.SeeDeskTop, f.MsgText.Text)
+            Assert.StartsWith(My.Resources.AnErrorOccured, IO.File.ReadAllText(IO.Directory.GetFiles(desk).Single()))
+            f.MsgText.Text = ""
+            f.TabControl1.SelectedTab = f.TabPage3
+            f.Protect_CheckBox_OpenAccess.Checked = True : f.Protect_TextBox_PasswordNew.Text = "pw"
+            f.Protect_TextBox_Subfolder.Text = "RO"
+            FileAnswers.Enqueue({IO.Path.Combine(dir, "Source.docx")})
+            f.Protect_Button_Go.PerformClick()
+            Assert.Equal(My.Resources.ErrorFile & " " & My.Resources.SeeDeskTop, f.MsgText.Text)
+            Assert.Empty(IO.Directory.GetFiles(ro))
         Finally
             f.Close()
         End Try

@@ -13,7 +13,7 @@ Public Class frmFileDoctor
     ''' All opening, saving and file dialogs go through the add-in's running Word instance.
     ''' </summary>
     Dim Filepick As Word.Application = Globals.ThisAddIn.Application
-    Dim Doc As Word.Document = Filepick.ActiveDocument
+    Dim Doc As Word.Document = If(Filepick.Documents.Count > 0, Filepick.ActiveDocument, Nothing)
     Dim attrib As FileAttributes
     ''' <summary>
     ''' Set by SelectFiles or SelectOne with a trailing backslash, because RenameIt appends names to
@@ -284,6 +284,7 @@ Public Class frmFileDoctor
             Return True
 
         Catch ex As Exception
+            MsgText.Text = My.Resources.AnErrorOccured & ex.Message
             MsgBox(My.Resources.AnErrorOccured & ex.Message, MsgBoxStyle.Exclamation, ALVOVOVersion)
             Return False
         End Try
@@ -448,7 +449,8 @@ Public Class frmFileDoctor
         '-------------open file--------------------
         Document = Nothing
         ' This method has no Try block. From here on every error is skipped instead of raised, so
-        ' a file Word cannot open leaves Document as Nothing and is reported below.
+        ' a file Word cannot open leaves Document as Nothing, and a failed save leaves Err set; both
+        ' are reported below.
         On Error Resume Next
         ' The document opens hidden and is kept out of Word's recent files. Both passwords are
         ' empty strings here.
@@ -501,6 +503,11 @@ Public Class frmFileDoctor
         End If      ' IF Document is Nothing 
 
         System.Windows.Forms.Application.DoEvents()
+        If Err.Number <> 0 Then
+            MsgText.Text = My.Resources.AnErrorOccured & Err.Description
+            Document.Close(SaveChanges:=Word.WdSaveOptions.wdDoNotSaveChanges)
+            Return False
+        End If
         ' The output was already written by SaveAs2. Closing without saving keeps Word from
         ' writing to either file again.
         Document.Close(SaveChanges:=Word.WdSaveOptions.wdDoNotSaveChanges)
@@ -659,9 +666,9 @@ Public Class frmFileDoctor
             MsgText.Text = My.Resources.CannotOpenFile & " " & IO.Path.GetFileName(InPut)
             Return False
         Else
-            ' Without a subfolder the target is not checked, so with no prefix or suffix the
-            ' document is saved over its own source file.
-            If Protect_CheckBox_Subfolder.Checked Then
+            ' Without a subfolder, prefix or suffix the document is saved over its own source file;
+            ' any other target that exists is refused.
+            If Protect_CheckBox_Subfolder.Checked Or FileName & IO.Path.GetExtension(InPut) <> IO.Path.GetFileName(InPut) Then
                 If IO.File.Exists(suffix & FileName & IO.Path.GetExtension(InPut)) Then
                     MsgText.Text = My.Resources.FileAlreadyExists & " " & FileName & IO.Path.GetExtension(InPut)
                     Document.Close(SaveChanges:=Word.WdSaveOptions.wdDoNotSaveChanges)
@@ -671,6 +678,11 @@ Public Class frmFileDoctor
             Document.SaveAs2(FileName:=suffix & FileName & IO.Path.GetExtension(InPut), Password:=newPass, AddToRecentFiles:=False, WritePassword:=newPassW)
         End If      ' IF Document is Nothing 
         System.Windows.Forms.Application.DoEvents()
+        If Err.Number <> 0 Then
+            MsgText.Text = My.Resources.AnErrorOccured & Err.Description
+            Document.Close(SaveChanges:=Word.WdSaveOptions.wdDoNotSaveChanges)
+            Return False
+        End If
         Document.Close()
         Return True
     End Function
@@ -789,7 +801,7 @@ Public Class frmFileDoctor
             Beep()
             MsgText.Text = My.Resources.NoSuffix
             Return False
-        ElseIf Convert_CheckBox_Subfolder.Checked = True And Convert_TextBox_Subfolder.Text = Nothing Then
+        ElseIf Convert_CheckBox_Subfolder.Checked = True And (Convert_TextBox_Subfolder.Text = Nothing OrElse Convert_TextBox_Subfolder.Text.IndexOfAny(IO.Path.GetInvalidFileNameChars().Except("\/").ToArray()) >= 0) Then
             Beep()
             MsgText.Text = My.Resources.NoSubfolder
             Return False
@@ -809,7 +821,7 @@ Public Class frmFileDoctor
             Beep()
             MsgText.Text = My.Resources.NoSuffix
             Return False
-        ElseIf Protect_CheckBox_Subfolder.Checked = True And Protect_TextBox_Subfolder.Text = Nothing Then
+        ElseIf Protect_CheckBox_Subfolder.Checked = True And (Protect_TextBox_Subfolder.Text = Nothing OrElse Protect_TextBox_Subfolder.Text.IndexOfAny(IO.Path.GetInvalidFileNameChars().Except("\/").ToArray()) >= 0) Then
             Beep()
             MsgText.Text = My.Resources.NoSubfolder
             Return False

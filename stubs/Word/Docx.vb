@@ -567,6 +567,8 @@ Namespace Microsoft.Office.Interop.Word
         Public Shared Sub Save(ByVal d As Document, ByVal file As String, ByVal fmt As WdSaveFormat)
             Dim dir = IO.Path.GetDirectoryName(IO.Path.GetFullPath(file))
             If Not IO.Directory.Exists(dir) Then Throw New System.Runtime.InteropServices.COMException("The folder does not exist: " & dir)
+            ' Word may not save into a folder without write access; root, who runs the tests, would be let through.
+            If IO.File.GetAttributes(dir).HasFlag(IO.FileAttributes.ReadOnly) Then Throw New System.Runtime.InteropServices.COMException("Word cannot complete the save due to a file permission error. (" & file & ")")
             Select Case fmt
                 Case WdSaveFormat.wdFormatRTF : IO.File.WriteAllText(file, PlainRtf(d)) : Return
                 Case WdSaveFormat.wdFormatHTML : IO.File.WriteAllText(file, PlainHtml(d)) : Return
