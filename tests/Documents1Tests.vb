@@ -160,4 +160,18 @@ Public Class Documents1Tests
         f.Close()
         Assert.Equal({7, 0, 7, 0}, {1, 3, 5, 6}.Select(Function(i) doc.Paragraphs(i).Range.HighlightColorIndex))
     End Sub
+
+    <Fact>
+    Public Sub ListBuilderBackClearsTheMarking()
+        Dim doc = NewDocument("Alpha", "body one")
+        doc.Paragraphs(1).Style = "Heading 1"
+        Call New Ribbon1().NewList_Click(Nothing)
+        Dim f = Application.OpenForms.OfType(Of frmNewList)().Last()
+        f.TextBox_Style.Text = "Heading 1"
+        f.Button_AddToList.PerformClick()
+        f.Button_Apply.PerformClick()
+        f.Button_Back.PerformClick()
+        Assert.Equal({0, 0}, {doc.Paragraphs(1).Range.HighlightColorIndex, doc.Paragraphs(2).Range.HighlightColorIndex})
+        f.Close()
+    End Sub
 End Class

@@ -87,7 +87,7 @@ Partial Public Class frmNewList
             objWorkingRge = objWorkingDoc.Range.Duplicate
             Dim defaultStyle As Style
 
-            objWorkingRge.HighlightColorIndex = 4
+            objWorkingRge.HighlightColorIndex = 0
 
             ' Word keeps Find formatting between searches, so both sides are cleared before Normal
             ' becomes the replacement style.
