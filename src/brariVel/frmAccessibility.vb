@@ -220,7 +220,9 @@ Public Class frmAccessibility
                 Next
             Else
                 'If "Select all" is to be cleared, then clear them all!
-                ObjListBox1.SetItemChecked(0, False)
+                For Indx As Integer = 0 To 8
+                    ObjListBox1.SetItemChecked(Indx, False)
+                Next
             End If
         Else
             'User clicked a single item, what do we do with it?

@@ -220,6 +220,7 @@ Public Class frmExtract
         Me.Hide()
         Dim fRESET As New frmUnmark
         fRESET.ShowDialog()
+        fRESET.Dispose()
         Me.Show()
         TopMost = False
         ' The Selective option stays checked only while a bookmark containing the prefix anywhere

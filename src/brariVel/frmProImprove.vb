@@ -24,7 +24,7 @@ Public Class frmProImprove
 
 
         ' The range is refreshed only after a CheckedChanged of RepairAll or RepairSelective has
-        ' set this flag; otherwise the range from the earlier click stays in use.
+        ' set this flag; otherwise the range from the earlier click, or from Load, stays in use.
         If VAR_RepairConfirmation = True Then
             If Me.RepairAll.Checked Then
                 Me.ARG_TargetCopyRng = Me.ARG_Document.Range
@@ -151,8 +151,8 @@ Public Class frmProImprove
         ' Indexes 0 to 4 all need comments in the range, and index 5 needs tracked changes.
         Select Case ComboBox_DF.SelectedIndex
             Case 0
-                ' This reads the range stored by the last OK click, so OK must have run at least
-                ' once before this handler can work.
+                ' This reads the range stored by the last OK click, or the whole document that Load
+                ' stored before any click.
                 If ARG_TargetCopyRng.Comments.Count = 0 Then
                     MsgText.Text = There_is_no_comment_text()
                 End If
