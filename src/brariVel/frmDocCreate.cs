@@ -2955,10 +2955,13 @@ namespace brariVel
             // The form hides while the modal marker editor is open and reappears afterwards.
             // markersEdited is set however that editor is closed.
             Hide();
-            new frmTags
+            using (frmTags fDocTags = new frmTags
             {
                 MsgText = { Text = Resources2.LocalizedText532() }
-            }.ShowDialog();
+            })
+            {
+                fDocTags.ShowDialog();
+            }
             markersEdited = true;
             Show();
         }

@@ -1013,6 +1013,7 @@ selledor:
         Dim fDocTags As New frmTags
         fDocTags.MsgText.Text = My.Resources.frmTags_Verify
         fDocTags.ShowDialog()
+        fDocTags.Dispose()
         ' Set once the dialog returns, however it was closed.
         TopicsVerified = True
         Me.Show()
