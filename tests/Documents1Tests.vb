@@ -20,7 +20,7 @@ Public Class Documents1Tests
 
     Private Function OpenAccessibility() As frmAccessibility
         Call New Ribbon1().Accessibility_Click(Nothing)
-        Return Application.OpenForms.OfType(Of frmAccessibility)().Last()
+        Return OpenForm(Of frmAccessibility)()
     End Function
 
     <Fact>
@@ -146,7 +146,7 @@ Public Class Documents1Tests
         Dim e = doc.Content.End - 1
         Harness.Word.Selection.SetRange(e, e)
         Call New Ribbon1().NewList_Click(Nothing)
-        Dim f = Application.OpenForms.OfType(Of frmNewList)().Last()
+        Dim f = OpenForm(Of frmNewList)()
         f.Button_Apply.PerformClick()
         Assert.Equal("Add a paragraph style to the list first.", Messages.Single())
         f.TextBox_Style.Text = "Heading 1"
@@ -166,7 +166,7 @@ Public Class Documents1Tests
         Dim doc = NewDocument("Alpha", "body one")
         doc.Paragraphs(1).Style = "Heading 1"
         Call New Ribbon1().NewList_Click(Nothing)
-        Dim f = Application.OpenForms.OfType(Of frmNewList)().Last()
+        Dim f = OpenForm(Of frmNewList)()
         f.TextBox_Style.Text = "Heading 1"
         f.Button_AddToList.PerformClick()
         f.Button_Apply.PerformClick()

@@ -19,7 +19,7 @@ Public Class Documents2Tests
 
     Private Function OpenExtract() As frmExtract
         Call New Ribbon1().Extract_Click(Nothing)
-        Return Application.OpenForms.OfType(Of frmExtract)().Last()
+        Return OpenForm(Of frmExtract)()
     End Function
 
     Private Function Opened(ByVal name As String) As Word.Document
@@ -155,7 +155,7 @@ Public Class Documents2Tests
 
     Private Function OpenFileDoctor() As frmFileDoctor
         Call New Ribbon1().FileDoctor_Click(Nothing)
-        Return Application.OpenForms.OfType(Of frmFileDoctor)().Last()
+        Return OpenForm(Of frmFileDoctor)()
     End Function
 
     <Fact>

@@ -33,10 +33,6 @@ Public Class HandoutTests
         Return New PowerPoint.Application().Presentations.Open(f)
     End Function
 
-    Private Function OpenForm(Of T As Form)() As T
-        Return Application.OpenForms.OfType(Of T)().Last()
-    End Function
-
     Private Sub Click(ByVal c As Control)
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub

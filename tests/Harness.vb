@@ -33,6 +33,11 @@ Public Module Harness
         Return CType(AddIn.GetRibbon(), Ribbon1)
     End Function
 
+    ''' <summary>The form of type T opened last, as a ribbon callback leaves it.</summary>
+    Public Function OpenForm(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().Last()
+    End Function
+
     Public Function Control(ByVal id As String) As Microsoft.Office.Core.IRibbonControl
         Return New WordHost.HostForm.RibbonControl(id)
     End Function

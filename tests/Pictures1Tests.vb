@@ -22,7 +22,7 @@ Public Class Pictures1Tests
     Private Function OpenPPT(file As String) As frmPPT
         If file IsNot Nothing Then FileAnswers.Enqueue({file})
         Call New Ribbon1().InsertSlides_Click(Nothing)
-        Dim f = Application.OpenForms.OfType(Of frmPPT)().Last()
+        Dim f = OpenForm(Of frmPPT)()
         f.Button1.PerformClick()
         Return f
     End Function
@@ -69,7 +69,7 @@ Public Class Pictures1Tests
         Dim file = Deck("deck", "A", "B")
         Dim doc = Harness.NewDocument("Intro")
         Call New Ribbon1().InsertSlides_Click(Nothing)
-        Dim f = Application.OpenForms.OfType(Of frmPPT)().Last()
+        Dim f = OpenForm(Of frmPPT)()
         Try
             f.TextBox1.Text = file
             f.OK_Button.PerformClick()

@@ -103,7 +103,7 @@ Public Class Pictures2Tests
     ''' <summary>Opens Picture Links from the ribbon, sets it, clicks OK, closes it; gives the embedded and linked counts and the message.</summary>
     Private Function Links(fill As Action(Of frmLink)) As String()
         Call New Ribbon1().PictureLinks_Click(Nothing)
-        Dim f = Application.OpenForms.OfType(Of frmLink)().Last()
+        Dim f = OpenForm(Of frmLink)()
         fill(f)
         f.OK_Button.PerformClick()
         Dim shown = {f.cntEmbedded.Text, f.cntLinked.Text, f.MsgText.Text}

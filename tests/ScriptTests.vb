@@ -5,7 +5,7 @@ Public Class ScriptTests
         Ribbon1.FirstTimeRibbonClick = False
         ThisAddIn.zPfMstr = "\CyvoZa\Scripter\5.0\MASTER\"
         Call New Ribbon1().PPTscript_Click(Nothing)
-        Return Application.OpenForms.OfType(Of frmScriptPPT)().Last()
+        Return Harness.OpenForm(Of frmScriptPPT)()
     End Function
 
     Private Function Outline(ByVal doc As Microsoft.Office.Interop.Word.Document) As String()
