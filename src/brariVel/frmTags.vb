@@ -12,7 +12,7 @@ Public Class frmTags
     ''' <summary>
     ''' Shared scratch string that every handler overwrites; it holds nothing between events.
     ''' </summary>
-    Private iSelected As String
+    Private rowText As String
     Private s As Integer
     ''' <summary>
     ''' Set by each edit and cleared only after a successful save, so it drives the prompt on
@@ -81,12 +81,12 @@ Public Class frmTags
                     If tName <> "" Then ListBox1.Items.Add(My.Resources.Doc_TopicName + " " + tName)
                     If tSub <> "" Then ListBox1.Items.Add("    " + My.Resources.Doc_SubTopicName + " " + tSub)
                     For Each shp In sld.Shapes
-                        If shp.Type = 14 Then   '14 = place holder
+                        If shp.Type = Microsoft.Office.Core.MsoShapeType.msoPlaceholder Then
                             Select Case shp.PlaceholderFormat.Type
                                 ' Only title-type placeholders (title, centre title, vertical
                                 ' title) give a slide its row text; all other placeholders jump to
                                 ' the next shape.
-                                Case 1, 3, 5
+                                Case PowerPoint.PpPlaceholderType.ppPlaceholderTitle, PowerPoint.PpPlaceholderType.ppPlaceholderCenterTitle, PowerPoint.PpPlaceholderType.ppPlaceholderVerticalTitle
                                 Case Else
                                     GoTo nextone
                             End Select
@@ -107,8 +107,8 @@ nextone:
                     If tSkip <> "" Then
                         ' Prefixes the slide's row, the one added most recently, with the do-not-extract
                         ' label; the slide text is kept so Save can still read the slide number.
-                        iSelected = ListBox1.Items(ListBox1.Items.Count - 1)
-                        ListBox1.Items(ListBox1.Items.Count - 1) = ("      " + My.Resources.Tags_DoNotExtract + " " + iSelected)
+                        rowText = ListBox1.Items(ListBox1.Items.Count - 1)
+                        ListBox1.Items(ListBox1.Items.Count - 1) = ("      " + My.Resources.Tags_DoNotExtract + " " + rowText)
                     End If
                     PlaceHolder = False
                 Next
@@ -127,9 +127,9 @@ nextone:
                             ListBox1.Items.Add("    " + My.Resources.frmTags_AddSubtopic)
                     End Select
                     For Each shp In sld.Shapes
-                        If shp.Type = 14 Then
+                        If shp.Type = Microsoft.Office.Core.MsoShapeType.msoPlaceholder Then
                             Select Case shp.PlaceholderFormat.Type
-                                Case 1, 3, 5
+                                Case PowerPoint.PpPlaceholderType.ppPlaceholderTitle, PowerPoint.PpPlaceholderType.ppPlaceholderCenterTitle, PowerPoint.PpPlaceholderType.ppPlaceholderVerticalTitle
                                 Case Else
                                     GoTo nextone1
                             End Select
@@ -156,9 +156,9 @@ nextone1:
                             ListBox1.Items.Add("    " + My.Resources.frmTags_AddSubtopic)
                     End Select
                     For Each shp In sld.Shapes
-                        If shp.Type = 14 Then
+                        If shp.Type = Microsoft.Office.Core.MsoShapeType.msoPlaceholder Then
                             Select Case shp.PlaceholderFormat.Type
-                                Case 1, 3, 5
+                                Case PowerPoint.PpPlaceholderType.ppPlaceholderTitle, PowerPoint.PpPlaceholderType.ppPlaceholderCenterTitle, PowerPoint.PpPlaceholderType.ppPlaceholderVerticalTitle
                                 Case Else
                                     GoTo nextone2
                             End Select
@@ -198,38 +198,38 @@ nextone2:
         oWindow.WindowState = Word.WdWindowState.wdWindowStateMaximize
     End Sub
 
-    Private Sub ListBox1_SelectedIndexChanged_1(sender As Object, e As EventArgs) Handles ListBox1.SelectedIndexChanged
+    Private Sub ListBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListBox1.SelectedIndexChanged
 
         If ListBox1.SelectedIndex < 0 Then Exit Sub
         Dim i As Integer
         Dim x As Integer = ListBox1.SelectedIndex
-        iSelected = ListBox1.Items(x)
+        rowText = ListBox1.Items(x)
         ' Slide rows are tested first because their text is free slide text that could also
         ' contain a topic label.
-        If iSelected.Contains("<" + My.Resources.cMsg_Slide) Then
+        If rowText.Contains("<" + My.Resources.cMsg_Slide) Then
             On Error Resume Next
-            iSelected = Trim(iSelected)
-            iSelected = Replace(iSelected, My.Resources.Tags_DoNotExtract + " ", "")
-            iSelected = Replace(iSelected, "<" + My.Resources.cMsg_Slide, "")     ' remove tag
-            i = iSelected.IndexOf(">")       ' find end of # between <Slide zz>
-            iSelected = Strings.Left(iSelected, i) ' remove stuff from ">" onwards
+            rowText = Trim(rowText)
+            rowText = Replace(rowText, My.Resources.Tags_DoNotExtract + " ", "")
+            rowText = Replace(rowText, "<" + My.Resources.cMsg_Slide, "")     ' remove tag
+            i = rowText.IndexOf(">")       ' find end of # between <Slide zz>
+            rowText = Strings.Left(rowText, i) ' remove stuff from ">" onwards
             ' The leftover number text converts implicitly, e.g. " 12" becomes 12.
-            i = iSelected
+            i = rowText
             ' The row shows the slide's number; the deck's first number gives its place in Slides.
             ppt.Slides(i - ppt.PageSetup.FirstSlideNumber + 1).Select()
             ' Clearing the name field matters: the move handlers refuse to run when it is empty,
             ' so only topic and subtopic rows can be moved.
             TopicName.Text = Nothing
-        ElseIf iSelected.Contains(My.Resources.Doc_TopicName) Then
-            iSelected = Replace(iSelected, My.Resources.Doc_TopicName, "") ' remove Topic Name
-            TopicName.Text = Trim(iSelected)
-        ElseIf iSelected.Contains(My.Resources.Doc_SubTopicName) Then
-            iSelected = Replace(iSelected, My.Resources.Doc_SubTopicName, "") ' remove Sub Topic Name
-            TopicName.Text = Trim(iSelected)
+        ElseIf rowText.Contains(My.Resources.Doc_TopicName) Then
+            rowText = Replace(rowText, My.Resources.Doc_TopicName, "") ' remove Topic Name
+            TopicName.Text = Trim(rowText)
+        ElseIf rowText.Contains(My.Resources.Doc_SubTopicName) Then
+            rowText = Replace(rowText, My.Resources.Doc_SubTopicName, "") ' remove Sub Topic Name
+            TopicName.Text = Trim(rowText)
         End If
     End Sub
 
-    Private Sub AddTopic_Click_1(sender As Object, e As EventArgs) Handles AddTopic.Click
+    Private Sub AddTopic_Click(sender As Object, e As EventArgs) Handles AddTopic.Click
         Try
             MsgText.Text = ""
             MsgText.ForeColor = Color.Blue
@@ -266,8 +266,8 @@ nextone2:
             MsgText.ForeColor = Color.Blue
 
             ' With no selection x is -1 and the indexer throws into the Catch.
-            iSelected = ListBox1.Items(x)
-            If iSelected.Contains(My.Resources.Doc_TopicName) Then
+            rowText = ListBox1.Items(x)
+            If rowText.Contains(My.Resources.Doc_TopicName) Then
                 ListBox1.Items.RemoveAt(x)
                 TopicName.Text = Nothing
             Else
@@ -283,7 +283,7 @@ nextone2:
         End Try
     End Sub
 
-    Private Sub AddSubTopic_Click_1(sender As Object, e As EventArgs) Handles AddSubTopic.Click
+    Private Sub AddSubTopic_Click(sender As Object, e As EventArgs) Handles AddSubTopic.Click
         Try
             MsgText.Text = ""
             MsgText.ForeColor = Color.Blue
@@ -313,8 +313,8 @@ nextone2:
             MsgText.Text = ""
             MsgText.ForeColor = Color.Blue
 
-            iSelected = ListBox1.Items(x)
-            If iSelected.Contains(My.Resources.Doc_SubTopicName) Then
+            rowText = ListBox1.Items(x)
+            If rowText.Contains(My.Resources.Doc_SubTopicName) Then
                 ListBox1.Items.RemoveAt(x)
                 TopicName.Text = Nothing
             Else
@@ -330,7 +330,7 @@ nextone2:
         End Try
     End Sub
 
-    Private Sub MoveUp_Click_1(sender As Object, e As EventArgs) Handles MoveUp.Click
+    Private Sub MoveUp_Click(sender As Object, e As EventArgs) Handles MoveUp.Click
 
         Try
             Dim x As Integer = ListBox1.SelectedIndex
@@ -352,7 +352,7 @@ nextone2:
 
             If x = 0 Then Exit Sub
 
-            Dim i As Integer = CInt(x - 1)
+            Dim i As Integer = x - 1
             Dim sTemp As String = ListBox1.Items(i)
             ListBox1.Items(i) = ListBox1.Items(x)
             ListBox1.Items(x) = sTemp
@@ -368,7 +368,7 @@ nextone2:
 
     End Sub
 
-    Private Sub MoveDown_Click_1(sender As Object, e As EventArgs) Handles MoveDown.Click
+    Private Sub MoveDown_Click(sender As Object, e As EventArgs) Handles MoveDown.Click
         Try
             MsgText.Text = Nothing
             MsgText.ForeColor = Color.Blue
@@ -389,7 +389,7 @@ nextone2:
             ' The last row has nowhere to go.
             If x = (ListBox1.Items.Count - 1) Then Exit Sub
 
-            Dim i As Integer = CInt(x + 1)
+            Dim i As Integer = x + 1
             Dim sTemp As String = ListBox1.Items(i)
             ListBox1.Items(i) = ListBox1.Items(x)
             ListBox1.Items(x) = sTemp
@@ -418,13 +418,13 @@ nextone2:
                 Exit Sub
             End If
 
-            iSelected = ListBox1.Items(x)
-            If iSelected.Contains(My.Resources.Doc_TopicName) Then
+            rowText = ListBox1.Items(x)
+            If rowText.Contains(My.Resources.Doc_TopicName) Then
                 ' Rebuilds the row with its label and indent; an empty name leaves a label-only
                 ' row, which Save writes as no tag.
                 ListBox1.Items(x) = My.Resources.Doc_TopicName + " " + TopicName.Text
                 TopicName.Text = Nothing
-            ElseIf iSelected.Contains(My.Resources.Doc_SubTopicName) Then
+            ElseIf rowText.Contains(My.Resources.Doc_SubTopicName) Then
                 ListBox1.Items(x) = "    " + My.Resources.Doc_SubTopicName + " " + TopicName.Text
                 TopicName.Text = Nothing
             End If
@@ -452,17 +452,17 @@ nextone2:
             MsgText.Text = ""
             MsgText.ForeColor = Color.Blue
 
-            iSelected = ListBox1.Items(x)
+            rowText = ListBox1.Items(x)
             TopicName.Text = Nothing
 
-            If iSelected.Contains(My.Resources.Tags_DoNotExtract) Then
+            If rowText.Contains(My.Resources.Tags_DoNotExtract) Then
                 ' The outer indent and the label are removed, which leaves the row's own 6-space
                 ' indent, so toggling twice restores the original text.
-                iSelected = LTrim(iSelected)
-                iSelected = Replace(iSelected, My.Resources.Tags_DoNotExtract + " ", "")
-                ListBox1.Items(x) = iSelected
-            ElseIf iSelected.Contains("<" & My.Resources.cMsg_Slide) Then
-                ListBox1.Items(x) = "      " + My.Resources.Tags_DoNotExtract + " " + iSelected
+                rowText = LTrim(rowText)
+                rowText = Replace(rowText, My.Resources.Tags_DoNotExtract + " ", "")
+                ListBox1.Items(x) = rowText
+            ElseIf rowText.Contains("<" & My.Resources.cMsg_Slide) Then
+                ListBox1.Items(x) = "      " + My.Resources.Tags_DoNotExtract + " " + rowText
             End If
 
             MadeChanges = True
@@ -496,31 +496,31 @@ nextone2:
             ' A topic or subtopic row stays pending until the next slide row and is tagged onto
             ' that slide; a second topic before any slide row replaces the pending one.
             For col = 0 To ListBox1.Items.Count - 1
-                iSelected = ListBox1.Items(col)
-                If iSelected.Contains(My.Resources.Doc_TopicName) Then
-                    iSelected = Trim(iSelected)
-                    iSelected = Replace(iSelected, My.Resources.Doc_TopicName, "")
-                    topic = Trim(iSelected)
-                ElseIf iSelected.Contains(My.Resources.Doc_SubTopicName) Then
-                    iSelected = Trim(iSelected)
-                    iSelected = Replace(iSelected, My.Resources.Doc_SubTopicName, "")
-                    sub_topic = Trim(iSelected)
+                rowText = ListBox1.Items(col)
+                If rowText.Contains(My.Resources.Doc_TopicName) Then
+                    rowText = Trim(rowText)
+                    rowText = Replace(rowText, My.Resources.Doc_TopicName, "")
+                    topic = Trim(rowText)
+                ElseIf rowText.Contains(My.Resources.Doc_SubTopicName) Then
+                    rowText = Trim(rowText)
+                    rowText = Replace(rowText, My.Resources.Doc_SubTopicName, "")
+                    sub_topic = Trim(rowText)
                 End If
-                If iSelected.Contains("<" & My.Resources.cMsg_Slide) Then
-                    If iSelected.Contains(My.Resources.Tags_DoNotExtract) Then
-                        iSelected = LTrim(iSelected)
-                        iSelected = Replace(iSelected, My.Resources.Tags_DoNotExtract + " ", "")
+                If rowText.Contains("<" & My.Resources.cMsg_Slide) Then
+                    If rowText.Contains(My.Resources.Tags_DoNotExtract) Then
+                        rowText = LTrim(rowText)
+                        rowText = Replace(rowText, My.Resources.Tags_DoNotExtract + " ", "")
                         gSkipThisSlide = True
                     End If
-                    iSelected = Trim(iSelected)
-                    iSelected = Replace(iSelected, "<" & My.Resources.cMsg_Slide, "")     ' remove tag
+                    rowText = Trim(rowText)
+                    rowText = Replace(rowText, "<" & My.Resources.cMsg_Slide, "")     ' remove tag
                     ' Example: "<Slide 12> Intro" is trimmed, loses "<Slide" to become " 12>
                     ' Intro", and ">" is found at index 3.
-                    SlideNumber = iSelected.IndexOf(">")       ' find end of # between <Slide zz>
-                    iSelected = Strings.Left(iSelected, SlideNumber) ' remove stuff from ">" onwards
+                    SlideNumber = rowText.IndexOf(">")       ' find end of # between <Slide zz>
+                    rowText = Strings.Left(rowText, SlideNumber) ' remove stuff from ">" onwards
                     ' The number shown becomes the slide's place in Slides, as the deck may number
                     ' its first slide other than 1.
-                    SlideNumber = iSelected - ppt.PageSetup.FirstSlideNumber + 1
+                    SlideNumber = rowText - ppt.PageSetup.FirstSlideNumber + 1
                     ' An empty string equals Nothing in VB string comparison, so blank names are
                     ' never written as tags.
                     If topic <> Nothing Then
@@ -565,14 +565,14 @@ nextone2:
 
         ' Walks backwards so RemoveAt does not shift rows still to be visited.
         For col = ListBox1.Items.Count - 1 To 0 Step -1
-            iSelected = ListBox1.Items(col)
-            If iSelected.Contains(My.Resources.Doc_TopicName) Or iSelected.Contains(My.Resources.Doc_SubTopicName) Then
+            rowText = ListBox1.Items(col)
+            If rowText.Contains(My.Resources.Doc_TopicName) Or rowText.Contains(My.Resources.Doc_SubTopicName) Then
                 ListBox1.Items.RemoveAt(col)
             End If
-            If iSelected.Contains(My.Resources.Tags_DoNotExtract) Then
-                iSelected = LTrim(iSelected)
-                iSelected = Replace(iSelected, My.Resources.Tags_DoNotExtract + " ", "")
-                ListBox1.Items(col) = iSelected
+            If rowText.Contains(My.Resources.Tags_DoNotExtract) Then
+                rowText = LTrim(rowText)
+                rowText = Replace(rowText, My.Resources.Tags_DoNotExtract + " ", "")
+                ListBox1.Items(col) = rowText
             End If
         Next
         Beep()
