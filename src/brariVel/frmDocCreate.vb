@@ -31,12 +31,12 @@ Public Class frmDocCreate
     ''' <summary>
     ''' Both arrays have 18 entries, indexed 0 to 17. Index n is list option "# n+1".
     ''' </summary>
-    Private str(17), Nme(17) As String
+    Private layoutCodes(17), layoutCaptions(17) As String
 
-    Private Sub DocLayout_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmDocCreate_Load(sender As Object, e As EventArgs) Handles Me.Load
         Dim strTest As String
-        Dim shapeCmnt As PowerPoint.Shape
-        Dim lngTmep As Integer
+        Dim shp As PowerPoint.Shape
+        Dim defaultLayout As Integer
 
         Try
             ' Set before any control is touched. The CheckedChanged and TextChanged handlers fired
@@ -107,16 +107,16 @@ Public Class frmDocCreate
                 ' Get the default layout
                 If Not IsNumeric(Strings.Left(InstArray(5), 2)) Then
                     ' A missing or non-numeric default falls back to option 1.
-                    lngTmep = 1
+                    defaultLayout = 1
                 Else
                     ' The first two characters of a layout code are its zero-based index. For
                     ' example, "07-2SVPP2NR2WB" gives 7 + 1 = 8, which is shown as "# 8" and
                     ' selects ListBox2 row 7.
-                    lngTmep = Strings.Left(InstArray(5), 2) + 1
+                    defaultLayout = Strings.Left(InstArray(5), 2) + 1
                 End If
-                TextBox_DefaultLayout.Text = lngTmep.ToString
-                ListBox2.SelectedIndex = lngTmep - 1
-                ListBox1.Items.Add(My.Resources.Doc_LayoutDefault & " # " & lngTmep.ToString)
+                TextBox_DefaultLayout.Text = defaultLayout.ToString
+                ListBox2.SelectedIndex = defaultLayout - 1
+                ListBox1.Items.Add(My.Resources.Doc_LayoutDefault & " # " & defaultLayout.ToString)
                 If InstArray(6) = My.Resources.cMsg_Yes Then
                     ChkBoxHideSlide.Checked = True
                 Else
@@ -227,20 +227,20 @@ Public Class frmDocCreate
                     ' PowerPoint placeholder types 1, 3 and 5 are the title kinds, and 4 is the
                     ' subtitle. When several title placeholders have text, the last one sets the
                     ' text box.
-                    For Each shapeCmnt In ppt.Slides(1).Shapes
-                        If shapeCmnt.Type = Microsoft.Office.Core.MsoShapeType.msoPlaceholder Then
-                            Select Case shapeCmnt.PlaceholderFormat.Type
+                    For Each shp In ppt.Slides(1).Shapes
+                        If shp.Type = Microsoft.Office.Core.MsoShapeType.msoPlaceholder Then
+                            Select Case shp.PlaceholderFormat.Type
                                 Case 1, 3, 5
-                                    If shapeCmnt.HasTextFrame = True Then
-                                        If shapeCmnt.TextFrame.HasText = True Then
-                                            TextBox_Doc_Title.Text = shapeCmnt.TextFrame.TextRange.Text
+                                    If shp.HasTextFrame = True Then
+                                        If shp.TextFrame.HasText = True Then
+                                            TextBox_Doc_Title.Text = shp.TextFrame.TextRange.Text
                                             InstArray(0) = TextBox_Doc_Title.Text
                                         End If
                                     End If
                                 Case 4
-                                    If shapeCmnt.HasTextFrame = True Then
-                                        If shapeCmnt.TextFrame.HasText = True Then
-                                            TextBox_Doc_Subtitle.Text = shapeCmnt.TextFrame.TextRange.Text
+                                    If shp.HasTextFrame = True Then
+                                        If shp.TextFrame.HasText = True Then
+                                            TextBox_Doc_Subtitle.Text = shp.TextFrame.TextRange.Text
                                             InstArray(1) = TextBox_Doc_Subtitle.Text
                                         Else
                                             InstArray(1) = TextBox_Doc_Subtitle.Text
@@ -296,8 +296,8 @@ selledor:
                 ' then writes the option number into TextBox_DefaultLayout rather than into the
                 ' selective box.
                 Button_Lay_Default.Checked = True
-                ' str(0) is the code for option "# 1", which matches ListBox2 row 0.
-                InstArray(5) = str(0)
+                ' layoutCodes(0) is the code for option "# 1", which matches ListBox2 row 0.
+                InstArray(5) = layoutCodes(0)
                 ListBox2.SelectedIndex = 0
                 ListBox1.Items.Add(My.Resources.Doc_LayoutDefault & " # 1")
                 InstArray(6) = My.Resources.cMsg_No
@@ -341,36 +341,36 @@ selledor:
         Catch ex As Exception
             ' After a failure the form stays open with whatever had been filled in so far.
             Err.Clear()
-            MessageBox.Show("DocLayout_Load" & vbCr & ex.Message, My.Resources.cMsg_ActionFailed, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            MessageBox.Show("frmDocCreate_Load" & vbCr & ex.Message, My.Resources.cMsg_ActionFailed, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
 
     ''' <summary>
-    ''' str(n) is the layout code for option "# n+1". Its first two characters repeat n, and Load
+    ''' layoutCodes(n) is the layout code for option "# n+1". Its first two characters repeat n, and Load
     ''' reads them back.
     ''' </summary>
     Private Sub FillDescList()
-        str(0) = "00-1SVPP1NB1WB"
-        str(1) = "01-1SVPP1NB"
-        str(2) = "02-1SVPP1WB"
-        str(3) = "03-2SVPP"
-        str(4) = "04-2SVPP2NVPP"
-        str(5) = "05-2SVPP2WVPP"
-        str(6) = "06-2SHPP2NB2WB"
-        str(7) = "07-2SVPP2NR2WB"
-        str(8) = "08-2SVPP2NB2WR"
-        str(9) = "09-2SVPP2NL2WB"
-        str(10) = "10-2SVPP2NB2WL"
-        str(11) = "11-3SVPP3NR1WB"
-        str(12) = "12-3SVPP3NL1WB"
-        str(13) = "13-4SHPP1WB"
-        str(14) = "14-4SHPP4NB"
-        str(15) = "15-4SHPP4WB"
-        str(16) = "16-6SHPP1WB"
-        str(17) = "17-9SHPP1WB"
+        layoutCodes(0) = "00-1SVPP1NB1WB"
+        layoutCodes(1) = "01-1SVPP1NB"
+        layoutCodes(2) = "02-1SVPP1WB"
+        layoutCodes(3) = "03-2SVPP"
+        layoutCodes(4) = "04-2SVPP2NVPP"
+        layoutCodes(5) = "05-2SVPP2WVPP"
+        layoutCodes(6) = "06-2SHPP2NB2WB"
+        layoutCodes(7) = "07-2SVPP2NR2WB"
+        layoutCodes(8) = "08-2SVPP2NB2WR"
+        layoutCodes(9) = "09-2SVPP2NL2WB"
+        layoutCodes(10) = "10-2SVPP2NB2WL"
+        layoutCodes(11) = "11-3SVPP3NR1WB"
+        layoutCodes(12) = "12-3SVPP3NL1WB"
+        layoutCodes(13) = "13-4SHPP1WB"
+        layoutCodes(14) = "14-4SHPP4NB"
+        layoutCodes(15) = "15-4SHPP4WB"
+        layoutCodes(16) = "16-6SHPP1WB"
+        layoutCodes(17) = "17-9SHPP1WB"
     End Sub
     ''' <summary>
-    ''' Row n shows "# n+1" and goes with str(n), Nme(n) and the resource "Option" plus the
+    ''' Row n shows "# n+1" and goes with layoutCodes(n), layoutCaptions(n) and the resource "Option" plus the
     ''' two-digit n+1.
     ''' </summary>
     Private Sub FillListboxOptions()
@@ -379,34 +379,34 @@ selledor:
         Next
     End Sub
     ''' <summary>
-    ''' Nme(n) is the caption shown under the preview for option "# n+1".
+    ''' layoutCaptions(n) is the caption shown under the preview for option "# n+1".
     ''' </summary>
     Private Sub FillOptionDesc()
-        Nme(0) = "One slide, note and writing block per page. If landscape, note and writing block on opposite page."
-        Nme(1) = "One slide and note block per page. If landscape, note block on opposite page."
-        Nme(2) = "One slide and writing block per page. If landscape, writing block on opposite page."
-        Nme(3) = "Two slides per page. Portrait orientation only."
-        Nme(4) = "Two slides per page, note blocks on opposite page. Portrait orientation only."
-        Nme(5) = "Two slides per page, single writing block on opposite page. Portrait orientation only."
-        Nme(6) = "Two slide, note and writing blocks per page"
-        Nme(7) = "Two slide, note and writing blocks per page"
-        Nme(8) = "Two slide, note and writing blocks per page"
-        Nme(9) = "Two slide, note and writing blocks per page"
-        Nme(10) = "Two slide, note and writing blocks per page"
-        Nme(11) = "Three slide and note blocks with one writing block per page"
-        Nme(12) = "Three slide and note blocks with one writing block per page"
-        Nme(13) = "Four slide blocks and one writing block per page"
-        Nme(14) = "Four slide and note blocks per page"
-        Nme(15) = "Four slide and writing blocks per page"
-        Nme(16) = "Six slide blocks, one writing block per page"
-        Nme(17) = "Nine slide blocks, one writing block per page"
+        layoutCaptions(0) = "One slide, note and writing block per page. If landscape, note and writing block on opposite page."
+        layoutCaptions(1) = "One slide and note block per page. If landscape, note block on opposite page."
+        layoutCaptions(2) = "One slide and writing block per page. If landscape, writing block on opposite page."
+        layoutCaptions(3) = "Two slides per page. Portrait orientation only."
+        layoutCaptions(4) = "Two slides per page, note blocks on opposite page. Portrait orientation only."
+        layoutCaptions(5) = "Two slides per page, single writing block on opposite page. Portrait orientation only."
+        layoutCaptions(6) = "Two slide, note and writing blocks per page"
+        layoutCaptions(7) = "Two slide, note and writing blocks per page"
+        layoutCaptions(8) = "Two slide, note and writing blocks per page"
+        layoutCaptions(9) = "Two slide, note and writing blocks per page"
+        layoutCaptions(10) = "Two slide, note and writing blocks per page"
+        layoutCaptions(11) = "Three slide and note blocks with one writing block per page"
+        layoutCaptions(12) = "Three slide and note blocks with one writing block per page"
+        layoutCaptions(13) = "Four slide blocks and one writing block per page"
+        layoutCaptions(14) = "Four slide and note blocks per page"
+        layoutCaptions(15) = "Four slide and writing blocks per page"
+        layoutCaptions(16) = "Six slide blocks, one writing block per page"
+        layoutCaptions(17) = "Nine slide blocks, one writing block per page"
     End Sub
 
     Private Sub ListBox2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListBox2.SelectedIndexChanged
         Dim strPic As String
         MsgText.Text = "For Help Click the Question Mark Icons on this Form"
         MsgText.ForeColor = Color.Blue
-        ' SelectedIndex can be -1 while the list has no selection. The Nme lookup and the picture
+        ' SelectedIndex can be -1 while the list has no selection. The layoutCaptions lookup and the picture
         ' lookup are then skipped instead of raising an error.
         On Error Resume Next
         If Button_Lay_Default.Checked = True Then
@@ -421,10 +421,10 @@ selledor:
             strPic = Format(selectedIndex + 1, "00")
         End If
         PictureBox3.Image = My.Resources.ResourceManager.GetObject("Option" & strPic)
-        Label3.Text = Nme(selectedIndex)
+        Label3.Text = layoutCaptions(selectedIndex)
 
         If Button_Orientation_Landscape.Checked = True Then
-            ' Indexes 3 to 5 are options "# 4" to "# 6", which Nme marks as portrait only. The box
+            ' Indexes 3 to 5 are options "# 4" to "# 6", which layoutCaptions marks as portrait only. The box
             ' is cleared, so a following Set click reports a missing layout.
             Select Case ListBox2.SelectedIndex
                 Case 3 To 5
@@ -629,7 +629,7 @@ selledor:
         Else
             If IsNumeric(TextBox_DefaultLayout.Text) Then
                 ' IsNumeric has already passed, so these comparisons convert the text to a number.
-                ' The range 1 to 18 matches the 18 entries of str. The designer limits the box to
+                ' The range 1 to 18 matches the 18 entries of layoutCodes. The designer limits the box to
                 ' two characters.
                 If TextBox_DefaultLayout.Text < 1 Or TextBox_DefaultLayout.Text > 18 Then
                     Beep()
@@ -647,9 +647,9 @@ selledor:
             End If
         End If
 
-        ' For example, "7" gives index 6. InstArray(5) then becomes str(6), and row 5 shows "# 7".
+        ' For example, "7" gives index 6. InstArray(5) then becomes layoutCodes(6), and row 5 shows "# 7".
         selectedIndex = CInt(TextBox_DefaultLayout.Text) - 1
-        InstArray(5) = str(selectedIndex)
+        InstArray(5) = layoutCodes(selectedIndex)
         TextBox_DefaultLayout.Text = selectedIndex + 1
         ListBox1.Items(5) = My.Resources.Doc_LayoutDefault & " # " & selectedIndex + 1
 
@@ -687,13 +687,13 @@ selledor:
         ' Each selective entry is stored at InstArray(ListBox1.Items.Count) before its row is
         ' added, so the array slot and the list row share one index. With the fifteen fixed rows
         ' in place, the first entry lands in slot 15, which is the InstArray(14 + i) slot that
-        ' Continue saves for i = 1. The stored text ends in the layout code from str, while the
+        ' Continue saves for i = 1. The stored text ends in the layout code from layoutCodes, while the
         ' row shows "# n".
         Dim strTmp As String = TextBox_Selective_Slides.Text
 
         ' key + slide numbers _ layout line
         InstArray(ListBox1.Items.Count) = My.Resources.Doc_LayoutSelective & " " & strTmp & " " &
-           My.Resources.Doc_Layout & " " & str(selectedIndex)
+           My.Resources.Doc_Layout & " " & layoutCodes(selectedIndex)
         ListBox1.Items.Add(My.Resources.Doc_LayoutSelective & " " & strTmp & " " &
            My.Resources.Doc_Layout & " # " & selectedIndex + 1)
 
@@ -953,7 +953,7 @@ selledor:
 
             ' Default Layout testing for null 
             If InstArray(5) = "" Then InstArray(5) = "00-1SVPP1NB1WB"
-            ' An empty default falls back to the option "# 1" code, which is the same as str(0).
+            ' An empty default falls back to the option "# 1" code, which is the same as layoutCodes(0).
             ppt.Slides(1).Tags.Add("selledorDocDefault", InstArray(5))
             ' Every slide gets the default layout first. The selective loop below then overwrites
             ' gPGLayout on its own slides. If these two steps ran the other way round, the default
@@ -972,13 +972,13 @@ selledor:
                     ' Selective entries sit in slots 15 onward, matching the order of the rows
                     ' after the fixed settings.
                     ppt.Slides(1).Tags.Add("selledorDocSelCtrl" & i.ToString, InstArray(14 + i))
-                    Dim strT As String = InstArray(14 + i)
+                    Dim entry As String = InstArray(14 + i)
                     ' For example, a slide part of "1, 3-5" becomes "1,3,4,5". The layout part is
                     ' the code after the last ">".
-                    Dim slideTmp As String = FirstParse(strT, True)
-                    Dim layoutTmp As String = FirstParse(strT, False)
-                    SecondParse(slideTmp)
-                    MrkSelectAssigns(slideTmp, layoutTmp)
+                    Dim slideList As String = ParseSelectiveEntry(entry, True)
+                    Dim layoutCode As String = ParseSelectiveEntry(entry, False)
+                    ExpandSlideList(slideList)
+                    MrkSelectAssigns(slideList, layoutCode)
                 Next
             End If
 
@@ -1024,16 +1024,16 @@ selledor:
     ''' last "&gt;". An entry therefore needs a "&lt;...&gt;" marker between the slide list and the
     ''' layout code.
     ''' </summary>
-    Private Function FirstParse(ByRef strSelective As String, iSlide As Boolean) As String
+    Private Function ParseSelectiveEntry(ByRef strSelective As String, iSlide As Boolean) As String
         On Error Resume Next
         Dim strTmp As String
         If iSlide Then
             strTmp = Replace(strSelective, My.Resources.Doc_LayoutSelective, "")
             strTmp = Strings.Left(strTmp, strTmp.IndexOf("<"))
-            FirstParse = Trim(strTmp)
+            ParseSelectiveEntry = Trim(strTmp)
         Else
             strTmp = Strings.Right(strSelective, Len(strSelective) - strSelective.LastIndexOf(">") - 1)
-            FirstParse = Trim(strTmp)
+            ParseSelectiveEntry = Trim(strTmp)
         End If
     End Function
 
@@ -1042,33 +1042,32 @@ selledor:
     ''' and then becomes "1,3,4,5,8". A descending range such as "5-3" adds no slides. Empty input
     ''' returns an empty string, because the lone trailing comma is cut.
     ''' </summary>
-    Private Sub SecondParse(ByRef strSelective As String)
+    Private Sub ExpandSlideList(ByRef strSelective As String)
         On Error Resume Next
         strSelective = Trim(strSelective)
         strSelective = Replace(strSelective, " ", "")
-        Dim strarray As Array = Split(strSelective, ",", -1, vbTextCompare)
-        Dim tmparray As Array = Nothing, i As Integer = 0, j As Integer = 0, k As Integer = 0
-        Dim strtmp As String = Nothing, lngTmp As Long = 0, ub As Integer = strarray.Length
-        Dim sTmp1 As String = Nothing
+        Dim items As Array = Split(strSelective, ",", -1, vbTextCompare)
+        Dim bounds As Array = Nothing, i As Integer = 0, j As Integer = 0, k As Integer = 0
+        Dim item As String = Nothing, ub As Integer = items.Length
+        Dim expanded As String = Nothing
         Do Until i = ub
-            strtmp = strarray(i)
-            If strtmp.Contains("-") Then
-                tmparray = Split(strtmp, "-", -1, vbTextCompare)
-                j = tmparray(0) : k = tmparray(1)
+            item = items(i)
+            If item.Contains("-") Then
+                bounds = Split(item, "-", -1, vbTextCompare)
+                j = bounds(0) : k = bounds(1)
                 Do Until j > k
-                    sTmp1 &= j.ToString + ","
+                    expanded &= j.ToString + ","
                     j = j + 1
                 Loop
             Else
-                sTmp1 &= strtmp + ","
+                expanded &= item + ","
             End If
             i = i + 1
         Loop
-        If sTmp1.EndsWith(",") Then
-            lngTmp = sTmp1.Length - 1
-            sTmp1 = Strings.Left(sTmp1, lngTmp)
+        If expanded.EndsWith(",") Then
+            expanded = Strings.Left(expanded, expanded.Length - 1)
         End If
-        strSelective = sTmp1
+        strSelective = expanded
     End Sub
     ''' <summary>
     ''' Writes strPG as the gPGLayout tag on each listed slide. Slide 0 and numbers above the slide
