@@ -81,16 +81,16 @@ Module DocCreate
             End If
 
             If opnPPT = False Then
-                With pApp.FileDialog(3)
+                With pApp.FileDialog(Microsoft.Office.Core.MsoFileDialogType.msoFileDialogFilePicker)
                     .InitialFileName = pptName
-                    .allowmultiselect = False
+                    .AllowMultiSelect = False
                     ' Show returns 0 on cancel.
                     If .Show = 0 Then
                         MsgBox(My.Resources.cMsg_CanceledFunction, vbExclamation, ThisAddIn.ProductName)
                         Return False
                     End If
                     ' Only one file can be selected, and the collection is 1-based.
-                    ppt = pApp.Presentations.Open(.selecteditems.item(1), WithWindow:=Microsoft.Office.Core.MsoTriState.msoTrue)
+                    ppt = pApp.Presentations.Open(.SelectedItems.Item(1), WithWindow:=Microsoft.Office.Core.MsoTriState.msoTrue)
                 End With
             End If
 
@@ -118,22 +118,22 @@ Module DocCreate
             ' empty subtitle "".
             If sld.SlideNumber = 1 Then
                 'Title Slide Layout
-                Dim twrk As String
+                Dim placeholderText As String
                 If sld.Shapes.Placeholders(1).TextFrame2.HasText Then
-                    twrk = sld.Shapes.Placeholders(1).TextFrame2.TextRange.Text
+                    placeholderText = sld.Shapes.Placeholders(1).TextFrame2.TextRange.Text
                 Else
-                    twrk = "Presentation Title"
+                    placeholderText = "Presentation Title"
                 End If
                 'add the document title/subtitle to the first slide as Tags but keep original slide empty
-                ppt.Slides(1).Tags.Add("Title", twrk)
+                ppt.Slides(1).Tags.Add("Title", placeholderText)
 
                 If sld.Shapes.Placeholders(2).TextFrame2.HasText Then
-                    twrk = sld.Shapes.Placeholders(2).TextFrame2.TextRange.Text
+                    placeholderText = sld.Shapes.Placeholders(2).TextFrame2.TextRange.Text
                 Else
-                    twrk = ""
+                    placeholderText = ""
                 End If
                 'add the document title/subtitle to the first slide as Tags but keep original slide empty
-                ppt.Slides(1).Tags.Add("SubTitle", twrk)
+                ppt.Slides(1).Tags.Add("SubTitle", placeholderText)
 
             End If
         Else
