@@ -11,16 +11,16 @@ Public Class ScriptingPane
     Dim myPPT As PowerPoint.Application
     Dim myPresentation As PowerPoint.Presentation
     Dim bHyco As Boolean
-    Dim bPPTOpen As Boolean = False
+    Dim bPPTStarted As Boolean = False
     Dim bPPTtarget As Boolean = False
     Public Shared existingPPT As String = Nothing
     Public Shared bErr As Boolean = False
     ''' <summary>
     ''' Starts as My Documents; GoFinal overwrites it with the full deck path.
     ''' </summary>
-    Dim myPptFolder As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
+    Dim myPptPath As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
     Dim myTemplatePPT As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\Deliverable Template.pptm"
-    Dim bBerer911 As Boolean
+    Dim bUnlabelled As Boolean
 
     Public Sub New()
         InitializeComponent()
@@ -31,15 +31,14 @@ Public Class ScriptingPane
 
     Private Sub ScriptingPane_Load(ByVal o As System.Object, ByVal s As System.EventArgs) Handles MyBase.Load
         Me.MsgText.Text = ""
-        myDoc = CType(MasterTemplate.WordApp.ActiveDocument, Word.Document)
+        myDoc = MasterTemplate.WordApp.ActiveDocument
 
-        Dim sProp As String = "Label"
         ' The flag is False only when the built-in property reads exactly "LabelValue"; any other
         ' value, including "", makes it True.
-        If MasterTemplate.GetBuiltInPropString(sProp, myDoc) = "LabelValue" Then
-            Me.bBerer911 = False
+        If MasterTemplate.GetBuiltInPropString("Label", myDoc) = "LabelValue" Then
+            Me.bUnlabelled = False
         Else
-            Me.bBerer911 = True
+            Me.bUnlabelled = True
         End If
         MasterTemplate.IsThisTheCorrectTemplate()
     End Sub
@@ -53,7 +52,7 @@ Public Class ScriptingPane
     Private Sub Button_RefreshNbrs_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Button_RefreshNbrs.Click
         Me.MsgText.ForeColor = Color.Blue
         Me.MsgText.Text = ""
-        myDoc = CType(MasterTemplate.WordApp.ActiveDocument, Word.Document)
+        myDoc = MasterTemplate.WordApp.ActiveDocument
         ' Document.Fields covers the main text story only. Fields in headers, footers and text
         ' boxes are not updated here.
         myDoc.Fields.Update()
@@ -61,47 +60,37 @@ Public Class ScriptingPane
 
     Private Sub Button_MarkTitle_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Button_MarkTitle.Click
         ' The three mark buttons differ only in the style name handed to MarkText.
-        Dim slTargetStyle As String = "Br_SparkPostIt"
-        MarkText(slTargetStyle)
+        MarkText("Br_SparkPostIt")
     End Sub
 
     Private Sub Button_MarkTopic_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Button_MarkTopic.Click
-        Dim slTargetStyle As String = "Br_SparkExhibitTopicFlat"
-        MarkText(slTargetStyle)
+        MarkText("Br_SparkExhibitTopicFlat")
     End Sub
 
     Private Sub Button_MarkSubtopic_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Button_MarkSubtopic.Click
-        Dim slTargetStyle As String = "Br_SparkExhibitSubtopicFlat"
-        MarkText(slTargetStyle)
+        MarkText("Br_SparkExhibitSubtopicFlat")
     End Sub
 
     Private Sub Button_Presenter_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Button_Presenter.Click
-        Dim slTargetStyle As String = "Br_SparkExhibitNarratorNotes"
-        ApplyNote(slTargetStyle)
+        ApplyNote("Br_SparkExhibitNarratorNotes")
     End Sub
 
     Private Sub Button_Participant_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Button_Participant.Click
-        Dim slTargetStyle As String = "Br_SparkExhibitParticipantNotes"
-        ApplyNote(slTargetStyle)
+        ApplyNote("Br_SparkExhibitParticipantNotes")
     End Sub
 
     Private Sub Pic_Producer_Click(ByVal o As System.Object, ByVal s As System.EventArgs)
-        Dim slTargetStyle As String = "Br_SparkExhibitParticipantNotes"
-        ApplyNote(slTargetStyle)
+        ApplyNote("Br_SparkExhibitParticipantNotes")
     End Sub
 
     Private Sub Button_Producer_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Button_Producer.Click
-        Dim slTargetStyle As String = "NotesProducerKey"
-        ApplyNote(slTargetStyle)
+        ApplyNote("NotesProducerKey")
     End Sub
 
 
     Private Sub Button_Validate_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Button_Validate.Click
         If OneTextIsSelected() = True Then
-            Dim sChgMinutes As String = "sp_ChgMinutes"
-            Dim sShowTotal As String = "sp_ShowTotalIncrementalMinutes"
-            Dim activeDoc As Word.Document = MasterTemplate.WordApp.ActiveDocument
-            MasterTemplate.InsertNewSlide(sChgMinutes, sShowTotal, activeDoc)
+            MasterTemplate.InsertNewSlide("sp_ChgMinutes", "sp_ShowTotalIncrementalMinutes", MasterTemplate.WordApp.ActiveDocument)
         End If
     End Sub
 
@@ -152,7 +141,7 @@ Public Class ScriptingPane
     Private Sub Button_GoFinal_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Button_GoFinal.Click
         Me.MsgText.ForeColor = Color.Blue
         Me.MsgText.Text = ""
-        myDoc = CType(MasterTemplate.WordApp.ActiveDocument, Word.Document)
+        myDoc = MasterTemplate.WordApp.ActiveDocument
 
         ' Errors from here on jump to L0. The ActiveDocument read above is outside this handler.
         On Error GoTo L0
@@ -179,13 +168,13 @@ Public Class ScriptingPane
             ' An unsaved document has no path, so Name equals FullName and the deck path is built
             ' under My Documents, e.g. "Document1" gives "...\Document1".
             If myDoc.Name = myDoc.FullName Then
-                Me.myPptFolder = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\" & myDoc.Name
+                Me.myPptPath = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\" & myDoc.Name
             Else
-                Me.myPptFolder = myDoc.FullName
+                Me.myPptPath = myDoc.FullName
             End If
             ' The replace is case-sensitive and hits every ".doc" in the path: "Plan.docx" becomes
             ' "Plan.pptx", while ".DOC" is left alone.
-            myPptFolder = myPptFolder.Replace(".doc", ".ppt")
+            myPptPath = myPptPath.Replace(".doc", ".ppt")
 
             If LoadSlides(myDoc) = True Then Exit Sub
 
@@ -201,7 +190,7 @@ Public Class ScriptingPane
         End If
         Exit Sub
 L0:
-        MsgBox("A problem was found: " & Err.Description, CType(MsgBoxStyle.Exclamation, MsgBoxStyle), ThisAddIn.LGPVersion)
+        MsgBox("A problem was found: " & Err.Description, MsgBoxStyle.Exclamation, ThisAddIn.LGPVersion)
         Err.Clear()
         Me.MsgText.Text = My.Resources.sSeeAdministrator
         Me.MsgText.ForeColor = Color.Red
@@ -264,7 +253,7 @@ L0:
         Try
             ' Cleared on each call, so a deck picked or a PowerPoint started by an earlier call does not skip the
             ' list or the file picker.
-            Me.bPPTOpen = False
+            Me.bPPTStarted = False
             Me.bPPTtarget = False
             If (Process.GetProcessesByName("powerpnt").Count > 0) Then
                 Me.myPPT = CType(System.Runtime.InteropServices.Marshal.GetActiveObject("PowerPoint.Application"), PowerPoint.Application)
@@ -275,21 +264,21 @@ L0:
                 Me.myPPT = New PowerPoint.Application
                 ' Set only when this code started PowerPoint. A fresh instance has no decks to
                 ' choose from, so the open-deck dialog is skipped.
-                Me.bPPTOpen = True
+                Me.bPPTStarted = True
                 Me.myPPT.Visible = MsoTriState.msoTrue
             End If
 
-            If Me.bPPTOpen = False Then
-                Dim NewMessage As New frmFileIsOpen
+            If Me.bPPTStarted = False Then
+                Dim fileIsOpen As New frmFileIsOpen
                 ' The dialog's result is read from frmPPT's shared fields, not from the
                 ' existingPPT and bErr declared on this class.
                 frmPPT.existingPPT = Nothing
                 ' The loop variable is the field myPresentation, so after the loop it holds the
                 ' last open presentation unless a later step assigns it again.
                 For Each myPresentation In Me.myPPT.Presentations
-                    NewMessage.ListBox1.Items.Add(myPresentation.Name)
+                    fileIsOpen.ListBox1.Items.Add(myPresentation.Name)
                 Next
-                NewMessage.ShowDialog()
+                fileIsOpen.ShowDialog()
                 If frmPPT.bErr = True Then
                     frmPPT.bErr = False
                     Me.Show()
@@ -317,14 +306,14 @@ L0:
                     Return False
                 End If
                 ' Opened read-write, as a titled file, with a window.
-                Me.myPresentation = Me.myPPT.Presentations.Open((fd.SelectedItems.Item(1)), CType(MsoTriState.msoFalse, MsoTriState), CType(MsoTriState.msoFalse, MsoTriState), CType(MsoTriState.msoTrue, MsoTriState))
+                Me.myPresentation = Me.myPPT.Presentations.Open(fd.SelectedItems.Item(1), MsoTriState.msoFalse, MsoTriState.msoFalse, MsoTriState.msoTrue)
                 fd = Nothing
             End If
 
             Me.myPPT.ActiveWindow.WindowState = PowerPoint.PpWindowState.ppWindowMinimized
             Return True
         Catch ex As Exception
-            MsgBox("Problem found: " & ex.Message, CType(MsgBoxStyle.Exclamation, MsgBoxStyle), ThisAddIn.LGPVersion)
+            MsgBox("Problem found: " & ex.Message, MsgBoxStyle.Exclamation, ThisAddIn.LGPVersion)
             Me.MsgText.Text = My.Resources.sSeeAdministrator
             Me.MsgText.ForeColor = Color.Red
             Return False
@@ -334,53 +323,43 @@ L0:
     Private Sub Pic_Time_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Pic_Time.Click
         ' Each handler passes its own name as text, the only argument the called routine receives,
         ' so the string must stay as written, spelling included.
-        Dim args As String = "Pic_Time_Click"
-        TimeAllocation(args)
+        TimeAllocation("Pic_Time_Click")
     End Sub
 
     Private Sub Pic_Say_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Pic_Say.Click
-        Dim args As String = "Pic_Say_Click"
-        ApplyToc(args)
+        ApplyToc("Pic_Say_Click")
     End Sub
 
     Private Sub Pic_Do_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Pic_Do.Click
-        Dim args As String = "Pic_Do_Click"
-        ApplyToc(args)
+        ApplyToc("Pic_Do_Click")
     End Sub
 
     Private Sub Pic_Ask_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Pic_Ask.Click
-        Dim args As String = "Pic_Ask_Click"
-        ApplyToc(args)
+        ApplyToc("Pic_Ask_Click")
     End Sub
 
     Private Sub Pic_Note_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Pic_Note.Click
-        Dim args As String = "Pic_Note_Click"
-        ApplyToc(args)
+        ApplyToc("Pic_Note_Click")
     End Sub
 
     Private Sub Pic_InputsType_Click(ByVal o As System.Object, ByVal s As System.EventArgs)
-        Dim args As String = "Pic_InputsType_Click"
-        ApplyToc(args)
+        ApplyToc("Pic_InputsType_Click")
     End Sub
 
     Private Sub Pic_Poll_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Pic_Poll.Click
-        Dim args As String = "Pic_Poll_Click"
-        ApplyToc(args)
+        ApplyToc("Pic_Poll_Click")
     End Sub
 
     Private Sub Pic_Files_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Pic_Files.Click
-        Dim args As String = "Pic_Files_Click"
-        ApplyToc(args)
+        ApplyToc("Pic_Files_Click")
     End Sub
 
     Private Sub Pic_Breakout_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Pic_Breakout.Click
-        Dim args As String = "Pic_Breakout_Click"
-        ApplyToc(args)
+        ApplyToc("Pic_Breakout_Click")
     End Sub
 
     Private Sub Pic_Tansition_Click(ByVal o As System.Object, ByVal s As System.EventArgs) Handles Pic_Tansition.Click
-        Dim args As String = "Pic_Tansition_Click"
-        ApplyToc(args)
+        ApplyToc("Pic_Tansition_Click")
     End Sub
 
 #End Region
@@ -468,7 +447,7 @@ L0:
         End While
     End Sub
 
-    ''' <summary>Fills myPresentation from the script and saves it as myPptFolder.</summary>
+    ''' <summary>Fills myPresentation from the script and saves it as myPptPath.</summary>
     Private Function LoadSlides(ByRef doc As Word.Document) As Boolean
         ' The slide size chosen when the script was started (frmScriptPPT).
         Select Case Common.getDocVar("SlideWide", doc)
@@ -476,13 +455,13 @@ L0:
             Case "False" : Me.myPresentation.PageSetup.SlideSize = PowerPoint.PpSlideSizeType.ppSlideSizeOnScreen
         End Select
         FillDeck(doc)
-        Me.myPresentation.SaveAs(myPptFolder)
+        Me.myPresentation.SaveAs(myPptPath)
         Return True
     End Function
 
     ''' <summary>Opens the deck to update, fills it from the script and saves it.</summary>
     Private Function UpdateLoadSlides() As Boolean
-        If fPPTMustBeOpen(myPptFolder) = False Then Return False
+        If fPPTMustBeOpen(myPptPath) = False Then Return False
         FillDeck(myDoc)
         Me.myPresentation.Save()
         Return True
@@ -499,7 +478,7 @@ L0:
             Beep()
             Exit Sub
         End If
-        myDoc = CType(MasterTemplate.WordApp.ActiveDocument, Word.Document)
+        myDoc = MasterTemplate.WordApp.ActiveDocument
         Dim pos As Integer = MasterTemplate.WordApp.Selection.Start
         Dim pTitle As Word.Paragraph = Nothing, pMinutes As Word.Paragraph = Nothing
         For Each p As Word.Paragraph In myDoc.Paragraphs
