@@ -98,8 +98,8 @@ Public NotInheritable Class ThisAddIn
         Dim MyDocs As String = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
 
         Try
-            Dim SP As New Shell32.Shell
-            SP.MinimizeAll()
+            Dim shell As New Shell32.Shell
+            shell.MinimizeAll()
 
             Dim PPT As PowerPoint.Application
             Dim PptNotOpened As Boolean = False
@@ -155,12 +155,12 @@ Public NotInheritable Class ThisAddIn
             Else
                 ' Office collections are 1-based, so Item(1) is the single selected file. It opens
                 ' neither read-only nor untitled.
-                Dim objPresentation As PowerPoint.Presentation = PPT.Presentations.Open(CStr(Dlg.SelectedItems.Item(1)), MsoTriState.msoFalse, MsoTriState.msoFalse)
+                Dim objPresentation As PowerPoint.Presentation = PPT.Presentations.Open(Dlg.SelectedItems.Item(1), MsoTriState.msoFalse, MsoTriState.msoFalse)
                 objPresentation.Application.Activate()
                 System.Windows.Forms.Application.DoEvents()
                 ' Minimizes again because opening the file and the dialog can bring other windows
                 ' back. The presentation window is restored right after.
-                SP.MinimizeAll()
+                shell.MinimizeAll()
                 objPresentation.Windows(1).WindowState = PowerPoint.PpWindowState.ppWindowNormal
                 Dim objForm As New frmDocCreate
                 objForm.Show()
@@ -254,7 +254,7 @@ Public NotInheritable Class ThisAddIn
 
             '              get the path of Word's home folder - the path at the word options
 
-            Dim strPath = CStr(Common.wApp.Options.DefaultFilePath(Word.WdDefaultFilePath.wdDocumentsPath))
+            Dim strPath = Common.wApp.Options.DefaultFilePath(Word.WdDefaultFilePath.wdDocumentsPath)
             If strPath = Nothing Then
                 strPath = (Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments))
             End If
