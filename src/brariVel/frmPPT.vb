@@ -15,9 +15,9 @@ Public Class frmPPT
     ''' Captured when the form is built, so slides go into the document that was active at that
     ''' moment, even if the user switches documents later.
     ''' </summary>
-    Private OpenWordAtBegin As Word.Application = Globals.ThisAddIn.Application
-    Private objDocument As Word.Document = OpenWordAtBegin.Application.ActiveDocument
-    Private PppByMe As Boolean = False
+    Private WordApp As Word.Application = Globals.ThisAddIn.Application
+    Private objDocument As Word.Document = WordApp.Application.ActiveDocument
+    Private PptStartedByMe As Boolean = False
     Private PptAlreadyOpened As Boolean = False
     Private Ptab As String
     Private PPTtempFolder As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & getString.tempFolderName
@@ -30,7 +30,7 @@ Public Class frmPPT
     ''' </summary>
     Public Shared bErr As Boolean = False  'initialize to false, used in subordinate forms error handling
     Private PowerPnt As PowerPoint.Application
-    Private Viewpoint As PowerPoint.Presentation
+    Private Deck As PowerPoint.Presentation
     Private TitleTab As String
     Private _bitmap As Bitmap
 
@@ -44,23 +44,22 @@ Public Class frmPPT
         Try
             Ptab = Trim(Ptab)
             Ptab = Replace(Ptab, " ", "")
-            Dim q As Array = Split(Ptab, ";", -1, CompareMethod.Text)
-            Dim z As Array = Nothing
+            Dim parts As Array = Split(Ptab, ";", -1, CompareMethod.Text)
+            Dim bounds As Array = Nothing
             Dim w, x, y As Integer
-            Dim j As String = Nothing
-            Dim l As Long = 0
+            Dim part As String = Nothing
             Dim processTab As String = Nothing
 
             ' always assume it's a range
-            For w = 0 To q.Length - 1
-                j = q(w)
-                If j.Contains("-") Then
+            For w = 0 To parts.Length - 1
+                part = parts(w)
+                If part.Contains("-") Then
                     'assume its a range and try to parse it
-                    z = Split(j, "-", -1, CompareMethod.Text)
+                    bounds = Split(part, "-", -1, CompareMethod.Text)
                     ' Both ends convert from text to Integer here. A non-numeric end throws, and
                     ' the Catch below reports it. Only the first two parts of "a-b-c" are used.
-                    x = z(0)
-                    y = z(1)
+                    x = bounds(0)
+                    y = bounds(1)
                     Dim s As Integer
                     ' A reversed range such as "5-3" runs no iterations and adds no slides.
                     For s = x To y
@@ -68,7 +67,7 @@ Public Class frmPPT
                         processTab &= s.ToString & ";"
                     Next
                 Else
-                    processTab &= j & ";"
+                    processTab &= part & ";"
                 End If
             Next
 
@@ -76,8 +75,7 @@ Public Class frmPPT
             If processTab.EndsWith(";") Then
                 ' Drops the single trailing separator, for example "1;2;" (length 4) becomes
                 ' "1;2".
-                l = processTab.Length - 1
-                processTab = Microsoft.VisualBasic.Left(processTab, CInt(l))
+                processTab = Microsoft.VisualBasic.Left(processTab, processTab.Length - 1)
             End If
 
             ' wind up
@@ -95,8 +93,8 @@ Public Class frmPPT
 
 #Region "Control Events"
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
-        Dim myBool As Boolean = False
-        Dim myArray As Array = Nothing
+        Dim slideWanted As Boolean = False
+        Dim slideNumbers As Array = Nothing
 
         'checks
         If Me.TextBox1.Text = vbNullString Then
@@ -125,7 +123,7 @@ Public Class frmPPT
                     Exit Sub
                 End If
                 ' load an array of values
-                myArray = Split(Ptab, ";")
+                slideNumbers = Split(Ptab, ";")
             End If
         End If
 
@@ -157,15 +155,15 @@ Public Class frmPPT
             ' ActivePresentation after the one-second wait.
             PowerPnt.Presentations.Open(Me.TextBox1.Text, MsoTriState.msoFalse, MsoTriState.msoFalse, MsoTriState.msoTrue)
             Thread.Sleep(1000)
-            Viewpoint = PowerPnt.ActivePresentation
+            Deck = PowerPnt.ActivePresentation
         Else
             ' In this branch TextBox1 holds the presentation name picked from the open list, not a
             ' path, so it is looked up by name.
-            Viewpoint = PowerPnt.Presentations.Item(Me.TextBox1.Text)
+            Deck = PowerPnt.Presentations.Item(Me.TextBox1.Text)
         End If
 
         PowerPnt.Activate()
-        Viewpoint.Windows(1).WindowState = PowerPoint.PpWindowState.ppWindowMinimized
+        Deck.Windows(1).WindowState = PowerPoint.PpWindowState.ppWindowMinimized
 
         Try ' set up all slide processing error trapping
 
@@ -176,68 +174,68 @@ Public Class frmPPT
 
             ' always insert at insertion point minus one
             objDocument.Activate()
-            Dim LittleCaption As String
+            Dim SlideCaption As String
             ' Each picture goes in at this range. The range is collapsed to its end after each
             ' insert, so slides appear in presentation order.
-            Dim myRange As Word.Range = OpenWordAtBegin.Selection.Range
+            Dim myRange As Word.Range = WordApp.Selection.Range
             Dim cellSize As Single
-            Dim z0 As Integer
-            Dim klm As Integer = 0
+            Dim n As Integer
+            Dim slideIndex As Integer = 0
             MsgText.ForeColor = Color.Blue
             Cursor.Current = Cursors.WaitCursor
 
             ' Redraw the form to show the change in text above
             Me.Refresh()
 
-            ' klm is the slide's 1-based position in the collection, and that position is what the
+            ' slideIndex is the slide's 1-based position in the collection, and that position is what the
             ' user's numbers are matched against. File names and titles use SlideNumber instead.
-            For Each Slide As PowerPoint.Slide In Viewpoint.Slides
-                klm = klm + 1
-                LittleCaption = vbNullString
+            For Each Slide As PowerPoint.Slide In Deck.Slides
+                slideIndex = slideIndex + 1
+                SlideCaption = vbNullString
 
-                MsgText.Text = getString.processingSlide & klm.ToString
+                MsgText.Text = getString.processingSlide & slideIndex.ToString
                 Me.Refresh() ' allow user to see update
 
                 'get the title text associated with each slide
-                For Each Img As Object In Slide.Shapes
+                For Each shp As Object In Slide.Shapes
                     ' Shapes are late-bound. If a slide has several title placeholders, the last
                     ' one with text wins.
-                    If Img.Type = MsoShapeType.msoPlaceholder Then
-                        Dim placeholderType As Object = Img.PlaceholderFormat.Type
+                    If shp.Type = MsoShapeType.msoPlaceholder Then
+                        Dim placeholderType As Object = shp.PlaceholderFormat.Type
                         If (placeholderType = PowerPoint.PpPlaceholderType.ppPlaceholderCenterTitle OrElse _
                             placeholderType = PowerPoint.PpPlaceholderType.ppPlaceholderTitle OrElse _
                             placeholderType = PowerPoint.PpPlaceholderType.ppPlaceholderVerticalTitle) AndAlso _
-                            Img.HasTextFrame = MsoTriState.msoTrue AndAlso _
-                            Img.TextFrame.HasText = MsoTriState.msoTrue Then
-                            LittleCaption = Img.TextFrame.TextRange.Text
+                            shp.HasTextFrame = MsoTriState.msoTrue AndAlso _
+                            shp.TextFrame.HasText = MsoTriState.msoTrue Then
+                            SlideCaption = shp.TextFrame.TextRange.Text
                         End If
                     End If
                 Next
 
                 'if no caption, call it nothing
-                If LittleCaption = vbNullString Then
-                    LittleCaption = getString.NoTextForSlide
+                If SlideCaption = vbNullString Then
+                    SlideCaption = getString.NoTextForSlide
                 End If
 
                 ' If range is 'all', then set flag without looking for a match
                 ' otherwise search for the slide number
                 If Me.RadioButton2.Checked Then
-                    For z0 = 0 To myArray.Length - 1 ' for each image, look for match in index array,
+                    For n = 0 To slideNumbers.Length - 1 ' for each image, look for match in index array,
                         ' Compares the integer with a text element through conversion. Slides are
                         ' inserted in presentation order, not list order, and a number listed
                         ' twice still gives one picture.
-                        If klm = myArray(z0) Then
-                            myBool = True
+                        If slideIndex = slideNumbers(n) Then
+                            slideWanted = True
                         End If
                     Next
                 Else
-                    myBool = True
+                    slideWanted = True
                 End If
 
-                If myBool = True Then ' found it so,
+                If slideWanted = True Then ' found it so,
 
                     ' save off the image of the slide to a file
-                    myBool = False
+                    slideWanted = False
                     myRange.InsertParagraphBefore()
 
                     ' if slide is inside a table then save off width value of cell
@@ -263,12 +261,12 @@ Public Class frmPPT
                     myRange.InlineShapes.AddPicture(PPTtempFolder & getString.Slide & Slide.SlideNumber.ToString & getString.ppttypeName)
 
                     ' The alternative text holds the full path of the source presentation.
-                    myRange.InlineShapes.Item(1).AlternativeText = Viewpoint.FullName
+                    myRange.InlineShapes.Item(1).AlternativeText = Deck.FullName
 
                     ' The title is set only when the Word version differs from
                     ' getString.AutomationClue.
-                    If OpenWordAtBegin.Version <> getString.AutomationClue Then
-                        myRange.InlineShapes.Item(1).Title = getString.Slide & Slide.SlideNumber.ToString & getString.UnderlinedSpace & LittleCaption
+                    If WordApp.Version <> getString.AutomationClue Then
+                        myRange.InlineShapes.Item(1).Title = getString.Slide & Slide.SlideNumber.ToString & getString.UnderlinedSpace & SlideCaption
                     End If
 
                     ' if slide is inside a table then restore cell width value
@@ -287,7 +285,7 @@ Public Class frmPPT
             Next
 
             PowerPnt.Activate()  ' return focus back to PPT
-            Viewpoint.Windows(1).WindowState = PowerPoint.PpWindowState.ppWindowMinimized
+            Deck.Windows(1).WindowState = PowerPoint.PpWindowState.ppWindowMinimized
 
             ' restore focus back to Word
             objDocument.Activate()
@@ -325,7 +323,7 @@ Public Class frmPPT
         Me.Close()
     End Sub
 
-    Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPPT_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Button1.Focus()
         ' Starts disabled to match RadioButton1, which is checked by default.
         TextBox2.Enabled = False
@@ -351,7 +349,7 @@ Public Class frmPPT
         Dim path As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
 
         Try
-            Dim frm2 As New frmFileIsOpen
+            Dim fileIsOpen As New frmFileIsOpen
             ' The form stays hidden while a presentation is being chosen. Every exit below shows
             ' it again.
             Me.Hide()
@@ -364,18 +362,18 @@ Public Class frmPPT
                 PowerPnt = New PowerPoint.Application
                 ' A freshly started instance has no open presentations, so the open-presentation
                 ' list is skipped.
-                PppByMe = True
+                PptStartedByMe = True
                 PowerPnt.Visible = True
             End If
-            If PppByMe = False Then
+            If PptStartedByMe = False Then
                 ' Cleared so a name picked on an earlier run is not reused.
                 existingPPT = Nothing
-                ' Reuses the Viewpoint field as the loop variable. OK_Button_Click assigns it
+                ' Reuses the Deck field as the loop variable. OK_Button_Click assigns it
                 ' again before any use.
-                For Each Viewpoint In PowerPnt.Presentations
-                    frm2.ListBox1.Items.Add(Viewpoint.Name)
+                For Each Deck In PowerPnt.Presentations
+                    fileIsOpen.ListBox1.Items.Add(Deck.Name)
                 Next
-                frm2.ShowDialog()
+                fileIsOpen.ShowDialog()
                 ' may want to check to see how the sub-form ended then key off results
                 If bErr = True Then
                     bErr = False
@@ -395,22 +393,22 @@ Public Class frmPPT
             End If
 
 
-            Dim od As Microsoft.Office.Core.FileDialog
-            od = PowerPnt.FileDialog(MsoFileDialogType.msoFileDialogFilePicker)
-            od.InitialFileName = path
-            od.AllowMultiSelect = False
+            Dim fd As Microsoft.Office.Core.FileDialog
+            fd = PowerPnt.FileDialog(MsoFileDialogType.msoFileDialogFilePicker)
+            fd.InitialFileName = path
+            fd.AllowMultiSelect = False
 
             ' Show returns 0 when the user cancels the picker.
-            If od.Show = 0 Then
+            If fd.Show = 0 Then
                 Me.Show()
                 Exit Sub
             Else
                 ' SelectedItems is 1-based. Multi-select is off, so exactly one item is present.
-                Me.TextBox1.Text = od.SelectedItems.Item(1)
+                Me.TextBox1.Text = fd.SelectedItems.Item(1)
                 PptAlreadyOpened = False
             End If
 
-            od = Nothing
+            fd = Nothing
             Me.OK_Button.Focus()
             Me.Show()
             Exit Sub
