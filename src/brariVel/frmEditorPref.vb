@@ -15,8 +15,8 @@ Public Class frmEditorPref
     ''' Arrays declared with Languages.Count as upper bound hold Count + 1 slots, read once when the
     ''' form is constructed.
     ''' </summary>
-    Dim correadlang(ap.Languages.Count) As String
-    Dim ListLanguagesReadFromFile(ap.Languages.Count, 3) As String
+    Dim languageEntries(ap.Languages.Count) As String
+    Dim languageFields(ap.Languages.Count, 3) As String
 
     Public Sub New()
         InitializeComponent()
@@ -59,7 +59,7 @@ Public Class frmEditorPref
         Close()
     End Sub
 
-    Private Sub BM_Preferences_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmEditorPref_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         ' Any error before the list is filled shows a message and leaves the remaining labels
         ' unset.
@@ -107,32 +107,32 @@ Public Class frmEditorPref
                     ' Display name comes first so that the sort below orders entries by the name
                     ' the user sees; the fourth field is 1 when the language ID was found in the
                     ' saved file.
-                    correadlang(id) = lan.NameLocal & "|" & lan.Name & "|" & lan.ID & "|" & Check
+                    languageEntries(id) = lan.NameLocal & "|" & lan.Name & "|" & lan.ID & "|" & Check
                 End If
 
                 id = id + 1
-                ' Stops id from passing the last index of correadlang.
+                ' Stops id from passing the last index of languageEntries.
                 If id > ap.Languages.Count Then Exit For
             End If
         Next
 
         'sort the list of available languages alphabetically
-        Array.Sort(correadlang)
+        Array.Sort(languageEntries)
 
 
         Dim LanString() As String
         ' From here on errors are skipped line by line, so a bad entry is left out instead of
         ' jumping to einde.
         On Error Resume Next
-        For i As Integer = 0 To UBound(correadlang)
-            If correadlang(i) <> "" Then
-                LanString = Split(correadlang(i), "|")
-                ListLanguagesReadFromFile(i, 0) = LanString(0)
-                ListLanguagesReadFromFile(i, 1) = LanString(1)
-                ListLanguagesReadFromFile(i, 2) = LanString(2)
-                ListLanguagesReadFromFile(i, 3) = LanString(3)
-                List_Languages.Items.Add(ListLanguagesReadFromFile(i, 0))
-                If CDbl(ListLanguagesReadFromFile(i, 3)) = 1 Then
+        For i As Integer = 0 To UBound(languageEntries)
+            If languageEntries(i) <> "" Then
+                LanString = Split(languageEntries(i), "|")
+                languageFields(i, 0) = LanString(0)
+                languageFields(i, 1) = LanString(1)
+                languageFields(i, 2) = LanString(2)
+                languageFields(i, 3) = LanString(3)
+                List_Languages.Items.Add(languageFields(i, 0))
+                If CDbl(languageFields(i, 3)) = 1 Then
                     Me.List_Languages.SetItemChecked(Me.List_Languages.Items.Count - 1, True)
                 End If
             End If

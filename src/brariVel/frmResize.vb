@@ -218,7 +218,7 @@ Public Class frmResize
         Me.Close()
     End Sub
 
-    Private Sub frmGuppy_Image_Move_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmResize_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'See if there are any selected images
         myRange = WordApp.Selection.Range
         If myRange.Start = myRange.End Then
@@ -361,7 +361,7 @@ Public Class frmResize
 #Region "Help Click Actions"
 
 
-    Private Sub pbHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
         Dim frm As New frmHelp
         frm.Text = My.Resources.MsgStrings.AppTitleAccent & "##: " & " (Idx=10):"
         frm.RichTextBox1.Text = My.Resources.MsgStrings.Msg5
