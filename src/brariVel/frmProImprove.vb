@@ -58,13 +58,13 @@ Public Class frmProImprove
 
             ' A False result stops here, so the completion message is shown only after a repair
             ' that succeeds.
-            If Default_Formats = False Then
+            If General_Repair = False Then
                 Exit Sub
             End If
 
         Else
 
-            If If_specified_fonts_not_exist = False Then
+            If Comment_Repair = False Then
                 Exit Sub
             End If
 
@@ -183,9 +183,9 @@ Public Class frmProImprove
     End Sub
 
     Private Sub PictureBox1_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox1.Click
-        Dim Function_Form9 As New frmHelp With {.Text = Help_frmHelp_Professional_Improvement & Tree_Apps & Overview}
-        Function_Form9.RichTextBox1.Text = Professional_Improvement
-        Function_Form9.Show()
+        Dim helpForm As New frmHelp With {.Text = Help_frmHelp_Professional_Improvement & Tree_Apps & Overview}
+        helpForm.RichTextBox1.Text = Professional_Improvement
+        helpForm.Show()
 
     End Sub
 
@@ -219,7 +219,7 @@ Public Class frmProImprove
     ''' 1 the text in the current font (ComboBox3), the replacement style (ComboBox2); 2 resets text in
     ''' a font that is not installed to the font of its style.
     ''' </summary>
-    Private Function Default_Formats() As Boolean
+    Private Function General_Repair() As Boolean
         Dim iITEM As Integer = ComboBox_General.SelectedIndex
         Dim sFROM As String = ComboBox3.Text
         If iITEM = 0 Then sFROM = ComboBox1.Text
@@ -253,7 +253,7 @@ Public Class frmProImprove
     ''' The Default fonts item on the target range: 0 to 4 work on its comments, 5 turns its tracked
     ''' changes into comments through ProRevCollection.
     ''' </summary>
-    Private Function If_specified_fonts_not_exist() As Boolean
+    Private Function Comment_Repair() As Boolean
         Dim iITEM As Integer = ComboBox_DF.SelectedIndex
         If iITEM = 5 Then
             If ARG_TargetCopyRng.Revisions.Count = 0 Then Return Refused(There_is_no_track_changes)
