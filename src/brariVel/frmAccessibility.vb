@@ -305,9 +305,9 @@ Public Class frmAccessibility
         Dim found As New List(Of Object())
         For Each s As Word.InlineShape In objRange.InlineShapes
             Dim kind As Integer = 0
-            If s.HasChart = -1 Then
+            If s.HasChart = Microsoft.Office.Core.MsoTriState.msoTrue Then
                 kind = 2
-            ElseIf s.HasSmartArt = -1 Then
+            ElseIf s.HasSmartArt = Microsoft.Office.Core.MsoTriState.msoTrue Then
                 kind = 4
             ElseIf s.Type = Word.WdInlineShapeType.wdInlineShapePicture OrElse s.Type = Word.WdInlineShapeType.wdInlineShapeLinkedPicture Then
                 kind = 1

@@ -5,7 +5,7 @@ Public Class frmCounts
     ''' <summary>
     ''' Read at construction, so the add-in must be loaded first.
     ''' </summary>
-    Private wappWORD As Word.Application = Globals.ThisAddIn.Application
+    Private wordApp As Word.Application = Globals.ThisAddIn.Application
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
@@ -13,16 +13,16 @@ Public Class frmCounts
     End Sub
 
     Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
-        Dim frm2 As New frmHelp
-        frm2.Text = My.Resources.tipFucntion & " - " & My.Resources.tipWordCount
-        frm2.RichTextBox1.Text = My.Resources.infHelpWordCount
+        Dim helpForm As New frmHelp
+        helpForm.Text = My.Resources.tipFucntion & " - " & My.Resources.tipWordCount
+        helpForm.RichTextBox1.Text = My.Resources.infHelpWordCount
         ' Shown modeless, so each click opens another help window alongside this dialog.
-        frm2.Show()
+        helpForm.Show()
     End Sub
 
     Private Sub frmCounts_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The counts of the active document, taken once when the dialog opens.
-        Dim doc As Word.Document = wappWORD.ActiveDocument
+        Dim doc As Word.Document = wordApp.ActiveDocument
         ctPage.Text = doc.ComputeStatistics(Word.WdStatistic.wdStatisticPages)
         ctWord.Text = doc.ComputeStatistics(Word.WdStatistic.wdStatisticWords)
         ctChrNo.Text = doc.ComputeStatistics(Word.WdStatistic.wdStatisticCharacters)
@@ -54,8 +54,8 @@ Public Class frmCounts
                 Case Word.WdInlineShapeType.wdInlineShapeWebVideo
                     nVideo += 1
             End Select
-            If s.HasChart = -1 Then nChart += 1
-            If s.HasSmartArt = -1 Then nSmartArt += 1
+            If s.HasChart = Microsoft.Office.Core.MsoTriState.msoTrue Then nChart += 1
+            If s.HasSmartArt = Microsoft.Office.Core.MsoTriState.msoTrue Then nSmartArt += 1
         Next
         For Each s As Word.Shape In doc.Shapes
             Select Case s.Type
@@ -68,8 +68,8 @@ Public Class frmCounts
                 Case Microsoft.Office.Core.MsoShapeType.msoGroup
                     nGroup += 1
             End Select
-            If s.HasChart = -1 Then nChart += 1
-            If s.HasSmartArt = -1 Then nSmartArt += 1
+            If s.HasChart = Microsoft.Office.Core.MsoTriState.msoTrue Then nChart += 1
+            If s.HasSmartArt = Microsoft.Office.Core.MsoTriState.msoTrue Then nSmartArt += 1
         Next
         ctPic.Text = nPic
         ctPicLink.Text = nPicLink
