@@ -1,16 +1,16 @@
 Namespace brariVel
 ''' <summary>The selective-extract bookmarks (ZSPL####) of frmExtract.</summary>
 Module Bookmks
-    ''' <summary>The document the marks are set in and removed from, between Constants and Variables.</summary>
+    ''' <summary>The document the marks are set in and removed from, between TakeActiveDocument and ReleaseDocument.</summary>
     Private markDoc As Word.Document
 
     ''' <summary>Takes the active document as the one the mark helpers work on.</summary>
-    Public Sub Constants()
+    Public Sub TakeActiveDocument()
         markDoc = Globals.ThisAddIn.Application.ActiveDocument
     End Sub
 
-    ''' <summary>Lets go of the document that Constants took.</summary>
-    Public Sub Variables()
+    ''' <summary>Lets go of the document that TakeActiveDocument took.</summary>
+    Public Sub ReleaseDocument()
         markDoc = Nothing
     End Sub
 

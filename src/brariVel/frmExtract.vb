@@ -21,8 +21,7 @@ Public Class frmExtract
         currentDoc = wordApp.ActiveDocument
         ' An unsaved document has an empty Path, so docPath is then just "\". The check before
         ' extraction relies on this to refuse to run.
-        Dim stPATH As String = currentDoc.Path + ChrW(92)
-        docPath = stPATH
+        docPath = currentDoc.Path + ChrW(92)
         'USER CODE ENDS HERE
 
         'This call is required by the Windows Form Designer.
@@ -70,55 +69,46 @@ Public Class frmExtract
         End If
         ' Charts
         If RadioButton_Charts.Checked = True Then
-            Dim chartITEM As String = "CHART"
-            ExtractObjects(chartITEM)
+            ExtractObjects("CHART")
             Exit Sub
         End If
         'Equations
         If RadioButton_Equations.Checked = True Then
-            Dim iITEM As String = "EQUATION"
-            ExtractObjects(iITEM)
+            ExtractObjects("EQUATION")
             Exit Sub
         End If
         'Images
         If RadioButton_Images.Checked = True Then
-            Dim iITEM As String = "IMAGE"
-            ExtractObjects(iITEM)
+            ExtractObjects("IMAGE")
             Exit Sub
         End If
         'Shapes
         If RadioButton_Shapes.Checked = True Then
-            Dim iITEM As String = "SHAPE"
-            ExtractObjects(iITEM)
+            ExtractObjects("SHAPE")
             Exit Sub
         End If
         'Grouped Shapes
         If RadioButton_ShapesGrouped.Checked = True Then
-            Dim iITEM As String = "GROUPEDSHAPE"
-            ExtractObjects(iITEM)
+            ExtractObjects("GROUPEDSHAPE")
             Exit Sub
         End If
         'SmartArt
         If RadioButton_SmartArt.Checked = True Then
-            Dim iITEM As String = "SMARTART"
-            ExtractObjects(iITEM)
+            ExtractObjects("SMARTART")
             Exit Sub
         End If
         'Tables
         If RadioButton_Tables.Checked = True Then
-            Dim iITEM As String = "TABLE"
-            ExtractObjects(iITEM)
+            ExtractObjects("TABLE")
             Exit Sub
         End If
         'TextBoxes
         If RadioButton_TextBoxes.Checked = True Then
-            Dim iITEM As String = "TEXTBOX"
-            ExtractObjects(iITEM)
+            ExtractObjects("TEXTBOX")
             Exit Sub
         End If
         If RadioButton_Selective.Checked Then
-            Dim iITEM As String = "SELECTIVE"
-            ExtractObjects(iITEM)
+            ExtractObjects("SELECTIVE")
             Exit Sub
         End If
         MsgText.Text = frmResources.msgSelectOption
@@ -158,7 +148,7 @@ Public Class frmExtract
     End Sub
     Private Sub Button_SetMark_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_SetMark.Click
         Dim iCNTR As Integer = 0
-        Bookmks.Constants()
+        Bookmks.TakeActiveDocument()
         MsgText.Text = frmResources.msgWait
         MsgText.ForeColor = Color.Blue
         Dim iSELECT As Integer = wordApp.Selection.Range.Start
@@ -169,14 +159,14 @@ Public Class frmExtract
             MsgText.ForeColor = Color.Red
         Else
             Dim sPREFIX As String = "ZSPL"
-            Dim iTEMP As String = GetMark(sPREFIX, currentDoc)
+            Dim lastMark As String = GetMark(sPREFIX, currentDoc)
             ' If no mark is found, numbering starts at 0. Otherwise the next number is one past
             ' the returned value, for example "7" gives 8 and the name "ZSPL0008". CInt throws on
             ' a non-numeric result.
-            If iTEMP = Nothing Then
+            If lastMark = Nothing Then
                 iCNTR = 0
             Else
-                iCNTR = CInt(iTEMP)
+                iCNTR = CInt(lastMark)
                 iCNTR = iCNTR + 1
             End If
             ' "0000" sets a minimum width only, so 10000 gives five digits.
@@ -210,7 +200,7 @@ Public Class frmExtract
                 End If
             End If
         End If
-        Bookmks.Variables()
+        Bookmks.ReleaseDocument()
     End Sub
     Private Sub Button_RemoveMarks_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_RemoveMarks.Click
         Dim sPREFIX As String = "ZSPL"
@@ -340,8 +330,8 @@ Public Class frmExtract
 
     ''' <summary>The extract kind of an inline or floating object, or Nothing when no option takes it.</summary>
     Private Function ObjectKind(ByVal oOBJ As Object) As String
-        If oOBJ.HasChart = -1 Then Return "CHART"
-        If oOBJ.HasSmartArt = -1 Then Return "SMARTART"
+        If oOBJ.HasChart = Microsoft.Office.Core.MsoTriState.msoTrue Then Return "CHART"
+        If oOBJ.HasSmartArt = Microsoft.Office.Core.MsoTriState.msoTrue Then Return "SMARTART"
         If TypeOf oOBJ Is Word.InlineShape Then
             If oOBJ.Type = Word.WdInlineShapeType.wdInlineShapePicture Or oOBJ.Type = Word.WdInlineShapeType.wdInlineShapeLinkedPicture Then Return "IMAGE"
             Return Nothing

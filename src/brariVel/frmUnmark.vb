@@ -24,11 +24,11 @@ Public Class frmUnmark
     End Sub
 
     Private Sub RemoveMarks(ByVal names As IList)
-        Bookmks.Constants()
+        Bookmks.TakeActiveDocument()
         For Each sName As String In names
             RemoveMark(sName)
         Next
-        Bookmks.Variables()
+        Bookmks.ReleaseDocument()
         ListMarks()
     End Sub
 
