@@ -118,11 +118,11 @@ Partial Public Class frmLink
     End Sub
     Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
 
-        Dim myhint As New frmHelp
-        myhint.Text = MyTexts.Optn_Link & Chr(13) & MyTexts.Help_Hint
-        myhint.RichTextBox1.Text = MyTexts.Help_Link
+        Dim helpForm As New frmHelp
+        helpForm.Text = MyTexts.Optn_Link & Chr(13) & MyTexts.Help_Hint
+        helpForm.RichTextBox1.Text = MyTexts.Help_Link
         ' The help window is shown modeless, so it stays open beside this dialog.
-        myhint.Show()
+        helpForm.Show()
     End Sub
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

@@ -23,7 +23,7 @@ Public Class frmPicSave
 
     Dim oShp1 As Microsoft.Office.Interop.Word.Shape
     Dim oIshp1 As Microsoft.Office.Interop.Word.InlineShape
-    Dim oWMF1 As System.Drawing.Bitmap
+    Dim oBitmap As System.Drawing.Bitmap
     Dim oTb1 As Microsoft.Office.Interop.Word.Table
     ''' <summary>
     ''' Running file number shared by every kind of item; GetPicture reads it for the file name and
@@ -210,25 +210,25 @@ NextShape:
             System.Windows.Forms.Application.DoEvents()
 
             ' The bitmap of the previous capture is released before the next one takes its place.
-            If oWMF1 IsNot Nothing Then oWMF1.Dispose()
-            oWMF1 = Forms.Clipboard.GetImage()
+            If oBitmap IsNot Nothing Then oBitmap.Dispose()
+            oBitmap = Forms.Clipboard.GetImage()
             System.Windows.Forms.Application.DoEvents()
 
             ' GetImage returns Nothing when the clipboard holds no bitmap; then nothing is saved
             ' and no number is used.
-            If oWMF1 Is Nothing Then
+            If oBitmap Is Nothing Then
                 oApp.Selection.Collapse(WdCollapseDirection.wdCollapseEnd)
                 Exit Sub
             End If
 
             ' SetResolution changes only the stored DPI to 300, not the pixel size of the captured
             ' image.
-            oWMF1.SetResolution(300, 300)
+            oBitmap.SetResolution(300, 300)
 
             ' The file number is zero-padded to four digits, e.g. i = 7 gives "0007"; from 10000
             ' on the text simply grows to five digits.
             inNum = Format(i, "0000")
-            oWMF1.Save(Path.Combine(DocPath, zFolderName.Text, zFileName.Text & inNum & extension), imgFormat)
+            oBitmap.Save(Path.Combine(DocPath, zFolderName.Text, zFileName.Text & inNum & extension), imgFormat)
             ' The number advances only after a file is saved, so skipped items leave no gaps.
             i = i + 1
 

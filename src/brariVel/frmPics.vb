@@ -5,7 +5,7 @@ Namespace brariVel
 Public Class frmPics
     Dim theApp As Application = Globals.ThisAddIn.Application
 
-    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+    Private Sub OK_Button_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Dim theDoc As Document = theApp.ActiveDocument
         Dim theSel As Microsoft.Office.Interop.Word.Range = theApp.Selection.Range
         Dim me_Pictures As String
