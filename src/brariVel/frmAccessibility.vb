@@ -142,7 +142,7 @@ Public Class frmAccessibility
         End If
     End Sub
 
-    Private Sub Form_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmAccessibility_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         '
         '

@@ -12,8 +12,8 @@ Public Class frmFileDoctor
     ''' <summary>
     ''' All opening, saving and file dialogs go through the add-in's running Word instance.
     ''' </summary>
-    Dim Filepick As Word.Application = Globals.ThisAddIn.Application
-    Dim Doc As Word.Document = If(Filepick.Documents.Count > 0, Filepick.ActiveDocument, Nothing)
+    Dim WordApp As Word.Application = Globals.ThisAddIn.Application
+    Dim Doc As Word.Document = If(WordApp.Documents.Count > 0, WordApp.ActiveDocument, Nothing)
     Dim attrib As FileAttributes
     ''' <summary>
     ''' Set by SelectFiles or SelectOne with a trailing backslash, because RenameIt appends names to
@@ -405,7 +405,7 @@ Public Class frmFileDoctor
         Dim oldPassW As String = ""
         ' This is the source file's folder with a trailing backslash. Output goes here unless a
         ' subfolder is added below.
-        Dim suffix As String = String.Concat(IO.Path.GetDirectoryName(InPut), "\")
+        Dim outFolder As String = String.Concat(IO.Path.GetDirectoryName(InPut), "\")
         Dim Document As Word.Document
 
         '---------------------check File-------------------------------
@@ -442,8 +442,8 @@ Public Class frmFileDoctor
         If Convert_CheckBox_Subfolder.Checked = True Then
             ' The subfolder is made beside each source file, so files from different folders get
             ' separate subfolders.
-            suffix = suffix & Convert_TextBox_Subfolder.Text & "\"
-            If Not IO.Directory.Exists(suffix) Then IO.Directory.CreateDirectory(suffix)
+            outFolder = outFolder & Convert_TextBox_Subfolder.Text & "\"
+            If Not IO.Directory.Exists(outFolder) Then IO.Directory.CreateDirectory(outFolder)
         End If
 
         '-------------open file--------------------
@@ -454,7 +454,7 @@ Public Class frmFileDoctor
         On Error Resume Next
         ' The document opens hidden and is kept out of Word's recent files. Both passwords are
         ' empty strings here.
-        Document = Filepick.Documents.Open(FileName:=InPut, AddToRecentFiles:=False, PasswordDocument:=oldPass, WritePasswordDocument:=oldPassW, Visible:=False)
+        Document = WordApp.Documents.Open(FileName:=InPut, AddToRecentFiles:=False, PasswordDocument:=oldPass, WritePasswordDocument:=oldPassW, Visible:=False)
         System.Windows.Forms.Application.DoEvents()
 
         '--------------------------------convert----------------------
@@ -465,39 +465,39 @@ Public Class frmFileDoctor
             If Convert_DocToDocx.Checked Then
                 ' The target is checked as the new name plus .docx. If that file exists, the
                 ' document is closed unsaved and nothing is written.
-                If IO.File.Exists(suffix & FileName & ".docx") Then
+                If IO.File.Exists(outFolder & FileName & ".docx") Then
                     MsgText.Text = My.Resources.FileAlreadyExists & " " & FileName & ".docx"
                     Document.Close(SaveChanges:=Word.WdSaveOptions.wdDoNotSaveChanges)
                     Return False
                 Else
                     ' Upgrades the opened document from compatibility mode before it is saved as
                     ' .docx.
-                    ConvertToConverter(Document)
-                    Document.SaveAs2(FileName:=suffix & FileName, FileFormat:=Word.WdSaveFormat.wdFormatXMLDocument, Password:=oldPass, AddToRecentFiles:=False, WritePassword:=oldPassW)
+                    ConvertDocument(Document)
+                    Document.SaveAs2(FileName:=outFolder & FileName, FileFormat:=Word.WdSaveFormat.wdFormatXMLDocument, Password:=oldPass, AddToRecentFiles:=False, WritePassword:=oldPassW)
                 End If
             ElseIf Convert_DocxToHtm.Checked Then
-                If IO.File.Exists(suffix & FileName & ".htm") Then
+                If IO.File.Exists(outFolder & FileName & ".htm") Then
                     MsgText.Text = My.Resources.FileAlreadyExists & " " & FileName & ".htm"
                     Document.Close(SaveChanges:=Word.WdSaveOptions.wdDoNotSaveChanges)
                     Return False
                 Else
-                    Document.SaveAs2(FileName:=suffix & FileName, FileFormat:=Word.WdSaveFormat.wdFormatHTML, Password:=oldPass, AddToRecentFiles:=False, WritePassword:=oldPassW)
+                    Document.SaveAs2(FileName:=outFolder & FileName, FileFormat:=Word.WdSaveFormat.wdFormatHTML, Password:=oldPass, AddToRecentFiles:=False, WritePassword:=oldPassW)
                 End If
             ElseIf Convert_DocxToPdf.Checked Then
-                If IO.File.Exists(suffix & FileName & ".pdf") Then
+                If IO.File.Exists(outFolder & FileName & ".pdf") Then
                     MsgText.Text = My.Resources.FileAlreadyExists & " " & FileName & ".pdf"
                     Document.Close(SaveChanges:=Word.WdSaveOptions.wdDoNotSaveChanges)
                     Return False
                 Else
-                    Document.SaveAs2(FileName:=suffix & FileName, FileFormat:=Word.WdSaveFormat.wdFormatPDF, Password:=oldPass, AddToRecentFiles:=False, WritePassword:=oldPassW)
+                    Document.SaveAs2(FileName:=outFolder & FileName, FileFormat:=Word.WdSaveFormat.wdFormatPDF, Password:=oldPass, AddToRecentFiles:=False, WritePassword:=oldPassW)
                 End If
             ElseIf Convert_DocxToRtf.Checked Then
-                If IO.File.Exists(suffix & FileName & ".rtf") Then
+                If IO.File.Exists(outFolder & FileName & ".rtf") Then
                     MsgText.Text = My.Resources.FileAlreadyExists & " " & FileName & ".rtf"
                     Document.Close(SaveChanges:=Word.WdSaveOptions.wdDoNotSaveChanges)
                     Return False
                 Else
-                    Document.SaveAs2(FileName:=suffix & FileName, FileFormat:=Word.WdSaveFormat.wdFormatRTF, Password:=oldPass, AddToRecentFiles:=False, WritePassword:=oldPassW)
+                    Document.SaveAs2(FileName:=outFolder & FileName, FileFormat:=Word.WdSaveFormat.wdFormatRTF, Password:=oldPass, AddToRecentFiles:=False, WritePassword:=oldPassW)
                 End If
             End If      'If Convert_DocToDocx.Checked Then
         End If      ' IF Document is Nothing 
@@ -515,7 +515,7 @@ Public Class frmFileDoctor
 
     End Function
     ' --------------------------COMPATIBILITY-----------------------------------------
-    Private Function ConvertToConverter(ByRef Document As Word.Document) As Boolean
+    Private Function ConvertDocument(ByRef Document As Word.Document) As Boolean
         ' Errors from Convert are ignored, so a document that cannot be upgraded is still saved in
         ' the new format by the caller.
         On Error Resume Next
@@ -659,7 +659,7 @@ Public Class frmFileDoctor
         '-------------open file--------------------
         Document = Nothing
         On Error Resume Next
-        Document = Filepick.Documents.Open(FileName:=InPut, AddToRecentFiles:=False, PasswordDocument:=oldPass, WritePasswordDocument:=oldPassW, Visible:=False)
+        Document = WordApp.Documents.Open(FileName:=InPut, AddToRecentFiles:=False, PasswordDocument:=oldPass, WritePasswordDocument:=oldPassW, Visible:=False)
         System.Windows.Forms.Application.DoEvents()
         '--------------------------------protect----------------------
         If Document Is Nothing Then
@@ -691,7 +691,7 @@ Public Class frmFileDoctor
     ' - 1 Selector----------------------------------------------------
     Private Function SelectFiles() As Boolean
         FILES = Nothing
-        Dim FileDia As Microsoft.Office.Core.FileDialog = Filepick.FileDialog(Microsoft.Office.Core.MsoFileDialogType.msoFileDialogFolderPicker)
+        Dim FileDia As Microsoft.Office.Core.FileDialog = WordApp.FileDialog(Microsoft.Office.Core.MsoFileDialogType.msoFileDialogFolderPicker)
         FileDia.InitialFileName = My.Computer.Registry.GetValue(HKEY_CU, My.Resources.FileReg, Nothing)
         FileDia.AllowMultiSelect = False
         ' Show returns 0 when the user cancels, and nothing is changed then.
@@ -708,7 +708,7 @@ Public Class frmFileDoctor
 
     ' ------2. get files individually----------------------------------------
     Private Function SelectOne(ByRef DocType As String) As Boolean
-        Dim FileDia As Microsoft.Office.Core.FileDialog = Filepick.FileDialog(Microsoft.Office.Core.MsoFileDialogType.msoFileDialogFilePicker)
+        Dim FileDia As Microsoft.Office.Core.FileDialog = WordApp.FileDialog(Microsoft.Office.Core.MsoFileDialogType.msoFileDialogFilePicker)
         FileDia.InitialFileName = My.Computer.Registry.GetValue(HKEY_CU, My.Resources.FileReg, Nothing)
         FileDia.AllowMultiSelect = True
         ' Only conversion passes "Word", and the filter follows the chosen conversion. Rename and
