@@ -119,7 +119,7 @@ Partial Public Class frmLink
     Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
 
         Dim helpForm As New frmHelp
-        helpForm.Text = MyTexts.Optn_Link & Chr(13) & MyTexts.Help_Hint
+        helpForm.Text = MyTexts.Optn_Link & vbCr & MyTexts.Help_Hint
         helpForm.RichTextBox1.Text = MyTexts.Help_Link
         ' The help window is shown modeless, so it stays open beside this dialog.
         helpForm.Show()

@@ -56,11 +56,11 @@ Public Class frmScriptPPT
     End Sub
 
     Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
-        Dim FH As New frmHelp
-        FH.Text = My.Resources.rLbl_PPTscript_Button & " " & My.Resources.rLbl_Group8
-        FH.RichTextBox1.Text = My.Resources.frmScript_Help
+        Dim helpForm As New frmHelp
+        helpForm.Text = My.Resources.rLbl_PPTscript_Button & " " & My.Resources.rLbl_Group8
+        helpForm.RichTextBox1.Text = My.Resources.frmScript_Help
         ' Shown modeless, so the dialog stays usable while help is open.
-        FH.Show()
+        helpForm.Show()
     End Sub
 
     Private Sub Radio_NewFromWord_CheckedChanged(sender As Object, e As EventArgs) Handles Radio_NewFromWord.CheckedChanged

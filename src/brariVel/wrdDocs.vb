@@ -304,7 +304,7 @@ Module wrdDocs
             End With
         Catch ex As Exception
             ' A failure part-way leaves the sides already set in place.
-            MsgBox("AP0001:" & Chr(13) & ex.Message, vbExclamation, ThisAddIn.ProductName)
+            MsgBox("AP0001:" & vbCr & ex.Message, vbExclamation, ThisAddIn.ProductName)
             Err.Clear()
         End Try
 
@@ -972,7 +972,7 @@ Module wrdDocs
     End Function
 
     ''' <summary>
-    ''' The twin of ShowIcons: walks the main story graphic by graphic and hides those in icon styles.
+    ''' The counterpart of ShowIcons: walks the main story graphic by graphic and hides those in icon styles.
     ''' </summary>
     Public Sub HideIcons()
 
