@@ -185,8 +185,8 @@ Public NotInheritable Class ThisAddIn
     End Function
 
     Public Sub pririNoAbout()
-        Dim frmAbout As New frmAbout
-        frmAbout.ShowDialog()
+        Dim about As New frmAbout
+        about.ShowDialog()
     End Sub
 
 
