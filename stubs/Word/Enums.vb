@@ -17,6 +17,11 @@ Namespace Microsoft.Office.Interop.Word
         wdBorderRight = -4
     End Enum
 
+    Public Enum WdBreakType
+        wdSectionBreakNextPage = 2
+        wdPageBreak = 7
+    End Enum
+
     Public Enum WdBrowseTarget
         wdBrowsePage = 1
     End Enum
