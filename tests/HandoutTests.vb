@@ -1,4 +1,4 @@
-''' <summary>J3/J4: the Word handout from a deck, its settings, and the deck's topic markers.</summary>
+''' <summary>The Word handout from a deck, its settings, and the deck's topic markers.</summary>
 Public Class HandoutTests
     Public Sub New()
         Harness.Start() ' before any test method touches wrdDocs, whose fields take Word from the loaded add-in

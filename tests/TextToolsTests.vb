@@ -1,4 +1,4 @@
-''' <summary>Text tools (issue 7): update fields, restart numbering, paste unformatted, icons, style list on open.</summary>
+''' <summary>Text tools: update fields, restart numbering, paste unformatted, icons, style list on open.</summary>
 Public Class TextToolsTests
 
     ''' <summary>The ribbon, behind the first-click licence step.</summary>

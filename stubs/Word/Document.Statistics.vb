@@ -1,4 +1,4 @@
-' Stand-in for Word's object model: document statistics, foot/endnotes and hyperlink screen tips (documents issue).
+' Stand-in for Word's object model: document statistics, foot/endnotes and hyperlink screen tips.
 Namespace Microsoft.Office.Interop.Word
 
     Public Enum WdStatistic

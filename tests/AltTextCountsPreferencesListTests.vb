@@ -1,6 +1,6 @@
-''' <summary>Documents (issue 9): alt text (J17), statistics (J18), editor preferences (J19), list builder (J22).</summary>
-Public Class Documents1Tests
-    Private ReadOnly dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "docs1-" & Guid.NewGuid().ToString("N"))
+''' <summary>Documents: alt text, statistics, editor preferences, list builder.</summary>
+Public Class AltTextCountsPreferencesListTests
+    Private ReadOnly dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "alttext-" & Guid.NewGuid().ToString("N"))
 
     Public Sub New()
         IO.Directory.CreateDirectory(dir)

@@ -1,6 +1,6 @@
-''' <summary>Documents (issue 9): extract objects and unmark (J20), file doctor (J21), professional improvement (J23).</summary>
-Public Class Documents2Tests
-    Private ReadOnly dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "docs2-" & Guid.NewGuid().ToString("N"))
+''' <summary>Documents: extract objects and unmark, file doctor, professional improvement.</summary>
+Public Class ExtractFileDoctorProImproveTests
+    Private ReadOnly dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "extract-" & Guid.NewGuid().ToString("N"))
 
     Public Sub New()
         IO.Directory.CreateDirectory(dir)

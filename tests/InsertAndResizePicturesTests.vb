@@ -1,6 +1,6 @@
-''' <summary>J12 insert slides as pictures (frmPPT), J13 insert pictures (frmPics), J15 resize pictures (frmResize).</summary>
-Public Class Pictures1Tests
-    Private ReadOnly dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "pics1-" & Guid.NewGuid().ToString("N"))
+''' <summary>Insert slides as pictures (frmPPT), insert pictures (frmPics), resize pictures (frmResize).</summary>
+Public Class InsertAndResizePicturesTests
+    Private ReadOnly dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "insertpics-" & Guid.NewGuid().ToString("N"))
 
     Public Sub New()
         IO.Directory.CreateDirectory(dir)
@@ -89,9 +89,9 @@ Public Class Pictures1Tests
 
     <Fact>
     Public Sub InsertSlidesFromOpenDeckThenFromAFileDialogBackAfterFailedPick()
-        Dim h As New HarmonyLib.Harmony("pics1.processes")
+        Dim h As New HarmonyLib.Harmony("insertpics.processes")
         h.Patch(GetType(Process).GetMethod("GetProcessesByName", {GetType(String)}),
-                prefix:=New HarmonyLib.HarmonyMethod(GetType(Pictures1Tests).GetMethod(NameOf(ProcessesPrefix), Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)))
+                prefix:=New HarmonyLib.HarmonyMethod(GetType(InsertAndResizePicturesTests).GetMethod(NameOf(ProcessesPrefix), Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)))
         Dim one = Deck("one", "A", "B"), two = Deck("two", "C")
         Call New PowerPoint.Application().Quit()
         Dim doc = Harness.NewDocument("Intro")
@@ -132,7 +132,7 @@ Public Class Pictures1Tests
             Assert.Equal({two, two, one, one}, doc.InlineShapes.Cast(Of Word.InlineShape).Select(Function(s) s.AlternativeText).ToArray())
         Finally
             powerPntRuns = False
-            h.UnpatchAll("pics1.processes")
+            h.UnpatchAll("insertpics.processes")
             If ppt IsNot Nothing Then ppt.Quit()
             If f IsNot Nothing AndAlso Not f.IsDisposed Then f.Close()
         End Try

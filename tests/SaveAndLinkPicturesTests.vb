@@ -1,6 +1,6 @@
-''' <summary>J14 save pictures and objects as image files (frmPicSave), J16 picture links (frmLink).</summary>
-Public Class Pictures2Tests
-    Private ReadOnly dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "pics2-" & Guid.NewGuid().ToString("N"))
+''' <summary>Save pictures and objects as image files (frmPicSave), picture links (frmLink).</summary>
+Public Class SaveAndLinkPicturesTests
+    Private ReadOnly dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "savepics-" & Guid.NewGuid().ToString("N"))
 
     Public Sub New()
         IO.Directory.CreateDirectory(dir)
