@@ -256,7 +256,7 @@ Namespace Microsoft.Office.Interop.Word
                 If ppr?.Justification IsNot Nothing Then pf.Alignment = Align(ppr.Justification.Val.Value)
                 If ppr?.NumberingProperties?.NumberingId IsNot Nothing Then
                     Dim id = ppr.NumberingProperties.NumberingId.Val.Value
-                    pf.ListType = If(NumKind.ContainsKey(id), NumKind(id), If(id = 0, 0, WdListType.wdListSimpleNumbering))
+                    pf.ListType = If(NumKind.ContainsKey(id), NumKind(id), If(id = 0, WdListType.wdListNoNumbering, WdListType.wdListSimpleNumbering))
                     pf.ListLevel = If(ppr.NumberingProperties.NumberingLevelReference?.Val?.Value, 0) + 1
                     ' The first paragraph of a list instance that starts again, or of a numbering not met before, starts a list.
                     Dim first = seenNums.Add(id)
@@ -426,8 +426,8 @@ Namespace Microsoft.Office.Interop.Word
                 If uri IsNot Nothing AndAlso uri.Contains("diagram") Then t = WdInlineShapeType.wdInlineShapeSmartArt
                 Dim pic As New InlineShape(st, t, w, h) With {.Image = img, .ContentType = mime, .Title = title, .AlternativeText = descr, .LinkPath = linkPath, .SaveWithDoc = img IsNot Nothing,
                                                               .Kept = If(t = WdInlineShapeType.wdInlineShapeChart OrElse t = WdInlineShapeType.wdInlineShapeSmartArt, k, Nothing)}
-                pic.HasChart = If(t = WdInlineShapeType.wdInlineShapeChart, -1, 0)
-                pic.HasSmartArt = If(t = WdInlineShapeType.wdInlineShapeSmartArt, -1, 0)
+                pic.HasChart = If(t = WdInlineShapeType.wdInlineShapeChart, Microsoft.Office.Core.MsoTriState.msoTrue, Microsoft.Office.Core.MsoTriState.msoFalse)
+                pic.HasSmartArt = If(t = WdInlineShapeType.wdInlineShapeSmartArt, Microsoft.Office.Core.MsoTriState.msoTrue, Microsoft.Office.Core.MsoTriState.msoFalse)
                 ' The picture's outline: a:ln of its shape properties, drawn when it has a fill.
                 For Each ln In dr.Descendants()
                     If ln.LocalName = "ln" AndAlso ln.Parent.LocalName = "spPr" AndAlso ln.FirstChild IsNot Nothing AndAlso ln.FirstChild.LocalName.EndsWith("Fill") AndAlso ln.FirstChild.LocalName <> "noFill" Then
@@ -454,8 +454,8 @@ Namespace Microsoft.Office.Interop.Word
                 Select Case sh.Type
                     Case Microsoft.Office.Core.MsoShapeType.msoTextBox
                         Child().LoadStory(sh.TextFrame.St, g.Descendants(Of W.TextBoxContent)().First(), Part)
-                    Case Microsoft.Office.Core.MsoShapeType.msoChart : sh.HasChart = -1
-                    Case Microsoft.Office.Core.MsoShapeType.msoSmartArt : sh.HasSmartArt = -1
+                    Case Microsoft.Office.Core.MsoShapeType.msoChart : sh.HasChart = Microsoft.Office.Core.MsoTriState.msoTrue
+                    Case Microsoft.Office.Core.MsoShapeType.msoSmartArt : sh.HasSmartArt = Microsoft.Office.Core.MsoTriState.msoTrue
                 End Select
             End Sub
 
@@ -830,7 +830,7 @@ Namespace Microsoft.Office.Interop.Word
                     Dim sty = Doc.Styles.Find(pf.Style)
                     If sty IsNot Nothing AndAlso sty.NameLocal <> "Normal" Then ppr.Append(New W.ParagraphStyleId With {.Val = sty.Id})
                     If pf.PageBreakBefore Then ppr.Append(New W.PageBreakBefore)
-                    If pf.ListType <> 0 Then
+                    If pf.ListType <> WdListType.wdListNoNumbering Then
                         ppr.Append(New W.NumberingProperties(New W.NumberingLevelReference With {.Val = pf.ListLevel - 1}, New W.NumberingId With {.Val = NumId(pf)}))
                     End If
                     If pf.TabLeader >= 0 Then

@@ -174,7 +174,7 @@ Namespace Microsoft.Office.Interop.Word
         Public Function Add(ByVal Range As Range, Optional ByVal Type As Object = Nothing, Optional ByVal Text As Object = Nothing, Optional ByVal PreserveFormatting As Object = Nothing) As Field
             Dim code = If(Text Is Nothing, "", CStr(Text))
             If Type IsNot Nothing AndAlso CInt(Type) <> WdFieldType.wdFieldEmpty Then
-                Dim names As New Dictionary(Of Integer, String) From {{13, "TOC"}, {64, "DOCVARIABLE"}, {88, "HYPERLINK"}}
+                Dim names As New Dictionary(Of Integer, String) From {{WdFieldType.wdFieldTOC, "TOC"}, {WdFieldType.wdFieldDocVariable, "DOCVARIABLE"}, {WdFieldType.wdFieldHyperlink, "HYPERLINK"}}
                 code = names(CInt(Type)) & If(code = "", "", " " & code)
             End If
             Dim a = Range.S

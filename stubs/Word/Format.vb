@@ -109,7 +109,7 @@ Namespace Microsoft.Office.Interop.Word
         Public ReadOnly Property ListTemplate As ListTemplate
             Get
                 Dim k = Marks()(0).ListType
-                Return If(k = 0, Nothing, New ListTemplate(k))
+                Return If(k = WdListType.wdListNoNumbering, Nothing, New ListTemplate(k))
             End Get
         End Property
 
@@ -126,11 +126,11 @@ Namespace Microsoft.Office.Interop.Word
             Get
                 Dim st = rng.St
                 Dim target = st.Chars(st.ParaEnd(rng.S)).P
-                If target.ListType = 0 Then Return 0
+                If target.ListType = WdListType.wdListNoNumbering Then Return 0
                 Dim n = 0
                 For i = 0 To st.Count - 1
                     Dim p = st.Chars(i).P
-                    If p Is Nothing OrElse p.ListType = 0 Then Continue For
+                    If p Is Nothing OrElse p.ListType = WdListType.wdListNoNumbering Then Continue For
                     If p.ListType <> target.ListType Then
                         n = 0
                     Else
@@ -163,7 +163,7 @@ Namespace Microsoft.Office.Interop.Word
 
         Public Sub RemoveNumbers()
             For Each p In Marks()
-                p.ListType = 0 : p.ListRestart = False
+                p.ListType = WdListType.wdListNoNumbering : p.ListRestart = False
             Next
         End Sub
     End Class

@@ -84,9 +84,9 @@ Namespace Microsoft.Office.Interop.Word
             Text = vbCr
         End Sub
 
-        ''' <summary>A page break (7), or a next-page section break (2): a paragraph end and a ChrW(12)
+        ''' <summary>A page break (wdPageBreak), or a next-page section break (wdSectionBreakNextPage): a paragraph end and a ChrW(12)
         ''' carrying the new section that ends there, with the page setup of the section it splits.</summary>
-        Public Sub InsertBreak(Optional ByVal Type As Object = 7)
+        Public Sub InsertBreak(Optional ByVal Type As Object = WdBreakType.wdPageBreak)
             If CInt(Type) = WdBreakType.wdSectionBreakNextPage Then
                 Dim cur = St.Doc.Sections.List.First(Function(x) x.Range.E > S)
                 Dim sec As New Section(St.Doc)
@@ -148,7 +148,7 @@ Namespace Microsoft.Office.Interop.Word
 
         Public Function Move(Optional ByVal Unit As Object = WdUnits.wdCharacter, Optional ByVal Count As Object = 1) As Integer
             Dim p = Step1(If(CInt(Count) > 0, E, S), CInt(Unit), CInt(Count))
-            If CInt(Unit) = WdUnits.wdCharacter AndAlso S <> E Then p = Step1(If(CInt(Count) > 0, E, S), 1, CInt(Count) - Math.Sign(CInt(Count)))
+            If CInt(Unit) = WdUnits.wdCharacter AndAlso S <> E Then p = Step1(If(CInt(Count) > 0, E, S), WdUnits.wdCharacter, CInt(Count) - Math.Sign(CInt(Count)))
             S = p : E = p
             Return CInt(Count)
         End Function

@@ -249,7 +249,7 @@ Namespace Microsoft.Office.Interop.Word
     Public Class WrapFormat
         Public Property Type As WdWrapType
         Public Property Side As WdWrapSideType
-        Public Property AllowOverlap As Integer = -1
+        Public Property AllowOverlap As Integer = Microsoft.Office.Core.MsoTriState.msoTrue
     End Class
 
     ''' <summary>A floating shape anchored to a paragraph of a story (main text or a header).</summary>
@@ -278,7 +278,7 @@ Namespace Microsoft.Office.Interop.Word
         Public Property RelativeVerticalPosition As WdRelativeVerticalPosition
         Public Property HasChart As Integer
         Public Property HasSmartArt As Integer
-        Public ReadOnly Property Line As New LineFormat With {.Visible = -1}
+        Public ReadOnly Property Line As New LineFormat With {.Visible = Microsoft.Office.Core.MsoTriState.msoTrue}
         Public ReadOnly Property Fill As New FillFormat
         Public ReadOnly Property WrapFormat As New WrapFormat
         Public ReadOnly Property TextEffect As New TextEffectFormat
