@@ -383,8 +383,8 @@ Namespace Microsoft.Office.Interop.Word
 
             ''' <summary>A DrawingML object; src is the element it came in (the drawing, or Word's AlternateContent for shapes).</summary>
             Private Sub Drawing(ByVal dr As OpenXmlElement, ByVal f As CharFmt, ByVal st As Story, ByVal src As OpenXmlElement)
-                Dim cx = dr.Descendants().FirstOrDefault(Function(x) x.LocalName = "extent")
-                Dim w = EmuAttr(cx, "cx"), h = EmuAttr(cx, "cy")
+                Dim extent = dr.Descendants().FirstOrDefault(Function(x) x.LocalName = "extent")
+                Dim w = EmuAttr(extent, "cx"), h = EmuAttr(extent, "cy")
                 Dim docPr = dr.Descendants().FirstOrDefault(Function(x) x.LocalName = "docPr")
                 Dim uri = dr.Descendants().FirstOrDefault(Function(x) x.LocalName = "graphicData")?.GetAttributes().FirstOrDefault(Function(a) a.LocalName = "uri").Value
                 Dim blip = dr.Descendants().FirstOrDefault(Function(x) x.LocalName = "blip")
@@ -490,11 +490,11 @@ Namespace Microsoft.Office.Interop.Word
                                   If Attr(shp, "id") <> "" Then s.Name = Attr(shp, "id")
                               End Sub)
                 Else
-                    Dim sub1 As New Reader With {.Doc = Doc, .Part = Part}
-                    For Each kv In IdToName : sub1.IdToName(kv.Key) = kv.Value : Next
+                    Dim boxReader As New Reader With {.Doc = Doc, .Part = Part}
+                    For Each kv In IdToName : boxReader.IdToName(kv.Key) = kv.Value : Next
                     after.Add(Sub(story)
                                   Dim s = story.Shapes.Make(Microsoft.Office.Core.MsoShapeType.msoTextBox, New Range(story, pos, pos), num("width"), num("height"))
-                                  sub1.LoadStory(s.TextFrame.St, txbx, Part)
+                                  boxReader.LoadStory(s.TextFrame.St, txbx, Part)
                               End Sub)
                 End If
             End Sub
@@ -1096,7 +1096,7 @@ Namespace Microsoft.Office.Interop.Word
         ''' <summary>The visible text of the main story, one string per paragraph (field codes and deletions left out).</summary>
         Private Shared Function PlainLines(ByVal d As Document) As List(Of String)
             Dim sb As New Text.StringBuilder
-            Dim depth = 0, inCode = False
+            Dim inCode = False
             Dim codes As New Stack(Of Boolean)
             For Each c In d.Story.Chars
                 If c.Rev IsNot Nothing AndAlso c.Rev.Type = WdRevisionType.wdRevisionDelete Then Continue For

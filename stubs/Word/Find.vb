@@ -56,10 +56,10 @@ Namespace Microsoft.Office.Interop.Word
             Dim replaceAll = Replace IsNot Nothing AndAlso CInt(Replace) = WdReplace.wdReplaceAll
 
             Dim st = owner.St
-            Dim sel = TypeOf owner Is Selection
+            Dim inSelection = TypeOf owner Is Selection
             ' Where to look: inside a non-empty range (or selection when replacing all), else from the range onward.
             Dim lo = owner.E, hi = st.Count
-            If owner.E > owner.S AndAlso (Not sel OrElse replaceAll) Then lo = owner.S : hi = owner.E
+            If owner.E > owner.S AndAlso (Not inSelection OrElse replaceAll) Then lo = owner.S : hi = owner.E
 
             _Found = False
             Dim pos = lo
@@ -75,7 +75,7 @@ Namespace Microsoft.Office.Interop.Word
                 If Not replaceAll Then Exit Do
                 pos = m.Item2
             Loop
-            If sel AndAlso _Found Then DirectCast(owner, Selection).LastFind = Me
+            If inSelection AndAlso _Found Then DirectCast(owner, Selection).LastFind = Me
             Return _Found
         End Function
 

@@ -10,61 +10,61 @@ Namespace Microsoft.Office.Interop.Word
             items = src
         End Sub
 
-        Private Function Get1(Of T)(ByVal f As Func(Of CharFmt, T), ByVal mixed As T) As T
+        Private Function Uniform(Of T)(ByVal f As Func(Of CharFmt, T), ByVal mixed As T) As T
             Dim v = items().Select(f).Distinct().ToList()
             Return If(v.Count = 1, v(0), mixed)
         End Function
 
-        Private Sub Set1(ByVal name As String, ByVal a As Action(Of CharFmt))
+        Private Sub SetEach(ByVal name As String, ByVal a As Action(Of CharFmt))
             SetNames.Add(name)
             For Each f In items()
                 a(f)
             Next
         End Sub
 
-        Private Shared Function B(ByVal v As Boolean) As Integer
+        Private Shared Function WordBool(ByVal v As Boolean) As Integer
             Return If(v, -1, 0)
         End Function
 
         Public Property Bold As Integer
             Get
-                Return Get1(Function(f) B(f.Bold), 9999999)
+                Return Uniform(Function(f) WordBool(f.Bold), 9999999)
             End Get
             Set(ByVal v As Integer)
-                Set1("Bold", Sub(f) f.Bold = v <> 0)
+                SetEach("Bold", Sub(f) f.Bold = v <> 0)
             End Set
         End Property
 
         Public Property Hidden As Integer
             Get
-                Return Get1(Function(f) B(f.Hidden), 9999999)
+                Return Uniform(Function(f) WordBool(f.Hidden), 9999999)
             End Get
             Set(ByVal v As Integer)
-                Set1("Hidden", Sub(f) f.Hidden = v <> 0)
+                SetEach("Hidden", Sub(f) f.Hidden = v <> 0)
             End Set
         End Property
 
         Public Property Highlight As Integer
             Get
-                Return Get1(Function(f) f.Highlight, 9999999)
+                Return Uniform(Function(f) f.Highlight, 9999999)
             End Get
             Set(ByVal v As Integer)
-                Set1("Highlight", Sub(f) f.Highlight = v)
+                SetEach("Highlight", Sub(f) f.Highlight = v)
             End Set
         End Property
 
         Public Property Name As String
             Get
-                Return Get1(Function(f) f.Name, "")
+                Return Uniform(Function(f) f.Name, "")
             End Get
             Set(ByVal v As String)
-                Set1("Name", Sub(f) f.Name = v)
+                SetEach("Name", Sub(f) f.Name = v)
             End Set
         End Property
 
         Public Sub Reset()
             Dim d As New CharFmt
-            Set1("Reset", Sub(f) d.CopyFontTo(f))
+            SetEach("Reset", Sub(f) d.CopyFontTo(f))
         End Sub
 
         ''' <summary>True when every character of the list has the values set on this (search) font.</summary>

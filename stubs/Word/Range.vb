@@ -139,7 +139,7 @@ Namespace Microsoft.Office.Interop.Word
             Return Char.IsWhiteSpace(c) OrElse Char.IsPunctuation(c)
         End Function
 
-        Friend Function Step1(ByVal pos As Integer, ByVal unit As Integer, ByVal count As Integer) As Integer
+        Friend Function Advance(ByVal pos As Integer, ByVal unit As Integer, ByVal count As Integer) As Integer
             For i = 1 To Math.Abs(count)
                 pos = UnitEnd(pos, unit, count > 0)
             Next
@@ -147,26 +147,25 @@ Namespace Microsoft.Office.Interop.Word
         End Function
 
         Public Function Move(Optional ByVal Unit As Object = WdUnits.wdCharacter, Optional ByVal Count As Object = 1) As Integer
-            Dim p = Step1(If(CInt(Count) > 0, E, S), CInt(Unit), CInt(Count))
-            If CInt(Unit) = WdUnits.wdCharacter AndAlso S <> E Then p = Step1(If(CInt(Count) > 0, E, S), WdUnits.wdCharacter, CInt(Count) - Math.Sign(CInt(Count)))
+            Dim p = Advance(If(CInt(Count) > 0, E, S), CInt(Unit), CInt(Count))
+            If CInt(Unit) = WdUnits.wdCharacter AndAlso S <> E Then p = Advance(If(CInt(Count) > 0, E, S), WdUnits.wdCharacter, CInt(Count) - Math.Sign(CInt(Count)))
             S = p : E = p
             Return CInt(Count)
         End Function
 
         Public Function MoveEnd(Optional ByVal Unit As Object = WdUnits.wdCharacter, Optional ByVal Count As Object = 1) As Integer
-            SetSpan(S, Step1(E, CInt(Unit), CInt(Count)))
+            SetSpan(S, Advance(E, CInt(Unit), CInt(Count)))
             Return CInt(Count)
         End Function
 
         Public Function MoveStart(Optional ByVal Unit As Object = WdUnits.wdCharacter, Optional ByVal Count As Object = 1) As Integer
-            Dim p = Step1(S, CInt(Unit), CInt(Count))
+            Dim p = Advance(S, CInt(Unit), CInt(Count))
             SetSpan(p, Math.Max(p, E))
             Return CInt(Count)
         End Function
 
         Public Sub [Select]()
-            Dim sel = St.Doc.Selection
-            sel.MoveTo(St, S, E)
+            St.Doc.Selection.MoveTo(St, S, E)
         End Sub
 
         ' ---- formatting ----

@@ -58,8 +58,8 @@ Namespace Microsoft.Office.Interop.Word
 
         Public Sub AutoFitBehavior(ByVal Behavior As WdAutoFitBehavior)
             If Behavior = WdAutoFitBehavior.wdAutoFitWindow Then
-                Dim sec = Rng.St.Doc.PageSetup
-                Dim total = sec.PageWidth - sec.LeftMargin - sec.RightMargin
+                Dim page = Rng.St.Doc.PageSetup
+                Dim total = page.PageWidth - page.LeftMargin - page.RightMargin
                 For i = 0 To Cols - 1
                     Widths(i) = total / Cols
                 Next
