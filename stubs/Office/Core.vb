@@ -135,18 +135,18 @@ Namespace Microsoft.Office.Core
                     SelectedItems.List.Add(dlg.SelectedPath)
                 End Using
             Else
-                Dim dlg As CommonDialog
+                Dim dlg As Windows.Forms.FileDialog
                 If DialogType = MsoFileDialogType.msoFileDialogSaveAs Then dlg = New SaveFileDialog Else dlg = New OpenFileDialog With {.Multiselect = AllowMultiSelect}
-                Using fd As FileDialogBase = New FileDialogBase(CType(dlg, Windows.Forms.FileDialog), Me)
+                Using fd As DialogSettings = New DialogSettings(dlg, Me)
                     If dlg.ShowDialog() <> DialogResult.OK Then Return 0
-                    SelectedItems.List.AddRange(CType(dlg, Windows.Forms.FileDialog).FileNames)
+                    SelectedItems.List.AddRange(dlg.FileNames)
                 End Using
             End If
             Return -1
         End Function
 
         ''' <summary>Carries the title, folder and filters over to the Windows Forms dialog.</summary>
-        Private Class FileDialogBase
+        Private Class DialogSettings
             Implements IDisposable
             Private ReadOnly dlg As Windows.Forms.FileDialog
 
