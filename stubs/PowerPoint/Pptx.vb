@@ -73,7 +73,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
 
         ''' <summary>Adds to a master a layout of the given kind (title, text or blank) with the placeholders PowerPoint gives it.</summary>
         Friend Function AddLayout(ByVal mp As SlideMasterPart, ByVal kind As PpSlideLayout) As SlideLayoutPart
-            Dim pp = CType(mp.GetParentParts().OfType(Of PresentationPart)().First(), PresentationPart)
+            Dim pp = mp.GetParentParts().OfType(Of PresentationPart)().First()
             Dim w = CDbl(pp.Presentation.SlideSize.Cx.Value), h = CDbl(pp.Presentation.SlideSize.Cy.Value)
             Dim k = LayoutKinds(kind - 1)
             Dim names As New Dictionary(Of String, String) From {{"title", "Title Slide"}, {"tx", "Title and Text"}, {"blank", "Blank"}}

@@ -204,12 +204,12 @@ Namespace WordHost
 
         Private Sub InsertPicture()
             Using dlg As New OpenFileDialog With {.Filter = "Pictures|*.png;*.jpg;*.jpeg;*.gif;*.bmp|All files|*.*"}
-                If dlg.ShowDialog(Me) = DialogResult.OK Then CObj(app.Selection).InlineShapes.AddPicture(dlg.FileName)
+                If dlg.ShowDialog(Me) = DialogResult.OK Then app.Selection.InlineShapes.AddPicture(dlg.FileName)
             End Using
         End Sub
 
         Private Sub ApplyNumbering()
-            CObj(app.Selection).Range.ListFormat.ApplyNumberDefault()
+            app.Selection.Range.ListFormat.ApplyNumberDefault()
         End Sub
 
         ''' <summary>Shows the active document's name and text when either differs from what the window shows.</summary>
