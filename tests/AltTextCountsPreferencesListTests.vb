@@ -11,7 +11,7 @@ Public Class AltTextCountsPreferencesListTests
     ''' <summary>A document with a hyperlink, two pictures (the second titled "Kept") and a table.</summary>
     Private Function ObjectsDocument() As Word.Document
         Dim doc = NewDocument("Intro", "End")
-        doc.Fields.Add(doc.Range(0, 0), Microsoft.Office.Interop.Word.WdFieldType.wdFieldHyperlink, """http://example.com/""")
+        doc.Fields.Add(doc.Range(0, 0), Wd.WdFieldType.wdFieldHyperlink, """http://example.com/""")
         doc.InlineShapes.AddPicture(Harness.Png(dir, Guid.NewGuid().ToString("N"), 8, 8), Range:=doc.Range(0, 0))
         doc.InlineShapes.AddPicture(Harness.Png(dir, Guid.NewGuid().ToString("N"), 8, 8), Range:=doc.Range(0, 0)).Title = "Kept"
         doc.Tables.Add(doc.Range(doc.Content.End - 1, doc.Content.End - 1), 1, 2)
@@ -96,7 +96,7 @@ Public Class AltTextCountsPreferencesListTests
         doc.Bookmarks.Add("here", doc.Range(0, 3))
         doc.InlineShapes.AddPicture(Harness.Png(dir, Guid.NewGuid().ToString("N"), 8, 8), Range:=doc.Range(0, 0))
         Dim e = doc.Paragraphs(1).Range.End - 1, s = doc.Paragraphs(2).Range.Start
-        doc.Range(e, e).InsertBreak(7) : doc.Range(s + 1, s + 1).InsertBreak(2)
+        doc.Range(e, e).InsertBreak(Wd.WdBreakType.wdPageBreak) : doc.Range(s + 1, s + 1).InsertBreak(Wd.WdBreakType.wdSectionBreakNextPage)
         ' Two-word cells: Word counts each cell as a paragraph, and no page or section break as a character.
         Dim tbl = doc.Tables.Add(doc.Range(doc.Content.End - 1, doc.Content.End - 1), 2, 3)
         For Each c As Word.Cell In tbl.Range.Cells
@@ -142,7 +142,7 @@ Public Class AltTextCountsPreferencesListTests
     Public Sub ListBuilderMarksAndListsParagraphsOfChosenStyles()
         Dim doc = NewDocument("Alpha", "body one", "Beta", "body two", "")
         doc.Paragraphs(1).Style = "Heading 1" : doc.Paragraphs(3).Style = "Heading 1"
-        doc.Paragraphs(1).Range.HighlightColorIndex = 7
+        doc.Paragraphs(1).Range.HighlightColorIndex = Wd.WdColorIndex.wdYellow
         Dim e = doc.Content.End - 1
         Harness.Word.Selection.SetRange(e, e)
         Call New Ribbon1().NewList_Click(Nothing)

@@ -97,11 +97,11 @@ Public Class InsertAndResizePicturesTests
         Dim doc = Harness.NewDocument("Intro")
         Dim pick = "ListBox1"
         Harness.OnDialog = Sub(frm)
-                               Dim o = DirectCast(frm, frmFileIsOpen)
+                               Dim picker = DirectCast(frm, frmFileIsOpen)
                                ' The list reports a failure as its Load does.
                                If pick = "fail" Then frmPPT.bErr = True : Exit Sub
-                               If pick = "ListBox1" Then o.ListBox1.SelectedIndex = 0 Else o.RadioButton2.Checked = True
-                               o.OK_Button.PerformClick()
+                               If pick = "ListBox1" Then picker.ListBox1.SelectedIndex = 0 Else picker.RadioButton2.Checked = True
+                               picker.OK_Button.PerformClick()
                            End Sub
         powerPntRuns = True
         Dim f As frmPPT = Nothing
@@ -156,7 +156,7 @@ Public Class InsertAndResizePicturesTests
         Assert.Equal({"a", "b"}, s.Select(Function(x) x.Title).ToArray())
         Assert.Equal({a, b}, s.Select(Function(x) x.AlternativeText).ToArray())
         Assert.Equal({72.0F, 48.0F}, s.Select(Function(x) x.Width).ToArray())
-        Assert.All(s, Sub(x) Assert.Equal(Microsoft.Office.Interop.Word.WdInlineShapeType.wdInlineShapePicture, x.Type))
+        Assert.All(s, Sub(x) Assert.Equal(Wd.WdInlineShapeType.wdInlineShapePicture, x.Type))
     End Sub
 
     <Fact>

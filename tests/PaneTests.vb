@@ -100,9 +100,9 @@ Public Class PaneTests
         ' First the open deck from the list, then "open another file" and the file Two.
         Dim pick = "ListBox1"
         Harness.OnDialog = Sub(frm)
-                               Dim o = DirectCast(frm, frmFileIsOpen)
-                               If pick = "ListBox1" Then o.ListBox1.SelectedIndex = 0 Else o.RadioButton2.Checked = True
-                               o.OK_Button.PerformClick()
+                               Dim picker = DirectCast(frm, frmFileIsOpen)
+                               If pick = "ListBox1" Then picker.ListBox1.SelectedIndex = 0 Else picker.RadioButton2.Checked = True
+                               picker.OK_Button.PerformClick()
                            End Sub
         pane.Radio_UpdatePPT.Checked = True
         pane.Button_GoFinal.PerformClick()
@@ -121,7 +121,7 @@ Public Class PaneTests
         Sel(doc, 1) : pane.Button_MarkTitle.PerformClick()
         Sel(doc, 2, 3) : Click(pane.Pic_Bullet)
         Assert.Equal("Br_SparkSlideBullet", StyleOf(doc, 3))
-        Assert.Equal(Microsoft.Office.Interop.Word.WdListType.wdListBullet, doc.Paragraphs(3).Range.ListFormat.ListType)
+        Assert.Equal(Wd.WdListType.wdListBullet, doc.Paragraphs(3).Range.ListFormat.ListType)
         Click(pane.Pic_Demote)
         Assert.Equal(2, doc.Paragraphs(2).Range.ListFormat.ListLevelNumber)
         Click(pane.Pic_Promote) : Click(pane.Pic_Promote)

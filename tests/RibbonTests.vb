@@ -31,7 +31,7 @@ Public Class RibbonTests
     Public Sub FirstClickRunsTheRefusingWizardAndStartsNoJob()
         SetLicence(Nothing, Nothing)
         Dim doc = NewDocument("text")
-        doc.Fields.Add(doc.Paragraphs(1).Range, -1, "DOCVARIABLE Counter", False)
+        doc.Fields.Add(doc.Paragraphs(1).Range, Wd.WdFieldType.wdFieldEmpty, "DOCVARIABLE Counter", False)
         doc.Variables.Add("Counter", "new value")
         Registry.SetValue("HKEY_CURRENT_USER\Software\CyvoZa", "zPath", IO.Path.GetTempPath())
         Registry.SetValue(ProdKey, "RegFirst", 0)
@@ -79,7 +79,7 @@ Public Class RibbonTests
         Dim doc = NewDocument("x")
         Dim first = AddIn.GetAutomationObject()
         doc.Variables.Add("V", "from macro")
-        doc.Fields.Add(doc.Paragraphs(1).Range, -1, "DOCVARIABLE V", False)
+        doc.Fields.Add(doc.Paragraphs(1).Range, Wd.WdFieldType.wdFieldEmpty, "DOCVARIABLE V", False)
         Ribbon1.FirstTimeRibbonClick = False
         CType(first, IAddInUtilities).UpdateAllFields()
         Assert.Contains("from macro", doc.Content.Text)

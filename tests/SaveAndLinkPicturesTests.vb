@@ -119,7 +119,7 @@ Public Class SaveAndLinkPicturesTests
         doc.Shapes.AddPicture(RedPng("float", 20, 20), Left:=10, Top:=5, Anchor:=doc.Paragraphs(2).Range).Title = "Float"
         doc.SaveAs2(IO.Path.Combine(dir, "doc.docx"))
         Dim folder = IO.Path.Combine(dir, "links")
-        Dim f = Links(Sub(l)
+        Dim shown = Links(Sub(l)
                           l.Button_ChgEmbed.Checked = True : l.Button_ChgToLink.Checked = True : l.TextBox_NewFolder.Text = folder
                       End Sub)
         Dim pics = doc.InlineShapes.Cast(Of Wd.InlineShape).ToArray()
@@ -132,7 +132,7 @@ Public Class SaveAndLinkPicturesTests
         Assert.Equal(IO.Path.Combine(folder, "doc_0003.png"), fl.LinkFormat.SourceFullName)
         Assert.Equal({10.0F, 5.0F, 15.0F}, {fl.Left, fl.Top, fl.Width})
         Assert.Equal("Float", fl.Title)
-        Assert.Equal({"0", "3", MyTexts.Optn_Done & "3"}, f)
+        Assert.Equal({"0", "3", MyTexts.Optn_Done & "3"}, shown)
         ' The linked files hold the pictures' own images.
         Assert.All({1, 2, 3}, Sub(i)
                                   Using b As New Bitmap(IO.Path.Combine(folder, "doc_000" & i & ".png"))
@@ -166,14 +166,14 @@ Public Class SaveAndLinkPicturesTests
     Public Sub PictureLinksRefusesEmptySelectionAndNoFolder()
         Dim doc = Harness.NewDocument("One")
         Pic(doc, 1, 40, 40)
-        Dim f = Links(Sub(l)
+        Dim shown = Links(Sub(l)
                           l.Button_Selective.Checked = True : l.Button_ChgEmbed.Checked = True : l.Button_ChgToEmbed.Checked = True
                       End Sub)
-        Assert.Equal(MyTexts.Optn_NoSelection, f(2))
-        f = Links(Sub(l)
+        Assert.Equal(MyTexts.Optn_NoSelection, shown(2))
+        shown = Links(Sub(l)
                       l.Button_ChgEmbed.Checked = True : l.Button_ChgToLinkEmbed.Checked = True
                   End Sub)
-        Assert.Equal(MyTexts.Optn_NoFolder, f(2))
+        Assert.Equal(MyTexts.Optn_NoFolder, shown(2))
         Assert.Equal(Wd.WdInlineShapeType.wdInlineShapePicture, doc.InlineShapes(1).Type)
     End Sub
 End Class

@@ -8,8 +8,8 @@ Public Class ScriptTests
         Return Harness.OpenForm(Of frmScriptPPT)()
     End Function
 
-    Private Function Outline(ByVal doc As Microsoft.Office.Interop.Word.Document) As String()
-        Return doc.Paragraphs.Cast(Of Microsoft.Office.Interop.Word.Paragraph)().Select(Function(p) CType(p.Range.Style, Microsoft.Office.Interop.Word.Style).NameLocal & ":" & p.Range.Text.TrimEnd(vbCr)).ToArray()
+    Private Function Outline(ByVal doc As Word.Document) As String()
+        Return doc.Paragraphs.Cast(Of Word.Paragraph)().Select(Function(p) CType(p.Range.Style, Word.Style).NameLocal & ":" & p.Range.Text.TrimEnd(vbCr)).ToArray()
     End Function
 
     <Fact>
@@ -18,7 +18,7 @@ Public Class ScriptTests
         f.Radio_Widescreen.Checked = True
         f.Button_Start.PerformClick()
         Dim doc = Harness.Word.ActiveDocument
-        Assert.EndsWith(ThisAddIn.ProductTemplate, CType(doc.AttachedTemplate, Microsoft.Office.Interop.Word.Template).FullName)
+        Assert.EndsWith(ThisAddIn.ProductTemplate, CType(doc.AttachedTemplate, Word.Template).FullName)
         Assert.Equal("True", doc.Variables("SlideWide").Value)
         Assert.Equal("Br_SparkPostIt", doc.Styles("Br_SparkPostIt").NameLocal)
         Assert.False(f.Visible)
@@ -62,7 +62,7 @@ Public Class ScriptTests
         f.Radio_NewFromPPT.Checked = True
         f.Button_Start.PerformClick()
         Dim doc = Harness.Word.ActiveDocument
-        Assert.EndsWith(ThisAddIn.ProductTemplate, CType(doc.AttachedTemplate, Microsoft.Office.Interop.Word.Template).FullName)
+        Assert.EndsWith(ThisAddIn.ProductTemplate, CType(doc.AttachedTemplate, Word.Template).FullName)
         Assert.Equal({"Br_SparkPostIt:Title 1", "Br_SparkSlideText:Text 1a", "Br_SparkSlideText:Text 1b",
                       "Br_SparkPostIt:Title 2", "Br_SparkSlideText:Text 2a", "Br_SparkSlideText:Text 2b",
                       "Br_SparkExhibitNarratorNotes:Say this",
