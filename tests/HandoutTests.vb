@@ -142,14 +142,14 @@ Public Class HandoutTests
         Dim ppt = PowerPoint.Application.Running.ActivePresentation
         Assert.Equal("00-1SVPP1NB1WB", ppt.Slides(1).Tags("gPGLayout"))
         Assert.Equal("03-2SVPP", ppt.Slides(3).Tags("gPGLayout"))
-        Dim g As New frmDocCreate
-        g.Show()
-        Assert.Equal(16, g.ListBox1.Items.Count)
-        Assert.Equal(My.Resources.Doc_CP_Slide & " " & My.Resources.cMsg_No, g.ListBox1.Items(2))
-        Assert.Equal(My.Resources.Doc_ProducerOnly & " " & My.Resources.cMsg_Yes, g.ListBox1.Items(14))
-        Assert.StartsWith(My.Resources.Doc_LayoutSelective & " 3 ", g.ListBox1.Items(15))
-        g.ChkBoxProducer.Checked = False
-        g.Button_Continue_Settings.PerformClick()
+        Dim reopened As New frmDocCreate
+        reopened.Show()
+        Assert.Equal(16, reopened.ListBox1.Items.Count)
+        Assert.Equal(My.Resources.Doc_CP_Slide & " " & My.Resources.cMsg_No, reopened.ListBox1.Items(2))
+        Assert.Equal(My.Resources.Doc_ProducerOnly & " " & My.Resources.cMsg_Yes, reopened.ListBox1.Items(14))
+        Assert.StartsWith(My.Resources.Doc_LayoutSelective & " 3 ", reopened.ListBox1.Items(15))
+        reopened.ChkBoxProducer.Checked = False
+        reopened.Button_Continue_Settings.PerformClick()
         Assert.False(wrdDocs.ProducerOnlyNotes)
     End Sub
 
