@@ -256,7 +256,7 @@ Namespace Microsoft.Office.Interop.Word
                 If ppr?.Justification IsNot Nothing Then pf.Alignment = Align(ppr.Justification.Val.Value)
                 If ppr?.NumberingProperties?.NumberingId IsNot Nothing Then
                     Dim id = ppr.NumberingProperties.NumberingId.Val.Value
-                    pf.ListType = If(NumKind.ContainsKey(id), NumKind(id), If(id = 0, 0, WdListType.wdListSimpleNumbering))
+                    pf.ListType = If(NumKind.ContainsKey(id), NumKind(id), If(id = 0, WdListType.wdListNoNumbering, WdListType.wdListSimpleNumbering))
                     pf.ListLevel = If(ppr.NumberingProperties.NumberingLevelReference?.Val?.Value, 0) + 1
                     ' The first paragraph of a list instance that starts again, or of a numbering not met before, starts a list.
                     Dim first = seenNums.Add(id)
@@ -383,8 +383,8 @@ Namespace Microsoft.Office.Interop.Word
 
             ''' <summary>A DrawingML object; src is the element it came in (the drawing, or Word's AlternateContent for shapes).</summary>
             Private Sub Drawing(ByVal dr As OpenXmlElement, ByVal f As CharFmt, ByVal st As Story, ByVal src As OpenXmlElement)
-                Dim cx = dr.Descendants().FirstOrDefault(Function(x) x.LocalName = "extent")
-                Dim w = EmuAttr(cx, "cx"), h = EmuAttr(cx, "cy")
+                Dim extent = dr.Descendants().FirstOrDefault(Function(x) x.LocalName = "extent")
+                Dim w = EmuAttr(extent, "cx"), h = EmuAttr(extent, "cy")
                 Dim docPr = dr.Descendants().FirstOrDefault(Function(x) x.LocalName = "docPr")
                 Dim uri = dr.Descendants().FirstOrDefault(Function(x) x.LocalName = "graphicData")?.GetAttributes().FirstOrDefault(Function(a) a.LocalName = "uri").Value
                 Dim blip = dr.Descendants().FirstOrDefault(Function(x) x.LocalName = "blip")
@@ -426,8 +426,8 @@ Namespace Microsoft.Office.Interop.Word
                 If uri IsNot Nothing AndAlso uri.Contains("diagram") Then t = WdInlineShapeType.wdInlineShapeSmartArt
                 Dim pic As New InlineShape(st, t, w, h) With {.Image = img, .ContentType = mime, .Title = title, .AlternativeText = descr, .LinkPath = linkPath, .SaveWithDoc = img IsNot Nothing,
                                                               .Kept = If(t = WdInlineShapeType.wdInlineShapeChart OrElse t = WdInlineShapeType.wdInlineShapeSmartArt, k, Nothing)}
-                pic.HasChart = If(t = WdInlineShapeType.wdInlineShapeChart, -1, 0)
-                pic.HasSmartArt = If(t = WdInlineShapeType.wdInlineShapeSmartArt, -1, 0)
+                pic.HasChart = If(t = WdInlineShapeType.wdInlineShapeChart, Microsoft.Office.Core.MsoTriState.msoTrue, Microsoft.Office.Core.MsoTriState.msoFalse)
+                pic.HasSmartArt = If(t = WdInlineShapeType.wdInlineShapeSmartArt, Microsoft.Office.Core.MsoTriState.msoTrue, Microsoft.Office.Core.MsoTriState.msoFalse)
                 ' The picture's outline: a:ln of its shape properties, drawn when it has a fill.
                 For Each ln In dr.Descendants()
                     If ln.LocalName = "ln" AndAlso ln.Parent.LocalName = "spPr" AndAlso ln.FirstChild IsNot Nothing AndAlso ln.FirstChild.LocalName.EndsWith("Fill") AndAlso ln.FirstChild.LocalName <> "noFill" Then
@@ -454,8 +454,8 @@ Namespace Microsoft.Office.Interop.Word
                 Select Case sh.Type
                     Case Microsoft.Office.Core.MsoShapeType.msoTextBox
                         Child().LoadStory(sh.TextFrame.St, g.Descendants(Of W.TextBoxContent)().First(), Part)
-                    Case Microsoft.Office.Core.MsoShapeType.msoChart : sh.HasChart = -1
-                    Case Microsoft.Office.Core.MsoShapeType.msoSmartArt : sh.HasSmartArt = -1
+                    Case Microsoft.Office.Core.MsoShapeType.msoChart : sh.HasChart = Microsoft.Office.Core.MsoTriState.msoTrue
+                    Case Microsoft.Office.Core.MsoShapeType.msoSmartArt : sh.HasSmartArt = Microsoft.Office.Core.MsoTriState.msoTrue
                 End Select
             End Sub
 
@@ -490,11 +490,11 @@ Namespace Microsoft.Office.Interop.Word
                                   If Attr(shp, "id") <> "" Then s.Name = Attr(shp, "id")
                               End Sub)
                 Else
-                    Dim sub1 As New Reader With {.Doc = Doc, .Part = Part}
-                    For Each kv In IdToName : sub1.IdToName(kv.Key) = kv.Value : Next
+                    Dim boxReader As New Reader With {.Doc = Doc, .Part = Part}
+                    For Each kv In IdToName : boxReader.IdToName(kv.Key) = kv.Value : Next
                     after.Add(Sub(story)
                                   Dim s = story.Shapes.Make(Microsoft.Office.Core.MsoShapeType.msoTextBox, New Range(story, pos, pos), num("width"), num("height"))
-                                  sub1.LoadStory(s.TextFrame.St, txbx, Part)
+                                  boxReader.LoadStory(s.TextFrame.St, txbx, Part)
                               End Sub)
                 End If
             End Sub
@@ -830,7 +830,7 @@ Namespace Microsoft.Office.Interop.Word
                     Dim sty = Doc.Styles.Find(pf.Style)
                     If sty IsNot Nothing AndAlso sty.NameLocal <> "Normal" Then ppr.Append(New W.ParagraphStyleId With {.Val = sty.Id})
                     If pf.PageBreakBefore Then ppr.Append(New W.PageBreakBefore)
-                    If pf.ListType <> 0 Then
+                    If pf.ListType <> WdListType.wdListNoNumbering Then
                         ppr.Append(New W.NumberingProperties(New W.NumberingLevelReference With {.Val = pf.ListLevel - 1}, New W.NumberingId With {.Val = NumId(pf)}))
                     End If
                     If pf.TabLeader >= 0 Then
@@ -1096,7 +1096,7 @@ Namespace Microsoft.Office.Interop.Word
         ''' <summary>The visible text of the main story, one string per paragraph (field codes and deletions left out).</summary>
         Private Shared Function PlainLines(ByVal d As Document) As List(Of String)
             Dim sb As New Text.StringBuilder
-            Dim depth = 0, inCode = False
+            Dim inCode = False
             Dim codes As New Stack(Of Boolean)
             For Each c In d.Story.Chars
                 If c.Rev IsNot Nothing AndAlso c.Rev.Type = WdRevisionType.wdRevisionDelete Then Continue For

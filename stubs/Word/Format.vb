@@ -10,61 +10,61 @@ Namespace Microsoft.Office.Interop.Word
             items = src
         End Sub
 
-        Private Function Get1(Of T)(ByVal f As Func(Of CharFmt, T), ByVal mixed As T) As T
+        Private Function Uniform(Of T)(ByVal f As Func(Of CharFmt, T), ByVal mixed As T) As T
             Dim v = items().Select(f).Distinct().ToList()
             Return If(v.Count = 1, v(0), mixed)
         End Function
 
-        Private Sub Set1(ByVal name As String, ByVal a As Action(Of CharFmt))
+        Private Sub SetEach(ByVal name As String, ByVal a As Action(Of CharFmt))
             SetNames.Add(name)
             For Each f In items()
                 a(f)
             Next
         End Sub
 
-        Private Shared Function B(ByVal v As Boolean) As Integer
+        Private Shared Function WordBool(ByVal v As Boolean) As Integer
             Return If(v, -1, 0)
         End Function
 
         Public Property Bold As Integer
             Get
-                Return Get1(Function(f) B(f.Bold), 9999999)
+                Return Uniform(Function(f) WordBool(f.Bold), 9999999)
             End Get
             Set(ByVal v As Integer)
-                Set1("Bold", Sub(f) f.Bold = v <> 0)
+                SetEach("Bold", Sub(f) f.Bold = v <> 0)
             End Set
         End Property
 
         Public Property Hidden As Integer
             Get
-                Return Get1(Function(f) B(f.Hidden), 9999999)
+                Return Uniform(Function(f) WordBool(f.Hidden), 9999999)
             End Get
             Set(ByVal v As Integer)
-                Set1("Hidden", Sub(f) f.Hidden = v <> 0)
+                SetEach("Hidden", Sub(f) f.Hidden = v <> 0)
             End Set
         End Property
 
         Public Property Highlight As Integer
             Get
-                Return Get1(Function(f) f.Highlight, 9999999)
+                Return Uniform(Function(f) f.Highlight, 9999999)
             End Get
             Set(ByVal v As Integer)
-                Set1("Highlight", Sub(f) f.Highlight = v)
+                SetEach("Highlight", Sub(f) f.Highlight = v)
             End Set
         End Property
 
         Public Property Name As String
             Get
-                Return Get1(Function(f) f.Name, "")
+                Return Uniform(Function(f) f.Name, "")
             End Get
             Set(ByVal v As String)
-                Set1("Name", Sub(f) f.Name = v)
+                SetEach("Name", Sub(f) f.Name = v)
             End Set
         End Property
 
         Public Sub Reset()
             Dim d As New CharFmt
-            Set1("Reset", Sub(f) d.CopyFontTo(f))
+            SetEach("Reset", Sub(f) d.CopyFontTo(f))
         End Sub
 
         ''' <summary>True when every character of the list has the values set on this (search) font.</summary>
@@ -109,7 +109,7 @@ Namespace Microsoft.Office.Interop.Word
         Public ReadOnly Property ListTemplate As ListTemplate
             Get
                 Dim k = Marks()(0).ListType
-                Return If(k = 0, Nothing, New ListTemplate(k))
+                Return If(k = WdListType.wdListNoNumbering, Nothing, New ListTemplate(k))
             End Get
         End Property
 
@@ -126,11 +126,11 @@ Namespace Microsoft.Office.Interop.Word
             Get
                 Dim st = rng.St
                 Dim target = st.Chars(st.ParaEnd(rng.S)).P
-                If target.ListType = 0 Then Return 0
+                If target.ListType = WdListType.wdListNoNumbering Then Return 0
                 Dim n = 0
                 For i = 0 To st.Count - 1
                     Dim p = st.Chars(i).P
-                    If p Is Nothing OrElse p.ListType = 0 Then Continue For
+                    If p Is Nothing OrElse p.ListType = WdListType.wdListNoNumbering Then Continue For
                     If p.ListType <> target.ListType Then
                         n = 0
                     Else
@@ -163,7 +163,7 @@ Namespace Microsoft.Office.Interop.Word
 
         Public Sub RemoveNumbers()
             For Each p In Marks()
-                p.ListType = 0 : p.ListRestart = False
+                p.ListType = WdListType.wdListNoNumbering : p.ListRestart = False
             Next
         End Sub
     End Class

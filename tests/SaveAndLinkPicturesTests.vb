@@ -1,6 +1,6 @@
-''' <summary>J14 save pictures and objects as image files (frmPicSave), J16 picture links (frmLink).</summary>
-Public Class Pictures2Tests
-    Private ReadOnly dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "pics2-" & Guid.NewGuid().ToString("N"))
+''' <summary>Save pictures and objects as image files (frmPicSave), picture links (frmLink).</summary>
+Public Class SaveAndLinkPicturesTests
+    Private ReadOnly dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "savepics-" & Guid.NewGuid().ToString("N"))
 
     Public Sub New()
         IO.Directory.CreateDirectory(dir)
@@ -119,7 +119,7 @@ Public Class Pictures2Tests
         doc.Shapes.AddPicture(RedPng("float", 20, 20), Left:=10, Top:=5, Anchor:=doc.Paragraphs(2).Range).Title = "Float"
         doc.SaveAs2(IO.Path.Combine(dir, "doc.docx"))
         Dim folder = IO.Path.Combine(dir, "links")
-        Dim f = Links(Sub(l)
+        Dim shown = Links(Sub(l)
                           l.Button_ChgEmbed.Checked = True : l.Button_ChgToLink.Checked = True : l.TextBox_NewFolder.Text = folder
                       End Sub)
         Dim pics = doc.InlineShapes.Cast(Of Wd.InlineShape).ToArray()
@@ -128,11 +128,11 @@ Public Class Pictures2Tests
         Assert.Equal({IO.Path.Combine(folder, "doc_0001.png"), IO.Path.Combine(folder, "doc_0002.png")}, pics.Select(Function(p) p.LinkFormat.SourceFullName))
         Assert.Equal({30.0F, 30.0F}, pics.Select(Function(p) p.Width))
         Assert.Equal({"Pic1", "Pic2"}, pics.Select(Function(p) p.Title))
-        Dim fl = doc.Shapes.Cast(Of Wd.Shape).Single()
-        Assert.Equal(IO.Path.Combine(folder, "doc_0003.png"), fl.LinkFormat.SourceFullName)
-        Assert.Equal({10.0F, 5.0F, 15.0F}, {fl.Left, fl.Top, fl.Width})
-        Assert.Equal("Float", fl.Title)
-        Assert.Equal({"0", "3", MyTexts.Optn_Done & "3"}, f)
+        Dim floating = doc.Shapes.Cast(Of Wd.Shape).Single()
+        Assert.Equal(IO.Path.Combine(folder, "doc_0003.png"), floating.LinkFormat.SourceFullName)
+        Assert.Equal({10.0F, 5.0F, 15.0F}, {floating.Left, floating.Top, floating.Width})
+        Assert.Equal("Float", floating.Title)
+        Assert.Equal({"0", "3", MyTexts.Optn_Done & "3"}, shown)
         ' The linked files hold the pictures' own images.
         Assert.All({1, 2, 3}, Sub(i)
                                   Using b As New Bitmap(IO.Path.Combine(folder, "doc_000" & i & ".png"))
@@ -166,14 +166,14 @@ Public Class Pictures2Tests
     Public Sub PictureLinksRefusesEmptySelectionAndNoFolder()
         Dim doc = Harness.NewDocument("One")
         Pic(doc, 1, 40, 40)
-        Dim f = Links(Sub(l)
+        Dim shown = Links(Sub(l)
                           l.Button_Selective.Checked = True : l.Button_ChgEmbed.Checked = True : l.Button_ChgToEmbed.Checked = True
                       End Sub)
-        Assert.Equal(MyTexts.Optn_NoSelection, f(2))
-        f = Links(Sub(l)
+        Assert.Equal(MyTexts.Optn_NoSelection, shown(2))
+        shown = Links(Sub(l)
                       l.Button_ChgEmbed.Checked = True : l.Button_ChgToLinkEmbed.Checked = True
                   End Sub)
-        Assert.Equal(MyTexts.Optn_NoFolder, f(2))
+        Assert.Equal(MyTexts.Optn_NoFolder, shown(2))
         Assert.Equal(Wd.WdInlineShapeType.wdInlineShapePicture, doc.InlineShapes(1).Type)
     End Sub
 End Class

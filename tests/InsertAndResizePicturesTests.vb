@@ -1,6 +1,6 @@
-''' <summary>J12 insert slides as pictures (frmPPT), J13 insert pictures (frmPics), J15 resize pictures (frmResize).</summary>
-Public Class Pictures1Tests
-    Private ReadOnly dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "pics1-" & Guid.NewGuid().ToString("N"))
+''' <summary>Insert slides as pictures (frmPPT), insert pictures (frmPics), resize pictures (frmResize).</summary>
+Public Class InsertAndResizePicturesTests
+    Private ReadOnly dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "insertpics-" & Guid.NewGuid().ToString("N"))
 
     Public Sub New()
         IO.Directory.CreateDirectory(dir)
@@ -89,19 +89,19 @@ Public Class Pictures1Tests
 
     <Fact>
     Public Sub InsertSlidesFromOpenDeckThenFromAFileDialogBackAfterFailedPick()
-        Dim h As New HarmonyLib.Harmony("pics1.processes")
+        Dim h As New HarmonyLib.Harmony("insertpics.processes")
         h.Patch(GetType(Process).GetMethod("GetProcessesByName", {GetType(String)}),
-                prefix:=New HarmonyLib.HarmonyMethod(GetType(Pictures1Tests).GetMethod(NameOf(ProcessesPrefix), Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)))
+                prefix:=New HarmonyLib.HarmonyMethod(GetType(InsertAndResizePicturesTests).GetMethod(NameOf(ProcessesPrefix), Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)))
         Dim one = Deck("one", "A", "B"), two = Deck("two", "C")
         Call New PowerPoint.Application().Quit()
         Dim doc = Harness.NewDocument("Intro")
         Dim pick = "ListBox1"
         Harness.OnDialog = Sub(frm)
-                               Dim o = DirectCast(frm, frmFileIsOpen)
+                               Dim picker = DirectCast(frm, frmFileIsOpen)
                                ' The list reports a failure as its Load does.
                                If pick = "fail" Then frmPPT.bErr = True : Exit Sub
-                               If pick = "ListBox1" Then o.ListBox1.SelectedIndex = 0 Else o.RadioButton2.Checked = True
-                               o.OK_Button.PerformClick()
+                               If pick = "ListBox1" Then picker.ListBox1.SelectedIndex = 0 Else picker.RadioButton2.Checked = True
+                               picker.OK_Button.PerformClick()
                            End Sub
         powerPntRuns = True
         Dim f As frmPPT = Nothing
@@ -132,7 +132,7 @@ Public Class Pictures1Tests
             Assert.Equal({two, two, one, one}, doc.InlineShapes.Cast(Of Word.InlineShape).Select(Function(s) s.AlternativeText).ToArray())
         Finally
             powerPntRuns = False
-            h.UnpatchAll("pics1.processes")
+            h.UnpatchAll("insertpics.processes")
             If ppt IsNot Nothing Then ppt.Quit()
             If f IsNot Nothing AndAlso Not f.IsDisposed Then f.Close()
         End Try
@@ -156,7 +156,7 @@ Public Class Pictures1Tests
         Assert.Equal({"a", "b"}, s.Select(Function(x) x.Title).ToArray())
         Assert.Equal({a, b}, s.Select(Function(x) x.AlternativeText).ToArray())
         Assert.Equal({72.0F, 48.0F}, s.Select(Function(x) x.Width).ToArray())
-        Assert.All(s, Sub(x) Assert.Equal(Microsoft.Office.Interop.Word.WdInlineShapeType.wdInlineShapePicture, x.Type))
+        Assert.All(s, Sub(x) Assert.Equal(Wd.WdInlineShapeType.wdInlineShapePicture, x.Type))
     End Sub
 
     <Fact>
