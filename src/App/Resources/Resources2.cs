@@ -3,7 +3,7 @@ namespace App.Resources {
     [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
     [global::Microsoft.VisualBasic.HideModuleNameAttribute()]
     [global::System.CodeDom.Compiler.GeneratedCodeAttribute("System.Resources.Tools.StronglyTypedResourceBuilder", "4.0.0.0")]
-    internal sealed class Resources2 {
+    internal sealed partial class Resources2 {
         
         /// <summary>
         /// Null until ResourceStore is first read; always access it through ResourceStore so it is
