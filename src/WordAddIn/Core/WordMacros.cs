@@ -128,7 +128,7 @@ namespace WordAddIn.Core
         {
             string result;
 
-            string text = null;
+            string varValue = null;
             try
             {
                 IEnumerator enumerator = null;
@@ -140,7 +140,7 @@ namespace WordAddIn.Core
                         var variable = (Variable)enumerator.Current;
                         if (Operators.CompareString(variable.Name, psVarName, false) == 0)
                         {
-                            text = variable.Value;
+                            varValue = variable.Value;
                         }
                     }
                 }
@@ -151,7 +151,7 @@ namespace WordAddIn.Core
                         (enumerator as IDisposable).Dispose();
                     }
                 }
-                result = text;
+                result = varValue;
             }
             catch (Exception ex)
             {
@@ -165,12 +165,12 @@ namespace WordAddIn.Core
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static bool TryBindActiveObject(string sAppName)
         {
-            object process = null;
+            object appObject = null;
             bool result = false;
 
             try
             {
-                process = Marshal.GetActiveObject(sAppName);
+                appObject = Marshal.GetActiveObject(sAppName);
             }
             catch (Exception ex)
             {
@@ -180,9 +180,9 @@ namespace WordAddIn.Core
                 return result;
             }
 
-            if (process != null)
+            if (appObject != null)
             {
-                ActiveObject = RuntimeHelpers.GetObjectValue(process);
+                ActiveObject = RuntimeHelpers.GetObjectValue(appObject);
                 result = true;
             }
             return result;
@@ -191,8 +191,6 @@ namespace WordAddIn.Core
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static bool ConfigureReadingView()
         {
-            bool result = false;
-
             View view = WordApp.ActiveDocument.ActiveWindow.View;
             if (!view.ShowBookmarks)
             {
@@ -219,14 +217,14 @@ namespace WordAddIn.Core
                 view.Type = WdViewType.wdPrintView;
             }
             view = null;
-            return result;
+            return false;
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static string GetVariableValueOrEmpty(ref string psVarName, ref Document ActiveDoc)
         {
             IEnumerator enumerator = null;
-            var text = "";
+            var varValue = "";
             try
             {
                 enumerator = ActiveDoc.Variables.GetEnumerator();
@@ -235,7 +233,7 @@ namespace WordAddIn.Core
                     var variable = (Variable)enumerator.Current;
                     if (Operators.CompareString(variable.Name, psVarName, false) == 0)
                     {
-                        text = variable.Value;
+                        varValue = variable.Value;
                         break;
                     }
                 }
@@ -247,7 +245,7 @@ namespace WordAddIn.Core
                     (enumerator as IDisposable).Dispose();
                 }
             }
-            return text;
+            return varValue;
         }
     }
 }
