@@ -21,7 +21,7 @@ namespace WordAddIn.Templates
             bool result;
             Document document = null;
             Style style;
-            string text;
+            string masterFolder;
             int languageId = WordMacros.WordApp.LanguageSettings.get_LanguageID(Microsoft.Office.Core.MsoAppLanguageID.msoLanguageIDUI);
 
             ProjectData.ClearProjectError();
@@ -29,20 +29,20 @@ namespace WordAddIn.Templates
             {
                 if (languageId == 1034 || languageId == 1036)
                 {
-                    text = ThisAddIn.ALVOVOMasters + Conversions.ToString(languageId);
+                    masterFolder = ThisAddIn.ALVOVOMasters + Conversions.ToString(languageId);
                 }
                 else
                 {
-                    text = ThisAddIn.ALVOVOMasters + KeyTable.GetString(44216);
+                    masterFolder = ThisAddIn.ALVOVOMasters + KeyTable.GetString(44216);
                 }
                 // Adds the separator only when it is missing, so the file name is never joined to
                 // the folder without one.
-                if (!text.EndsWith(KeyTable.GetString(39452)))
+                if (!masterFolder.EndsWith(KeyTable.GetString(39452)))
                 {
-                    text += KeyTable.GetString(39452);
+                    masterFolder += KeyTable.GetString(39452);
                 }
 
-                object fileName = text + Resources2.LocalizedText7140();
+                object fileName = masterFolder + Resources2.LocalizedText7140();
                 object missing = Missing.Value;
                 // Opens the template invisibly and without adding it to the recent-files list, so
                 // the user does not see it.
@@ -106,21 +106,20 @@ namespace WordAddIn.Templates
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static bool ConfigureTemplatePath()
         {
-            bool result = false;
-            bool flag = false;
+            bool listStyleUpdated = false;
             string stylename;
             WordMacros.ConfigureReadingView();
             string varName = KeyTable.GetString(44262);
             var activeDocument = WordMacros.WordApp.ActiveDocument;
-            string text = WordMacros.GetVariableValue(ref varName, ref activeDocument);
-            if (Operators.CompareString(text, "", false) == 0)
+            string styleList = WordMacros.GetVariableValue(ref varName, ref activeDocument);
+            if (Operators.CompareString(styleList, "", false) == 0)
             {
-                text = WordMacros.StyleList;
+                styleList = WordMacros.StyleList;
             }
-            string text2 = Interaction.InputBox(Resources2.StringResource1724(), ThisAddIn.ALVOVOVersion, text, -1, -1);
+            string enteredList = Interaction.InputBox(Resources2.StringResource1724(), ThisAddIn.ALVOVOVersion, styleList, -1, -1);
             // An empty input, including a cancelled box, compares equal to null here, so nothing
             // is saved.
-            if (Operators.CompareString(text2, null, false) == 0)
+            if (Operators.CompareString(enteredList, null, false) == 0)
             {
                 Interaction.MsgBox(Resources2.StringResource1018(), MsgBoxStyle.Exclamation, ThisAddIn.ALVOVOVersion);
             }
@@ -128,27 +127,27 @@ namespace WordAddIn.Templates
             {
                 varName = KeyTable.GetString(44262);
                 activeDocument = WordMacros.WordApp.ActiveDocument;
-                WordMacros.SetVariableValue(ref varName, ref text2, ref activeDocument);
-                text = text2;
-                if (Operators.CompareString(text2, WordMacros.StyleList, false) != 0 && Interaction.MsgBox(KeyTable.GetString(44292), MsgBoxStyle.YesNo, ThisAddIn.ALVOVOVersion) == MsgBoxResult.Yes)
+                WordMacros.SetVariableValue(ref varName, ref enteredList, ref activeDocument);
+                styleList = enteredList;
+                if (Operators.CompareString(enteredList, WordMacros.StyleList, false) != 0 && Interaction.MsgBox(KeyTable.GetString(44292), MsgBoxStyle.YesNo, ThisAddIn.ALVOVOVersion) == MsgBoxResult.Yes)
                 {
-                    WordMacros.WordApp.System.set_PrivateProfileString(ThisAddIn.ALVOVOMasters + KeyTable.GetString(44448), KeyTable.GetString(44478), KeyTable.GetString(44492), text2);
-                    WordMacros.StyleList = text2;
-                    WordMacros.InputParts = Strings.Split(text2, KeyTable.GetString(44502), -1, CompareMethod.Binary);
-                    int num = Information.UBound(WordMacros.InputParts, 1);
+                    WordMacros.WordApp.System.set_PrivateProfileString(ThisAddIn.ALVOVOMasters + KeyTable.GetString(44448), KeyTable.GetString(44478), KeyTable.GetString(44492), enteredList);
+                    WordMacros.StyleList = enteredList;
+                    WordMacros.InputParts = Strings.Split(enteredList, KeyTable.GetString(44502), -1, CompareMethod.Binary);
+                    int lastPartIndex = Information.UBound(WordMacros.InputParts, 1);
                     // Entries are trimmed, so spaces around separators are allowed. For example,
                     // "A , B" gives "A" and "B".
-                    for (int i = 0; i <= num; i = checked(i + 1))
+                    for (int i = 0; i <= lastPartIndex; i = checked(i + 1))
                     {
                         WordMacros.InputParts[i] = Strings.Trim(WordMacros.InputParts[i]);
                     }
                 }
-                string[] array = Strings.Split(text, KeyTable.GetString(44502), -1, CompareMethod.Binary);
-                int num2 = Information.UBound(array, 1);
-                for (int i = 0; i <= num2; i = checked(i + 1))
+                string[] styleNames = Strings.Split(styleList, KeyTable.GetString(44502), -1, CompareMethod.Binary);
+                int lastNameIndex = Information.UBound(styleNames, 1);
+                for (int i = 0; i <= lastNameIndex; i = checked(i + 1))
                 {
-                    array[i] = Strings.Trim(array[i]);
-                    stylename = array[i];
+                    styleNames[i] = Strings.Trim(styleNames[i]);
+                    stylename = styleNames[i];
                     // The two special names are skipped from the existence check. Their lists are
                     // still passed to UpdateListStyle below.
                     if (Operators.CompareString(stylename, KeyTable.GetString(35992), false) == 0 | Operators.CompareString(stylename, KeyTable.GetString(35738), false) == 0)
@@ -161,29 +160,29 @@ namespace WordAddIn.Templates
                         Interaction.MsgBox(Resources2.StringResource1898() + KeyTable.GetString(31632) + stylename + KeyTable.GetString(34850) + Resources2.StringResource1298() + KeyTable.GetString(38578) + Resources2.StringResource1802(), MsgBoxStyle.Exclamation, ThisAddIn.ALVOVOVersion);
                         // Stops at the first missing style, after the variable has already been
                         // written.
-                        return result;
+                        return false;
                     }
                 }
                 if (WordMacros.WordApp.ActiveDocument.ListParagraphs.Count > 0)
                 {
-                    int num3 = Information.UBound(array, 1);
-                    for (int i = 0; i <= num3; i = checked(i + 1))
+                    int lastListIndex = Information.UBound(styleNames, 1);
+                    for (int i = 0; i <= lastListIndex; i = checked(i + 1))
                     {
-                        stylename = Strings.Trim(array[i]);
+                        stylename = Strings.Trim(styleNames[i]);
                         activeDocument = WordMacros.WordApp.ActiveDocument;
                         if (UpdateListStyle(ref activeDocument, ref stylename))
                         {
-                            flag = true;
+                            listStyleUpdated = true;
                         }
                     }
-                    if (!flag)
+                    if (!listStyleUpdated)
                     {
                         Interaction.MsgBox(Resources2.StringResource1842(), MsgBoxStyle.Information, ThisAddIn.ALVOVOVersion);
                     }
                 }
                 Interaction.MsgBox(Resources2.StringResource934(), MsgBoxStyle.Information, ThisAddIn.ALVOVOVersion);
             }
-            return result;
+            return false;
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
