@@ -342,8 +342,7 @@ namespace OfficeTools
             catch (System.Exception ex)
             {
                 ProjectData.SetProjectError(ex);
-                System.Exception error = ex;
-                Interaction.MsgBox(ResourceKeys.KeyTable.GetString(40718) + error.Message, Microsoft.VisualBasic.MsgBoxStyle.Exclamation, brariVel.ThisAddIn.ALVOVOVersion);
+                Interaction.MsgBox(ResourceKeys.KeyTable.GetString(40718) + ex.Message, Microsoft.VisualBasic.MsgBoxStyle.Exclamation, brariVel.ThisAddIn.ALVOVOVersion);
                 Information.Err().Clear();
                 ProjectData.ClearProjectError();
             }
@@ -447,7 +446,7 @@ namespace OfficeTools
                 FindObject.Execute(ref Extend, ref unit, ref Format, ref MatchCase, ref MatchWholeWord, ref MatchWildcards, ref MatchSoundsLike, ref MatchAllWordForms, ref Replace, ref ReplaceWith, ref Font, ref Highlight, ref StyleName, ref Direction, ref MatchControl);
                 if (wordApplication.Selection.Find.Found)
                 {
-                    ShowTextForStyle(((Microsoft.Office.Interop.Word.Style)(object)wordApplication.Selection.Style).NameLocal);
+                    ShowTextForStyle(((Microsoft.Office.Interop.Word.Style)wordApplication.Selection.Style).NameLocal);
                     Microsoft.Office.Interop.Word.Selection foundSelection = wordApplication.Selection;
                     // The selection is collapsed past the match so the next Execute starts after
                     // it; without this the same match would be found again and the loop would
@@ -539,11 +538,11 @@ namespace OfficeTools
                 // one has been found.
                 for (int index = 1; index <= loopTo; index++)
                 {
-                    if ( Operators.CompareString(presentation.Slides[(object)index].Tags[( ResourceKeys.KeyTable.GetString(31780))], "", false) != 0)
+                    if ( Operators.CompareString(presentation.Slides[index].Tags[( ResourceKeys.KeyTable.GetString(31780))], "", false) != 0)
                     {
                         isTagged = true;
                     }
-                    if ( Operators.CompareString(presentation.Slides[(object)index].Tags[( ResourceKeys.KeyTable.GetString(31794))], "", false) != 0)
+                    if ( Operators.CompareString(presentation.Slides[index].Tags[( ResourceKeys.KeyTable.GetString(31794))], "", false) != 0)
                     {
                         isTagged = true;
                     }
