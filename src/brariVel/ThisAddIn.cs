@@ -524,10 +524,9 @@ public sealed class ThisAddIn : Microsoft.Office.Tools.AddInBase
 				frmDocCreate.Show();
 				objfile = null;
 			}
-			catch (System.Exception objException)
+			catch (System.Exception exception)
 			{
-				ProjectData.SetProjectError(objException);
-				System.Exception exception = objException;
+				ProjectData.SetProjectError(exception);
 				Interaction.MsgBox(global::App.Resources.Resources2.LocalizedText242() + "\r" + exception.Message, MsgBoxStyle.Critical, LGPVersion);
 				ProjectData.ClearProjectError();
 			}
@@ -892,10 +891,9 @@ public sealed class ThisAddIn : Microsoft.Office.Tools.AddInBase
 				}
 				result = true;
 			}
-			catch (Exception ex)
+			catch (Exception exception)
 			{
-				ProjectData.SetProjectError(ex);
-				Exception exception = ex;
+				ProjectData.SetProjectError(exception);
 				MessageBox.Show(global::App.Resources.Resources2.MasterFilesErrorText() + "\r" + global::brariVel.ThisAddIn.LGPMasters, global::brariVel.ThisAddIn.LGPVersion, MessageBoxButtons.OK, MessageBoxIcon.Exclamation);
 				result = false;
 				ProjectData.ClearProjectError();

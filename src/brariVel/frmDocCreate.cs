@@ -2457,9 +2457,8 @@ namespace brariVel
                 // These calls keep the Visual Basic Err object consistent with the caught
                 // exception before the warning is shown.
                 ProjectData.SetProjectError(ex);
-                Exception ex2 = ex;
                 Information.Err().Clear();
-                MessageBox.Show("Warning... : " + ex2.Message, Resources2.StringResource896(), MessageBoxButtons.OK, MessageBoxIcon.Exclamation);
+                MessageBox.Show("Warning... : " + ex.Message, Resources2.StringResource896(), MessageBoxButtons.OK, MessageBoxIcon.Exclamation);
                 ProjectData.ClearProjectError();
             }
         }
@@ -2936,8 +2935,7 @@ namespace brariVel
                 // Any failure while tagging or saving is reported in a message box, and the dialog
                 // stays open.
                 ProjectData.SetProjectError(ex);
-                Exception ex2 = ex;
-                Interaction.MsgBox("There was a data error" + ex2.Message, MsgBoxStyle.Exclamation, ThisAddIn.LGPVersion);
+                Interaction.MsgBox("There was a data error" + ex.Message, MsgBoxStyle.Exclamation, ThisAddIn.LGPVersion);
                 Information.Err().Clear();
                 ProjectData.ClearProjectError();
             }

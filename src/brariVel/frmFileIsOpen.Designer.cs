@@ -321,10 +321,9 @@ namespace brariVel
                 this.RadioButton2.Text = Resources2.ResourceString28();
                 this.OK_Button.Text = Resources2.ResourceString35();
             }
-            catch (Exception exception1)
+            catch (Exception exception)
             {
-                ProjectData.SetProjectError(exception1);
-                Exception exception = exception1;
+                ProjectData.SetProjectError(exception);
                 Interaction.MsgBox(Resources2.Text9746() + "frmFileIsOpen_Load" + ": " + exception.Message, MsgBoxStyle.Critical, ThisAddIn.LGPVersion);
                 PowerPointState.Options_Saved = true;
                 this.Close();
@@ -367,10 +366,9 @@ namespace brariVel
                     this.Close();
                 }
             }
-            catch (Exception exception1)
+            catch (Exception exception)
             {
-                ProjectData.SetProjectError(exception1);
-                Exception exception = exception1;
+                ProjectData.SetProjectError(exception);
                 Interaction.MsgBox(Resources2.Text9704() + "OK_Button_Click" + ": " + exception.Message, MsgBoxStyle.Critical, ThisAddIn.LGPVersion);
                 ProjectData.ClearProjectError();
             }

@@ -765,9 +765,8 @@ namespace brariVel
 				// DoEvents lets the cursor reset and the list repaint before control returns.
 				System.Windows.Forms.Application.DoEvents();
 
-			} catch (System.Exception error_variable) {
-				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(error_variable);
-				System.Exception ex = error_variable;
+			} catch (System.Exception ex) {
+				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(ex);
 				MsgText.Text = ex.Message;
 				MsgText.ForeColor = Color.Red;
 				Microsoft.VisualBasic.CompilerServices.ProjectData.ClearProjectError();
@@ -808,9 +807,8 @@ namespace brariVel
 				MsgText.Text = "Topic added.";
 				xtMade = true;
 
-			} catch (System.Exception error_variable) {
-				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(error_variable);
-				System.Exception ex = error_variable;
+			} catch (System.Exception ex) {
+				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(ex);
 				MsgText.Text = ex.Message;
 				MsgText.ForeColor = Color.Red;
 				Microsoft.VisualBasic.CompilerServices.ProjectData.ClearProjectError();
@@ -835,9 +833,8 @@ namespace brariVel
 					MsgText.ForeColor = Color.Red;
 				}
 				xtMade = true;
-			} catch (System.Exception error_variable) {
-				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(error_variable);
-				System.Exception ex = error_variable;
+			} catch (System.Exception ex) {
+				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(ex);
 				MsgText.Text = ex.Message;
 				MsgText.ForeColor = Color.Red;
 				Microsoft.VisualBasic.CompilerServices.ProjectData.ClearProjectError();
@@ -860,9 +857,8 @@ namespace brariVel
 				ListBox1.Items.Insert(index, "S:   " + "\t" + TopicName.Text);
 				TopicName.Text = null;
 				xtMade = true;
-			} catch (System.Exception error_variable) {
-				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(error_variable);
-				System.Exception ex = error_variable;
+			} catch (System.Exception ex) {
+				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(ex);
 				MsgText.Text = ex.Message;
 				MsgText.ForeColor = Color.Red;
 				Microsoft.VisualBasic.CompilerServices.ProjectData.ClearProjectError();
@@ -885,9 +881,8 @@ namespace brariVel
 					MsgText.ForeColor = Color.Red;
 				}
 				xtMade = true;
-			} catch (System.Exception error_variable) {
-				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(error_variable);
-				System.Exception ex = error_variable;
+			} catch (System.Exception ex) {
+				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(ex);
 				MsgText.Text = ex.Message;
 				MsgText.ForeColor = Color.Red;
 				Microsoft.VisualBasic.CompilerServices.ProjectData.ClearProjectError();
@@ -925,9 +920,8 @@ namespace brariVel
 				ListBox1.SetSelected(moveUp, true);
 				xtMade = true;
 
-			} catch (System.Exception error_variable) {
-				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(error_variable);
-				System.Exception ex = error_variable;
+			} catch (System.Exception ex) {
+				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(ex);
 				MsgText.Text = ex.Message;
 				MsgText.ForeColor = Color.Red;
 				Microsoft.VisualBasic.CompilerServices.ProjectData.ClearProjectError();
@@ -964,9 +958,8 @@ namespace brariVel
 				ListBox1.SetSelected(moveDown, true);
 				xtMade = true;
 
-			} catch (System.Exception error_variable) {
-				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(error_variable);
-				System.Exception ex = error_variable;
+			} catch (System.Exception ex) {
+				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(ex);
 				MsgText.Text = ex.Message;
 				MsgText.ForeColor = Color.Red;
 				Microsoft.VisualBasic.CompilerServices.ProjectData.ClearProjectError();
@@ -1001,9 +994,8 @@ namespace brariVel
 				ListBox1.SelectedItems.Clear();
 				xtMade = true;
 
-			} catch (System.Exception error_variable) {
-				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(error_variable);
-				System.Exception ex = error_variable;
+			} catch (System.Exception ex) {
+				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(ex);
 				MsgText.Text = ex.Message;
 				MsgText.ForeColor = Color.Red;
 				Microsoft.VisualBasic.CompilerServices.ProjectData.ClearProjectError();
@@ -1039,9 +1031,8 @@ namespace brariVel
 
 				xtMade = true;
 
-			} catch (System.Exception error_variable) {
-				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(error_variable);
-				System.Exception ex = error_variable;
+			} catch (System.Exception ex) {
+				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(ex);
 				MsgText.Text = ex.Message;
 				MsgText.ForeColor = Color.Red;
 				Microsoft.VisualBasic.CompilerServices.ProjectData.ClearProjectError();
@@ -1142,9 +1133,8 @@ namespace brariVel
 				MsgText.Text = "Saved.";
 				xtMade = false;
 
-			} catch (System.Exception error_variable) {
-				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(error_variable);
-				System.Exception ex = error_variable;
+			} catch (System.Exception ex) {
+				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(ex);
 				// A failed save shows a message box. xtMade stays set, so the close prompt still
 				// appears.
 				Interaction.MsgBox("ToC trouble found:" + ex.Message, Microsoft.VisualBasic.MsgBoxStyle.Exclamation, ThisAddIn.LGPVersion);
