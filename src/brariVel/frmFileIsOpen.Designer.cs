@@ -104,7 +104,7 @@ namespace brariVel
             this.TableLayoutPanel2.SetColumnSpan(this.MsgText, 2);
             this.MsgText.Name = "MsgText";
             manager.ApplyResources(this.PictureBox1, "PictureBox1");
-            this.PictureBox1.Image = (Image)Resources2.LoadImage34();
+            this.PictureBox1.Image = Resources2.LoadImage34();
             this.PictureBox1.Name = "PictureBox1";
             this.PictureBox1.TabStop = false;
             this.AcceptButton = this.OK_Button;
