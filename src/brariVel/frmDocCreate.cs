@@ -977,17 +977,17 @@ namespace brariVel
                 // Each setter moves its handler from the old control to the new one, so replacing
                 // a control never leaves a handler attached twice or attached to a discarded
                 // control.
-                EventHandler value2 = new EventHandler(ButtonTIF_CheckedChanged);
+                EventHandler handler = new EventHandler(ButtonTIF_CheckedChanged);
                 RadioButton buttonTIF = _ButtonTIF;
                 if (buttonTIF != null)
                 {
-                    buttonTIF.CheckedChanged -= value2;
+                    buttonTIF.CheckedChanged -= handler;
                 }
                 _ButtonTIF = value;
                 buttonTIF = _ButtonTIF;
                 if (buttonTIF != null)
                 {
-                    buttonTIF.CheckedChanged += value2;
+                    buttonTIF.CheckedChanged += handler;
                 }
             }
         }
@@ -1002,17 +1002,17 @@ namespace brariVel
             [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = new EventHandler(ButtonPNG_CheckedChanged);
+                EventHandler handler = new EventHandler(ButtonPNG_CheckedChanged);
                 RadioButton buttonPNG = _ButtonPNG;
                 if (buttonPNG != null)
                 {
-                    buttonPNG.CheckedChanged -= value2;
+                    buttonPNG.CheckedChanged -= handler;
                 }
                 _ButtonPNG = value;
                 buttonPNG = _ButtonPNG;
                 if (buttonPNG != null)
                 {
-                    buttonPNG.CheckedChanged += value2;
+                    buttonPNG.CheckedChanged += handler;
                 }
             }
         }
@@ -1027,17 +1027,17 @@ namespace brariVel
             [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = new EventHandler(ButtonJPG_CheckedChanged);
+                EventHandler handler = new EventHandler(ButtonJPG_CheckedChanged);
                 RadioButton buttonJPG = _ButtonJPG;
                 if (buttonJPG != null)
                 {
-                    buttonJPG.CheckedChanged -= value2;
+                    buttonJPG.CheckedChanged -= handler;
                 }
                 _ButtonJPG = value;
                 buttonJPG = _ButtonJPG;
                 if (buttonJPG != null)
                 {
-                    buttonJPG.CheckedChanged += value2;
+                    buttonJPG.CheckedChanged += handler;
                 }
             }
         }
@@ -1066,17 +1066,17 @@ namespace brariVel
             [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = new EventHandler(HelpOnImages_Click);
+                EventHandler handler = new EventHandler(HelpOnImages_Click);
                 PictureBox helpOnImages = _HelpOnImages;
                 if (helpOnImages != null)
                 {
-                    helpOnImages.Click -= value2;
+                    helpOnImages.Click -= handler;
                 }
                 _HelpOnImages = value;
                 helpOnImages = _HelpOnImages;
                 if (helpOnImages != null)
                 {
-                    helpOnImages.Click += value2;
+                    helpOnImages.Click += handler;
                 }
             }
         }
@@ -1091,17 +1091,17 @@ namespace brariVel
             [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = new EventHandler(Button300_CheckedChanged);
+                EventHandler handler = new EventHandler(Button300_CheckedChanged);
                 RadioButton button = _Button300;
                 if (button != null)
                 {
-                    button.CheckedChanged -= value2;
+                    button.CheckedChanged -= handler;
                 }
                 _Button300 = value;
                 button = _Button300;
                 if (button != null)
                 {
-                    button.CheckedChanged += value2;
+                    button.CheckedChanged += handler;
                 }
             }
         }
@@ -1116,17 +1116,17 @@ namespace brariVel
             [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = new EventHandler(Button220_CheckedChanged);
+                EventHandler handler = new EventHandler(Button220_CheckedChanged);
                 RadioButton button = _Button220;
                 if (button != null)
                 {
-                    button.CheckedChanged -= value2;
+                    button.CheckedChanged -= handler;
                 }
                 _Button220 = value;
                 button = _Button220;
                 if (button != null)
                 {
-                    button.CheckedChanged += value2;
+                    button.CheckedChanged += handler;
                 }
             }
         }
@@ -1141,17 +1141,17 @@ namespace brariVel
             [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = new EventHandler(Button150_CheckedChanged);
+                EventHandler handler = new EventHandler(Button150_CheckedChanged);
                 RadioButton button = _Button150;
                 if (button != null)
                 {
-                    button.CheckedChanged -= value2;
+                    button.CheckedChanged -= handler;
                 }
                 _Button150 = value;
                 button = _Button150;
                 if (button != null)
                 {
-                    button.CheckedChanged += value2;
+                    button.CheckedChanged += handler;
                 }
             }
         }
@@ -1166,17 +1166,17 @@ namespace brariVel
             [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = new EventHandler(Button96_CheckedChanged);
+                EventHandler handler = new EventHandler(Button96_CheckedChanged);
                 RadioButton button = _Button96;
                 if (button != null)
                 {
-                    button.CheckedChanged -= value2;
+                    button.CheckedChanged -= handler;
                 }
                 _Button96 = value;
                 button = _Button96;
                 if (button != null)
                 {
-                    button.CheckedChanged += value2;
+                    button.CheckedChanged += handler;
                 }
             }
         }
@@ -1205,17 +1205,17 @@ namespace brariVel
             [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = new EventHandler(Button_Orientation_Landscape_CheckedChanged);
+                EventHandler handler = new EventHandler(Button_Orientation_Landscape_CheckedChanged);
                 RadioButton button_Orientation_Landscape = _Button_Orientation_Landscape;
                 if (button_Orientation_Landscape != null)
                 {
-                    button_Orientation_Landscape.CheckedChanged -= value2;
+                    button_Orientation_Landscape.CheckedChanged -= handler;
                 }
                 _Button_Orientation_Landscape = value;
                 button_Orientation_Landscape = _Button_Orientation_Landscape;
                 if (button_Orientation_Landscape != null)
                 {
-                    button_Orientation_Landscape.CheckedChanged += value2;
+                    button_Orientation_Landscape.CheckedChanged += handler;
                 }
             }
         }
@@ -1230,17 +1230,17 @@ namespace brariVel
             [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = new EventHandler(Button_Orientation_Portrait_CheckedChanged);
+                EventHandler handler = new EventHandler(Button_Orientation_Portrait_CheckedChanged);
                 RadioButton button_Orientation_Portrait = _Button_Orientation_Portrait;
                 if (button_Orientation_Portrait != null)
                 {
-                    button_Orientation_Portrait.CheckedChanged -= value2;
+                    button_Orientation_Portrait.CheckedChanged -= handler;
                 }
                 _Button_Orientation_Portrait = value;
                 button_Orientation_Portrait = _Button_Orientation_Portrait;
                 if (button_Orientation_Portrait != null)
                 {
-                    button_Orientation_Portrait.CheckedChanged += value2;
+                    button_Orientation_Portrait.CheckedChanged += handler;
                 }
             }
         }
@@ -1283,17 +1283,17 @@ namespace brariVel
             [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = new EventHandler(TextBox_Doc_Subtitle_TextChanged);
+                EventHandler handler = new EventHandler(TextBox_Doc_Subtitle_TextChanged);
                 TextBox textBox_Doc_Subtitle = _TextBox_Doc_Subtitle;
                 if (textBox_Doc_Subtitle != null)
                 {
-                    textBox_Doc_Subtitle.TextChanged -= value2;
+                    textBox_Doc_Subtitle.TextChanged -= handler;
                 }
                 _TextBox_Doc_Subtitle = value;
                 textBox_Doc_Subtitle = _TextBox_Doc_Subtitle;
                 if (textBox_Doc_Subtitle != null)
                 {
-                    textBox_Doc_Subtitle.TextChanged += value2;
+                    textBox_Doc_Subtitle.TextChanged += handler;
                 }
             }
         }
@@ -1308,17 +1308,17 @@ namespace brariVel
             [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = new EventHandler(TextBox_Doc_Title_TextChanged);
+                EventHandler handler = new EventHandler(TextBox_Doc_Title_TextChanged);
                 TextBox textBox_Doc_Title = _TextBox_Doc_Title;
                 if (textBox_Doc_Title != null)
                 {
-                    textBox_Doc_Title.TextChanged -= value2;
+                    textBox_Doc_Title.TextChanged -= handler;
                 }
                 _TextBox_Doc_Title = value;
                 textBox_Doc_Title = _TextBox_Doc_Title;
                 if (textBox_Doc_Title != null)
                 {
-                    textBox_Doc_Title.TextChanged += value2;
+                    textBox_Doc_Title.TextChanged += handler;
                 }
             }
         }
@@ -1333,17 +1333,17 @@ namespace brariVel
             [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = new EventHandler(Button_Close_TaskPane_Click);
+                EventHandler handler = new EventHandler(Button_Close_TaskPane_Click);
                 Button button_Close_TaskPane = _Button_Close_TaskPane;
                 if (button_Close_TaskPane != null)
                 {
-                    button_Close_TaskPane.Click -= value2;
+                    button_Close_TaskPane.Click -= handler;
                 }
                 _Button_Close_TaskPane = value;
                 button_Close_TaskPane = _Button_Close_TaskPane;
                 if (button_Close_TaskPane != null)
                 {
-                    button_Close_TaskPane.Click += value2;
+                    button_Close_TaskPane.Click += handler;
                 }
             }
         }
@@ -1372,17 +1372,17 @@ namespace brariVel
             [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = new EventHandler(ChkBoxPresenter_CheckedChanged);
+                EventHandler handler = new EventHandler(ChkBoxPresenter_CheckedChanged);
                 CheckBox chkBoxPresenter = _ChkBoxPresenter;
                 if (chkBoxPresenter != null)
                 {
-                    chkBoxPresenter.CheckedChanged -= value2;
+                    chkBoxPresenter.CheckedChanged -= handler;
                 }
                 _ChkBoxPresenter = value;
                 chkBoxPresenter = _ChkBoxPresenter;
                 if (chkBoxPresenter != null)
                 {
-                    chkBoxPresenter.CheckedChanged += value2;
+                    chkBoxPresenter.CheckedChanged += handler;
                 }
             }
         }
@@ -1397,17 +1397,17 @@ namespace brariVel
             [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = new EventHandler(ChkBoxParticipant_CheckedChanged);
+                EventHandler handler = new EventHandler(ChkBoxParticipant_CheckedChanged);
                 CheckBox chkBoxParticipant = _ChkBoxParticipant;
                 if (chkBoxParticipant != null)
                 {
-                    chkBoxParticipant.CheckedChanged -= value2;
+                    chkBoxParticipant.CheckedChanged -= handler;
                 }
                 _ChkBoxParticipant = value;
                 chkBoxParticipant = _ChkBoxParticipant;
                 if (chkBoxParticipant != null)
                 {
-                    chkBoxParticipant.CheckedChanged += value2;
+                    chkBoxParticipant.CheckedChanged += handler;
                 }
             }
         }
@@ -1436,17 +1436,17 @@ namespace brariVel
             [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = new EventHandler(ChkBoxHideNotes_CheckedChanged);
+                EventHandler handler = new EventHandler(ChkBoxHideNotes_CheckedChanged);
                 CheckBox chkBoxHideNotes = _ChkBoxHideNotes;
                 if (chkBoxHideNotes != null)
                 {
-                    chkBoxHideNotes.CheckedChanged -= value2;
+                    chkBoxHideNotes.CheckedChanged -= handler;
                 }
                 _ChkBoxHideNotes = value;
                 chkBoxHideNotes = _ChkBoxHideNotes;
                 if (chkBoxHideNotes != null)
                 {
-                    chkBoxHideNotes.CheckedChanged += value2;
+                    chkBoxHideNotes.CheckedChanged += handler;
                 }
             }
         }
@@ -1461,17 +1461,17 @@ namespace brariVel
             [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = new EventHandler(ChkBoxHideCapture_CheckedChanged);
+                EventHandler handler = new EventHandler(ChkBoxHideCapture_CheckedChanged);
                 CheckBox chkBoxHideCapture = _ChkBoxHideCapture;
                 if (chkBoxHideCapture != null)
                 {
-                    chkBoxHideCapture.CheckedChanged -= value2;
+                    chkBoxHideCapture.CheckedChanged -= handler;
                 }
                 _ChkBoxHideCapture = value;
                 chkBoxHideCapture = _ChkBoxHideCapture;
                 if (chkBoxHideCapture != null)
                 {
-                    chkBoxHideCapture.CheckedChanged += value2;
+                    chkBoxHideCapture.CheckedChanged += handler;
                 }
             }
         }
@@ -1486,17 +1486,17 @@ namespace brariVel
             [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = new EventHandler(Button_Remove_Selective_Click);
+                EventHandler handler = new EventHandler(Button_Remove_Selective_Click);
                 Button button_Remove_Selective = _Button_Remove_Selective;
                 if (button_Remove_Selective != null)
                 {
-                    button_Remove_Selective.Click -= value2;
+                    button_Remove_Selective.Click -= handler;
                 }
                 _Button_Remove_Selective = value;
                 button_Remove_Selective = _Button_Remove_Selective;
                 if (button_Remove_Selective != null)
                 {
-                    button_Remove_Selective.Click += value2;
+                    button_Remove_Selective.Click += handler;
                 }
             }
         }
@@ -1511,17 +1511,17 @@ namespace brariVel
             [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = new EventHandler(ChkBoxHideSlide_CheckedChanged);
+                EventHandler handler = new EventHandler(ChkBoxHideSlide_CheckedChanged);
                 CheckBox chkBoxHideSlide = _ChkBoxHideSlide;
                 if (chkBoxHideSlide != null)
                 {
-                    chkBoxHideSlide.CheckedChanged -= value2;
+                    chkBoxHideSlide.CheckedChanged -= handler;
                 }
                 _ChkBoxHideSlide = value;
                 chkBoxHideSlide = _ChkBoxHideSlide;
                 if (chkBoxHideSlide != null)
                 {
-                    chkBoxHideSlide.CheckedChanged += value2;
+                    chkBoxHideSlide.CheckedChanged += handler;
                 }
             }
         }
@@ -1536,17 +1536,17 @@ namespace brariVel
             [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = new EventHandler(Button_Add_Selective_Click);
+                EventHandler handler = new EventHandler(Button_Add_Selective_Click);
                 Button button_Add_Selective = _Button_Add_Selective;
                 if (button_Add_Selective != null)
                 {
-                    button_Add_Selective.Click -= value2;
+                    button_Add_Selective.Click -= handler;
                 }
                 _Button_Add_Selective = value;
                 button_Add_Selective = _Button_Add_Selective;
                 if (button_Add_Selective != null)
                 {
-                    button_Add_Selective.Click += value2;
+                    button_Add_Selective.Click += handler;
                 }
             }
         }
@@ -1561,17 +1561,17 @@ namespace brariVel
             [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = new EventHandler(Button_Lay_Selective_CheckedChanged);
+                EventHandler handler = new EventHandler(Button_Lay_Selective_CheckedChanged);
                 RadioButton button_Lay_Selective = _Button_Lay_Selective;
                 if (button_Lay_Selective != null)
                 {
-                    button_Lay_Selective.CheckedChanged -= value2;
+                    button_Lay_Selective.CheckedChanged -= handler;
                 }
                 _Button_Lay_Selective = value;
                 button_Lay_Selective = _Button_Lay_Selective;
                 if (button_Lay_Selective != null)
                 {
-                    button_Lay_Selective.CheckedChanged += value2;
+                    button_Lay_Selective.CheckedChanged += handler;
                 }
             }
         }
@@ -1586,17 +1586,17 @@ namespace brariVel
             [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = new EventHandler(Button_Change_Default_Click);
+                EventHandler handler = new EventHandler(Button_Change_Default_Click);
                 Button button_Change_Default = _Button_Change_Default;
                 if (button_Change_Default != null)
                 {
-                    button_Change_Default.Click -= value2;
+                    button_Change_Default.Click -= handler;
                 }
                 _Button_Change_Default = value;
                 button_Change_Default = _Button_Change_Default;
                 if (button_Change_Default != null)
                 {
-                    button_Change_Default.Click += value2;
+                    button_Change_Default.Click += handler;
                 }
             }
         }
@@ -1611,17 +1611,17 @@ namespace brariVel
             [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = new EventHandler(Button_Lay_Default_CheckedChanged);
+                EventHandler handler = new EventHandler(Button_Lay_Default_CheckedChanged);
                 RadioButton button_Lay_Default = _Button_Lay_Default;
                 if (button_Lay_Default != null)
                 {
-                    button_Lay_Default.CheckedChanged -= value2;
+                    button_Lay_Default.CheckedChanged -= handler;
                 }
                 _Button_Lay_Default = value;
                 button_Lay_Default = _Button_Lay_Default;
                 if (button_Lay_Default != null)
                 {
-                    button_Lay_Default.CheckedChanged += value2;
+                    button_Lay_Default.CheckedChanged += handler;
                 }
             }
         }
@@ -1664,17 +1664,17 @@ namespace brariVel
             [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = new EventHandler(Button_TOC_Markers_Click);
+                EventHandler handler = new EventHandler(Button_TOC_Markers_Click);
                 Button button_TOC_Markers = _Button_TOC_Markers;
                 if (button_TOC_Markers != null)
                 {
-                    button_TOC_Markers.Click -= value2;
+                    button_TOC_Markers.Click -= handler;
                 }
                 _Button_TOC_Markers = value;
                 button_TOC_Markers = _Button_TOC_Markers;
                 if (button_TOC_Markers != null)
                 {
-                    button_TOC_Markers.Click += value2;
+                    button_TOC_Markers.Click += handler;
                 }
             }
         }
@@ -1689,17 +1689,17 @@ namespace brariVel
             [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = new EventHandler(HelpOnTopics_Click);
+                EventHandler handler = new EventHandler(HelpOnTopics_Click);
                 PictureBox helpOnTopics = _HelpOnTopics;
                 if (helpOnTopics != null)
                 {
-                    helpOnTopics.Click -= value2;
+                    helpOnTopics.Click -= handler;
                 }
                 _HelpOnTopics = value;
                 helpOnTopics = _HelpOnTopics;
                 if (helpOnTopics != null)
                 {
-                    helpOnTopics.Click += value2;
+                    helpOnTopics.Click += handler;
                 }
             }
         }
@@ -1714,17 +1714,17 @@ namespace brariVel
             [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = new EventHandler(Button_Org_Selledor_CheckedChanged);
+                EventHandler handler = new EventHandler(Button_Org_Selledor_CheckedChanged);
                 RadioButton button_Org_Selledor = _Button_Org_Selledor;
                 if (button_Org_Selledor != null)
                 {
-                    button_Org_Selledor.CheckedChanged -= value2;
+                    button_Org_Selledor.CheckedChanged -= handler;
                 }
                 _Button_Org_Selledor = value;
                 button_Org_Selledor = _Button_Org_Selledor;
                 if (button_Org_Selledor != null)
                 {
-                    button_Org_Selledor.CheckedChanged += value2;
+                    button_Org_Selledor.CheckedChanged += handler;
                 }
             }
         }
@@ -1739,17 +1739,17 @@ namespace brariVel
             [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = new EventHandler(Button_Continue_Settings_Click);
+                EventHandler handler = new EventHandler(Button_Continue_Settings_Click);
                 Button button_Continue_Settings = _Button_Continue_Settings;
                 if (button_Continue_Settings != null)
                 {
-                    button_Continue_Settings.Click -= value2;
+                    button_Continue_Settings.Click -= handler;
                 }
                 _Button_Continue_Settings = value;
                 button_Continue_Settings = _Button_Continue_Settings;
                 if (button_Continue_Settings != null)
                 {
-                    button_Continue_Settings.Click += value2;
+                    button_Continue_Settings.Click += handler;
                 }
             }
         }
@@ -1764,17 +1764,17 @@ namespace brariVel
             [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = new EventHandler(ChkBoxCoverPage_CheckedChanged);
+                EventHandler handler = new EventHandler(ChkBoxCoverPage_CheckedChanged);
                 CheckBox chkBoxCoverPage = _ChkBoxCoverPage;
                 if (chkBoxCoverPage != null)
                 {
-                    chkBoxCoverPage.CheckedChanged -= value2;
+                    chkBoxCoverPage.CheckedChanged -= handler;
                 }
                 _ChkBoxCoverPage = value;
                 chkBoxCoverPage = _ChkBoxCoverPage;
                 if (chkBoxCoverPage != null)
                 {
-                    chkBoxCoverPage.CheckedChanged += value2;
+                    chkBoxCoverPage.CheckedChanged += handler;
                 }
             }
         }
@@ -1887,17 +1887,17 @@ namespace brariVel
             [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = new EventHandler(HelpOnRemove_Click);
+                EventHandler handler = new EventHandler(HelpOnRemove_Click);
                 PictureBox helpOnRemove = _HelpOnRemove;
                 if (helpOnRemove != null)
                 {
-                    helpOnRemove.Click -= value2;
+                    helpOnRemove.Click -= handler;
                 }
                 _HelpOnRemove = value;
                 helpOnRemove = _HelpOnRemove;
                 if (helpOnRemove != null)
                 {
-                    helpOnRemove.Click += value2;
+                    helpOnRemove.Click += handler;
                 }
             }
         }
@@ -1912,17 +1912,17 @@ namespace brariVel
             [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = new EventHandler(ChkBoxTime_CheckedChanged);
+                EventHandler handler = new EventHandler(ChkBoxTime_CheckedChanged);
                 CheckBox chkBoxTime = _ChkBoxTime;
                 if (chkBoxTime != null)
                 {
-                    chkBoxTime.CheckedChanged -= value2;
+                    chkBoxTime.CheckedChanged -= handler;
                 }
                 _ChkBoxTime = value;
                 chkBoxTime = _ChkBoxTime;
                 if (chkBoxTime != null)
                 {
-                    chkBoxTime.CheckedChanged += value2;
+                    chkBoxTime.CheckedChanged += handler;
                 }
             }
         }
@@ -1951,17 +1951,17 @@ namespace brariVel
             [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = new EventHandler(ChkBoxProducer_CheckedChanged);
+                EventHandler handler = new EventHandler(ChkBoxProducer_CheckedChanged);
                 CheckBox chkBoxProducer = _ChkBoxProducer;
                 if (chkBoxProducer != null)
                 {
-                    chkBoxProducer.CheckedChanged -= value2;
+                    chkBoxProducer.CheckedChanged -= handler;
                 }
                 _ChkBoxProducer = value;
                 chkBoxProducer = _ChkBoxProducer;
                 if (chkBoxProducer != null)
                 {
-                    chkBoxProducer.CheckedChanged += value2;
+                    chkBoxProducer.CheckedChanged += handler;
                 }
             }
         }
@@ -2004,17 +2004,17 @@ namespace brariVel
             [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = new EventHandler(ListBox2_SelectedIndexChanged);
+                EventHandler handler = new EventHandler(ListBox2_SelectedIndexChanged);
                 ListBox listBox = _ListBox2;
                 if (listBox != null)
                 {
-                    listBox.SelectedIndexChanged -= value2;
+                    listBox.SelectedIndexChanged -= handler;
                 }
                 _ListBox2 = value;
                 listBox = _ListBox2;
                 if (listBox != null)
                 {
-                    listBox.SelectedIndexChanged += value2;
+                    listBox.SelectedIndexChanged += handler;
                 }
             }
         }
@@ -2043,17 +2043,17 @@ namespace brariVel
             [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.Synchronized)]
             set
             {
-                EventHandler value2 = new EventHandler(HelpOnLayout_Click);
+                EventHandler handler = new EventHandler(HelpOnLayout_Click);
                 PictureBox helpOnLayout = _HelpOnLayout;
                 if (helpOnLayout != null)
                 {
-                    helpOnLayout.Click -= value2;
+                    helpOnLayout.Click -= handler;
                 }
                 _HelpOnLayout = value;
                 helpOnLayout = _HelpOnLayout;
                 if (helpOnLayout != null)
                 {
-                    helpOnLayout.Click += value2;
+                    helpOnLayout.Click += handler;
                 }
             }
         }
@@ -2084,8 +2084,8 @@ namespace brariVel
                 // through this dialog. If it is present, every setting is restored from slide 1's
                 // tags; otherwise defaults are built from the current controls and the slide
                 // content.
-                string text = pptSource.Slides[1].Tags["DocCreate"];
-                if (Operators.CompareString(text, "DocCreate", false) == 0)
+                string docCreateTag = pptSource.Slides[1].Tags["DocCreate"];
+                if (Operators.CompareString(docCreateTag, "DocCreate", false) == 0)
                 {
                     settings[0] = pptSource.Slides[1].Tags["DocTitle"];
                     settings[1] = pptSource.Slides[1].Tags["DocSubtitle"];
@@ -2138,23 +2138,23 @@ namespace brariVel
                     }
                     Button_Org_Selledor.Checked = true;
                     ListBox1.Items.Add(Resources2.Text44() + ": " + Button_Org_Selledor.Text);
-                    int num;
+                    int layoutNumber;
                     // The layout tag holds a layout name. Its position in layoutNames plus one is
                     // the list position; a name not found there selects the first layout. For
                     // example, "Mesa Blue" selects "Slide Layout # 5".
                     if (Array.IndexOf(layoutNames, settings[5]) < 0)
                     {
-                        num = 1;
+                        layoutNumber = 1;
                     }
                     else
                     {
-                        num = Array.IndexOf(layoutNames, settings[5]) + 1;
+                        layoutNumber = Array.IndexOf(layoutNames, settings[5]) + 1;
                     }
-                    TextBox_DefaultLayout.Text = num.ToString();
+                    TextBox_DefaultLayout.Text = layoutNumber.ToString();
                     // ListBox2 is zero-based, while the text box shows the one-based layout
                     // number.
-                    ListBox2.SelectedIndex = num - 1;
-                    ListBox1.Items.Add(Resources2.Text32() + ": " + num);
+                    ListBox2.SelectedIndex = layoutNumber - 1;
+                    ListBox1.Items.Add(Resources2.Text32() + ": " + layoutNumber);
                     if (Operators.CompareString(settings[6], Resources2.StringResource1952(), false) == 0)
                     {
                         ChkBoxHideSlide.Checked = true;
@@ -2275,12 +2275,11 @@ namespace brariVel
                     }
                     if (selectiveCount > 0)
                     {
-                        int num2 = selectiveCount;
                         // This reads back exactly as many SelectiveLayoutLookup tags as the count
                         // saved in DocExpectedSelectivePages. For example, a count of 3 reads
                         // SelectiveLayoutLookup1 to SelectiveLayoutLookup3 into settings[15] to
                         // settings[17].
-                        for (loopIndex = 1; loopIndex <= num2; loopIndex++)
+                        for (loopIndex = 1; loopIndex <= selectiveCount; loopIndex++)
                         {
                             // Selective entries are stored from index 15 upward, so entry n lives
                             // at settings[14 + n]. Indexes 0 to 14 are the fixed document settings
@@ -2491,13 +2490,13 @@ namespace brariVel
         {
             // This adds 18 rows, numbered 1 to 18, matching the 18 entries in layoutNames and
             // layoutXml.
-            int num = 0;
+            int row = 0;
             do
             {
-                ListBox2.Items.Add("Slide Layout # " + Conversions.ToString(num + 1));
-                num++;
+                ListBox2.Items.Add("Slide Layout # " + Conversions.ToString(row + 1));
+                row++;
             }
-            while (num <= 17);
+            while (row <= 17);
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
@@ -2656,13 +2655,13 @@ namespace brariVel
                 // The typed layout number (1 to 18) becomes a zero-based index into layoutNames.
                 layoutIndex = Conversions.ToInteger(TextBox_SelectiveLayout.Text);
                 layoutIndex--;
-                string text = TextBox_Selective_Slides.Text;
+                string selectiveSlides = TextBox_Selective_Slides.Text;
                 // Writing at the current ListBox1 count keeps settings in step with the list rows,
                 // so the new entry's settings index equals its row number. For example, the first
                 // entry added after the 15 fixed rows goes to settings[15]. The stored text uses
                 // the layout name, while the list row shows the number.
-                settings[ListBox1.Items.Count] = Resources2.Text34() + ": " + text + ": " + Resources2.Text31() + ": " + layoutNames[layoutIndex];
-                ListBox1.Items.Add(Resources2.Text34() + ": " + text + ": " + Resources2.Text31() + ": " + Conversions.ToString(layoutIndex + 1));
+                settings[ListBox1.Items.Count] = Resources2.Text34() + ": " + selectiveSlides + ": " + Resources2.Text31() + ": " + layoutNames[layoutIndex];
+                ListBox1.Items.Add(Resources2.Text34() + ": " + selectiveSlides + ": " + Resources2.Text31() + ": " + Conversions.ToString(layoutIndex + 1));
                 TextBox_SelectiveLayout.Text = Conversions.ToString(layoutIndex + 1);
                 MsgText.Text = Resources2.StringResource934();
                 MsgText.ForeColor = Color.Blue;
@@ -2888,10 +2887,10 @@ namespace brariVel
                     settings[5] = "Selledor (default)";
                 }
                 pptSource.Slides[1].Tags.Add("DocDefaultLayout", settings[5]);
-                int num = pptSource.Slides.Count;
+                int slideCount = pptSource.Slides.Count;
                 // Every slide first gets the default layout, and selective entries are applied
                 // afterwards so they can override it on their slides.
-                for (int i = 1; i <= num; i++)
+                for (int i = 1; i <= slideCount; i++)
                 {
                     pptSource.Slides[i].Tags.Add("DocAllSlideLayout", settings[5]);
                 }
@@ -2907,13 +2906,13 @@ namespace brariVel
                         // Entry n is read from settings[14 + n], the same slot used when it was
                         // added or loaded.
                         pptSource.Slides[1].Tags.Add("SelectiveLayoutLookup" + loopIndex, settings[14 + loopIndex]);
-                        string text = settings[14 + loopIndex];
+                        string entry = settings[14 + loopIndex];
                         // The same entry text is split twice. The call passing true yields the
                         // slide part, and the call passing false yields the layout part.
-                        string text2 = SplitSelectiveEntry(ref text, true);
-                        string text3 = SplitSelectiveEntry(ref text, false);
-                        ParseSlideRange(ref text2);
-                        ApplySelectiveLayout(text2, ref text3);
+                        string slidePart = SplitSelectiveEntry(ref entry, true);
+                        string layoutPart = SplitSelectiveEntry(ref entry, false);
+                        ParseSlideRange(ref slidePart);
+                        ApplySelectiveLayout(slidePart, ref layoutPart);
                         loopIndex++;
                     }
                 }
