@@ -616,9 +616,9 @@ namespace brariVel
 					hasForcedFilters = true;
 				}
 
-				string msg;
-				string msg1;
-				string msg2;
+				string topicFilterTag;
+				string negativeFilterTag;
+				string extractTag;
 				bool hasTitle = false;
 
 				int nowSection = 0;
@@ -633,20 +633,20 @@ namespace brariVel
 				// rebuilt from the saved per-slide tags. Otherwise it comes from PowerPoint
 				// sections, and failing that from slide layouts.
 				if (msgTag == "Refresh" | hasForcedFilters) {
-					int toc = pptPres.Slides.Count;
-					for (int i = 1; i <= toc; i++) {
-						msg = null;
-						msg1 = null;
-						msg2 = null;
+					int slideCount = pptPres.Slides.Count;
+					for (int i = 1; i <= slideCount; i++) {
+						topicFilterTag = null;
+						negativeFilterTag = null;
+						extractTag = null;
 						cursl = pptPres.Slides[i];
-						msg = cursl.Tags["7_Topic_Filters_Text_Escaped"];
-						msg1 = cursl.Tags["10_Topic_Filters_Text_Escaped_Negative"];
-						msg2 = cursl.Tags["17_Extract_Topic"];
-						if (msg != "") {
-							ListBox1.Items.Add("Topic:   " + "\t" + msg);
+						topicFilterTag = cursl.Tags["7_Topic_Filters_Text_Escaped"];
+						negativeFilterTag = cursl.Tags["10_Topic_Filters_Text_Escaped_Negative"];
+						extractTag = cursl.Tags["17_Extract_Topic"];
+						if (topicFilterTag != "") {
+							ListBox1.Items.Add("Topic:   " + "\t" + topicFilterTag);
 						}
-						if (msg1 != "") {
-							ListBox1.Items.Add("\t" + "S:   " + "\t" + msg1);
+						if (negativeFilterTag != "") {
+							ListBox1.Items.Add("\t" + "S:   " + "\t" + negativeFilterTag);
 						}
 
 						foreach (PowerPoint.Shape cursh in cursl.Shapes) {
@@ -672,15 +672,15 @@ namespace brariVel
 						}
 
 						// An extract mark goes on the last row added for this slide, its title row.
-						if (msg2 != "") {
+						if (extractTag != "") {
 							tpc = Convert.ToString(ListBox1.Items[ListBox1.Items.Count - 1]);
 							ListBox1.Items[ListBox1.Items.Count - 1] = "Extract:   " + "\t" + tpc;
 						}
 						hasTitle = false;
 					}
 				} else if (pptPres.SectionProperties.Count > 0) {
-					int toc = pptPres.Slides.Count;
-					for (int i = 1; i <= toc; i++) {
+					int slideCount = pptPres.Slides.Count;
+					for (int i = 1; i <= slideCount; i++) {
 						cursl = pptPres.Slides[i];
 						// Slides report the 1-based section they belong to. nowSection starts at
 						// 0, so the first slide always opens a topic row. A new topic row is added
@@ -720,8 +720,8 @@ namespace brariVel
 					}
 				} else {
 					//no section properties found, we'll use slide layouts to identify sections if they're there
-					int toc = pptPres.Slides.Count;
-					for (int i = 1; i <= toc; i++) {
+					int slideCount = pptPres.Slides.Count;
+					for (int i = 1; i <= slideCount; i++) {
 						cursl = pptPres.Slides[i];
 						switch (cursl.Layout) {
 							case PowerPoint.PpSlideLayout.ppLayoutTitle:
