@@ -651,8 +651,8 @@ namespace brariVel
 
 						foreach (PowerPoint.Shape cursh in cursl.Shapes) {
 							if (cursh.Type == Microsoft.Office.Core.MsoShapeType.msoPlaceholder) {
-								PowerPoint.PpPlaceholderType with_1 = cursh.PlaceholderFormat.Type;
-								if (with_1 == PowerPoint.PpPlaceholderType.ppPlaceholderTitle || with_1 == PowerPoint.PpPlaceholderType.ppPlaceholderCenterTitle || with_1 == PowerPoint.PpPlaceholderType.ppPlaceholderVerticalTitle) {
+								PowerPoint.PpPlaceholderType placeholderType = cursh.PlaceholderFormat.Type;
+								if (placeholderType == PowerPoint.PpPlaceholderType.ppPlaceholderTitle || placeholderType == PowerPoint.PpPlaceholderType.ppPlaceholderCenterTitle || placeholderType == PowerPoint.PpPlaceholderType.ppPlaceholderVerticalTitle) {
 									if (cursh.HasTextFrame == Microsoft.Office.Core.MsoTriState.msoTrue) {
 										if (cursh.TextFrame.HasText == Microsoft.Office.Core.MsoTriState.msoTrue) {
 											ListBox1.Items.Add("T:   " + "\t" + "#" + cursl.SlideNumber + "----" + cursh.TextFrame.TextRange.Text);
@@ -700,8 +700,8 @@ namespace brariVel
 						}
 						foreach (PowerPoint.Shape cursh in cursl.Shapes) {
 							if (cursh.Type == Microsoft.Office.Core.MsoShapeType.msoPlaceholder) {
-								PowerPoint.PpPlaceholderType with_2 = cursh.PlaceholderFormat.Type;
-								if (with_2 == PowerPoint.PpPlaceholderType.ppPlaceholderTitle || with_2 == PowerPoint.PpPlaceholderType.ppPlaceholderCenterTitle || with_2 == PowerPoint.PpPlaceholderType.ppPlaceholderVerticalTitle) {
+								PowerPoint.PpPlaceholderType placeholderType = cursh.PlaceholderFormat.Type;
+								if (placeholderType == PowerPoint.PpPlaceholderType.ppPlaceholderTitle || placeholderType == PowerPoint.PpPlaceholderType.ppPlaceholderCenterTitle || placeholderType == PowerPoint.PpPlaceholderType.ppPlaceholderVerticalTitle) {
 									if (cursh.HasTextFrame == Microsoft.Office.Core.MsoTriState.msoTrue) {
 										if (cursh.TextFrame.HasText == Microsoft.Office.Core.MsoTriState.msoTrue) {
 											ListBox1.Items.Add("T:   " + "\t" + "#" + cursl.SlideNumber + "----" + cursh.TextFrame.TextRange.Text);
@@ -735,8 +735,8 @@ namespace brariVel
 						}
 						foreach (PowerPoint.Shape cursh in cursl.Shapes) {
 							if (cursh.Type == Microsoft.Office.Core.MsoShapeType.msoPlaceholder) {
-								PowerPoint.PpPlaceholderType with_3 = cursh.PlaceholderFormat.Type;
-								if (with_3 == PowerPoint.PpPlaceholderType.ppPlaceholderTitle || with_3 == PowerPoint.PpPlaceholderType.ppPlaceholderCenterTitle || with_3 == PowerPoint.PpPlaceholderType.ppPlaceholderVerticalTitle) {
+								PowerPoint.PpPlaceholderType placeholderType = cursh.PlaceholderFormat.Type;
+								if (placeholderType == PowerPoint.PpPlaceholderType.ppPlaceholderTitle || placeholderType == PowerPoint.PpPlaceholderType.ppPlaceholderCenterTitle || placeholderType == PowerPoint.PpPlaceholderType.ppPlaceholderVerticalTitle) {
 									if (cursh.HasTextFrame == Microsoft.Office.Core.MsoTriState.msoTrue) {
 										if (cursh.TextFrame.HasText == Microsoft.Office.Core.MsoTriState.msoTrue) {
 											ListBox1.Items.Add("T:   " + "\t" + "#" + cursl.SlideNumber + "----" + cursh.TextFrame.TextRange.Text);
