@@ -82,7 +82,7 @@ namespace brariVel
             //PictureBox1
             //
             PictureBox1.Anchor = (AnchorStyles)(System.Windows.Forms.AnchorStyles.Bottom | System.Windows.Forms.AnchorStyles.Left);
-            PictureBox1.Image = (System.Drawing.Image)(App.Resources.Resources2.LoadImage34());
+            PictureBox1.Image = App.Resources.Resources2.LoadImage34();
             PictureBox1.ImeMode = System.Windows.Forms.ImeMode.NoControl;
             PictureBox1.Location = new System.Drawing.Point(16, 176);
             PictureBox1.Margin = new System.Windows.Forms.Padding(4);
