@@ -598,7 +598,7 @@ namespace brariVel
 
 		private void frmMain_Shown(object sender, System.EventArgs e)
 		{
-			WordAddIn.Core.WordMacros.WordApp.ActiveDocument.ActiveWindow.WindowState = WdWindowState.wdWindowStateMinimize;
+			WordAddIn.Core.WordMacros.WordApplication.ActiveDocument.ActiveWindow.WindowState = WdWindowState.wdWindowStateMinimize;
 
 			try {
 				// PowerPoint must run with an active presentation that has slides; a failure here
@@ -780,7 +780,7 @@ namespace brariVel
 			if (pptPres != null) {
 				pptApp.ActiveWindow.WindowState = PowerPoint.PpWindowState.ppWindowMinimized;
 			}
-			WordAddIn.Core.WordMacros.WordApp.ActiveDocument.ActiveWindow.WindowState = WdWindowState.wdWindowStateMaximize;
+			WordAddIn.Core.WordMacros.WordApplication.ActiveDocument.ActiveWindow.WindowState = WdWindowState.wdWindowStateMaximize;
 		}
 
 		private void AddTopic_Click(object sender, System.EventArgs e)

@@ -11,7 +11,7 @@ namespace WordAddIn.Core
     [StandardModule]
     sealed class WordMacros
     {
-        public static Application WordApp;
+        public static Application WordApplication;
         /// <summary>
         /// Set by DisableTrackRevisions and read by RestoreTrackRevisions, so the two calls must be
         /// paired. A second Disable before the Restore overwrites it with false and tracking stays
@@ -44,7 +44,7 @@ namespace WordAddIn.Core
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static void RefreshFieldsAndToc()
         {
-            var activeDocument = WordApp.ActiveDocument;
+            var activeDocument = WordApplication.ActiveDocument;
             DisableTrackRevisions();
             try
             {
@@ -74,13 +74,13 @@ namespace WordAddIn.Core
             {
                 RestoreTrackRevisions();
             }
-            WordApp.ScreenRefresh();
+            WordApplication.ScreenRefresh();
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static void DisableTrackRevisions()
         {
-            var activeDocument = WordApp.ActiveDocument;
+            var activeDocument = WordApplication.ActiveDocument;
             if (activeDocument.TrackRevisions)
             {
                 TrackWasOn = true;
@@ -94,7 +94,7 @@ namespace WordAddIn.Core
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static void RestoreTrackRevisions()
         {
-            var activeDocument = WordApp.ActiveDocument;
+            var activeDocument = WordApplication.ActiveDocument;
             if (TrackWasOn)
             {
                 activeDocument.TrackRevisions = true;
@@ -108,7 +108,7 @@ namespace WordAddIn.Core
         {
             bool result;
 
-            var activeDocument = WordApp.ActiveDocument;
+            var activeDocument = WordApplication.ActiveDocument;
             try
             {
                 activeDocument.Bookmarks.Add(strBookmark);
@@ -191,7 +191,7 @@ namespace WordAddIn.Core
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static bool ConfigureReadingView()
         {
-            View view = WordApp.ActiveDocument.ActiveWindow.View;
+            View view = WordApplication.ActiveDocument.ActiveWindow.View;
             if (!view.ShowBookmarks)
             {
                 view.ShowBookmarks = true;

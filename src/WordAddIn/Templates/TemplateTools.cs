@@ -22,7 +22,7 @@ namespace WordAddIn.Templates
             Document document = null;
             Style style;
             string masterFolder;
-            int languageId = WordMacros.WordApp.LanguageSettings.get_LanguageID(Microsoft.Office.Core.MsoAppLanguageID.msoLanguageIDUI);
+            int languageId = WordMacros.WordApplication.LanguageSettings.get_LanguageID(Microsoft.Office.Core.MsoAppLanguageID.msoLanguageIDUI);
 
             ProjectData.ClearProjectError();
             try
@@ -48,7 +48,7 @@ namespace WordAddIn.Templates
                 // the user does not see it.
                 object addToRecentFiles = false;
                 object visible = false;
-                document = WordMacros.WordApp.Documents.Open(ref fileName, ref missing, ref missing, ref addToRecentFiles, ref missing, ref missing, ref missing, ref missing, ref missing, ref missing, ref missing, ref visible, ref missing, ref missing, ref missing, ref missing);
+                document = WordMacros.WordApplication.Documents.Open(ref fileName, ref missing, ref missing, ref addToRecentFiles, ref missing, ref missing, ref missing, ref missing, ref missing, ref missing, ref missing, ref visible, ref missing, ref missing, ref missing, ref missing);
 
                 IEnumerator enumerator = null;
                 try
@@ -61,7 +61,7 @@ namespace WordAddIn.Templates
                         {
                             // The target is named by the active document's FullName, so the active
                             // document is expected to have a resolvable path.
-                            WordMacros.WordApp.Application.OrganizerCopy(document.FullName, WordMacros.WordApp.ActiveDocument.FullName, style.NameLocal, WdOrganizerObject.wdOrganizerObjectStyles);
+                            WordMacros.WordApplication.Application.OrganizerCopy(document.FullName, WordMacros.WordApplication.ActiveDocument.FullName, style.NameLocal, WdOrganizerObject.wdOrganizerObjectStyles);
                         }
                     }
                 }
@@ -79,7 +79,7 @@ namespace WordAddIn.Templates
                 ((_Document)document).Close(ref saveChanges, ref originalFormat, ref routeDocument);
                 // Opening the template can change the active document, so the original is
                 // activated again.
-                WordMacros.WordApp.ActiveDocument.Activate();
+                WordMacros.WordApplication.ActiveDocument.Activate();
                 Information.Err().Clear();
                 document = null;
                 result = true;
@@ -110,7 +110,7 @@ namespace WordAddIn.Templates
             string stylename;
             WordMacros.ConfigureReadingView();
             string varName = KeyTable.GetString(44262);
-            var activeDocument = WordMacros.WordApp.ActiveDocument;
+            var activeDocument = WordMacros.WordApplication.ActiveDocument;
             string styleList = WordMacros.GetVariableValue(ref varName, ref activeDocument);
             if (Operators.CompareString(styleList, "", false) == 0)
             {
@@ -126,12 +126,12 @@ namespace WordAddIn.Templates
             else
             {
                 varName = KeyTable.GetString(44262);
-                activeDocument = WordMacros.WordApp.ActiveDocument;
+                activeDocument = WordMacros.WordApplication.ActiveDocument;
                 WordMacros.SetVariableValue(ref varName, ref enteredList, ref activeDocument);
                 styleList = enteredList;
                 if (Operators.CompareString(enteredList, WordMacros.StyleList, false) != 0 && Interaction.MsgBox(KeyTable.GetString(44292), MsgBoxStyle.YesNo, ThisAddIn.ALVOVOVersion) == MsgBoxResult.Yes)
                 {
-                    WordMacros.WordApp.System.set_PrivateProfileString(ThisAddIn.ALVOVOMasters + KeyTable.GetString(44448), KeyTable.GetString(44478), KeyTable.GetString(44492), enteredList);
+                    WordMacros.WordApplication.System.set_PrivateProfileString(ThisAddIn.ALVOVOMasters + KeyTable.GetString(44448), KeyTable.GetString(44478), KeyTable.GetString(44492), enteredList);
                     WordMacros.StyleList = enteredList;
                     WordMacros.InputParts = Strings.Split(enteredList, KeyTable.GetString(44502), -1, CompareMethod.Binary);
                     int lastPartIndex = Information.UBound(WordMacros.InputParts, 1);
@@ -154,7 +154,7 @@ namespace WordAddIn.Templates
                     {
                         continue;
                     }
-                    activeDocument = WordMacros.WordApp.ActiveDocument;
+                    activeDocument = WordMacros.WordApplication.ActiveDocument;
                     if (!StyleExists(ref activeDocument, stylename))
                     {
                         Interaction.MsgBox(Resources2.StringResource1898() + KeyTable.GetString(31632) + stylename + KeyTable.GetString(34850) + Resources2.StringResource1298() + KeyTable.GetString(38578) + Resources2.StringResource1802(), MsgBoxStyle.Exclamation, ThisAddIn.ALVOVOVersion);
@@ -163,13 +163,13 @@ namespace WordAddIn.Templates
                         return false;
                     }
                 }
-                if (WordMacros.WordApp.ActiveDocument.ListParagraphs.Count > 0)
+                if (WordMacros.WordApplication.ActiveDocument.ListParagraphs.Count > 0)
                 {
                     int lastListIndex = Information.UBound(styleNames, 1);
                     for (int i = 0; i <= lastListIndex; i = checked(i + 1))
                     {
                         stylename = Strings.Trim(styleNames[i]);
-                        activeDocument = WordMacros.WordApp.ActiveDocument;
+                        activeDocument = WordMacros.WordApplication.ActiveDocument;
                         if (UpdateListStyle(ref activeDocument, ref stylename))
                         {
                             listStyleUpdated = true;
@@ -188,11 +188,11 @@ namespace WordAddIn.Templates
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static void ApplyListTemplateToSelection()
         {
-            Range range = WordMacros.WordApp.Selection.Range.Paragraphs[1].Range;
+            Range range = WordMacros.WordApplication.Selection.Range.Paragraphs[1].Range;
             object wdCollapseRange = WdCollapseDirection.wdCollapseStart;
             range.Collapse(ref wdCollapseRange);
             range.Select();
-            ListFormat listFormat = WordMacros.WordApp.Selection.Range.ListFormat;
+            ListFormat listFormat = WordMacros.WordApplication.Selection.Range.ListFormat;
             ListTemplate listTemplate = listFormat.ListTemplate;
             wdCollapseRange = false;
             object applyTo = Missing.Value;
@@ -212,7 +212,7 @@ namespace WordAddIn.Templates
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static void PasteClipboardText()
         {
-            WordMacros.WordApp.Selection.Text = System.Windows.Forms.Clipboard.GetText();
+            WordMacros.WordApplication.Selection.Text = System.Windows.Forms.Clipboard.GetText();
         }
     }
 }
