@@ -479,8 +479,7 @@ public sealed class ThisAddIn : Microsoft.Office.Tools.AddInBase
 					global::PowerPointState.SelectedPresentationName = null;
 					foreach (Microsoft.Office.Interop.PowerPoint.Presentation currentPres in pptApp.Presentations)
 					{
-						CurrentPres = currentPres;
-						frmFileIsOpen.ListBox1.Items.Add(CurrentPres.Name);
+						frmFileIsOpen.ListBox1.Items.Add(currentPres.Name);
 					}
 					frmFileIsOpen.ShowDialog();
 					if (global::PowerPointState.Cancelled)
