@@ -2309,9 +2309,8 @@ namespace brariVel
                         // As a fallback, the title and subtitle are taken from the placeholders on
                         // slide 1. Title placeholders with no text are skipped, so a later title
                         // placeholder can still fill the box.
-                        foreach (PPT.Shape item in pptSource.Slides[1].Shapes)
+                        foreach (PPT.Shape shape in pptSource.Slides[1].Shapes)
                         {
-                            PPT.Shape shape = item;
                             if (shape.Type == Office.MsoShapeType.msoPlaceholder)
                             {
                                 PPT.PpPlaceholderType ppPlaceholderType = shape.PlaceholderFormat.Type;
