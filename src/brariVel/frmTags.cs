@@ -609,10 +609,10 @@ namespace brariVel
 				string msgTag;
 				// Tags returns an empty string for a missing name, so this test compares against ""
 				// and not null.
-				msgTag = ((PowerPoint.Slide)pptPres.Slides[1]).Tags["21_Topic_Filters_Mixed"];
+				msgTag = pptPres.Slides[1].Tags["21_Topic_Filters_Mixed"];
 
 				bool hasForcedFilters = false;
-				if (((PowerPoint.Slide)pptPres.Slides[1]).Tags["20_Topic_Filters_Text"] != "") {
+				if (pptPres.Slides[1].Tags["20_Topic_Filters_Text"] != "") {
 					hasForcedFilters = true;
 				}
 
@@ -1103,17 +1103,17 @@ namespace brariVel
 						// that slide. Placing a topic row above a slide row is therefore what ties
 						// the topic to that slide.
 						if (!string.IsNullOrEmpty(xt)) {
-							((PowerPoint.Slide)pptPres.Slides[slideIndex]).Tags.Add("7_Topic_Filters_Text_Escaped", xt);
+							pptPres.Slides[slideIndex].Tags.Add("7_Topic_Filters_Text_Escaped", xt);
 							forcedTags = true;
 							xt = null;
 						}
 						if (!string.IsNullOrEmpty(xtp)) {
-							((PowerPoint.Slide)pptPres.Slides[slideIndex]).Tags.Add("10_Topic_Filters_Text_Escaped_Negative", xtp);
+							pptPres.Slides[slideIndex].Tags.Add("10_Topic_Filters_Text_Escaped_Negative", xtp);
 							forcedTags = true;
 							xtp = null;
 						}
 						if (xex) {
-							((PowerPoint.Slide)pptPres.Slides[slideIndex]).Tags.Add("17_Extract_Topic", "True");
+							pptPres.Slides[slideIndex].Tags.Add("17_Extract_Topic", "True");
 							forcedTags = true;
 							xex = false;
 						}
@@ -1123,9 +1123,9 @@ namespace brariVel
 				// checks that flag and rebuilds the list from the saved tags instead of from
 				// sections or layouts.
 				if (forcedTags) {
-					((PowerPoint.Slide)pptPres.Slides[1]).Tags.Add("20_Topic_Filters_Text", "Test_Info");
+					pptPres.Slides[1].Tags.Add("20_Topic_Filters_Text", "Test_Info");
 				} else {
-					((PowerPoint.Slide)pptPres.Slides[1]).Tags.Delete("20_Topic_Filters_Text");
+					pptPres.Slides[1].Tags.Delete("20_Topic_Filters_Text");
 				}
 
 				pptPres.Save();
