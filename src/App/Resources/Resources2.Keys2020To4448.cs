@@ -9,21 +9,21 @@ namespace App.Resources
 		[MethodImpl(MethodImplOptions.NoInlining)]
 		internal static Bitmap Image01()
 		{
-			return (Bitmap)RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(global::ResourceKeys.KeyTable.GetString(2020), resourceCulture));
+			return (Bitmap)ResourceStore.GetObject(global::ResourceKeys.KeyTable.GetString(2020), resourceCulture);
 		}
 
 		[SpecialName]
 		[MethodImpl(MethodImplOptions.NoInlining)]
 		internal static Bitmap Image02()
 		{
-			return (Bitmap)RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(global::ResourceKeys.KeyTable.GetString(2042), resourceCulture));
+			return (Bitmap)ResourceStore.GetObject(global::ResourceKeys.KeyTable.GetString(2042), resourceCulture);
 		}
 
 		[SpecialName]
 		[MethodImpl(MethodImplOptions.NoInlining)]
 		internal static Bitmap Image03()
 		{
-			return (Bitmap)RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(global::ResourceKeys.KeyTable.GetString(2066), resourceCulture));
+			return (Bitmap)ResourceStore.GetObject(global::ResourceKeys.KeyTable.GetString(2066), resourceCulture);
 		}
 
 		[SpecialName]

@@ -212,7 +212,7 @@ namespace App.Resources
 			// The cast to Bitmap throws InvalidCastException if the stored object is not a Bitmap.
 			// A missing entry yields null, and null casts through without error, so callers must
 			// handle a null image.
-			return (Bitmap)RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(22682), resourceCulture));
+			return (Bitmap)ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(22682), resourceCulture);
 		}
 
 		/// <summary>
@@ -221,7 +221,7 @@ namespace App.Resources
 		/// </summary>
 		internal static Bitmap ImageResource02()
 		{
-			return (Bitmap)RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(22694), resourceCulture));
+			return (Bitmap)ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(22694), resourceCulture);
 		}
 
 		/// <summary>
@@ -235,52 +235,52 @@ namespace App.Resources
 
 		internal static Bitmap ImageResource03()
 		{
-			return (Bitmap)RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(22730), resourceCulture));
+			return (Bitmap)ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(22730), resourceCulture);
 		}
 
 		internal static Bitmap ImageResource04()
 		{
-			return (Bitmap)RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(22760), resourceCulture));
+			return (Bitmap)ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(22760), resourceCulture);
 		}
 
 		internal static Bitmap ImageResource052()
 		{
-			return (Bitmap)RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(22788), resourceCulture));
+			return (Bitmap)ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(22788), resourceCulture);
 		}
 
 		internal static Bitmap ImageResource06()
 		{
-			return (Bitmap)RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(22818), resourceCulture));
+			return (Bitmap)ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(22818), resourceCulture);
 		}
 
 		internal static Bitmap ImageResource07()
 		{
-			return (Bitmap)RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(22856), resourceCulture));
+			return (Bitmap)ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(22856), resourceCulture);
 		}
 
 		internal static Bitmap ImageResource08()
 		{
-			return (Bitmap)RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(22882), resourceCulture));
+			return (Bitmap)ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(22882), resourceCulture);
 		}
 
 		internal static Bitmap ImageResource09()
 		{
-			return (Bitmap)RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(22934), resourceCulture));
+			return (Bitmap)ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(22934), resourceCulture);
 		}
 
 		internal static Bitmap ImageResource10()
 		{
-			return (Bitmap)RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(22984), resourceCulture));
+			return (Bitmap)ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(22984), resourceCulture);
 		}
 
 		internal static Bitmap ImageResource11()
 		{
-			return (Bitmap)RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(23000), resourceCulture));
+			return (Bitmap)ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(23000), resourceCulture);
 		}
 
 		internal static Bitmap ImageResource12()
 		{
-			return (Bitmap)RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(23024), resourceCulture));
+			return (Bitmap)ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(23024), resourceCulture);
 		}
 
 		internal static string LocalizedText33()
@@ -290,7 +290,7 @@ namespace App.Resources
 
 		internal static Bitmap ImageResource13()
 		{
-			return (Bitmap)RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(23066), resourceCulture));
+			return (Bitmap)ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(23066), resourceCulture);
 		}
 
 		internal static string LocalizedText342()

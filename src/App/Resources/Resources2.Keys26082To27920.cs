@@ -48,67 +48,67 @@ namespace App.Resources
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage01() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x6718), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x6718), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage02() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x672e), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x672e), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage03() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x6748), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x6748), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage04() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x6764), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x6764), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage05() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x677a), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x677a), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage06() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x6796), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x6796), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage07() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x67b8), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x67b8), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage08() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x67dc), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x67dc), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage09() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x67fc), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x67fc), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage10() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x680a), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x680a), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage11() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x681e), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x681e), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage12() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x6842), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x6842), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage13() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x6852), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x6852), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage14() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x6870), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x6870), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage15() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x6880), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x6880), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage16() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x688e), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x688e), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static string LoadText11() => 
@@ -152,35 +152,35 @@ namespace App.Resources
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage17() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x6a0a), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x6a0a), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage18() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x6a16), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x6a16), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage19() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x6a2a), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x6a2a), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage20() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x6a4c), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x6a4c), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage21() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x6a64), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x6a64), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage22() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x6a78), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x6a78), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage23() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x6a8a), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x6a8a), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage24() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x6aa4), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x6aa4), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static string LoadText21() => 
@@ -200,43 +200,43 @@ namespace App.Resources
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage25() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x6b94), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x6b94), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage26() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x6bae), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x6bae), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage27() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x6bce), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x6bce), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage28() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x6bf0), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x6bf0), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage29() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x6c08), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x6c08), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage30() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x6c3e), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x6c3e), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage31() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x6c5e), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x6c5e), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage32() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x6c72), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x6c72), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage33() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x6c7e), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x6c7e), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static System.Drawing.Icon LoadIcon() => 
-            (System.Drawing.Icon) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x6cb6), resourceCulture));
+            (System.Drawing.Icon) ResourceStore.GetObject(KeyTable.GetString(0x6cb6), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static string LoadText25() => 
@@ -244,10 +244,10 @@ namespace App.Resources
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage34() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x6cec), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x6cec), resourceCulture);
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LoadImage35() => 
-            (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(KeyTable.GetString(0x6d10), resourceCulture));
+            (Bitmap) ResourceStore.GetObject(KeyTable.GetString(0x6d10), resourceCulture);
     }
 }

@@ -49,10 +49,9 @@ namespace App.Resources {
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LocalizedImage4660() {
-            // GetObject returns an object. GetObjectValue passes it through, and the cast then
-            // requires a Bitmap. A resource of any other type under this key throws
+            // GetObject returns an object, and the cast then requires a Bitmap. A resource of any other type under this key throws
             // InvalidCastException here. A null result gets through the cast as a null Bitmap.
-            return (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(0x1234), Resources2.resourceCulture));
+            return (Bitmap) ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(0x1234), Resources2.resourceCulture);
         }
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
@@ -198,39 +197,39 @@ namespace App.Resources {
         internal static Bitmap LocalizedImage6226() {
             // 0x1852 is 6226. The same culture argument is passed as for text, so a picture can
             // differ by display language just as a string does.
-            return (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(0x1852), Resources2.resourceCulture));
+            return (Bitmap) ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(0x1852), Resources2.resourceCulture);
         }
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LocalizedImage6270() {
-            return (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(0x187e), Resources2.resourceCulture));
+            return (Bitmap) ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(0x187e), Resources2.resourceCulture);
         }
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LocalizedImage6314() {
-            return (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(0x18aa), Resources2.resourceCulture));
+            return (Bitmap) ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(0x18aa), Resources2.resourceCulture);
         }
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LocalizedImage6348() {
-            return (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(0x18cc), Resources2.resourceCulture));
+            return (Bitmap) ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(0x18cc), Resources2.resourceCulture);
         }
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LocalizedImage6376() {
-            return (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(0x18e8), Resources2.resourceCulture));
+            return (Bitmap) ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(0x18e8), Resources2.resourceCulture);
         }
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LocalizedImage6408() {
-            return (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(0x1908), Resources2.resourceCulture));
+            return (Bitmap) ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(0x1908), Resources2.resourceCulture);
         }
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LocalizedImage6428() {
             // 0x191c is 6428, the last image in this run. The text accessors resume at 0x1932,
             // which is 6450.
-            return (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(0x191c), Resources2.resourceCulture));
+            return (Bitmap) ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(0x191c), Resources2.resourceCulture);
         }
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
@@ -303,17 +302,17 @@ namespace App.Resources {
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LocalizedImage7028() {
             // 0x1b74 is 7028. This starts another run of image accessors with the same cast rule.
-            return (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(0x1b74), Resources2.resourceCulture));
+            return (Bitmap) ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(0x1b74), Resources2.resourceCulture);
         }
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LocalizedImage7050() {
-            return (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(0x1b8a), Resources2.resourceCulture));
+            return (Bitmap) ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(0x1b8a), Resources2.resourceCulture);
         }
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LocalizedImage7076() {
-            return (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(0x1ba4), Resources2.resourceCulture));
+            return (Bitmap) ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(0x1ba4), Resources2.resourceCulture);
         }
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
@@ -336,7 +335,7 @@ namespace App.Resources {
             // 0x1c3c is 7228. This is a lone image between text entries, so check the return type
             // before copying a neighbour's body, because the call (GetString or GetObject) has to
             // match it.
-            return (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(0x1c3c), Resources2.resourceCulture));
+            return (Bitmap) ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(0x1c3c), Resources2.resourceCulture);
         }
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
@@ -347,17 +346,17 @@ namespace App.Resources {
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LocalizedImage7314() {
             // 0x1c92 is 7314.
-            return (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(0x1c92), Resources2.resourceCulture));
+            return (Bitmap) ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(0x1c92), Resources2.resourceCulture);
         }
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LocalizedImage7344() {
-            return (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(0x1cb0), Resources2.resourceCulture));
+            return (Bitmap) ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(0x1cb0), Resources2.resourceCulture);
         }
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
         internal static Bitmap LocalizedImage7370() {
-            return (Bitmap) RuntimeHelpers.GetObjectValue(ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(0x1cca), Resources2.resourceCulture));
+            return (Bitmap) ResourceStore.GetObject(ResourceKeys.KeyTable.GetString(0x1cca), Resources2.resourceCulture);
         }
 
         [MethodImpl(MethodImplOptions.NoInlining), SpecialName]
