@@ -244,7 +244,7 @@ namespace OfficeTools
         public static void CloseDocumentAndDelete(ref Microsoft.Office.Interop.Word.Document document, ref Microsoft.Office.Interop.Word.Range range)
         {
             string fullName = document.FullName;
-            ((Microsoft.Office.Interop.Word._Document)document).Close(WdSaveOptions.wdDoNotSaveChanges, RuntimeHelpers.GetObjectValue(Missing.Value), RuntimeHelpers.GetObjectValue(Missing.Value));
+            ((Microsoft.Office.Interop.Word._Document)document).Close(WdSaveOptions.wdDoNotSaveChanges, Missing.Value, Missing.Value);
             // Both ref arguments are cleared so the caller cannot go on using a closed document or
             // a range from it.
             document = null;
@@ -354,7 +354,7 @@ namespace OfficeTools
             _ = application.ActiveDocument;
             Microsoft.Office.Interop.Word.Selection selection = application.Selection;
             object unit = Microsoft.Office.Interop.Word.WdUnits.wdStory;
-            object Extend = RuntimeHelpers.GetObjectValue(System.Reflection.Missing.Value);
+            object Extend = System.Reflection.Missing.Value;
             // Passing wdStory with Extend missing moves the insertion point to the very start of
             // the document and drops any selection.
             selection.HomeKey(ref unit, ref Extend);
@@ -415,7 +415,7 @@ namespace OfficeTools
             wordApplication.ScreenUpdating = false;
             Microsoft.Office.Interop.Word.Selection selection = wordApplication.Selection;
             object unit = Microsoft.Office.Interop.Word.WdUnits.wdStory;
-            object Extend = RuntimeHelpers.GetObjectValue(System.Reflection.Missing.Value);
+            object Extend = System.Reflection.Missing.Value;
             selection.HomeKey(ref unit, ref Extend);
             bool done = false;
             while (!done)
@@ -428,21 +428,21 @@ namespace OfficeTools
                 // The search stops at the end of the document instead of wrapping back to the top,
                 // which is what lets the loop end.
                 FindObject.Wrap = Microsoft.Office.Interop.Word.WdFindWrap.wdFindStop;
-                Extend = RuntimeHelpers.GetObjectValue(Missing.Value);
-                unit = RuntimeHelpers.GetObjectValue(Missing.Value);
-                object Format = RuntimeHelpers.GetObjectValue(Missing.Value);
-                object MatchCase = RuntimeHelpers.GetObjectValue(Missing.Value);
-                object MatchWholeWord = RuntimeHelpers.GetObjectValue(Missing.Value);
-                object MatchWildcards = RuntimeHelpers.GetObjectValue(Missing.Value);
-                object MatchSoundsLike = RuntimeHelpers.GetObjectValue(Missing.Value);
-                object MatchAllWordForms = RuntimeHelpers.GetObjectValue(Missing.Value);
-                object Replace = RuntimeHelpers.GetObjectValue(Missing.Value);
-                object ReplaceWith = RuntimeHelpers.GetObjectValue(Missing.Value);
-                object Font = RuntimeHelpers.GetObjectValue(Missing.Value);
-                object Highlight = RuntimeHelpers.GetObjectValue(Missing.Value);
-                object StyleName = RuntimeHelpers.GetObjectValue(Missing.Value);
-                object Direction = RuntimeHelpers.GetObjectValue(Missing.Value);
-                object MatchControl = RuntimeHelpers.GetObjectValue(Missing.Value);
+                Extend = Missing.Value;
+                unit = Missing.Value;
+                object Format = Missing.Value;
+                object MatchCase = Missing.Value;
+                object MatchWholeWord = Missing.Value;
+                object MatchWildcards = Missing.Value;
+                object MatchSoundsLike = Missing.Value;
+                object MatchAllWordForms = Missing.Value;
+                object Replace = Missing.Value;
+                object ReplaceWith = Missing.Value;
+                object Font = Missing.Value;
+                object Highlight = Missing.Value;
+                object StyleName = Missing.Value;
+                object Direction = Missing.Value;
+                object MatchControl = Missing.Value;
                 FindObject.Execute(ref Extend, ref unit, ref Format, ref MatchCase, ref MatchWholeWord, ref MatchWildcards, ref MatchSoundsLike, ref MatchAllWordForms, ref Replace, ref ReplaceWith, ref Font, ref Highlight, ref StyleName, ref Direction, ref MatchControl);
                 if (wordApplication.Selection.Find.Found)
                 {
@@ -461,7 +461,7 @@ namespace OfficeTools
             }
             Microsoft.Office.Interop.Word.Selection endSelection = wordApplication.Selection;
             object endUnit = Microsoft.Office.Interop.Word.WdUnits.wdStory;
-            object endExtend = RuntimeHelpers.GetObjectValue(System.Reflection.Missing.Value);
+            object endExtend = System.Reflection.Missing.Value;
             // Afterwards the cursor goes back to the start, browsing is set to pages and the
             // screen is redrawn before the user is told the pass is done.
             endSelection.HomeKey(ref endUnit, ref endExtend);

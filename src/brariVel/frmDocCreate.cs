@@ -2696,7 +2696,7 @@ namespace brariVel
                 MsgText.ForeColor = Color.Blue;
                 // The slots follow the rows, so the entries after the removed one move up a slot.
                 Array.Copy(settings, ListBox1.SelectedIndex + 1, settings, ListBox1.SelectedIndex, settings.Length - ListBox1.SelectedIndex - 1);
-                ListBox1.Items.Remove(RuntimeHelpers.GetObjectValue(ListBox1.Items[ListBox1.SelectedIndex]));
+                ListBox1.Items.Remove(ListBox1.Items[ListBox1.SelectedIndex]);
                 TextBox_SelectiveLayout.Text = "";
                 MsgText.Text = Resources2.StringResource934();
                 MsgText.ForeColor = Color.Blue;

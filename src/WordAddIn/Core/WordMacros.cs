@@ -182,7 +182,7 @@ namespace WordAddIn.Core
 
             if (appObject != null)
             {
-                ActiveObject = RuntimeHelpers.GetObjectValue(appObject);
+                ActiveObject = appObject;
                 result = true;
             }
             return result;
