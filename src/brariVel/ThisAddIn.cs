@@ -479,8 +479,7 @@ public sealed class ThisAddIn : Microsoft.Office.Tools.AddInBase
 					global::PowerPointState.SelectedPresentationName = null;
 					foreach (Microsoft.Office.Interop.PowerPoint.Presentation currentPres in pptApp.Presentations)
 					{
-						CurrentPres = currentPres;
-						frmFileIsOpen.ListBox1.Items.Add(CurrentPres.Name);
+						frmFileIsOpen.ListBox1.Items.Add(currentPres.Name);
 					}
 					frmFileIsOpen.ShowDialog();
 					if (global::PowerPointState.Cancelled)
@@ -524,10 +523,9 @@ public sealed class ThisAddIn : Microsoft.Office.Tools.AddInBase
 				frmDocCreate.Show();
 				objfile = null;
 			}
-			catch (System.Exception objException)
+			catch (System.Exception exception)
 			{
-				ProjectData.SetProjectError(objException);
-				System.Exception exception = objException;
+				ProjectData.SetProjectError(exception);
 				Interaction.MsgBox(global::App.Resources.Resources2.LocalizedText242() + "\r" + exception.Message, MsgBoxStyle.Critical, LGPVersion);
 				ProjectData.ClearProjectError();
 			}
@@ -892,10 +890,9 @@ public sealed class ThisAddIn : Microsoft.Office.Tools.AddInBase
 				}
 				result = true;
 			}
-			catch (Exception ex)
+			catch (Exception exception)
 			{
-				ProjectData.SetProjectError(ex);
-				Exception exception = ex;
+				ProjectData.SetProjectError(exception);
 				MessageBox.Show(global::App.Resources.Resources2.MasterFilesErrorText() + "\r" + global::brariVel.ThisAddIn.LGPMasters, global::brariVel.ThisAddIn.LGPVersion, MessageBoxButtons.OK, MessageBoxIcon.Exclamation);
 				result = false;
 				ProjectData.ClearProjectError();

@@ -104,7 +104,7 @@ namespace brariVel
             this.TableLayoutPanel2.SetColumnSpan(this.MsgText, 2);
             this.MsgText.Name = "MsgText";
             manager.ApplyResources(this.PictureBox1, "PictureBox1");
-            this.PictureBox1.Image = (Image)Resources2.LoadImage34();
+            this.PictureBox1.Image = Resources2.LoadImage34();
             this.PictureBox1.Name = "PictureBox1";
             this.PictureBox1.TabStop = false;
             this.AcceptButton = this.OK_Button;
@@ -321,10 +321,9 @@ namespace brariVel
                 this.RadioButton2.Text = Resources2.ResourceString28();
                 this.OK_Button.Text = Resources2.ResourceString35();
             }
-            catch (Exception exception1)
+            catch (Exception exception)
             {
-                ProjectData.SetProjectError(exception1);
-                Exception exception = exception1;
+                ProjectData.SetProjectError(exception);
                 Interaction.MsgBox(Resources2.Text9746() + "frmFileIsOpen_Load" + ": " + exception.Message, MsgBoxStyle.Critical, ThisAddIn.LGPVersion);
                 PowerPointState.Options_Saved = true;
                 this.Close();
@@ -367,10 +366,9 @@ namespace brariVel
                     this.Close();
                 }
             }
-            catch (Exception exception1)
+            catch (Exception exception)
             {
-                ProjectData.SetProjectError(exception1);
-                Exception exception = exception1;
+                ProjectData.SetProjectError(exception);
                 Interaction.MsgBox(Resources2.Text9704() + "OK_Button_Click" + ": " + exception.Message, MsgBoxStyle.Critical, ThisAddIn.LGPVersion);
                 ProjectData.ClearProjectError();
             }

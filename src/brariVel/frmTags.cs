@@ -147,7 +147,7 @@ namespace brariVel
 			resources.ApplyResources(this.Label4, "Label4");
 			this.Label4.Name = "Label4";
 			resources.ApplyResources(this.EraseTOCMarkers, "EraseTOCMarkers");
-			this.EraseTOCMarkers.Image = (System.Drawing.Image)App.Resources.Resources2.LocalizedImage7050();
+			this.EraseTOCMarkers.Image = App.Resources.Resources2.LocalizedImage7050();
 			this.EraseTOCMarkers.Name = "EraseTOCMarkers";
 			this.EraseTOCMarkers.TabStop = false;
 			resources.ApplyResources(this.MsgText, "MsgText");
@@ -183,25 +183,25 @@ namespace brariVel
 			this.Help.Image = (System.Drawing.Image)App.Resources.Resources2.Help;
 			this.Help.Name = "Help";
 			this.Help.TabStop = false;
-			this.ExtractToggle.Image = (System.Drawing.Image)App.Resources.Resources2.BitmapResource746();
+			this.ExtractToggle.Image = App.Resources.Resources2.BitmapResource746();
 			resources.ApplyResources(this.ExtractToggle, "ExtractToggle");
 			this.ExtractToggle.Name = "ExtractToggle";
 			this.ExtractToggle.TabStop = false;
 			resources.ApplyResources(this.Label6, "Label6");
 			this.Label6.Name = "Label6";
-			this.AddSubTopic.Image = (System.Drawing.Image)App.Resources.Resources2.BitmapResource430();
+			this.AddSubTopic.Image = App.Resources.Resources2.BitmapResource430();
 			resources.ApplyResources(this.AddSubTopic, "AddSubTopic");
 			this.AddSubTopic.Name = "AddSubTopic";
 			this.AddSubTopic.TabStop = false;
-			this.AddTopic.Image = (System.Drawing.Image)App.Resources.Resources2.BitmapResource430();
+			this.AddTopic.Image = App.Resources.Resources2.BitmapResource430();
 			resources.ApplyResources(this.AddTopic, "AddTopic");
 			this.AddTopic.Name = "AddTopic";
 			this.AddTopic.TabStop = false;
-			this.ReplaceName.Image = (System.Drawing.Image)App.Resources.Resources2.ImageResource17684();
+			this.ReplaceName.Image = App.Resources.Resources2.ImageResource17684();
 			resources.ApplyResources(this.ReplaceName, "ReplaceName");
 			this.ReplaceName.Name = "ReplaceName";
 			this.ReplaceName.TabStop = false;
-			this.RemoveTopic.Image = (System.Drawing.Image)App.Resources.Resources2.ImageResource17654();
+			this.RemoveTopic.Image = App.Resources.Resources2.ImageResource17654();
 			resources.ApplyResources(this.RemoveTopic, "RemoveTopic");
 			this.RemoveTopic.Name = "RemoveTopic";
 			this.RemoveTopic.TabStop = false;
@@ -209,15 +209,15 @@ namespace brariVel
 			this.Label5.Name = "Label5";
 			resources.ApplyResources(this.Label1, "Label1");
 			this.Label1.Name = "Label1";
-			this.MoveDown.Image = (System.Drawing.Image)App.Resources.Resources2.GetBitmap24();
+			this.MoveDown.Image = App.Resources.Resources2.GetBitmap24();
 			resources.ApplyResources(this.MoveDown, "MoveDown");
 			this.MoveDown.Name = "MoveDown";
 			this.MoveDown.TabStop = false;
-			this.RemoveSubTopic.Image = (System.Drawing.Image)App.Resources.Resources2.ImageResource17654();
+			this.RemoveSubTopic.Image = App.Resources.Resources2.ImageResource17654();
 			resources.ApplyResources(this.RemoveSubTopic, "RemoveSubTopic");
 			this.RemoveSubTopic.Name = "RemoveSubTopic";
 			this.RemoveSubTopic.TabStop = false;
-			this.MoveUp.Image = (System.Drawing.Image)App.Resources.Resources2.GetBitmap25();
+			this.MoveUp.Image = App.Resources.Resources2.GetBitmap25();
 			resources.ApplyResources(this.MoveUp, "MoveUp");
 			this.MoveUp.Name = "MoveUp";
 			this.MoveUp.TabStop = false;
@@ -232,13 +232,13 @@ namespace brariVel
 			this.Panel6.Controls.Add(this.Label3);
 			this.Panel6.Name = "Panel6";
 			resources.ApplyResources(this.PictureBox1, "PictureBox1");
-			this.PictureBox1.Image = (System.Drawing.Image)App.Resources.Resources2.BitmapResource550();
+			this.PictureBox1.Image = App.Resources.Resources2.BitmapResource550();
 			this.PictureBox1.Name = "PictureBox1";
 			this.PictureBox1.TabStop = false;
 			resources.ApplyResources(this.Label8, "Label8");
 			this.Label8.Name = "Label8";
 			resources.ApplyResources(this.SaveChanges, "SaveChanges");
-			this.SaveChanges.Image = (System.Drawing.Image)App.Resources.Resources2.ImageResource012();
+			this.SaveChanges.Image = App.Resources.Resources2.ImageResource012();
 			this.SaveChanges.Name = "SaveChanges";
 			this.SaveChanges.TabStop = false;
 			resources.ApplyResources(this.Label3, "Label3");
@@ -598,7 +598,7 @@ namespace brariVel
 
 		private void frmMain_Shown(object sender, System.EventArgs e)
 		{
-			WordAddIn.Core.WordMacros.WordApp.ActiveDocument.ActiveWindow.WindowState = WdWindowState.wdWindowStateMinimize;
+			WordAddIn.Core.WordMacros.WordApplication.ActiveDocument.ActiveWindow.WindowState = WdWindowState.wdWindowStateMinimize;
 
 			try {
 				// PowerPoint must run with an active presentation that has slides; a failure here
@@ -609,16 +609,16 @@ namespace brariVel
 				string msgTag;
 				// Tags returns an empty string for a missing name, so this test compares against ""
 				// and not null.
-				msgTag = ((PowerPoint.Slide)pptPres.Slides[1]).Tags["21_Topic_Filters_Mixed"];
+				msgTag = pptPres.Slides[1].Tags["21_Topic_Filters_Mixed"];
 
 				bool hasForcedFilters = false;
-				if (((PowerPoint.Slide)pptPres.Slides[1]).Tags["20_Topic_Filters_Text"] != "") {
+				if (pptPres.Slides[1].Tags["20_Topic_Filters_Text"] != "") {
 					hasForcedFilters = true;
 				}
 
-				string msg;
-				string msg1;
-				string msg2;
+				string topicFilterTag;
+				string negativeFilterTag;
+				string extractTag;
 				bool hasTitle = false;
 
 				int nowSection = 0;
@@ -633,26 +633,26 @@ namespace brariVel
 				// rebuilt from the saved per-slide tags. Otherwise it comes from PowerPoint
 				// sections, and failing that from slide layouts.
 				if (msgTag == "Refresh" | hasForcedFilters) {
-					int toc = pptPres.Slides.Count;
-					for (int i = 1; i <= toc; i++) {
-						msg = null;
-						msg1 = null;
-						msg2 = null;
+					int slideCount = pptPres.Slides.Count;
+					for (int i = 1; i <= slideCount; i++) {
+						topicFilterTag = null;
+						negativeFilterTag = null;
+						extractTag = null;
 						cursl = pptPres.Slides[i];
-						msg = cursl.Tags["7_Topic_Filters_Text_Escaped"];
-						msg1 = cursl.Tags["10_Topic_Filters_Text_Escaped_Negative"];
-						msg2 = cursl.Tags["17_Extract_Topic"];
-						if (msg != "") {
-							ListBox1.Items.Add("Topic:   " + "\t" + msg);
+						topicFilterTag = cursl.Tags["7_Topic_Filters_Text_Escaped"];
+						negativeFilterTag = cursl.Tags["10_Topic_Filters_Text_Escaped_Negative"];
+						extractTag = cursl.Tags["17_Extract_Topic"];
+						if (topicFilterTag != "") {
+							ListBox1.Items.Add("Topic:   " + "\t" + topicFilterTag);
 						}
-						if (msg1 != "") {
-							ListBox1.Items.Add("\t" + "S:   " + "\t" + msg1);
+						if (negativeFilterTag != "") {
+							ListBox1.Items.Add("\t" + "S:   " + "\t" + negativeFilterTag);
 						}
 
 						foreach (PowerPoint.Shape cursh in cursl.Shapes) {
 							if (cursh.Type == Microsoft.Office.Core.MsoShapeType.msoPlaceholder) {
-								PowerPoint.PpPlaceholderType with_1 = cursh.PlaceholderFormat.Type;
-								if (with_1 == PowerPoint.PpPlaceholderType.ppPlaceholderTitle || with_1 == PowerPoint.PpPlaceholderType.ppPlaceholderCenterTitle || with_1 == PowerPoint.PpPlaceholderType.ppPlaceholderVerticalTitle) {
+								PowerPoint.PpPlaceholderType placeholderType = cursh.PlaceholderFormat.Type;
+								if (placeholderType == PowerPoint.PpPlaceholderType.ppPlaceholderTitle || placeholderType == PowerPoint.PpPlaceholderType.ppPlaceholderCenterTitle || placeholderType == PowerPoint.PpPlaceholderType.ppPlaceholderVerticalTitle) {
 									if (cursh.HasTextFrame == Microsoft.Office.Core.MsoTriState.msoTrue) {
 										if (cursh.TextFrame.HasText == Microsoft.Office.Core.MsoTriState.msoTrue) {
 											ListBox1.Items.Add("T:   " + "\t" + "#" + cursl.SlideNumber + "----" + cursh.TextFrame.TextRange.Text);
@@ -672,15 +672,15 @@ namespace brariVel
 						}
 
 						// An extract mark goes on the last row added for this slide, its title row.
-						if (msg2 != "") {
+						if (extractTag != "") {
 							tpc = Convert.ToString(ListBox1.Items[ListBox1.Items.Count - 1]);
 							ListBox1.Items[ListBox1.Items.Count - 1] = "Extract:   " + "\t" + tpc;
 						}
 						hasTitle = false;
 					}
 				} else if (pptPres.SectionProperties.Count > 0) {
-					int toc = pptPres.Slides.Count;
-					for (int i = 1; i <= toc; i++) {
+					int slideCount = pptPres.Slides.Count;
+					for (int i = 1; i <= slideCount; i++) {
 						cursl = pptPres.Slides[i];
 						// Slides report the 1-based section they belong to. nowSection starts at
 						// 0, so the first slide always opens a topic row. A new topic row is added
@@ -700,8 +700,8 @@ namespace brariVel
 						}
 						foreach (PowerPoint.Shape cursh in cursl.Shapes) {
 							if (cursh.Type == Microsoft.Office.Core.MsoShapeType.msoPlaceholder) {
-								PowerPoint.PpPlaceholderType with_2 = cursh.PlaceholderFormat.Type;
-								if (with_2 == PowerPoint.PpPlaceholderType.ppPlaceholderTitle || with_2 == PowerPoint.PpPlaceholderType.ppPlaceholderCenterTitle || with_2 == PowerPoint.PpPlaceholderType.ppPlaceholderVerticalTitle) {
+								PowerPoint.PpPlaceholderType placeholderType = cursh.PlaceholderFormat.Type;
+								if (placeholderType == PowerPoint.PpPlaceholderType.ppPlaceholderTitle || placeholderType == PowerPoint.PpPlaceholderType.ppPlaceholderCenterTitle || placeholderType == PowerPoint.PpPlaceholderType.ppPlaceholderVerticalTitle) {
 									if (cursh.HasTextFrame == Microsoft.Office.Core.MsoTriState.msoTrue) {
 										if (cursh.TextFrame.HasText == Microsoft.Office.Core.MsoTriState.msoTrue) {
 											ListBox1.Items.Add("T:   " + "\t" + "#" + cursl.SlideNumber + "----" + cursh.TextFrame.TextRange.Text);
@@ -720,8 +720,8 @@ namespace brariVel
 					}
 				} else {
 					//no section properties found, we'll use slide layouts to identify sections if they're there
-					int toc = pptPres.Slides.Count;
-					for (int i = 1; i <= toc; i++) {
+					int slideCount = pptPres.Slides.Count;
+					for (int i = 1; i <= slideCount; i++) {
 						cursl = pptPres.Slides[i];
 						switch (cursl.Layout) {
 							case PowerPoint.PpSlideLayout.ppLayoutTitle:
@@ -735,8 +735,8 @@ namespace brariVel
 						}
 						foreach (PowerPoint.Shape cursh in cursl.Shapes) {
 							if (cursh.Type == Microsoft.Office.Core.MsoShapeType.msoPlaceholder) {
-								PowerPoint.PpPlaceholderType with_3 = cursh.PlaceholderFormat.Type;
-								if (with_3 == PowerPoint.PpPlaceholderType.ppPlaceholderTitle || with_3 == PowerPoint.PpPlaceholderType.ppPlaceholderCenterTitle || with_3 == PowerPoint.PpPlaceholderType.ppPlaceholderVerticalTitle) {
+								PowerPoint.PpPlaceholderType placeholderType = cursh.PlaceholderFormat.Type;
+								if (placeholderType == PowerPoint.PpPlaceholderType.ppPlaceholderTitle || placeholderType == PowerPoint.PpPlaceholderType.ppPlaceholderCenterTitle || placeholderType == PowerPoint.PpPlaceholderType.ppPlaceholderVerticalTitle) {
 									if (cursh.HasTextFrame == Microsoft.Office.Core.MsoTriState.msoTrue) {
 										if (cursh.TextFrame.HasText == Microsoft.Office.Core.MsoTriState.msoTrue) {
 											ListBox1.Items.Add("T:   " + "\t" + "#" + cursl.SlideNumber + "----" + cursh.TextFrame.TextRange.Text);
@@ -765,9 +765,8 @@ namespace brariVel
 				// DoEvents lets the cursor reset and the list repaint before control returns.
 				System.Windows.Forms.Application.DoEvents();
 
-			} catch (System.Exception error_variable) {
-				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(error_variable);
-				System.Exception ex = error_variable;
+			} catch (System.Exception ex) {
+				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(ex);
 				MsgText.Text = ex.Message;
 				MsgText.ForeColor = Color.Red;
 				Microsoft.VisualBasic.CompilerServices.ProjectData.ClearProjectError();
@@ -781,7 +780,7 @@ namespace brariVel
 			if (pptPres != null) {
 				pptApp.ActiveWindow.WindowState = PowerPoint.PpWindowState.ppWindowMinimized;
 			}
-			WordAddIn.Core.WordMacros.WordApp.ActiveDocument.ActiveWindow.WindowState = WdWindowState.wdWindowStateMaximize;
+			WordAddIn.Core.WordMacros.WordApplication.ActiveDocument.ActiveWindow.WindowState = WdWindowState.wdWindowStateMaximize;
 		}
 
 		private void AddTopic_Click(object sender, System.EventArgs e)
@@ -808,9 +807,8 @@ namespace brariVel
 				MsgText.Text = "Topic added.";
 				xtMade = true;
 
-			} catch (System.Exception error_variable) {
-				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(error_variable);
-				System.Exception ex = error_variable;
+			} catch (System.Exception ex) {
+				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(ex);
 				MsgText.Text = ex.Message;
 				MsgText.ForeColor = Color.Red;
 				Microsoft.VisualBasic.CompilerServices.ProjectData.ClearProjectError();
@@ -835,9 +833,8 @@ namespace brariVel
 					MsgText.ForeColor = Color.Red;
 				}
 				xtMade = true;
-			} catch (System.Exception error_variable) {
-				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(error_variable);
-				System.Exception ex = error_variable;
+			} catch (System.Exception ex) {
+				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(ex);
 				MsgText.Text = ex.Message;
 				MsgText.ForeColor = Color.Red;
 				Microsoft.VisualBasic.CompilerServices.ProjectData.ClearProjectError();
@@ -860,9 +857,8 @@ namespace brariVel
 				ListBox1.Items.Insert(index, "S:   " + "\t" + TopicName.Text);
 				TopicName.Text = null;
 				xtMade = true;
-			} catch (System.Exception error_variable) {
-				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(error_variable);
-				System.Exception ex = error_variable;
+			} catch (System.Exception ex) {
+				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(ex);
 				MsgText.Text = ex.Message;
 				MsgText.ForeColor = Color.Red;
 				Microsoft.VisualBasic.CompilerServices.ProjectData.ClearProjectError();
@@ -885,9 +881,8 @@ namespace brariVel
 					MsgText.ForeColor = Color.Red;
 				}
 				xtMade = true;
-			} catch (System.Exception error_variable) {
-				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(error_variable);
-				System.Exception ex = error_variable;
+			} catch (System.Exception ex) {
+				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(ex);
 				MsgText.Text = ex.Message;
 				MsgText.ForeColor = Color.Red;
 				Microsoft.VisualBasic.CompilerServices.ProjectData.ClearProjectError();
@@ -925,9 +920,8 @@ namespace brariVel
 				ListBox1.SetSelected(moveUp, true);
 				xtMade = true;
 
-			} catch (System.Exception error_variable) {
-				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(error_variable);
-				System.Exception ex = error_variable;
+			} catch (System.Exception ex) {
+				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(ex);
 				MsgText.Text = ex.Message;
 				MsgText.ForeColor = Color.Red;
 				Microsoft.VisualBasic.CompilerServices.ProjectData.ClearProjectError();
@@ -964,9 +958,8 @@ namespace brariVel
 				ListBox1.SetSelected(moveDown, true);
 				xtMade = true;
 
-			} catch (System.Exception error_variable) {
-				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(error_variable);
-				System.Exception ex = error_variable;
+			} catch (System.Exception ex) {
+				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(ex);
 				MsgText.Text = ex.Message;
 				MsgText.ForeColor = Color.Red;
 				Microsoft.VisualBasic.CompilerServices.ProjectData.ClearProjectError();
@@ -1001,9 +994,8 @@ namespace brariVel
 				ListBox1.SelectedItems.Clear();
 				xtMade = true;
 
-			} catch (System.Exception error_variable) {
-				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(error_variable);
-				System.Exception ex = error_variable;
+			} catch (System.Exception ex) {
+				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(ex);
 				MsgText.Text = ex.Message;
 				MsgText.ForeColor = Color.Red;
 				Microsoft.VisualBasic.CompilerServices.ProjectData.ClearProjectError();
@@ -1039,9 +1031,8 @@ namespace brariVel
 
 				xtMade = true;
 
-			} catch (System.Exception error_variable) {
-				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(error_variable);
-				System.Exception ex = error_variable;
+			} catch (System.Exception ex) {
+				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(ex);
 				MsgText.Text = ex.Message;
 				MsgText.ForeColor = Color.Red;
 				Microsoft.VisualBasic.CompilerServices.ProjectData.ClearProjectError();
@@ -1112,17 +1103,17 @@ namespace brariVel
 						// that slide. Placing a topic row above a slide row is therefore what ties
 						// the topic to that slide.
 						if (!string.IsNullOrEmpty(xt)) {
-							((PowerPoint.Slide)pptPres.Slides[slideIndex]).Tags.Add("7_Topic_Filters_Text_Escaped", xt);
+							pptPres.Slides[slideIndex].Tags.Add("7_Topic_Filters_Text_Escaped", xt);
 							forcedTags = true;
 							xt = null;
 						}
 						if (!string.IsNullOrEmpty(xtp)) {
-							((PowerPoint.Slide)pptPres.Slides[slideIndex]).Tags.Add("10_Topic_Filters_Text_Escaped_Negative", xtp);
+							pptPres.Slides[slideIndex].Tags.Add("10_Topic_Filters_Text_Escaped_Negative", xtp);
 							forcedTags = true;
 							xtp = null;
 						}
 						if (xex) {
-							((PowerPoint.Slide)pptPres.Slides[slideIndex]).Tags.Add("17_Extract_Topic", "True");
+							pptPres.Slides[slideIndex].Tags.Add("17_Extract_Topic", "True");
 							forcedTags = true;
 							xex = false;
 						}
@@ -1132,9 +1123,9 @@ namespace brariVel
 				// checks that flag and rebuilds the list from the saved tags instead of from
 				// sections or layouts.
 				if (forcedTags) {
-					((PowerPoint.Slide)pptPres.Slides[1]).Tags.Add("20_Topic_Filters_Text", "Test_Info");
+					pptPres.Slides[1].Tags.Add("20_Topic_Filters_Text", "Test_Info");
 				} else {
-					((PowerPoint.Slide)pptPres.Slides[1]).Tags.Delete("20_Topic_Filters_Text");
+					pptPres.Slides[1].Tags.Delete("20_Topic_Filters_Text");
 				}
 
 				pptPres.Save();
@@ -1142,9 +1133,8 @@ namespace brariVel
 				MsgText.Text = "Saved.";
 				xtMade = false;
 
-			} catch (System.Exception error_variable) {
-				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(error_variable);
-				System.Exception ex = error_variable;
+			} catch (System.Exception ex) {
+				Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(ex);
 				// A failed save shows a message box. xtMade stays set, so the close prompt still
 				// appears.
 				Interaction.MsgBox("ToC trouble found:" + ex.Message, Microsoft.VisualBasic.MsgBoxStyle.Exclamation, ThisAddIn.LGPVersion);

@@ -11,7 +11,7 @@ namespace WordAddIn.Core
     [StandardModule]
     sealed class WordMacros
     {
-        public static Application WordApp;
+        public static Application WordApplication;
         /// <summary>
         /// Set by DisableTrackRevisions and read by RestoreTrackRevisions, so the two calls must be
         /// paired. A second Disable before the Restore overwrites it with false and tracking stays
@@ -44,7 +44,7 @@ namespace WordAddIn.Core
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static void RefreshFieldsAndToc()
         {
-            var activeDocument = WordApp.ActiveDocument;
+            var activeDocument = WordApplication.ActiveDocument;
             DisableTrackRevisions();
             try
             {
@@ -74,13 +74,13 @@ namespace WordAddIn.Core
             {
                 RestoreTrackRevisions();
             }
-            WordApp.ScreenRefresh();
+            WordApplication.ScreenRefresh();
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static void DisableTrackRevisions()
         {
-            var activeDocument = WordApp.ActiveDocument;
+            var activeDocument = WordApplication.ActiveDocument;
             if (activeDocument.TrackRevisions)
             {
                 TrackWasOn = true;
@@ -94,7 +94,7 @@ namespace WordAddIn.Core
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static void RestoreTrackRevisions()
         {
-            var activeDocument = WordApp.ActiveDocument;
+            var activeDocument = WordApplication.ActiveDocument;
             if (TrackWasOn)
             {
                 activeDocument.TrackRevisions = true;
@@ -108,7 +108,7 @@ namespace WordAddIn.Core
         {
             bool result;
 
-            var activeDocument = WordApp.ActiveDocument;
+            var activeDocument = WordApplication.ActiveDocument;
             try
             {
                 activeDocument.Bookmarks.Add(strBookmark);
@@ -128,7 +128,7 @@ namespace WordAddIn.Core
         {
             string result;
 
-            string text = null;
+            string varValue = null;
             try
             {
                 IEnumerator enumerator = null;
@@ -140,7 +140,7 @@ namespace WordAddIn.Core
                         var variable = (Variable)enumerator.Current;
                         if (Operators.CompareString(variable.Name, psVarName, false) == 0)
                         {
-                            text = variable.Value;
+                            varValue = variable.Value;
                         }
                     }
                 }
@@ -151,7 +151,7 @@ namespace WordAddIn.Core
                         (enumerator as IDisposable).Dispose();
                     }
                 }
-                result = text;
+                result = varValue;
             }
             catch (Exception ex)
             {
@@ -165,12 +165,12 @@ namespace WordAddIn.Core
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static bool TryBindActiveObject(string sAppName)
         {
-            object process = null;
+            object appObject = null;
             bool result = false;
 
             try
             {
-                process = Marshal.GetActiveObject(sAppName);
+                appObject = Marshal.GetActiveObject(sAppName);
             }
             catch (Exception ex)
             {
@@ -180,9 +180,9 @@ namespace WordAddIn.Core
                 return result;
             }
 
-            if (process != null)
+            if (appObject != null)
             {
-                ActiveObject = RuntimeHelpers.GetObjectValue(process);
+                ActiveObject = appObject;
                 result = true;
             }
             return result;
@@ -191,9 +191,7 @@ namespace WordAddIn.Core
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static bool ConfigureReadingView()
         {
-            bool result = false;
-
-            View view = WordApp.ActiveDocument.ActiveWindow.View;
+            View view = WordApplication.ActiveDocument.ActiveWindow.View;
             if (!view.ShowBookmarks)
             {
                 view.ShowBookmarks = true;
@@ -219,14 +217,14 @@ namespace WordAddIn.Core
                 view.Type = WdViewType.wdPrintView;
             }
             view = null;
-            return result;
+            return false;
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
         public static string GetVariableValueOrEmpty(ref string psVarName, ref Document ActiveDoc)
         {
             IEnumerator enumerator = null;
-            var text = "";
+            var varValue = "";
             try
             {
                 enumerator = ActiveDoc.Variables.GetEnumerator();
@@ -235,7 +233,7 @@ namespace WordAddIn.Core
                     var variable = (Variable)enumerator.Current;
                     if (Operators.CompareString(variable.Name, psVarName, false) == 0)
                     {
-                        text = variable.Value;
+                        varValue = variable.Value;
                         break;
                     }
                 }
@@ -247,7 +245,7 @@ namespace WordAddIn.Core
                     (enumerator as IDisposable).Dispose();
                 }
             }
-            return text;
+            return varValue;
         }
     }
 }
